@@ -1122,10 +1122,12 @@ Partial Class MDI
         'DockPanel_Standardansicht
         '
         Me.DockPanel_Standardansicht.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.DockPanel_Standardansicht.DocumentStyle = WeifenLuo.WinFormsUI.Docking.DocumentStyle.DockingWindow
         Me.DockPanel_Standardansicht.Location = New System.Drawing.Point(0, 0)
         Me.DockPanel_Standardansicht.Name = "DockPanel_Standardansicht"
         Me.DockPanel_Standardansicht.Size = New System.Drawing.Size(1198, 721)
         Me.DockPanel_Standardansicht.TabIndex = 34
+        Me.DockPanel_Standardansicht.Theme = Me.vS2015BlueTheme1
         '
         'MDI
         '

@@ -8,26 +8,26 @@ namespace Phoner
     public enum TDirection
     {
         
-        Incoming = 0,
+        dirIN = 0,
         
-        Outgoing = 1,
+        dirOUT = 1,
     }
     
     [Guid("15645760-D2FE-11D3-A1D0-444553540000")]
     public enum TCallState
     {
         
-        Idle = 0,
+        csIdle = 0,
         
-        Offering = 1,
+        csRinging = 1,
         
-        Connecting = 2,
+        csConnecting = 2,
         
-        Connected = 3,
+        csConnected = 3,
         
         Disconnecting = 4,
         
-        Disconnected = 5,
+        csDisconnected = 5,
         
         Parked = 6,
         
@@ -160,6 +160,10 @@ namespace Phoner
     public class CPhonerClass : ICPhoner, CPhoner, ICPhonerEvents_Event
     {
 
+        public virtual extern event ICPhonerEvents_OnChangeStateEventHandler OnChangeState;
+        public virtual extern event ICPhonerEvents_OnFilePlayedEventHandler OnFilePlayed;
+        public virtual extern event ICPhonerEvents_OnDTMFEventHandler OnDTMF;
+
         [DispId(1)]
         [MethodImplAttribute(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
         public virtual extern void MakeCall([In, MarshalAs(UnmanagedType.BStr)] string Number);
@@ -222,15 +226,12 @@ namespace Phoner
     /// These delegates are not visible to COM; they only shape the managed handlers that the sink
     /// helper calls.
     /// </summary>
-    [TypeLibType(((short)16))]
     [ComVisible(false)]
     public delegate void ICPhonerEvents_OnChangeStateEventHandler([In()] int CallID);
     
-    [TypeLibType(((short)16))]
     [ComVisible(false)]
     public delegate void ICPhonerEvents_OnDTMFEventHandler([In()] int CallID, [In()] byte Digit);
     
-    [TypeLibType(((short)16))]
     [ComVisible(false)]
     public delegate void ICPhonerEvents_OnFilePlayedEventHandler();
 }

@@ -1,0 +1,25 @@
+/*
+ * Stand-in for the two kernel32 calls that the VB files declare (Sleep, GetSystemDirectoryA):
+ * Mono looks for them in libkernel32.so, which Linux does not have. Built by CRM.vbproj and
+ * AlvoRa.vbproj next to the program.
+ */
+#include <stdint.h>
+#include <string.h>
+#include <unistd.h>
+
+/* The files declare the milliseconds As Long (64 bit). */
+void Sleep(int64_t dwMilliseconds)
+{
+    usleep((useconds_t)(dwMilliseconds * 1000));
+}
+
+/* Writes the folder of the system libraries and returns its length, without the closing zero. */
+int GetSystemDirectoryA(char *lpBuffer, int nSize)
+{
+    const char *ordner = "/usr/lib";
+    int laenge = (int)strlen(ordner);
+    if (nSize <= laenge)
+        return laenge + 1;
+    memcpy(lpBuffer, ordner, laenge + 1);
+    return laenge;
+}
