@@ -6,7 +6,6 @@ Partial Public Class Kontakt
     Inherits WeifenLuo.WinFormsUI.Docking.DockContent
 
 
-    Declare Sub Sleep Lib "kernel32" Alias "Sleep" (ByVal dwMilliseconds As Long)
 
     Public Function LoadMemo(idKontakt As Integer, kontaktId As Integer, auswahl As Integer)
 
