@@ -1,5 +1,5 @@
 Partial Class Kontakt
-    Inherits WeifenLuo.WinFormsUI.Docking.DockContent
+    Inherits Kontakt_Basis
 
     Friend WithEvents ToolStripStatusLabel1 As ToolStripStatusLabel
     Friend WithEvents ButHinzufügenKontakt As Button
@@ -9,13 +9,8 @@ Partial Class Kontakt
     Friend WithEvents ToolStripProgressBar1 As ToolStripProgressBar
     Friend WithEvents ButKontaktDetails As Button
     Friend WithEvents GroupBox8 As GroupBox
-    Friend WithEvents TextSuche As TextBox
-    Friend WithEvents DataGridKontaktListe As DataGridView
     Friend WithEvents ButKontaktÜbersicht As Button
-    Friend WithEvents TabControl2 As TabControl
-    Friend WithEvents TabPage_Termine As TabPage
     Friend WithEvents GroupBox9 As GroupBox
-    Friend WithEvents DataGridKontaktTermine As DataGridView
     Friend WithEvents TabPage_Notizen As TabPage
     Friend WithEvents GroupBox3 As GroupBox
     Friend WithEvents Label6 As Label
@@ -67,5 +62,4 @@ Partial Class Kontakt
     Friend WithEvents SplitContainer12 As SplitContainer
     Friend WithEvents SplitContainer13 As SplitContainer
     Friend WithEvents LabKategorie As Label
-    Friend WithEvents ComboBox_Kontakt_Kategorie As ComboBox
 End Class

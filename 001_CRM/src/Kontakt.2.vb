@@ -1,5 +1,5 @@
 Partial Public Class Kontakt
-    Inherits WeifenLuo.WinFormsUI.Docking.DockContent
+    Inherits Kontakt_Basis
 
 #Region "Variabliendeklaration"
 
@@ -143,11 +143,11 @@ Partial Public Class Kontakt
 
             End Try
 
-            ' SB1 is used as a list index and SB2 is matched through SelectedValue. If SB1 fails,
-            ' SB2 is skipped too because both share this Try.
+            ' SB1 and SB2 are used as list indexes. If SB1 fails, SB2 is skipped too because both
+            ' share this Try.
             Try
                 ComboBox_Abrechnung.SelectedIndex = reader.Item("SB1")
-                ComboBox_Zahlart.SelectedValue = reader.Item("SB2")
+                ComboBox_Zahlart.SelectedIndex = reader.Item("SB2")
             Catch ex As Exception
 
             End Try

@@ -1,14 +1,11 @@
 Partial Class Kontakt
-    Inherits WeifenLuo.WinFormsUI.Docking.DockContent
+    Inherits Kontakt_Basis
 
     Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ReportDocument_Telefonliste As ReportPrinting.ReportDocument
-    Friend WithEvents ButKontaktSuche As System.Windows.Forms.Button
     Friend WithEvents CheckBox_B2B As System.Windows.Forms.CheckBox
     Friend WithEvents CheckBox_Lieferant As System.Windows.Forms.CheckBox
-    Friend WithEvents TabPage_Leihpferde As System.Windows.Forms.TabPage
     Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
-    Friend WithEvents DataGridView_Leihpferde As System.Windows.Forms.DataGridView
     Friend WithEvents Button_Posten_Umbuchen As System.Windows.Forms.Button
     Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ToolStripDropDownButton_Erweitert As System.Windows.Forms.ToolStripDropDownButton

@@ -2,7 +2,7 @@ Imports CRM.My.Resources
 Imports System.Timers
 
 Partial Public Class Kontakt
-    Inherits WeifenLuo.WinFormsUI.Docking.DockContent
+    Inherits Kontakt_Basis
 
     ''' <summary>
     ''' Resets the form to read mode and loads the row for ID_Kontakt. It then loads the memo and
@@ -127,7 +127,7 @@ Partial Public Class Kontakt
             ' also skips Zahlart and Anteil, which share this block.
             Try
                 ComboBox_Abrechnung.SelectedIndex = reader("SB1")
-                ComboBox_Zahlart.SelectedValue = reader("SB2")
+                ComboBox_Zahlart.SelectedIndex = reader("SB2")
                 TextBox_Anteil.Text = Anteil
             Catch ex As Exception
             End Try
@@ -235,6 +235,7 @@ Partial Public Class Kontakt
         Kontakt.Text = DataPersonen.CurrentRow.Cells(1).Value.ToString
 
         Kontakt.Show(MDI.DockPanel_Standardansicht, WeifenLuo.WinFormsUI.Docking.DockState.Document)
+        Kontakt.KontaktDetails()
     End Sub
 
     ''' <summary>
@@ -363,7 +364,7 @@ Partial Public Class Kontakt
         KontaktMail.RichTextBox_Mailtext.Focus()
         KontaktMail.RichTextBox_Mailtext.Text = TextBriefanrede.Text & vbCrLf & vbCrLf
     End Sub
-    Private Sub ButKontaktEmail2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButKontaktEmail2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButKontaktEmail2.Click
         Dim KontaktMail As New Email_schreiben
 
         KontaktMail.BringToFront()
@@ -374,7 +375,7 @@ Partial Public Class Kontakt
         KontaktMail.RichTextBox_Mailtext.Focus()
         KontaktMail.RichTextBox_Mailtext.Text = TextBriefanrede.Text & vbCrLf & vbCrLf
     End Sub
-    Private Sub ButKontaktEmail3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButKontaktEmail3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButKontaktEmail3.Click
         Dim KontaktMail As New Email_schreiben
 
         KontaktMail.BringToFront()

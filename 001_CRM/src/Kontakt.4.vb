@@ -3,7 +3,7 @@ Imports System.Data.SQLite
 Imports SA_Tools
 
 Partial Public Class Kontakt
-    Inherits WeifenLuo.WinFormsUI.Docking.DockContent
+    Inherits Kontakt_Basis
 
 
 
@@ -161,7 +161,7 @@ Partial Public Class Kontakt
     End Sub
 
 
-    Private Sub ToolStripButton_Neu_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ToolStripButton_Neu_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton_Neu.Click
         ' A value of "N" at index 17 of MDI.RechteString stops here before the dialog opens.
         If MDI.RechteString(17) = "N" Then
             MessageBox.Show("Sie besitzen hierfür keine Benutzerrechte!", "Hinweis", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -173,7 +173,7 @@ Partial Public Class Kontakt
     End Sub
 
 
-    Private Sub ToolStripButton_Speichern_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ToolStripButton_Speichern_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton_Speichern.Click
         ' Only an exactly empty text is rejected. A name of blanks passes.
         If TextNachname.Text = String.Empty Then
             MsgBox("Bitte einen Nachnamen eingeben.")
@@ -291,7 +291,7 @@ Partial Public Class Kontakt
 
                 '#############################################################################################################################
 
-                LadeKontaktListe(ComboBox_Kontakt_Kategorie.SelectedValue)
+                KontaktListe.LadeKontaktListe(ComboBox_Kontakt_Kategorie.SelectedValue)
 
                 ' Hiding the save button keeps the same entries from being inserted a second time
                 ' from this window.
@@ -356,7 +356,7 @@ Partial Public Class Kontakt
                 ' The persons list is reloaded for the parent contact, then the contact list for
                 ' the selected category.
                 LadePersonenListe(ExternNummer)
-                LadeKontaktListe(ComboBox_Kontakt_Kategorie.SelectedValue)
+                KontaktListe.LadeKontaktListe(ComboBox_Kontakt_Kategorie.SelectedValue)
 
                 ToolStripButton_Speichern.Visible = False
                 ToolStripSeparator1.Visible = False

@@ -3,8 +3,8 @@ Imports Microsoft.Office.Interop
 Imports CRM.Declarations
 
 Partial Public Class Kontakt
-    Inherits WeifenLuo.WinFormsUI.Docking.DockContent
-    Private Sub ToolStripButton_Ändern_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Inherits Kontakt_Basis
+    Private Sub ToolStripButton_Ändern_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton_Ändern.Click
         ' Only an "N" at this position of the rights string blocks editing. Any other character,
         ' including an empty one, lets the user through.
         If MDI.RechteString(19) = "N" Then
@@ -323,7 +323,7 @@ Partial Public Class Kontakt
         End If
     End Sub
 
-    Private Sub ToolStripButton_Löschen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton_Löschen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton_Löschen.Click
 
         If MDI.RechteString(20) = "N" Then
             MessageBox.Show("Sie besitzen hierfür keine Benutzerrechte!", "Hinweis", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -369,11 +369,11 @@ Partial Public Class Kontakt
 
             ' The list reload and closing the window run even if the delete threw. The error is
             ' only displayed above.
-            LadeKontaktListe(0) ' aktualisieren KontaktListe
+            KontaktListe.LadeKontaktListe(0) ' aktualisieren KontaktListe
             Me.Close()
         End If
     End Sub
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton_Memo_neu.Click
 
         If MDI.RechteString(21) = "N" Then
             MessageBox.Show("Sie besitzen hierfür keine Benutzerrechte!", "Hinweis", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -420,14 +420,14 @@ Partial Public Class Kontakt
     End Sub
 
 
-    Private Sub SplitContainer2_SplitterMoving(ByVal sender As System.Object, ByVal e As System.Windows.Forms.SplitterCancelEventArgs)
+    Private Sub SplitContainer2_SplitterMoving(ByVal sender As System.Object, ByVal e As System.Windows.Forms.SplitterCancelEventArgs) Handles SplitContainer2.SplitterMoving
         ' This runs on every moving event, so the settings file is written repeatedly during one
         ' drag.
         My.Settings.Kontakt_Splitter = CStr(SplitContainer2.SplitterDistance)
         My.Settings.Save()
     End Sub
 
-    Private Sub ToolStripButton_Widervorlage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton_Widervorlage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton_Widervorlage.Click
         ' Aufruf von Wiedervorlage_neue_wiedervorlage
         ' neue Wiedervorlage erstellen
         Dim NewWV As New Wiedervorlage_Neu
@@ -449,7 +449,7 @@ Partial Public Class Kontakt
     End Sub
 
 #Region "Drucken Menü"
-    Private Sub OffenePostenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OffenePostenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OffenePostenToolStripMenuItem.Click
 
         Dim ReportObj As New Drucken_Kontakte_offene_Posten
 
@@ -465,7 +465,7 @@ Partial Public Class Kontakt
         Vorschau_Form.Show(MDI.DockPanel_Standardansicht, WeifenLuo.WinFormsUI.Docking.DockState.Document)
 
     End Sub
-    Private Sub ErledigtePostenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ErledigtePostenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ErledigtePostenToolStripMenuItem.Click
         Dim ReportObj As New Drucken_Kontakte_erledigte_Posten
 
         ' The settled-items report is limited to the range chosen in the two date pickers at the
@@ -481,7 +481,7 @@ Partial Public Class Kontakt
         Vorschau_Form.Show(MDI.DockPanel_Standardansicht, WeifenLuo.WinFormsUI.Docking.DockState.Document)
     End Sub
 
-    Private Sub KontaktkarteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub KontaktkarteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KontaktkarteToolStripMenuItem.Click
 
         Dim ReportObj As New Drucken_Kontaktkarte
 
@@ -493,7 +493,7 @@ Partial Public Class Kontakt
         Vorschau_Form.PrintPreviewControl_Vorschau.Document = ReportDocument_Kontaktkarte
         Vorschau_Form.Show(MDI.DockPanel_Standardansicht, WeifenLuo.WinFormsUI.Docking.DockState.Document)
     End Sub
-    Private Sub TelefonlisteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TelefonlisteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TelefonlisteToolStripMenuItem.Click
         Dim ReportObj As New Drucken_Kontakt_Telefonliste
         ReportDocument_Telefonliste.ReportMaker = ReportObj
         Dim Vorschau_Form As New Drucken_Vorschau
@@ -564,7 +564,7 @@ Partial Public Class Kontakt
 
     End Sub
 
-    Private Sub ToolStripDropDownButton_Drucken_DropDownOpening(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToolStripDropDownButton_Drucken_DropDownOpening(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripDropDownButton_Drucken.DropDownOpening
         ' IdentID is assigned before the plugin items are requested for menu key 1200.
         PluginManager.Instance.IdentID = ID_Kontakt
         Dim PM As List(Of ToolStripMenuItem) = PluginManager.Instance.GetPluginManuItemList(1200)

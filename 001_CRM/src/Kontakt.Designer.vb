@@ -1,5 +1,5 @@
 Partial Class Kontakt
-    Inherits WeifenLuo.WinFormsUI.Docking.DockContent
+    Inherits Kontakt_Basis
 
     'Hinweis: Die folgende Prozedur ist für den Windows Form-Designer erforderlich.
     'Das Bearbeiten ist mit dem Windows Form-Designer möglich.  

@@ -12,7 +12,7 @@ Imports WeifenLuo.WinFormsUI.Docking
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class Kontakt
-    Inherits WeifenLuo.WinFormsUI.Docking.DockContent
+    Inherits Kontakt_Basis
 
     'Die Komponente wird vom Windows Form-Designer benötigt.
     Private components As System.ComponentModel.IContainer
@@ -24,9 +24,7 @@ Partial Public Class Kontakt
     Friend WithEvents TextBriefanrede As System.Windows.Forms.TextBox
     Friend WithEvents LabBriefanrede As System.Windows.Forms.Label
     Friend WithEvents CheckBoxKontakt_MailingFlag As System.Windows.Forms.CheckBox
-    Friend WithEvents TabPage_Dokumente As System.Windows.Forms.TabPage
     Friend WithEvents GroupBox11 As System.Windows.Forms.GroupBox
-    Friend WithEvents DataGridViewKontakte_DMS As System.Windows.Forms.DataGridView
     Friend WithEvents Butt_Kontakt_Telefon As System.Windows.Forms.Button
     Friend WithEvents Butt_Kontakt_Handy As System.Windows.Forms.Button
     Friend WithEvents ImageList_Kontaktliste As System.Windows.Forms.ImageList
@@ -54,12 +52,8 @@ Partial Public Class Kontakt
     Friend WithEvents TextEmail2 As System.Windows.Forms.TextBox
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents Label3 As System.Windows.Forms.Label
-    Friend WithEvents TabPage_Posten As System.Windows.Forms.TabPage
     Friend WithEvents GroupBox_Posten As System.Windows.Forms.GroupBox
-    Friend WithEvents DataGridView_Postenliste As System.Windows.Forms.DataGridView
-    Friend WithEvents TabPage_Reitstunden As System.Windows.Forms.TabPage
     Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
-    Friend WithEvents DataGridView_Reitstunden As System.Windows.Forms.DataGridView
     Friend WithEvents Label18 As System.Windows.Forms.Label
     Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ToolStripButton_Widervorlage As System.Windows.Forms.ToolStripButton
@@ -92,8 +86,6 @@ Partial Public Class Kontakt
     ''' ID_Kontakt and Kontakt_ID are two independent fields. Writing one leaves the other
     ''' unchanged, so reading the wrong one returns a stale value or Nothing.
     ''' </summary>
-    Private ID_Kontakt As String
-
     Private Kontakt_ID As String
 
     Private ID_Doku As String
@@ -111,36 +103,6 @@ Partial Public Class Kontakt
     Public Kontaktkategorie As Integer
 
     Private index As Integer
-
-    ''' <summary>
-    ''' conn, conn2, cmd, cmd2, reader and reader2 are declared without a type, so they are Object.
-    ''' Every member call on them is late-bound, which compiles only because the file sets Option
-    ''' Strict Off. A misspelled member or wrong argument type therefore fails at run time, not at
-    ''' build time. Any provider's connection, command or reader can be stored here.
-    ''' </summary>
-    Public conn
-
-    Public conn2
-
-
-    Public cmd
-
-    Public cmd2
-
-    ''' <summary>
-    ''' A MySQL Connector/NET connection with an open data reader cannot run another command until
-    ''' that reader is closed. A query that must run while reader is still being read needs the
-    ''' second connection and command.
-    ''' </summary>
-    Public reader
-
-    Public reader2
-
-    ''' <summary>
-    ''' This field is Public, so other code can overwrite it at any time. It is Nothing until
-    ''' assigned.
-    ''' </summary>
-    Public DatenbankString As String
 
     ''' <summary>
     ''' Declare binds at run time to Sleep in kernel32. It blocks the calling thread for the given

@@ -1,5 +1,5 @@
 Partial Public Class Kontakt_alt
-    Inherits WeifenLuo.WinFormsUI.Docking.DockContent
+    Inherits Kontakt_Basis
 
     Public Function LoadPersonenDetails()
         KontaktStatusFlag = False 'Diese Variable entscheidet ob der Datensatz geändert oder neu angelegt wird.
@@ -90,12 +90,12 @@ Partial Public Class Kontakt_alt
     End Function
 
 
-    Private Sub DataPersonen_CellContentDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataPersonen_CellContentDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataPersonen.CellDoubleClick
         ID_Kontakt = DataPersonen.CurrentRow.Cells(0).Value.ToString()
         KontaktDetails()
     End Sub
 
-    Private Sub DataGridView1_CellContentDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView1_CellContentDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridKontaktListe.CellContentDoubleClick, DataGridKontaktListe.CellClick
         Try
             ID_Kontakt = DataGridKontaktListe.CurrentRow.Cells(0).Value.ToString()
             ' On a String, "= Nothing" is also true for an empty string. A null cell makes
@@ -113,7 +113,7 @@ Partial Public Class Kontakt_alt
         End Try
     End Sub
 
-    Private Sub ButLöschenKontakt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButLöschenKontakt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton_Löschen.Click
 
         conn.ConnectionString = DatenbankString
         cmd.Connection = conn
@@ -146,11 +146,11 @@ Partial Public Class Kontakt_alt
 
     End Sub
 
-    Private Sub ButKontaktAbbrechen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButKontaktAbbrechen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButKontaktAbbrechen.Click
         LadeKontaktListe(0)
     End Sub
 
-    Private Sub CheckBoxPersonen_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBoxPersonen_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxPersonen.CheckedChanged
         ' TabPage5 is removed while checked and reinserted as the second tab on uncheck, so the
         ' two branches must alternate. AddKontakt is a String and receives "False" or "True".
         If CheckBoxPersonen.Checked Then
@@ -168,7 +168,7 @@ Partial Public Class Kontakt_alt
         End If
     End Sub
 
-    Private Sub DataGridKontaktTermine_CellContentDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridKontaktTermine_CellContentDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridKontaktTermine.CellDoubleClick
         Dim ID_Termin As Integer
         Try
             ' The cell text is converted to Integer, so a non-numeric value throws and is caught.
@@ -198,7 +198,7 @@ Partial Public Class Kontakt_alt
 
     End Sub
 
-    Private Sub ButKontaktEmail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButKontaktEmail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButKontaktEmail.Click
         Dim nuevo As New Email_schreiben
 
         nuevo.BringToFront()
@@ -209,7 +209,7 @@ Partial Public Class Kontakt_alt
         ' The text is set after Show and Focus: the salutation followed by two line breaks.
         nuevo.RichTextBox_Mailtext.Text = TextBriefanrede.Text & vbNewLine & vbNewLine
     End Sub
-    Private Sub ButKontaktEmail2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButKontaktEmail2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButKontaktEmail2.Click
         Dim nuevo As New Email_schreiben
 
         nuevo.BringToFront()
@@ -219,7 +219,7 @@ Partial Public Class Kontakt_alt
         nuevo.RichTextBox_Mailtext.Focus()
         nuevo.RichTextBox_Mailtext.Text = TextBriefanrede.Text & vbNewLine & vbNewLine
     End Sub
-    Private Sub ButKontaktEmail3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButKontaktEmail3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButKontaktEmail3.Click
         Dim nuevo As New Email_schreiben
 
         nuevo.BringToFront()
@@ -230,7 +230,7 @@ Partial Public Class Kontakt_alt
         nuevo.RichTextBox_Mailtext.Text = TextBriefanrede.Text & vbNewLine & vbNewLine
     End Sub
 
-    Private Sub ButKontaktHomepage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButKontaktHomepage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButKontaktHomepage.Click
 
         Try
             ' Process.Start passes the text to the shell, so a URL opens in the default browser
@@ -242,7 +242,11 @@ Partial Public Class Kontakt_alt
 
     End Sub
 
-    Private Sub ButKontaktSuche_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+End Class
+
+Partial Public Class Kontakt_Basis
+
+    Private Sub ButKontaktSuche_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButKontaktSuche.Click, TextSuche.TextChanged
 
         'erstelle Datagridlayout
         With DataGridKontaktListe
@@ -300,15 +304,12 @@ Partial Public Class Kontakt_alt
                         DataGridKontaktListe.Rows(Zaehler).Cells(2).Value = image1
                         Zaehler = Zaehler + 1
                         Namen = Namen + 1
-                        ' This overwrites the form-wide ID_Kontakt. After a search it holds the
-                        ' last main contact listed, not the selected one.
-                        ID_Kontakt = reader("ID_Kontakt")
                         ' Sub-persons are rows whose Kontakt_ID holds the main contact's
                         ' ID_Kontakt and whose Status is '0'. Main contacts in the list have
                         ' Status '1'.
                         cmd2.CommandText = "SELECT * FROM Kontakt WHERE Kontakt_ID = @Kontakt_ID and Status ='0' order by Vorname;"
                         cmd2.Parameters.Clear()
-                        cmd2.Parameters.AddWithValue("@Kontakt_ID", ID_Kontakt)
+                        cmd2.Parameters.AddWithValue("@Kontakt_ID", reader("ID_Kontakt"))
                         ' A second connection is needed because the outer reader still holds conn
                         ' open, and a MySQL connection serves only one open reader at a time.
                         conn2.ConnectionString = DatenbankString

@@ -1,7 +1,7 @@
 Imports System.Net.Mime.MediaTypeNames
 Imports MySql.Data.MySqlClient
 
-Partial Public Class Kontakt_alt
+Partial Public Class Kontakt_Basis
     Inherits WeifenLuo.WinFormsUI.Docking.DockContent
 
 #Region "Variablen und Konstante Deklarationen"

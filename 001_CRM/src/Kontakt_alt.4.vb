@@ -2,7 +2,7 @@ Imports MySql.Data.MySqlClient
 Imports System.Windows.Forms.DataGridView
 
 
-Partial Public Class Kontakt_alt
+Partial Public Class Kontakt_Basis
     Inherits WeifenLuo.WinFormsUI.Docking.DockContent
 
     'SQLite-Verbindung (Lokale Arbeitskopie):
@@ -12,7 +12,7 @@ Partial Public Class Kontakt_alt
     '#########################################################################################
     ' Kontakte Posten
     '#########################################################################################
-    Public Function KontaktePosten()
+    Public Overridable Function KontaktePosten()
         ' Clearing first stops a reload from appending duplicates and keeps row index i equal to
         ' the row just added.
         DataGridView_Postenliste.Rows.Clear()
@@ -76,8 +76,8 @@ Partial Public Class Kontakt_alt
 
         'Einstellungen, whether filter of "alle Posten" set or not:
         Dim aufruf As String
-        ' With the radio button unchecked, only rows with Status '0' are loaded.
-        If RadioButton_Alle_Posten.Checked = False Then
+        ' With the form's filter set to open items (Nur_offene_Posten), only rows with Status '0' are loaded.
+        If Nur_offene_Posten() Then
             ' UNIXDatum desc puts the newest entries first; the grid columns are not sortable, so
             ' this order is what the user sees.
             aufruf = "SELECT * FROM Posten where Status='0' and ID_Kontakt = @ID_Kontakt order by UNIXDatum desc;"

@@ -4,7 +4,7 @@ Imports System.Data.Common
 Imports System.Data.SQLite
 
 
-Partial Public Class Kontakt_alt
+Partial Public Class Kontakt_Basis
     Inherits WeifenLuo.WinFormsUI.Docking.DockContent
 
     'Variablen um Memoauswahl zu steuern 1 = alle Memos , 2 = nur diesem Kontakt anzeigen
@@ -151,7 +151,7 @@ Partial Public Class Kontakt_alt
 
     End Function
 
-    Private Sub DataGridView_Reitstunden_CellDoubleClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView_Reitstunden_CellDoubleClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView_Reitstunden.CellDoubleClick
         Dim ID_Termine As Integer
         Try
             ' An empty cell or no current row makes the conversion throw. ID_Termine then stays 0
@@ -181,7 +181,7 @@ Partial Public Class Kontakt_alt
 
     End Sub
 
-    Private Sub DataGridViewKontakte_DMS_CellDoubleClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridViewKontakte_DMS_CellDoubleClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridViewKontakte_DMS.CellDoubleClick
         ' Right 78 set to "N" blocks opening folders. Any other value allows it.
         If CRM.MDI.RechteString(78) = "N" Then
             MessageBox.Show("Sie besitzen hierfür keine Benutzerrechte!", "Hinweis", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -214,6 +214,11 @@ Partial Public Class Kontakt_alt
 
     End Sub
     'Ende Kontakte übersicht
+
+End Class
+
+Partial Public Class Kontakt_alt
+    Inherits Kontakt_Basis
 
     'Anfang Memo***************************************************************
 
@@ -346,7 +351,7 @@ Partial Public Class Kontakt_alt
     ''' In a pair of radio buttons, checking either one changes RadioButton2's state. This single
     ''' handler therefore fires for both choices.
     ''' </summary>
-    Private Sub RadioButton2_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub RadioButton2_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles RadioButton2.CheckedChanged
 
         Memoauswahl = ChooseMemo()
         Try
@@ -358,7 +363,7 @@ Partial Public Class Kontakt_alt
 
     End Sub
 
-    Private Sub ButtMemoSpeichern_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtMemoSpeichern_Click(sender As System.Object, e As System.EventArgs) Handles ButtMemoSpeichern.Click
         ' Right 21 set to "N" blocks adding memos.
         If CRM.MDI.RechteString(21) = "N" Then
             MessageBox.Show("Sie besitzen hierfür keine Benutzerrechte!", "Hinweis", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -408,7 +413,7 @@ Partial Public Class Kontakt_alt
         DateTimeMemo.Value = Date.Today
     End Sub
 
-    Private Sub ButtMemoAbbrechen_Click_1(sender As System.Object, e As System.EventArgs)
+    Private Sub ButtMemoAbbrechen_Click_1(sender As System.Object, e As System.EventArgs) Handles ButtMemoAbbrechen.Click
         RichTextMemo.Text = String.Empty
         DateTimeMemo.Value = Date.Today
     End Sub
@@ -427,7 +432,7 @@ Partial Public Class Kontakt_alt
 
     End Sub
 
-    Private Sub ToolStripButton_Neu_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ToolStripButton_Neu_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton_Neu.Click
         ' Right 17 set to "N" blocks starting a new contact.
         If CRM.MDI.RechteString(17) = "N" Then
             MessageBox.Show("Sie besitzen hierfür keine Benutzerrechte!", "Hinweis", MessageBoxButtons.OK, MessageBoxIcon.Information)

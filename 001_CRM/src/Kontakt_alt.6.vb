@@ -1,9 +1,9 @@
 Imports MySql.Data.MySqlClient
 Imports System.Data.SQLite
 Partial Public Class Kontakt_alt
-    Inherits WeifenLuo.WinFormsUI.Docking.DockContent
+    Inherits Kontakt_Basis
 
-    Private Sub ButtHinzufügenKontakt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtHinzufügenKontakt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtHinzufügenKontakt.Click
 
         ' A value of "N" at position 18 of the rights denies creating contacts. Any other value
         ' allows it.
@@ -61,7 +61,7 @@ Partial Public Class Kontakt_alt
 
     End Sub
 
-    Private Sub SplitContainer2_SplitterMoving(ByVal sender As Object, ByVal e As System.Windows.Forms.SplitterCancelEventArgs)
+    Private Sub SplitContainer2_SplitterMoving(ByVal sender As Object, ByVal e As System.Windows.Forms.SplitterCancelEventArgs) Handles SplitContainer2.SplitterMoving
         ' This runs on every step of a drag, so the settings are written to disk each time. The
         ' value saved is SplitterDistance as it stands when the event fires.
         My.Settings.Kontakt_Splitter = SplitContainer2.SplitterDistance
@@ -69,7 +69,7 @@ Partial Public Class Kontakt_alt
     End Sub
 
 
-    Private Sub RadioButton_Offene_Posten_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButton_Offene_Posten_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton_Offene_Posten.CheckedChanged
         KontaktePosten()
 
     End Sub
@@ -77,7 +77,7 @@ Partial Public Class Kontakt_alt
     Private Sub RadioButton_Alle_Posten_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
     End Sub
 
-    Private Sub ToolStripButton_Widervorlage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton_Widervorlage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton_Widervorlage.Click
 
         Dim DB = New Wiedervorlage_Neu
 
@@ -97,7 +97,7 @@ Partial Public Class Kontakt_alt
 
     End Sub
 
-    Private Sub OffenePostenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OffenePostenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OffenePostenToolStripMenuItem.Click
         Dim Drucklayout = New Drucken_Kontakte_offene_Posten
 
         Drucklayout.ID_Kontakt = ID_Kontakt
@@ -114,7 +114,7 @@ Partial Public Class Kontakt_alt
         Vorschau.Show(MDI.DockPanel_Standardansicht, Global.WeifenLuo.WinFormsUI.Docking.DockState.Document)
     End Sub
 
-    Private Sub ErledigtePostenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ErledigtePostenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ErledigtePostenToolStripMenuItem.Click
         Dim Drucklayout = New Drucken_Kontakte_erledigte_Posten
 
         Drucklayout.ID_Kontakt = ID_Kontakt
@@ -126,7 +126,7 @@ Partial Public Class Kontakt_alt
         Vorschau.Show(MDI.DockPanel_Standardansicht, Global.WeifenLuo.WinFormsUI.Docking.DockState.Document)
     End Sub
 
-    Private Sub KontaktkarteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub KontaktkarteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KontaktkarteToolStripMenuItem.Click
 
         Dim Drucklayout = New Drucken_Kontaktkarte
         ReportDocument_Kontaktkarte.ReportMaker = Drucklayout
@@ -137,7 +137,7 @@ Partial Public Class Kontakt_alt
         Vorschau.Show(MDI.DockPanel_Standardansicht, Global.WeifenLuo.WinFormsUI.Docking.DockState.Document)
     End Sub
 
-    Private Sub TelefonlisteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TelefonlisteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TelefonlisteToolStripMenuItem.Click
         Dim Drucklayout = New Drucken_Kontakt_Telefonliste
         ReportDocument_Telefonliste.ReportMaker = Drucklayout
 
@@ -152,7 +152,7 @@ Partial Public Class Kontakt_alt
 
     End Sub
 
-    Private Sub DataGridView_Leihpferde_CellContentDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView_Leihpferde_CellContentDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView_Leihpferde.CellDoubleClick
         Dim LeihTNR As Integer
         Try
             ' A blank or non-numeric cell in column 0 throws, and so does a missing current row.

@@ -1,6 +1,6 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class Kontakt_alt
-    Inherits WeifenLuo.WinFormsUI.Docking.DockContent
+    Inherits Kontakt_Basis
 
     'Required by the Visual Studio Designer
     Private components As System.ComponentModel.IContainer
@@ -21,13 +21,8 @@ Partial Public Class Kontakt_alt
     Friend WithEvents ToolStripProgressBar1 As System.Windows.Forms.ToolStripProgressBar
     Friend WithEvents ButKontaktDetails As System.Windows.Forms.Button
     Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
-    Friend WithEvents TextSuche As System.Windows.Forms.TextBox
-    Friend WithEvents DataGridKontaktListe As System.Windows.Forms.DataGridView
     Friend WithEvents ButKontaktÜbersicht As System.Windows.Forms.Button
-    Friend WithEvents TabControl2 As System.Windows.Forms.TabControl
-    Friend WithEvents TabPage_Termine As System.Windows.Forms.TabPage
     Friend WithEvents GroupBox9 As System.Windows.Forms.GroupBox
-    Friend WithEvents DataGridKontaktTermine As System.Windows.Forms.DataGridView
     Friend WithEvents TabPage_Notizen As System.Windows.Forms.TabPage
     Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
     Friend WithEvents Label6 As System.Windows.Forms.Label
@@ -79,7 +74,6 @@ Partial Public Class Kontakt_alt
     Friend WithEvents SplitContainer12 As System.Windows.Forms.SplitContainer
     Friend WithEvents SplitContainer13 As System.Windows.Forms.SplitContainer
     Friend WithEvents LabKategorie As System.Windows.Forms.Label
-    Friend WithEvents ComboBox_Kontakt_Kategorie As System.Windows.Forms.ComboBox
     Friend WithEvents TreeViewKontakte As System.Windows.Forms.TreeView
     Friend WithEvents ContextMenuKontakt_Kat As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents NeueKategorieToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
@@ -87,9 +81,7 @@ Partial Public Class Kontakt_alt
     Friend WithEvents TextBriefanrede As System.Windows.Forms.TextBox
     Friend WithEvents LabBriefanrede As System.Windows.Forms.Label
     Friend WithEvents CheckBoxKontakt_MailingFlag As System.Windows.Forms.CheckBox
-    Friend WithEvents TabPage_Dokumente As System.Windows.Forms.TabPage
     Friend WithEvents GroupBox11 As System.Windows.Forms.GroupBox
-    Friend WithEvents DataGridViewKontakte_DMS As System.Windows.Forms.DataGridView
     Friend WithEvents Butt_Kontakt_Telefon As System.Windows.Forms.Button
     Friend WithEvents Butt_Kontakt_Handy As System.Windows.Forms.Button
     Friend WithEvents ImageList_Kontaktliste As System.Windows.Forms.ImageList
@@ -117,12 +109,8 @@ Partial Public Class Kontakt_alt
     Friend WithEvents TextEmail2 As System.Windows.Forms.TextBox
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents Label3 As System.Windows.Forms.Label
-    Friend WithEvents TabPage_Posten As System.Windows.Forms.TabPage
     Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
-    Friend WithEvents DataGridView_Postenliste As System.Windows.Forms.DataGridView
-    Friend WithEvents TabPage_Reitstunden As System.Windows.Forms.TabPage
     Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
-    Friend WithEvents DataGridView_Reitstunden As System.Windows.Forms.DataGridView
     Friend WithEvents RadioButton_Alle_Posten As System.Windows.Forms.RadioButton
     Friend WithEvents RadioButton_Offene_Posten As System.Windows.Forms.RadioButton
     Friend WithEvents Label18 As System.Windows.Forms.Label
@@ -143,12 +131,9 @@ Partial Public Class Kontakt_alt
     Friend WithEvents TelefonlisteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ReportDocument_Telefonliste As ReportPrinting.ReportDocument
-    Friend WithEvents ButKontaktSuche As System.Windows.Forms.Button
     Friend WithEvents CheckBox_Outlook As System.Windows.Forms.CheckBox
     Friend WithEvents CheckBox_Lieferant As System.Windows.Forms.CheckBox
-    Friend WithEvents TabPage_Leihpferde As System.Windows.Forms.TabPage
     Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
-    Friend WithEvents DataGridView_Leihpferde As System.Windows.Forms.DataGridView
     Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
     Friend WithEvents Label10 As System.Windows.Forms.Label
     Friend WithEvents DateTimeMemo As System.Windows.Forms.DateTimePicker
@@ -167,7 +152,6 @@ Partial Public Class Kontakt_alt
     ''' ID_Kontakt and Kontakt_ID are separate fields, so assigning one leaves the other unchanged.
     ''' Both start as Nothing, not an empty string, until they are set.
     ''' </summary>
-    Private ID_Kontakt As String
     Private Kontakt_ID As String
     Private ID_Doku As String
     Private ID_DMS As String
@@ -178,23 +162,6 @@ Partial Public Class Kontakt_alt
     ''' </summary>
     Public Kontaktkategorie As Integer
     Private index As Integer
-    ''' <summary>
-    ''' The connection, command and reader fields and their second pair are typed As Object, so
-    ''' every member call on them is late-bound. It compiles only with Option Strict Off, and a
-    ''' misspelled member or a wrong argument fails at runtime instead of at build time. They are
-    ''' Public, so code outside this form can replace any of them.
-    ''' </summary>
-    Public conn As Object
-    Public conn2 As Object
-    Public cmd As Object
-    Public cmd2 As Object
-    Public reader As Object
-    Public reader2 As Object
-    ''' <summary>
-    ''' This is Nothing until something assigns it, so any use of it before then has no value to
-    ''' work with.
-    ''' </summary>
-    Public DatenbankString As String
 
     ''' <summary>
     ''' Sleep blocks the calling thread for the given number of milliseconds. Called from an event

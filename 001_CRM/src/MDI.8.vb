@@ -26,6 +26,10 @@ Partial Public Class MDI
         Wiedervorlage.Show(DockPanel_Standardansicht, WeifenLuo.WinFormsUI.Docking.DockState.Document)
     End Sub
 
+    Private Sub ToolStripButton_Nav_Kontakte_Click(sender As Object, e As EventArgs) Handles ToolStripButton_Nav_Kontakte.Click
+        KontaktListe.Show(DockPanel_Standardansicht, WeifenLuo.WinFormsUI.Docking.DockState.Document)
+    End Sub
+
     Private Sub ToolStripButton_Nav_Benutzer_Click(sender As Object, e As EventArgs) Handles ToolStripButton_Nav_Benutzerverwaltung.Click
         EquusUser.Show(DockPanel_Standardansicht, WeifenLuo.WinFormsUI.Docking.DockState.Document)
     End Sub

@@ -225,7 +225,7 @@ Partial Class Wiedervorlage
         'ComboBox_Kurzwahl
         '
         Me.ComboBox_Kurzwahl.FormattingEnabled = True
-        Me.ComboBox_Kurzwahl.Items.AddRange(New Object() {"Tag", "Woche", "Jahr"})
+        Me.ComboBox_Kurzwahl.Items.AddRange(New Object() {"Tag", "Monat", "Jahr"})
         Me.ComboBox_Kurzwahl.Location = New System.Drawing.Point(439, 10)
         Me.ComboBox_Kurzwahl.Name = "ComboBox_Kurzwahl"
         Me.ComboBox_Kurzwahl.Size = New System.Drawing.Size(72, 21)

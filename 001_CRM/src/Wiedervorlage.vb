@@ -221,6 +221,7 @@ Public Class Wiedervorlage
         WiedervorlageNeu.ID(WV_ID)
         WiedervorlageNeu.LadeWVDetails(WV_ID)
         WiedervorlageNeu.ShowDialog()
+        LadeWiedervorlageliste()
 
     End Sub
 
