@@ -36,15 +36,24 @@ Partial Public Class Kontakt
     End Sub
 
     ''' <summary>
-    ''' Lädt die Karte für ID_Kontakt: ein Kontakt (Status 1) mit allen Reitern, sonst eine Person.
+    ''' Lädt die Karte für ID_Kontakt: ein Kontakt (Status 1) mit allen Reitern, sonst eine Person. Die Reiter sind
+    ''' gesperrt, bis ein Kontakt geladen ist.
     ''' </summary>
     Public Overridable Sub KontaktDetails()
+        TabControl1.Enabled = True
+        TabControl2.Enabled = True
         Dim Info As New KontaktInfo
         If Info.Get_Kontakt_Status(ID_Kontakt) = 1 Then
             LoadKontaktDetails()
         Else
+            ' LoadPersonenDetails lädt Posten und Pferde nicht; sonst blieben die des vorigen Kontakts stehen
             LoadPersonenDetails()
+            KontaktePosten()
+            LadeKontakt_Pferde(ID_Kontakt)
         End If
+        ' Eine Person kann ihre offenen Posten auf ihren Hauptkontakt umbuchen
+        Button_Posten_Umbuchen.Visible = ID_Kontakt <> Kontakt_ID
+        Button_Posten_Umbuchen.Text = "Auf " & Info.Get_Kontakt_Namen(CInt(Val(Kontakt_ID))) & " umbuchen"
     End Sub
 
     ''' <summary>
@@ -83,7 +92,7 @@ Partial Public Class Kontakt
             cmd.Parameters.Clear()
             conn.Close()
         End Try
-        Label10.Text = "Summe: " & New KontaktInfo().Get_Personen_Anteile(CInt(Val(Kontakt_ID))) & " %"
+        Label10.Text = New KontaktInfo().Get_Personen_Anteile(CInt(Val(Kontakt_ID))) & " %"
         DataPersonen.ClearSelection()
     End Sub
 

@@ -12,6 +12,12 @@ Public Class KontaktListe
         SplitContainer1.Panel1Collapsed = False
         SplitContainer1.Panel2Collapsed = True
         Text = "Kontakte"
+        ' Von der Leiste der Karte bleibt hier nur "Neu" (neuer Kontakt)
+        SplitContainer1.Panel1.Controls.Add(ToolStrip_Kontakte)
+        ToolStrip_Kontakte.Dock = DockStyle.Top
+        For Each Eintrag As ToolStripItem In ToolStrip_Kontakte.Items
+            Eintrag.Visible = Eintrag Is ToolStripButton_Neu
+        Next
     End Sub
 
     Private Sub KontaktListe_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load

@@ -10,6 +10,8 @@ Partial Public Class Kontakt_alt
     End Sub
 
     Public Sub KontaktDetails()
+        TabControl1.Enabled = True
+        TabControl2.Enabled = True
         LoadPersonenDetails()
     End Sub
 
