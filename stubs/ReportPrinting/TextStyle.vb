@@ -172,30 +172,36 @@ Friend Module Textsatz
         Return font.GetHeight(c.Graphics) * c.Faktor
     End Function
 
-    ''' <summary>Splits at line feeds, then wraps at spaces; a word longer than the width is cut.</summary>
+    ''' <summary>
+    ''' Splits at line feeds, then wraps at spaces (the spaces at a break are dropped); a word
+    ''' longer than the width is cut.
+    ''' </summary>
     Friend Function Umbrechen(c As LayoutContext, text As String, font As Font, breiteMax As Single) As List(Of String)
+        Const Toleranz As Single = 0.5
         Dim zeilen As New List(Of String)
         For Each absatz In If(text, "").Replace(vbCrLf, vbLf).Replace(vbCr, vbLf).Split(CChar(vbLf))
+            Dim anfang = zeilen.Count
             Dim zeile As String = Nothing
             For Each wort In absatz.Split(" "c)
-                Dim versuch = If(zeile Is Nothing, wort, zeile & " " & wort)
-                If zeile Is Nothing OrElse Breite(c, versuch, font) <= breiteMax Then
-                    zeile = versuch
-                Else
-                    zeilen.Add(zeile)
+                If zeile Is Nothing Then
+                    If wort.Length = 0 AndAlso zeilen.Count > anfang Then Continue For
                     zeile = wort
+                ElseIf Breite(c, zeile & " " & wort, font) <= breiteMax + Toleranz Then
+                    zeile &= " " & wort
+                Else
+                    If zeile.Trim().Length > 0 Then zeilen.Add(zeile.TrimEnd())
+                    zeile = If(wort.Length = 0, Nothing, wort)
                 End If
-                ' a single word wider than the line is cut where it no longer fits
-                Do While zeile.Length > 1 AndAlso Breite(c, zeile, font) > breiteMax
+                Do While zeile IsNot Nothing AndAlso zeile.Length > 1 AndAlso Breite(c, zeile, font) > breiteMax + Toleranz
                     Dim n = zeile.Length - 1
-                    Do While n > 1 AndAlso Breite(c, zeile.Substring(0, n), font) > breiteMax
+                    Do While n > 1 AndAlso Breite(c, zeile.Substring(0, n), font) > breiteMax + Toleranz
                         n -= 1
                     Loop
                     zeilen.Add(zeile.Substring(0, n))
                     zeile = zeile.Substring(n)
                 Loop
             Next
-            zeilen.Add(If(zeile, ""))
+            If zeile IsNot Nothing OrElse zeilen.Count = anfang Then zeilen.Add(If(zeile, ""))
         Next
         Return zeilen
     End Function
