@@ -165,30 +165,31 @@ Public Class ReportDocument
         End Using
     End Sub
 
+    ''' <summary>Fills pages with header, body and footer until the body is done.</summary>
     Private Sub SeitenUmbrechen(c As LayoutContext)
-            Dim quer = DefaultPageSettings.Landscape
-            Do
-                c.PageNumber = pages.Count + 1
-                c.NextOrientation = Nothing
-                Dim papier = DefaultPageSettings.PaperSize
-                Dim rand = DefaultPageSettings.Margins
-                Dim pw As Single = If(quer, papier.Height, papier.Width)
-                Dim ph As Single = If(quer, papier.Width, papier.Height)
-                Dim w = pw - rand.Left - rand.Right
-                Dim h = ph - rand.Top - rand.Bottom
+        Dim quer = DefaultPageSettings.Landscape
+        Do
+            c.PageNumber = pages.Count + 1
+            c.NextOrientation = Nothing
+            Dim papier = DefaultPageSettings.PaperSize
+            Dim rand = DefaultPageSettings.Margins
+            Dim pw As Single = If(quer, papier.Height, papier.Width)
+            Dim ph As Single = If(quer, papier.Width, papier.Height)
+            Dim w = pw - rand.Left - rand.Right
+            Dim h = ph - rand.Top - rand.Bottom
 
-                Dim seite As New PageLayout With {.Landscape = quer}
-                Dim kopf = Band(PageHeader, c, w, h)
-                Dim fuss = Band(PageFooter, c, w, h)
-                Dim inhalt = If(Body Is Nothing, New Piece With {.Done = True},
-                                Body.Place(c, w, Math.Max(0, h - kopf.Height - fuss.Height), True))
-                seite.Add(kopf, 0, 0)
-                seite.Add(inhalt, 0, kopf.Height)
-                seite.Add(fuss, 0, h - fuss.Height)
-                pages.Add(seite)
-                If inhalt.Done OrElse pages.Count >= 5000 Then Exit Do
-                If c.NextOrientation.HasValue Then quer = (c.NextOrientation.Value = PageOrientation.Landscape)
-            Loop
+            Dim seite As New PageLayout With {.Landscape = quer}
+            Dim kopf = Band(PageHeader, c, w, h)
+            Dim fuss = Band(PageFooter, c, w, h)
+            Dim inhalt = If(Body Is Nothing, New Piece With {.Done = True},
+                            Body.Place(c, w, Math.Max(0, h - kopf.Height - fuss.Height), True))
+            seite.Add(kopf, 0, 0)
+            seite.Add(inhalt, 0, kopf.Height)
+            seite.Add(fuss, 0, h - fuss.Height)
+            pages.Add(seite)
+            If inhalt.Done OrElse pages.Count >= 5000 Then Exit Do
+            If c.NextOrientation.HasValue Then quer = (c.NextOrientation.Value = PageOrientation.Landscape)
+        Loop
     End Sub
 
     ''' <summary>Lays out the page header or footer afresh for the current page.</summary>
