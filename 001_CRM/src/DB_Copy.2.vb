@@ -176,7 +176,8 @@ Partial Public Class DB_Copy
                                 Feldname_PrimKey = arr(3)
                                 SQL_Str_Ziel = SQL_Str_Ziel.Replace("AUTOINCREMENT", "AUTO_INCREMENT")
                             End If
-                            SQL_Str_Ziel = SQL_Str_Ziel.Replace(" """, "[")
+                            ' SQLite führt umbenannte Tabellen als "Name" (DB_Update: Artikel_Buchung); MySQL quotiert mit `
+                            SQL_Str_Ziel = SQL_Str_Ziel.Replace("""", "`")
                             SQL_Str_Ziel = SQL_Str_Ziel.Replace("""" & " ", "]")
                     End Select
                     cmd_ziel.CommandText = SQL_Str_Ziel
