@@ -1,0 +1,60 @@
+Imports System.Reflection
+
+''' <summary>
+''' Bedient die modalen Fenster (MessageBox, Datei- und Ordnerwahl), die der Code während einer Aktion
+''' öffnet: ein Timer reicht jedes neue modale Fenster an Antwort weiter; ohne Antwort wird es
+''' geschlossen. Gibt die Titel der Fenster in ihrer Reihenfolge zurück.
+''' </summary>
+Public Module Dialoge
+
+    Public Function Bedienen(ByVal Aktion As Action, Optional ByVal Antwort As Action(Of Form) = Nothing) As List(Of String)
+        Dim Titel As New List(Of String)
+        Dim Bedient As New HashSet(Of Form)
+        Dim Uhr As New Timer With {.Interval = 100}
+        AddHandler Uhr.Tick, Sub()
+                                 For Each Fenster As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                     If Fenster.Modal AndAlso Bedient.Add(Fenster) Then
+                                         Titel.Add(Fenster.Text)
+                                         If Antwort Is Nothing Then Fenster.Close() Else Antwort(Fenster)
+                                     End If
+                                 Next
+                             End Sub
+        Uhr.Start()
+        Try
+            Aktion()
+        Finally
+            Uhr.Stop()
+            Uhr.Dispose()
+        End Try
+        Return Titel
+    End Function
+
+    ''' <summary>Antwort für einen FolderBrowserDialog (Mono): wählt Pfad und bestätigt</summary>
+    Public Function Ordner(ByVal Pfad As String) As Action(Of Form)
+        Return Sub(Fenster)
+                   Dim Baum As Control = Fenster.Controls.Cast(Of Control).FirstOrDefault(Function(c) c.GetType().Name = "FolderBrowserTreeView")
+                   If Baum Is Nothing Then
+                       Fenster.Close()
+                       Return
+                   End If
+                   Dim Dialog As FolderBrowserDialog = Baum.GetType().GetField("parentDialog", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Baum)
+                   Dialog.SelectedPath = Pfad
+                   Fenster.DialogResult = DialogResult.OK
+               End Sub
+    End Function
+
+    ''' <summary>Antwort für einen OpenFileDialog (Mono): trägt die Datei ein und öffnet sie</summary>
+    Public Function Datei(ByVal Pfad As String) As Action(Of Form)
+        Return Sub(Fenster)
+                   Dim Felder = Fenster.Controls.OfType(Of ComboBox).ToList()
+                   Dim Öffnen As Button = Fenster.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text = "Open")
+                   If Felder.Count < 2 OrElse Öffnen Is Nothing Then
+                       Fenster.Close()
+                       Return
+                   End If
+                   Felder(1).Text = Pfad
+                   Öffnen.PerformClick()
+               End Sub
+    End Function
+
+End Module
