@@ -55,7 +55,7 @@ Public Class DB_Konfiguration_SQLite
 
     Private Sub Button_Weiter_Click(sender As Object, e As EventArgs) Handles Button_Weiter.Click
         Dim CommonAppData As String = System.Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData)
-        Dim CRMConfigPath As String = CommonAppData & "\BrimeroCRMconfig.ini"
+        Dim CRMConfigPath As String = CommonAppData & "\EquusCRMconfig.ini"
         Dim datei As INIDatei = New INIDatei(CRMConfigPath)
         ' The path must be written before the restart so the relaunched process can read it.
         datei.WertSchreiben("DatabasepathSQLITE", "Path", TextBox_DB_Pfad.Text)
@@ -78,7 +78,7 @@ Public Class DB_Konfiguration_SQLite
     Private Sub Button_Backup_Click(sender As Object, e As EventArgs) Handles Button_Backup.Click
 
         Dim CommonAppData As String = System.Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData)
-        Dim CRMConfigPath As String = CommonAppData & "\BrimeroCRMconfig.ini"
+        Dim CRMConfigPath As String = CommonAppData & "\EquusCRMconfig.ini"
         Dim datei As INIDatei = New INIDatei(CRMConfigPath)
         Dim sqliteDB As String
         sqliteDB = datei.WertLesen("DatabasepathSQLITE", "Path", "", 1024)

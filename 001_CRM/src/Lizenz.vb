@@ -39,7 +39,7 @@ Public Class Lizenz
             Dim folder As String : folder = System.Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData)
             ' The file sits under CommonApplicationData, so one licence serves every user of the
             ' machine.
-            Dim path As String : path = folder + "\" + "Brimero_user.lic"
+            Dim path As String : path = folder + "\" + "Equus_user.lic"
             If System.IO.File.Exists(path) Then
                 lic = SA_Tools.License.Load(path)
             Else
@@ -81,7 +81,7 @@ Public Class Lizenz
         Lizenzprüfung()
 
         Dim folder As String : folder = System.Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData)
-        Dim path As String : path = folder + "\" + "BrimeroCRMconfig.ini"
+        Dim path As String : path = folder + "\" + "EquusCRMconfig.ini"
         Dim ini As INIDatei = New INIDatei(path)
         Dim Lizenzpath As String = ini.WertLesen("Licencepath", "Path", "", 1024)
         Dim inilizenz As INIDatei = New INIDatei(Lizenzpath)
