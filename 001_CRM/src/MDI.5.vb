@@ -452,6 +452,20 @@ Partial Public Class MDI
 
     End Sub
 
+    ''' <summary>
+    ''' Bringt die Datenbank auf den Stand des Programms, wie MDI_Load es beim Start tut
+    ''' </summary>
+    Public Sub DBUpdate()
+        DBconnect()
+        Dim DBU As New DB_Update
+        DBU.DBconnect()
+        DBU.DBUpdate(DatenbankString, DatenbankID)
+    End Sub
+
+    Private Sub MySQLConfigToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MySQLConfigToolStripMenuItem.Click
+        DB_Konfiguration_MYSQL.ShowDialog()
+    End Sub
+
     Private Sub ÜberEquusCRMToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ÜberEquusCRMToolStripMenuItem.Click
         AboutBox.ShowDialog()
     End Sub
