@@ -57,4 +57,12 @@ Public Module Dialoge
                End Sub
     End Function
 
+    ''' <summary>Antwort für eine MessageBox: klickt den ersten Knopf mit einem der Texte</summary>
+    Public Function Knopf(ByVal ParamArray Texte() As String) As Action(Of Form)
+        Return Sub(Fenster)
+                   Dim Treffer As Button = Fenster.Controls.OfType(Of Button).FirstOrDefault(Function(b) Texte.Contains(b.Text.Replace("&", "")))
+                   If Treffer Is Nothing Then Fenster.Close() Else Treffer.PerformClick()
+               End Sub
+    End Function
+
 End Module
