@@ -3,11 +3,11 @@ Imports System.Diagnostics
 Imports System.Net
 
 Public Class AutoUpdate
-    Public Function b(ByRef CommandLine As String) As Boolean
+    Public Function CheckEquusCRMUpdate(ByRef CommandLine As String) As Boolean
         Dim p As String = "&**#@!"
         Dim updatefile As String = "update.dat"
         Dim name = System.Reflection.Assembly.GetEntryAssembly().GetName.Name
-        Dim baseURL = "http://www.update.example/"
+        Dim baseURL = My.Settings.Onlineupdate_Server
         Dim urlname = baseURL & name & "/"
         Dim path = System.IO.Path.GetTempPath
         CommandLine = Replace(Command(), p, "")
@@ -48,7 +48,7 @@ Public Class AutoUpdate
         Dim p As String = "&**#@!"
         Dim updatefile As String = "update.dat"
         Dim name = System.Reflection.Assembly.GetEntryAssembly().GetName.Name
-        Dim baseURL = "http://www.update.example/"
+        Dim baseURL = My.Settings.Onlineupdate_Server
         Dim urlname = baseURL & name & "/"
 
         Dim path = System.IO.Path.GetTempPath

@@ -262,8 +262,7 @@ Partial Public Class MDI
             DatenbankkonfigurationToolStripMenuItem.Visible = True
         End If
 
-        ' Right 116 controls both the database configuration and the scanner entries.
-        If RechteString(116) = "N" Then
+        If RechteString(110) = "N" Then
             ScanControlToolStripMenuItem.Visible = False
             ScannereinstellungToolStripMenuItem.Visible = False
         Else
@@ -277,13 +276,13 @@ Partial Public Class MDI
             FenstereinstellungenSpeichernToolStripMenuItem1.Visible = True
         End If
 
-        ' Right 117 controls both the window settings and the plugin manager entry.
-        If RechteString(117) = "N" Then
+        If RechteString(112) = "N" Then
             PlugInManagerToolStripMenuItem.Visible = False
         Else
             PlugInManagerToolStripMenuItem.Visible = True
         End If
 
+        Fenstereinstellungen_laden()
 
         Übersicht.Show(DockPanel_Standardansicht, WeifenLuo.WinFormsUI.Docking.DockState.Document)
         ' Calendars are loaded once the user is signed in, so appointments come from the new
@@ -361,7 +360,7 @@ Partial Public Class MDI
                 Skonto_Tage = reader("Skonto_Tage")
                 Netto_Tage = reader("Netto_Tage")
                 SK_Reitstunde = reader("SK_Reitstunde")
-                SK_Reitstunde = reader("SK_Ausbildung")
+                SK_Ausbildung = reader("SK_Ausbildung")
 
                 ID_Aus = reader("ID_Aus")
                 ID_Reit = reader("ID_Reit")

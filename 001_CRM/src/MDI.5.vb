@@ -96,14 +96,14 @@ Partial Public Class MDI
     End Sub
 
     Private Sub ExitToolsStripMenuItem_Click(ByVal sender As System.Object,
-        ByVal e As System.EventArgs)
+        ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
         ' Settings are written before the window starts closing.
         My.Settings.Save()
         Me.Close()
     End Sub
 
     Private Sub CutToolStripMenuItem_Click(ByVal sender As System.Object,
-        ByVal e As System.EventArgs)
+        ByVal e As System.EventArgs) Handles CutToolStripMenuItem.Click
         Dim DatenObjekt As New DataObject
         ' TypeName gives the exact runtime class name, so controls derived from these three types
         ' do not match. When a container holds the focus, its own class name is returned, not that
@@ -127,7 +127,7 @@ Partial Public Class MDI
     End Sub
 
     Private Sub CopyToolStripMenuItem_Click(ByVal sender As System.Object,
-        ByVal e As System.EventArgs)
+        ByVal e As System.EventArgs) Handles CopyToolStripMenuItem.Click
         Dim DatenObjekt As New DataObject
         Select Case TypeName(Me.ActiveMdiChild.ActiveControl)
             Case "TextBox"
@@ -143,7 +143,7 @@ Partial Public Class MDI
     End Sub
 
     Private Sub PasteToolStripMenuItem_Click(ByVal sender As System.Object,
-        ByVal e As System.EventArgs)
+        ByVal e As System.EventArgs) Handles PasteToolStripMenuItem.Click
         Dim DatenObjekt As New DataObject
         If Me.ActiveMdiChild IsNot Nothing Then
             Try
@@ -198,27 +198,27 @@ Partial Public Class MDI
     End Sub
 
     Private Sub CascadeToolStripMenuItem_Click(ByVal sender As System.Object,
-        ByVal e As System.EventArgs)
+        ByVal e As System.EventArgs) Handles CascadeToolStripMenuItem.Click
         Me.LayoutMdi(MdiLayout.Cascade)
     End Sub
 
     Private Sub TileVerticalToolStripMenuItem_Click(ByVal sender As System.Object,
-        ByVal e As System.EventArgs)
+        ByVal e As System.EventArgs) Handles TileVerticalToolStripMenuItem.Click
         Me.LayoutMdi(MdiLayout.TileVertical)
     End Sub
 
     Private Sub TileHorizontalToolStripMenuItem_Click(ByVal sender As System.Object,
-        ByVal e As System.EventArgs)
+        ByVal e As System.EventArgs) Handles TileHorizontalToolStripMenuItem.Click
         Me.LayoutMdi(MdiLayout.TileHorizontal)
     End Sub
 
     Private Sub ArrangeIconsToolStripMenuItem_Click(ByVal sender As System.Object,
-        ByVal e As System.EventArgs)
+        ByVal e As System.EventArgs) Handles ArrangeIconsToolStripMenuItem.Click
         Me.LayoutMdi(MdiLayout.ArrangeIcons)
     End Sub
 
     Private Sub CloseAllToolStripMenuItem_Click(ByVal sender As System.Object,
-        ByVal e As System.EventArgs)
+        ByVal e As System.EventArgs) Handles CloseAllToolStripMenuItem.Click
         ' Close all child forms of the parent.
         For Each ChildForm As Form In Me.MdiChildren
             ChildForm.Close()
@@ -233,7 +233,7 @@ Partial Public Class MDI
     End Sub
 
     Private Sub SchließenToolStripMenuItem_Click(ByVal sender As System.Object,
-        ByVal e As System.EventArgs)
+        ByVal e As System.EventArgs) Handles SchließenToolStripMenuItem.Click
         Try
             ' With no active child, ActiveMdiChild is Nothing; the exception is swallowed and the
             ' command does nothing.
@@ -258,19 +258,19 @@ Partial Public Class MDI
 
 
     Private Sub ToolBarToolStripMenuItem_Click(ByVal sender As System.Object,
-                                               ByVal e As System.EventArgs)
+                                               ByVal e As System.EventArgs) Handles ToolBarToolStripMenuItem.Click
         ' Reads Checked after the click, so visibility relies on the menu item toggling its own
         ' check state.
         ToolStripPhoner.Visible = ToolBarToolStripMenuItem.Checked
     End Sub
 
     Private Sub StatusBarToolStripMenuItem_Click(ByVal sender As System.Object,
-                                                 ByVal e As System.EventArgs)
+                                                 ByVal e As System.EventArgs) Handles StatusBarToolStripMenuItem.Click
         StatusStrip.Visible = StatusBarToolStripMenuItem.Checked
     End Sub
 
 
-    Private Sub ÜbersichtToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ToolStripSplitButton1.Click
+    Private Sub ÜbersichtToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ToolStripSplitButton1.Click, ÜbersichtToolStripMenuItem.Click, ToolStrip_Nav_Uebersicht.Click
         Übersicht.Show(DockPanel_Standardansicht, DockState.Document)
     End Sub
 
@@ -443,6 +443,10 @@ Partial Public Class MDI
         End Select
 
 
+    End Sub
+
+    Private Sub MySQLConfigToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MySQLConfigToolStripMenuItem.Click
+        DB_Konfiguration_MYSQL.ShowDialog()
     End Sub
 
     Private Sub UpdateToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles UpdateToolStripMenuItem1.Click
