@@ -8,7 +8,10 @@ Public Class MDITests
 
     <Fact>
     Public Sub Hauptfenster_zeigt_Menue_und_dockt_Fenster_im_Standardbereich()
-        Dim Hauptfenster As New CRM.MDI
+        ' Das Standardfenster, wie beim Programmstart: der aufgegebene Lizenzdialog meldet sich bei ihm
+        Dim Hauptfenster As CRM.MDI = CRM.My.MyProject.Forms.MDI
+        Dim Lizenz As EventHandler = Dialoge.Lizenz_aufgeben()
+        AddHandler Application.Idle, Lizenz
         Try
             Hauptfenster.Show()
             Application.DoEvents()
@@ -20,6 +23,7 @@ Public Class MDITests
             Application.DoEvents()
             Assert.Same(Inhalt, Hauptfenster.DockPanel_Standardansicht.ActiveDocument)
         Finally
+            RemoveHandler Application.Idle, Lizenz
             Hauptfenster.Close()
         End Try
     End Sub

@@ -1,0 +1,49 @@
+Imports System.IO
+
+''' <summary>
+''' Der Start des Hauptfensters (MDI_Load) und die Anmeldung
+''' </summary>
+Public Class StartTests
+
+    Public Sub New()
+        Testumgebung.Vorbereiten()
+    End Sub
+
+    <Fact>
+    Public Sub Abgelehnte_Lizenz_fuehrt_nach_aufgegebener_Seriennummer_zum_Lizenzfeld()
+        Dim Ini As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "EquusCRMconfig.ini")
+        Dim IniVorher As String = If(File.Exists(Ini), File.ReadAllText(Ini), Nothing)
+        ' Erster Dialog: Seriennummer eingeben, die Prüfung läuft erneut; zweiter Dialog: aufgeben
+        Dim Gezeigt As Integer = 0
+        Dim Dialog As EventHandler = Bedienen(Of CRM.Lizenz_Seriennummer)(
+            Sub(d, n)
+                Gezeigt = n
+                If n = 1 Then
+                    d.TextBox_Seriennummer.Text = "EQ-TEST-0001"
+                    d.Button_Lizenzieren.PerformClick()
+                Else
+                    d.Button_Beenden.PerformClick()
+                End If
+            End Sub)
+        AddHandler Application.Idle, Dialog
+        Dim Hauptfenster As CRM.MDI = CRM.My.MyProject.Forms.MDI
+        Try
+            Hauptfenster.Show()
+            Application.DoEvents()
+
+            Assert.Equal(2, Gezeigt)
+            Assert.True(Hauptfenster.Programmschliessen)
+            Assert.Equal(DockStyle.Fill, Hauptfenster.Panel_Lizenz.Dock)
+            Assert.False(Hauptfenster.Controls.Contains(Hauptfenster.MenuStrip))
+            Assert.False(Hauptfenster.Panel_DB_Konf.Visible)
+            Assert.False(Hauptfenster.DockPanel_Standardansicht.Visible)
+            Assert.Equal("EQ-TEST-0001", New CRM.INIDatei(Ini).WertLesen("Licence", "Serialnumber", "", 1024))
+        Finally
+            RemoveHandler Application.Idle, Dialog
+            Hauptfenster.Close()
+            Hauptfenster.Dispose()
+            If IniVorher Is Nothing Then File.Delete(Ini) Else File.WriteAllText(Ini, IniVorher)
+        End Try
+    End Sub
+
+End Class
