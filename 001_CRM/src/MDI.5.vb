@@ -445,10 +445,6 @@ Partial Public Class MDI
 
     End Sub
 
-    Private Sub MySQLConfigToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MySQLConfigToolStripMenuItem.Click
-        DB_Konfiguration_MYSQL.ShowDialog()
-    End Sub
-
     Private Sub UpdateToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles UpdateToolStripMenuItem1.Click
 
         DBUpdate()
