@@ -10,10 +10,8 @@ Public Class MDITests
     Public Sub Hauptfenster_zeigt_Menue_und_dockt_Fenster_im_Standardbereich()
         ' Das Standardfenster, wie beim Programmstart: der aufgegebene Lizenzdialog meldet sich bei ihm
         Dim Hauptfenster As CRM.MDI = CRM.My.MyProject.Forms.MDI
-        Dim Lizenz As EventHandler = Dialoge.Lizenz_aufgeben()
-        AddHandler Application.Idle, Lizenz
         Try
-            Hauptfenster.Show()
+            Dialoge.Bedienen(Sub() Hauptfenster.Show())
             Application.DoEvents()
             Assert.True(Hauptfenster.IsMdiContainer)
             Assert.Same(Hauptfenster.MenuStrip, Hauptfenster.MainMenuStrip)
@@ -23,7 +21,6 @@ Public Class MDITests
             Application.DoEvents()
             Assert.Same(Inhalt, Hauptfenster.DockPanel_Standardansicht.ActiveDocument)
         Finally
-            RemoveHandler Application.Idle, Lizenz
             Hauptfenster.Close()
         End Try
     End Sub

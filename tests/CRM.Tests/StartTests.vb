@@ -13,25 +13,24 @@ Public Class StartTests
     Public Sub Abgelehnte_Lizenz_fuehrt_nach_aufgegebener_Seriennummer_zum_Lizenzfeld()
         Dim Ini As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "EquusCRMconfig.ini")
         Dim IniVorher As String = If(File.Exists(Ini), File.ReadAllText(Ini), Nothing)
-        ' Erster Dialog: Seriennummer eingeben, die Prüfung läuft erneut; zweiter Dialog: aufgeben
-        Dim Gezeigt As Integer = 0
-        Dim Dialog As EventHandler = Bedienen(Of CRM.Lizenz_Seriennummer)(
-            Sub(d, n)
-                Gezeigt = n
-                If n = 1 Then
-                    d.TextBox_Seriennummer.Text = "EQ-TEST-0001"
-                    d.Button_Lizenzieren.PerformClick()
-                Else
-                    d.Button_Beenden.PerformClick()
-                End If
-            End Sub)
-        AddHandler Application.Idle, Dialog
         Dim Hauptfenster As CRM.MDI = CRM.My.MyProject.Forms.MDI
         Try
-            Hauptfenster.Show()
-            Application.DoEvents()
+            ' Erster Dialog: Seriennummer eingeben, die Prüfung läuft erneut; zweiter Dialog: aufgeben
+            Dim Gezeigt As Integer = 0
+            Dim Fenster As List(Of String) = Dialoge.Bedienen(
+                Sub() Hauptfenster.Show(),
+                Sub(Dialog)
+                    Dim Seriennummer As CRM.Lizenz_Seriennummer = DirectCast(Dialog, CRM.Lizenz_Seriennummer)
+                    Gezeigt += 1
+                    If Gezeigt = 1 Then
+                        Seriennummer.TextBox_Seriennummer.Text = "EQ-TEST-0001"
+                        Seriennummer.Button_Lizenzieren.PerformClick()
+                    Else
+                        Seriennummer.Button_Beenden.PerformClick()
+                    End If
+                End Sub)
 
-            Assert.Equal(2, Gezeigt)
+            Assert.Equal({"EquusCRM Lizenzierung", "EquusCRM Lizenzierung"}, Fenster)
             Assert.True(Hauptfenster.Programmschliessen)
             Assert.Equal(DockStyle.Fill, Hauptfenster.Panel_Lizenz.Dock)
             Assert.False(Hauptfenster.Controls.Contains(Hauptfenster.MenuStrip))
@@ -39,7 +38,6 @@ Public Class StartTests
             Assert.False(Hauptfenster.DockPanel_Standardansicht.Visible)
             Assert.Equal("EQ-TEST-0001", New CRM.INIDatei(Ini).WertLesen("Licence", "Serialnumber", "", 1024))
         Finally
-            RemoveHandler Application.Idle, Dialog
             Hauptfenster.Close()
             Hauptfenster.Dispose()
             If IniVorher Is Nothing Then File.Delete(Ini) Else File.WriteAllText(Ini, IniVorher)
