@@ -212,4 +212,31 @@ Public Class AnmeldungTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Mein_Passwort_aendern_verlangt_das_alte_Passwort()
+        Using DB = Testdatenbank.SQLite()
+            Dim Hauptfenster As CRM.MDI = Hauptfenster_nach_dem_Start()
+            Dim Dialog As New CRM.User_Passwort
+            Try
+                Dialog.id("1")
+                Dialog.Show()
+                Dialog.TextBox_Passwort_alt.Text = "falsch"
+                Dialog.TextBox_Passwort_1.Text = "Hafer9"
+                Dialog.TextBox_Passwort_2.Text = "Hafer9"
+                Dialog.Button_Speichern.PerformClick()
+                Assert.Equal("Das alte Passwort ist falsch.", Dialog.Label_Meldung.Text)
+
+                Dialog.TextBox_Passwort_alt.Text = "admin"
+                Assert.Equal({"Passwort ändern"}, Dialoge.Bedienen(Sub() Dialog.Button_Speichern.PerformClick()))
+                Assert.True(Dialog.IsDisposed)
+
+                Assert.Equal("Benutzername oder Passwort ist falsch.", Anmelden_als("admin", "admin"))
+                Assert.Equal("", Anmelden_als("admin", "Hafer9"))
+            Finally
+                Dialog.Dispose()
+                Schliessen(Hauptfenster)
+            End Try
+        End Using
+    End Sub
+
 End Class
