@@ -3,7 +3,8 @@ Imports System.Data.SQLite
 ''' <summary>
 ''' Anmelden und Abmelden hinter der Lizenzprüfung (die Testdatenbank setzt, was eine gültige Lizenz
 ''' setzt): ein Benutzer aus der Benutzerverwaltung meldet sich mit LoginForm an, Anmelden zeigt die
-''' Navigation nach seinen Rechten, Abmelden schließt die Fenster und sperrt die Menüs.
+''' Navigation nach seinen Rechten, Abmelden schließt die Fenster und sperrt die Menüs; dazu Datei >
+''' Mein Passwort ändern.
 ''' </summary>
 Public Class AnmeldungTests
 
