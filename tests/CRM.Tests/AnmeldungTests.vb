@@ -18,7 +18,8 @@ Public Class AnmeldungTests
 
     ''' <summary>
     ''' Legt über die Benutzerverwaltung einen Benutzer an, der von der Navigation nur Kontakte und
-    ''' Kalender sehen darf, gültig von gestern bis zum angegebenen Tag
+    ''' Kalender sehen und von den allgemeinen Rechten nur Scanner und Plugin-Manager nutzen darf,
+    ''' gültig von gestern bis zum angegebenen Tag
     ''' </summary>
     Private Shared Sub Benutzer_anlegen(ByVal Kurzzeichen As String, ByVal Passwort As String, ByVal GültigBis As Date)
         Dim Verwaltung As New CRM.EquusUser
@@ -37,6 +38,8 @@ Public Class AnmeldungTests
             Next
             Verwaltung.CheckBox_Navigation_Kontakte.Checked = True
             Verwaltung.CheckBox_Navigation_Termine.Checked = True
+            Verwaltung.CheckBox_Allgemein_Scanner.Checked = True
+            Verwaltung.CheckBox_Allgemein_PluginManager.Checked = True
             Dialoge.Bedienen(Sub() Verwaltung.ToolStripButton_Speichern.PerformClick())
         Finally
             Verwaltung.Close()
@@ -137,13 +140,16 @@ Public Class AnmeldungTests
 
                 Hauptfenster.Anmelden()
 
-                Assert.True(Hauptfenster.ToolStripButton_Nav_Kontakte.Available)
-                Assert.True(Hauptfenster.ToolStripButton_Nav_Kalender.Available)
+                For Each Eintrag As ToolStripItem In {Hauptfenster.ToolStripButton_Nav_Kontakte, Hauptfenster.ToolStripButton_Nav_Kalender,
+                        Hauptfenster.ScanControlToolStripMenuItem, Hauptfenster.ScannereinstellungToolStripMenuItem,
+                        Hauptfenster.PlugInManagerToolStripMenuItem}
+                    Assert.True(Eintrag.Available, Eintrag.Name)
+                Next
                 For Each Eintrag As ToolStripItem In {Hauptfenster.ToolStripButton_Nav_DMS, Hauptfenster.ToolStripButton_Nav_Email,
                         Hauptfenster.ToolStripSplitButton_Nav_Pferdeverwaltung, Hauptfenster.ToolStripSplitButton_Nav_Reitstunden,
                         Hauptfenster.ToolStripSplitButton_Nav_Finanzen, Hauptfenster.ToolStripButton_Nav_Wiedervorlage,
                         Hauptfenster.ToolStripButton_Nav_Benutzerverwaltung, Hauptfenster.MandantVerwaltenToolStripMenuItem,
-                        Hauptfenster.DatenbankkonfigurationToolStripMenuItem, Hauptfenster.PlugInManagerToolStripMenuItem}
+                        Hauptfenster.DatenbankkonfigurationToolStripMenuItem, Hauptfenster.FenstereinstellungenSpeichernToolStripMenuItem1}
                     Assert.False(Eintrag.Available, Eintrag.Name)
                 Next
                 Assert.True(Hauptfenster.ViewMenu.Enabled)
