@@ -8,9 +8,10 @@ Public Class MDITests
 
     <Fact>
     Public Sub Hauptfenster_zeigt_Menue_und_dockt_Fenster_im_Standardbereich()
-        Dim Hauptfenster As New CRM.MDI
+        ' Das Standardfenster, wie beim Programmstart: der aufgegebene Lizenzdialog meldet sich bei ihm
+        Dim Hauptfenster As CRM.MDI = CRM.My.MyProject.Forms.MDI
         Try
-            Hauptfenster.Show()
+            Dialoge.Bedienen(Sub() Hauptfenster.Show())
             Application.DoEvents()
             Assert.True(Hauptfenster.IsMdiContainer)
             Assert.Same(Hauptfenster.MenuStrip, Hauptfenster.MainMenuStrip)
