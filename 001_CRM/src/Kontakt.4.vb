@@ -210,7 +210,7 @@ Partial Public Class Kontakt
 
                     conn.Open()
                     cmd.Parameters.Clear()
-                    cmd.CommandText = "insert into Kontakt(BrimeroUser,Last_Change,MailingFlag,Lieferant,Briefanrede,Kategorie,Bemerkung,SK,Namen,Geburtstag,Firma1,Firma2,Nachname,Vorname,Strasse,PLZ,Ort,Telefon,Telefon_2,Handy,Email,Email_2,Email_3,Homepage,Status,Outlook) values (@BrimeroUser,@Last_Change,@MailingFlag,@Lieferant,@Briefanrede,@Kategorie,@Bemerkung,@SK,@Namen,@Geburtstag,@Firma1,@Firma2,@Nachname,@Vorname,@Strasse,@PLZ,@Ort,@Telefon,@Telefon_2,@Handy,@Email,@Email_2,@Email_3,@Homepage,@Status,@Outlook)"
+                    cmd.CommandText = "insert into Kontakt(EquusUser,Last_Change,MailingFlag,Lieferant,Briefanrede,Kategorie,Bemerkung,SK,Namen,Geburtstag,Firma1,Firma2,Nachname,Vorname,Strasse,PLZ,Ort,Telefon,Telefon_2,Handy,Email,Email_2,Email_3,Homepage,Status,Outlook) values (@BrimeroUser,@Last_Change,@MailingFlag,@Lieferant,@Briefanrede,@Kategorie,@Bemerkung,@SK,@Namen,@Geburtstag,@Firma1,@Firma2,@Nachname,@Vorname,@Strasse,@PLZ,@Ort,@Telefon,@Telefon_2,@Handy,@Email,@Email_2,@Email_3,@Homepage,@Status,@Outlook)"
                     cmd.Parameters.AddWithValue("@BrimeroUser", MDI.Benutzer_ID)
                     ' Date.Now.ToString uses the current culture, so the stored text format
                     ' depends on the machine's regional settings.
@@ -317,7 +317,7 @@ Partial Public Class Kontakt
                 Try
                     conn.Open()
                     cmd.Parameters.Clear()
-                    cmd.CommandText = "insert into Kontakt(BrimeroUser,Last_Change,MailingFlag,Briefanrede,Kategorie,Bemerkung,SK,Namen,Geburtstag,Nachname,Vorname,Telefon,Telefon_2,Handy,Email,Email_2,Email_3,Homepage,Kontakt_ID,Status,Outlook)" & "values (@BrimeroUser,@Last_Change,@MailingFlag,@Briefanrede,@Kategorie,@Bemerkung,@SK,@Namen,@Geburtstag,@Nachname,@Vorname,@Telefon,@Telefon_2,@Handy,@Email,@Email_2,@Email_3,@Homepage,@Kontakt_ID,@Status,@Outlook)"
+                    cmd.CommandText = "insert into Kontakt(EquusUser,Last_Change,MailingFlag,Briefanrede,Kategorie,Bemerkung,SK,Namen,Geburtstag,Nachname,Vorname,Telefon,Telefon_2,Handy,Email,Email_2,Email_3,Homepage,Kontakt_ID,Status,Outlook)" & "values (@BrimeroUser,@Last_Change,@MailingFlag,@Briefanrede,@Kategorie,@Bemerkung,@SK,@Namen,@Geburtstag,@Nachname,@Vorname,@Telefon,@Telefon_2,@Handy,@Email,@Email_2,@Email_3,@Homepage,@Kontakt_ID,@Status,@Outlook)"
                     cmd.Parameters.AddWithValue("@BrimeroUser", MDI.Benutzer_ID)
                     cmd.Parameters.AddWithValue("@Last_Change", Date.Now.ToString)
                     cmd.Parameters.AddWithValue("@MailingFlag", MailingFlag)

@@ -51,6 +51,8 @@ Partial Public Class Kontakt
             KontaktePosten()
             LadeKontakt_Pferde(ID_Kontakt)
         End If
+        ' Anteile und Rabatt nach der Besitzergemeinschaft, auch wenn CheckBoxBG sich beim Laden nicht ändert
+        CheckBoxBG_CheckedChanged(CheckBoxBG, EventArgs.Empty)
         ' Eine Person kann ihre offenen Posten auf ihren Hauptkontakt umbuchen
         Button_Posten_Umbuchen.Visible = ID_Kontakt <> Kontakt_ID
         Button_Posten_Umbuchen.Text = "Auf " & Info.Get_Kontakt_Namen(CInt(Val(Kontakt_ID))) & " umbuchen"
