@@ -59,7 +59,7 @@ Partial Public Class Termine_Beritt
 
 
     End Function
-    Private Sub ButtTermine_Farbe_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtTermine_Farbe_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtTemin_Farbe.Click
 
         ' If the dialog is cancelled, Color keeps its previous value, so the old colour is written
         ' back.
@@ -75,7 +75,7 @@ Partial Public Class Termine_Beritt
         Me.ButtTemin_Farbe.BackColor = Color.FromArgb(rot, green, blue)
 
     End Sub
-    Private Sub DataGridKontaktzuweisung_CellContentDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridKontaktzuweisung_CellContentDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridKontaktzuweisung.CellContentDoubleClick
 
         ID_Kontakt = DataGridKontaktzuweisung.CurrentRow.Cells(0).Value.ToString
         Dim [String] As String = DataGridKontaktzuweisung.CurrentRow.Cells(1).Value.ToString
@@ -92,7 +92,7 @@ Partial Public Class Termine_Beritt
         End If
 
     End Sub
-    Private Sub CheckBox1_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox1_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox_Ganztags.CheckStateChanged
 
 
         ' All-day covers 00:00 to 23:59 and locks both pickers. Unchecking restores a 15-minute
@@ -110,7 +110,7 @@ Partial Public Class Termine_Beritt
         End If
 
     End Sub
-    Private Sub DateTermin_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DateTermin_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DateTermin.ValueChanged
 
         ' Changing the start date moves the end date to the same day, so set the start before the
         ' end.
@@ -141,8 +141,8 @@ Partial Public Class Termine_Beritt
 
         Me.DateTermin.Text = Date.Today.ToShortDateString
         Me.DateTerminEnde.Text = Date.Today.ToShortDateString
-        Me.DateTimePicker_ZeitEnde.Text = "12:00"
-        Me.DateTimePicker_Zeit.Text = "12:15"
+        Me.DateTimePicker_ZeitEnde.Text = "12:15"
+        Me.DateTimePicker_Zeit.Text = "12:00"
         Me.CheckBox_Ganztags.Checked = False
 
         ' The colour is reset to white in both the dialog and the button, so the insert stores
@@ -178,7 +178,7 @@ Partial Public Class Termine_Beritt
             conn.ConnectionString = DatenbankString
             cmd.Connection = conn
             conn.Open()
-            cmd.CommandText = "insert into Termine (Root,R,G,B,Privat,EquusUser,Last_Change,Terminart,UNIXTimeEnde,ZeitEnde,DatumEnde,UNIXTime,Betreff,Beschreibung,Ort,Datum,Zeit,Status,Reminder,RV,ID_Ressource,AZ,EH) values('0','" & ColorDialog1.Color.R & "','" & ColorDialog1.Color.G & "','" & ColorDialog1.Color.B & "','" & Privat & "','" & MDI.Benutzer_ID & "','" & System.DateTime.Now.ToString & "','" & "11" & "','" & TerminEndeTimestamp & "'," & "'" & DateTimePicker_ZeitEnde.Text & "'," & "'" & DateTerminEnde.Text & "'," & "'" & TerminTimestamp & "'," & "@Betreff," & "@Beschreibung," & "@Ort," & "'" & DateTermin.Text & "'," & "'" & DateTimePicker_Zeit.Text & "'," & "'" & ComboTerminStatus.SelectedIndex & "'," & "'" & CheckReminder & "'," & "'" & ComboBox_Betreff.SelectedValue & "'," & "'" & ComboBox_Ressource.SelectedValue & "'," & "'" & NumericUpDown_Anzahl_Reiter.Value & "'," & "'" & NumericUpDown_Einheiten.Value & "');"
+            cmd.CommandText = "insert into Termine (Root,R,G,B,Privat,EquusUser,Last_Change,Terminart,UNIXTimeEnde,ZeitEnde,DatumEnde,UNIXTime,Betreff,Beschreibung,Ort,Datum,Zeit,Status,Reminder,RV,ID_Ressource,AZ,EH) values('0','" & ColorDialog1.Color.R & "','" & ColorDialog1.Color.G & "','" & ColorDialog1.Color.B & "','" & Privat & "','" & MDI.Benutzer_ID & "','" & System.DateTime.Now.ToString & "','" & "11" & "','" & TerminEndeTimestamp & "'," & "'" & DateTimePicker_ZeitEnde.Text & "'," & "'" & DateTerminEnde.Text & "'," & "'" & TerminTimestamp & "'," & "@Betreff," & "@Beschreibung," & "@Ort," & "'" & DateTermin.Text & "'," & "'" & DateTimePicker_Zeit.Text & "'," & "'" & ComboTerminStatus.SelectedIndex & "'," & "'" & If(CheckReminder, "J", "N") & "'," & "'" & ComboBox_Betreff.SelectedValue & "'," & "'" & ComboBox_Ressource.SelectedValue & "'," & "'" & NumericUpDown_Anzahl_Reiter.Value & "'," & "'" & NumericUpDown_Einheiten.Value & "');"
             ' cmd is shared, so parameters from an earlier call are cleared first. Only Betreff,
             ' Beschreibung and Ort are passed as parameters.
             cmd.Parameters.Clear()
@@ -212,7 +212,7 @@ Partial Public Class Termine_Beritt
 
         End Try
     End Function
-    Private Sub ToolStripButton_Kalender_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton_Kalender_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton_Kalender.Click
 
         Kalender.Show(MDI.DockPanel_Standardansicht, DockState.Document)
         ' The calendar is moved to the appointment's date before its appointments are loaded.
@@ -222,7 +222,7 @@ Partial Public Class Termine_Beritt
         Me.Close()
 
     End Sub
-    Private Sub ToolStripButton_Löschen_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton_Löschen_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton_Löschen.Click
         Dim Ergebnis As DialogResult
         Dim Serie As Boolean
         Dim RootID As Integer

@@ -1,7 +1,7 @@
 Partial Public Class Termine_Beritt
     Inherits WeifenLuo.WinFormsUI.Docking.DockContent
 
-    Private Sub ToolStripButton_Speichern_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripButton_Speichern_Click(sender As Object, e As EventArgs) Handles ToolStripButton_Speichern.Click
         If MDI.RechteString(27) = "N" Then
             MessageBox.Show("Sie besitzen hierfür keine Benutzerrechte!", "Hinweis", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
@@ -36,7 +36,7 @@ Partial Public Class Termine_Beritt
         Me.Close()
     End Sub
 
-    Private Sub ToolStripButton_Neu_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripButton_Neu_Click(sender As Object, e As EventArgs) Handles ToolStripButton_Neu.Click
         If MDI.RechteString(26) = "N" Then
             MessageBox.Show("Sie besitzen hierfür keine Benutzerrechte!", "Hinweis", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
@@ -48,7 +48,7 @@ Partial Public Class Termine_Beritt
     End Sub
 
 
-    Private Sub ToolStripButton_Kopieren_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripButton_Kopieren_Click(sender As Object, e As EventArgs) Handles ToolStripButton_Kopieren.Click
         ' Copying creates a new record, so it is checked against the same right as creating one.
         If MDI.RechteString(26) = "N" Then
             MessageBox.Show("Sie besitzen hierfür keine Benutzerrechte!", "Hinweis", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -147,7 +147,7 @@ Partial Public Class Termine_Beritt
             SetzeParameter("@Datum", DateTermin.Text)
             SetzeParameter("@Zeit", DateTimePicker_Zeit.Text)
             SetzeParameter("@Status", ComboTerminStatus.SelectedIndex)
-            SetzeParameter("@Reminder", reminder)
+            SetzeParameter("@Reminder", If(reminder, "J", "N"))
             SetzeParameter("@Beschreibung", RichTextTerminBeschreibung.Text)
             x = cmd.ExecuteNonQuery
             cmd.Parameters.Clear()
@@ -236,7 +236,7 @@ Partial Public Class Termine_Beritt
             cmd.Parameters.Clear()
             ' Root starts as '0'; it is set to the new ID below only when a series is requested,
             ' so the copy becomes the root of its own series.
-            cmd.CommandText = "insert into Termine (Root,RV,ID_Ressource,R,G,B,Privat,ID_Trainer,Lot,EquusUser,Last_Change,Terminart,UNIXTimeEnde,ZeitEnde,DatumEnde,UNIXTime,Betreff,Lot,Beschreibung,Ort,Datum,Zeit,Status,Reminder,AZ,EH) values('0',@RV,@ID_Ressource,@R,@G,@B,@Privat,@ID_Trainer,@Lot,@EquusUser,@Last_Change,'11',@UNIXTimeEnde,@ZeitEnde,@DatumEnde,@UNIXTime,@Betreff,@Lot2,@Beschreibung,@Ort,@Datum,@Zeit,@Status,@Reminder,@AZ,@EH);"
+            cmd.CommandText = "insert into Termine (Root,RV,ID_Ressource,R,G,B,Privat,ID_Trainer,Lot,EquusUser,Last_Change,Terminart,UNIXTimeEnde,ZeitEnde,DatumEnde,UNIXTime,Betreff,Beschreibung,Ort,Datum,Zeit,Status,Reminder,AZ,EH) values('0',@RV,@ID_Ressource,@R,@G,@B,@Privat,@ID_Trainer,@Lot,@EquusUser,@Last_Change,'11',@UNIXTimeEnde,@ZeitEnde,@DatumEnde,@UNIXTime,@Betreff,@Beschreibung,@Ort,@Datum,@Zeit,@Status,@Reminder,@AZ,@EH);"
             SetzeParameter("@RV", ComboBox_Betreff.SelectedValue)
             SetzeParameter("@ID_Ressource", ComboBox_Ressource.SelectedValue)
             SetzeParameter("@R", ColorDialog1.Color.R)
@@ -252,13 +252,12 @@ Partial Public Class Termine_Beritt
             SetzeParameter("@DatumEnde", DateTerminEnde.Text)
             SetzeParameter("@UNIXTime", termstamp)
             SetzeParameter("@Betreff", ComboBox_Betreff.Text)
-            SetzeParameter("@Lot2", ComboBox_Lot.Text)
             SetzeParameter("@Beschreibung", RichTextTerminBeschreibung.Text)
             SetzeParameter("@Ort", ComboBox_Ressource.Text)
             SetzeParameter("@Datum", DateTermin.Text)
             SetzeParameter("@Zeit", DateTimePicker_Zeit.Text)
             SetzeParameter("@Status", ComboTerminStatus.SelectedIndex)
-            SetzeParameter("@Reminder", reminder)
+            SetzeParameter("@Reminder", If(reminder, "J", "N"))
             SetzeParameter("@AZ", NumericUpDown_Anzahl_Reiter.Value)
             SetzeParameter("@EH", NumericUpDown_Einheiten.Value.ToString)
             x = cmd.ExecuteNonQuery
@@ -304,7 +303,7 @@ Partial Public Class Termine_Beritt
 
     End Function
 
-    Private Sub Button_Zuweisung_Click(sender As Object, e As EventArgs)
+    Private Sub Button_Zuweisung_Click(sender As Object, e As EventArgs) Handles Button_Zuweisung.Click
         If MDI.RechteString(30) = "N" Then
             MessageBox.Show("Sie besitzen hierfür keine Benutzerrechte!", "Hinweis", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
@@ -317,7 +316,7 @@ Partial Public Class Termine_Beritt
         Termin_Ausbildung()
     End Sub
 
-    Private Sub Button_RS_Hinzufügen_Click(sender As Object, e As EventArgs)
+    Private Sub Button_RS_Hinzufügen_Click(sender As Object, e As EventArgs) Handles Button_BP_Hinzufügen.Click
         If MDI.RechteString(30) = "N" Then
             ' The form is hidden before the message and then closed, so no assignment can be made
             ' without the right.

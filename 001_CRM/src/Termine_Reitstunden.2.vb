@@ -44,7 +44,7 @@ Partial Public Class Termine_Reitstunden
             'Update Termin
             conn.Open()
             cmd.Parameters.Clear()
-            cmd.CommandText = "update Termine set ID_Ressource='" & ComboBox_Ressource.SelectedValue & "', RV='" & ComboBox_Betreff.SelectedValue & "', AZ='" & NumericUpDown_Anzahl_Reiter.Value & "',EH='" & NumericUpDown_Einheiten.Value & "',Privat='" & Privat & "',Last_Change='" & Date.Now.ToString & "',EquusUser='" & ComboBox_Benutzer.SelectedValue & "',Terminart='8',R = '" & ColorDialog1.Color.R & "',G = '" & ColorDialog1.Color.G & "',B = '" & ColorDialog1.Color.B & "',ZeitEnde = '" & DateTimePicker_ZeitEnde.Text & "'," & "UNIXTimeEnde = '" & uxe & "'," & "DatumEnde = '" & DateTerminEnde.Text & "'," & "UNIXTime = '" & ux & "', " & "Betreff = @Betreff, " & "Ort = @Ort, " & "Datum = '" & DateTermin.Text & "', " & "Zeit = '" & DateTimePicker_Zeit.Text & "', " & "Status = '" & ComboTerminStatus.SelectedIndex & "', " & "Reminder = '" & erinnerung & "', " & "Beschreibung = @Beschreibung where ID_Termine = '" & ID_Termine & "' ;"
+            cmd.CommandText = "update Termine set ID_Ressource='" & ComboBox_Ressource.SelectedValue & "', RV='" & ComboBox_Betreff.SelectedValue & "', AZ='" & NumericUpDown_Anzahl_Reiter.Value & "',EH='" & NumericUpDown_Einheiten.Value & "',Privat='" & Privat & "',Last_Change='" & Date.Now.ToString & "',EquusUser='" & ComboBox_Benutzer.SelectedValue & "',Terminart='8',R = '" & ColorDialog1.Color.R & "',G = '" & ColorDialog1.Color.G & "',B = '" & ColorDialog1.Color.B & "',ZeitEnde = '" & DateTimePicker_ZeitEnde.Text & "'," & "UNIXTimeEnde = '" & uxe & "'," & "DatumEnde = '" & DateTerminEnde.Text & "'," & "UNIXTime = '" & ux & "', " & "Betreff = @Betreff, " & "Ort = @Ort, " & "Datum = '" & DateTermin.Text & "', " & "Zeit = '" & DateTimePicker_Zeit.Text & "', " & "Status = '" & ComboTerminStatus.SelectedIndex & "', " & "Reminder = '" & If(erinnerung, "J", "N") & "', " & "Beschreibung = @Beschreibung where ID_Termine = '" & ID_Termine & "' ;"
             cmd.Parameters.AddWithValue("@Betreff", ComboBox_Betreff.Text)
             cmd.Parameters.AddWithValue("@Ort", ComboBox_Ressource.Text)
             cmd.Parameters.AddWithValue("@Beschreibung", RichTextTerminBeschreibung.Text)
@@ -114,7 +114,7 @@ Partial Public Class Termine_Reitstunden
             conn.Open()
 
             cmd.Parameters.Clear()
-            cmd.CommandText = "insert into Termine (Root,RV,ID_Ressource,R,G,B,Privat,EquusUser,Last_Change,Terminart,UNIXTimeEnde,ZeitEnde,DatumEnde,UNIXTime,Betreff,Beschreibung,Ort,Datum,Zeit,Status,Reminder,AZ,EH) values('0','" & ComboBox_Betreff.SelectedValue & "','" & ComboBox_Ressource.SelectedValue & "','" & ColorDialog1.Color.R & "','" & ColorDialog1.Color.G & "','" & ColorDialog1.Color.B & "'," & "'" & priv & "'," & "'" & MDI.Benutzer_ID & "'," & "'" & Date.Now.ToString & "'," & "'8'," & "'" & uxe & "'," & "'" & DateTimePicker_ZeitEnde.Text & "'," & "'" & DateTerminEnde.Text & "'," & "'" & ux & "'," & "@Betreff," & "@Beschreibung," & "@Ort," & "'" & DateTermin.Text & "'," & "'" & DateTimePicker_Zeit.Text & "'," & "'" & ComboTerminStatus.SelectedIndex & "'," & "'" & erin & "'," & "'" & NumericUpDown_Anzahl_Reiter.Value & "'," & "'" & NumericUpDown_Einheiten.Value.ToString & "');"
+            cmd.CommandText = "insert into Termine (Root,RV,ID_Ressource,R,G,B,Privat,EquusUser,Last_Change,Terminart,UNIXTimeEnde,ZeitEnde,DatumEnde,UNIXTime,Betreff,Beschreibung,Ort,Datum,Zeit,Status,Reminder,AZ,EH) values('0','" & ComboBox_Betreff.SelectedValue & "','" & ComboBox_Ressource.SelectedValue & "','" & ColorDialog1.Color.R & "','" & ColorDialog1.Color.G & "','" & ColorDialog1.Color.B & "'," & "'" & priv & "'," & "'" & MDI.Benutzer_ID & "'," & "'" & Date.Now.ToString & "'," & "'8'," & "'" & uxe & "'," & "'" & DateTimePicker_ZeitEnde.Text & "'," & "'" & DateTerminEnde.Text & "'," & "'" & ux & "'," & "@Betreff," & "@Beschreibung," & "@Ort," & "'" & DateTermin.Text & "'," & "'" & DateTimePicker_Zeit.Text & "'," & "'" & ComboTerminStatus.SelectedIndex & "'," & "'" & If(erin, "J", "N") & "'," & "'" & NumericUpDown_Anzahl_Reiter.Value & "'," & "'" & NumericUpDown_Einheiten.Value.ToString & "');"
             cmd.Parameters.AddWithValue("@Betreff", ComboBox_Betreff.Text)
             cmd.Parameters.AddWithValue("@Beschreibung", RichTextTerminBeschreibung.Text)
             cmd.Parameters.AddWithValue("@Ort", ComboBox_Ressource.Text)
@@ -141,7 +141,7 @@ Partial Public Class Termine_Reitstunden
         End Try
     End Function
 
-    Private Sub Button_Zuweisung_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button_Zuweisung_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Zuweisung.Click
 
 
         If MDI.RechteString(30) = "N" Then
@@ -161,7 +161,7 @@ Partial Public Class Termine_Reitstunden
 
     End Sub
 
-    Private Sub Button_RS_Hinzufügen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button_RS_Hinzufügen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_RS_Hinzufügen.Click
 
         If MDI.RechteString(30) = "N" Then
             Me.Visible = False
@@ -195,7 +195,7 @@ Partial Public Class Termine_Reitstunden
 
 
     End Sub
-    Private Sub Button_RS_Entfernen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button_RS_Entfernen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_RS_Entfernen.Click
 
         If MDI.RechteString(30) = "N" Then
             Me.Visible = False

@@ -7,7 +7,7 @@ Imports MySql.Data.MySqlClient
 Partial Public Class Termine_Turnier
     Inherits WeifenLuo.WinFormsUI.Docking.DockContent
 
-    Private Sub ToolStripButton_Speichern_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripButton_Speichern_Click(sender As Object, e As EventArgs) Handles ToolStripButton_Speichern.Click
         ' An "N" at position 27 of the rights string denies saving.
         If MDI.RechteString(27) = "N" Then
             MessageBox.Show("Sie besitzen hierfür keine Benutzerrechte!", "Hinweis", MessageBoxButtons.OK, _
@@ -41,7 +41,7 @@ Partial Public Class Termine_Turnier
         Me.Close()
     End Sub
 
-    Private Sub ToolStripButton_Neu_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripButton_Neu_Click(sender As Object, e As EventArgs) Handles ToolStripButton_Neu.Click
         ' Position 26 controls both creating and copying.
         If MDI.RechteString(26) = "N" Then
             MessageBox.Show("Sie besitzen hierfür keine Benutzerrechte!", "Hinweis", MessageBoxButtons.OK, _
@@ -53,7 +53,7 @@ Partial Public Class Termine_Turnier
         ComboBox_Betreff.Focus()
     End Sub
 
-    Private Sub ToolStripButton_Kopieren_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripButton_Kopieren_Click(sender As Object, e As EventArgs) Handles ToolStripButton_Kopieren.Click
         If MDI.RechteString(26) = "N" Then
             MessageBox.Show("Sie besitzen hierfür keine Benutzerrechte!", "Hinweis", MessageBoxButtons.OK, _
             MessageBoxIcon.Information)
@@ -177,7 +177,7 @@ Partial Public Class Termine_Turnier
             cmd.Parameters.AddWithValue("@Zeit", DateTimePicker_Zeit.Text)
             ' This stores the selected index as text, which is "-1" when no status is chosen.
             cmd.Parameters.AddWithValue("@Status", CStr(ComboTerminStatus.SelectedIndex))
-            cmd.Parameters.AddWithValue("@Reminder", CStr(Reminder))
+            cmd.Parameters.AddWithValue("@Reminder", If(Reminder, "J", "N"))
             cmd.Parameters.AddWithValue("@Beschreibung", RichTextTerminBeschreibung.Text)
             cmd.Parameters.AddWithValue("@ID_Termine", CStr(ID_Termine) & "")
             Dim i As Integer = cmd.ExecuteNonQuery()
@@ -246,7 +246,7 @@ Partial Public Class Termine_Turnier
             conn.Open()
 
             cmd.CommandText = "insert into Termine (Root,RV,ID_Ressource,R,G,B,Privat,EquusUser,Last_Change," & _
-            "Terminart,UNIXTimeEnde,ZeitEnde,DatumEnde,UNIXTime,Betreff,Lot,Beschreibung,Ort,Datum,Zeit,Status,Reminder,AZ,EH) values('0',@RV,@ID_Ressource,@R,@G,@B,@Privat,@EquusUser,@Last_Change,'8',@UNIXTimeEnde,@ZeitEnde,@DatumEnde,@UNIXTime,"
+            "Terminart,UNIXTimeEnde,ZeitEnde,DatumEnde,UNIXTime,Betreff,Lot,Beschreibung,Ort,Datum,Zeit,Status,Reminder,AZ,EH) values('0',@RV,@ID_Ressource,@R,@G,@B,@Privat,@EquusUser,@Last_Change,'13',@UNIXTimeEnde,@ZeitEnde,@DatumEnde,@UNIXTime,"
             cmd.CommandText += "@Betreff,@Lot,@Beschreibung,@Ort,@Datum,@Zeit,@Status,@Reminder,@AZ,@EH);"
             cmd.Parameters.Clear()
             cmd.Parameters.AddWithValue("@RV", CStr(ComboBox_Betreff.SelectedValue) & "")
@@ -268,7 +268,7 @@ Partial Public Class Termine_Turnier
             cmd.Parameters.AddWithValue("@Datum", DateTermin.Text)
             cmd.Parameters.AddWithValue("@Zeit", DateTimePicker_Zeit.Text)
             cmd.Parameters.AddWithValue("@Status", CStr(ComboTerminStatus.SelectedIndex))
-            cmd.Parameters.AddWithValue("@Reminder", CType(Erinnerung, String))
+            cmd.Parameters.AddWithValue("@Reminder", If(Erinnerung, "J", "N"))
             cmd.Parameters.AddWithValue("@AZ", CStr(NumericUpDown_Anzahl_Reiter.Value))
             cmd.Parameters.AddWithValue("@EH", NumericUpDown_Einheiten.Value.ToString)
             Dim rowAffected As Integer = cmd.ExecuteNonQuery()
@@ -296,7 +296,7 @@ Partial Public Class Termine_Turnier
         End Try
     End Function
 
-    Private Sub Button_Zuweisung_Click(sender As Object, e As EventArgs)
+    Private Sub Button_Zuweisung_Click(sender As Object, e As EventArgs) Handles Button_Zuweisung.Click
         ' Position 30 controls assignments.
         If MDI.RechteString(30) = "N" Then
             MessageBox.Show("Sie besitzen hierfür keine Benutzerrechte!", "Hinweis", MessageBoxButtons.OK, _
@@ -311,7 +311,7 @@ Partial Public Class Termine_Turnier
         Termin_Turnier()
     End Sub
 
-    Private Sub Button_RS_Hinzufügen_Click(sender As Object, e As EventArgs)
+    Private Sub Button_RS_Hinzufügen_Click(sender As Object, e As EventArgs) Handles Button_BP_Hinzufügen.Click
         If MDI.RechteString(30) = "N" Then
             ' Without rights, the whole form is hidden and closed, not just the action.
             Me.Visible = False

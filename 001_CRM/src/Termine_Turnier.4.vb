@@ -12,7 +12,7 @@ Partial Public Class Termine_Turnier
     ''' Only users whose right 30 is not "N" may remove a booking. The window is hidden before the
     ''' message and closed after it, so it never stays open for them.
     ''' </summary>
-    Private Sub Button_RS_Entfernen_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button_RS_Entfernen_Click(sender As System.Object, e As System.EventArgs) Handles Button_RS_Entfernen.Click
 
         '------Benutzerrechte---------
         If MDI.RechteString(30) = "N" Then
@@ -228,7 +228,7 @@ Partial Public Class Termine_Turnier
     ''' Copies the form values into the report before the window closes. The preview is docked as a
     ''' document in the main dock panel.
     ''' </summary>
-    Private Sub ToolStripButton_Drucken_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ToolStripButton_Drucken_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton_Drucken.Click
 
         Dim Details As Drucken_Beritt_Details = New Drucken_Beritt_Details
 
@@ -240,11 +240,11 @@ Partial Public Class Termine_Turnier
         Details.beginnzeit = DateTimePicker_Zeit.Text
         Details.endezeit = DateTimePicker_ZeitEnde.Text
 
-        Details.terminart = "Beritt"
+        Details.terminart = "Turnier/Rennen"
         Details.status = ComboTerminStatus.Text
         Details.bemerkung = RichTextTerminBeschreibung.Text
 
-        Details.terminart_int = 11
+        Details.terminart_int = 13
         Details.ID_Termine = ID_Termine
 
         ReportDocument_Termin_Details.ReportMaker = Details
@@ -263,7 +263,7 @@ Partial Public Class Termine_Turnier
     ''' Enables adding from the subject length alone: "Test" (4 characters) enables it, "Tes" does
     ''' not. This overrides the state set by the booking count.
     ''' </summary>
-    Private Sub ComboBox_Betreff_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub ComboBox_Betreff_TextChanged(sender As System.Object, e As System.EventArgs) Handles ComboBox_Betreff.TextChanged
         If ComboBox_Betreff.Text.Length > 3 Then
             Button_BP_Hinzufügen.Enabled = True
         Else
