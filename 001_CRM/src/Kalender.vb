@@ -6,7 +6,7 @@ Partial Public Class Kalender
     Friend WithEvents MonthCalendar_Auswahl As System.Windows.Forms.MonthCalendar
     Friend WithEvents Calendar_View As System.Windows.Forms.Calendar.Calendar
 
-    Private Sub TurnierRennenToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub TurnierRennenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TurnierRennenToolStripMenuItem.Click
         ' A value of "N" in this rights slot blocks the entry before any form is opened.
         If CStr(My.Forms.MDI.RechteString(26)) = "N" Then
             MessageBox.Show("Sie besitzen hierfür keine Benutzerrechte!", "Hinweis", MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -519,7 +519,7 @@ Partial Public Class Kalender_neu
                         ' This is the query actually run for each day. It matches appointments
                         ' that cover the day (start at or before it and end at or after it) or
                         ' that start at the day's timestamp. Those with Terminart '0' are matched
-                        ' only when BrimeroUser equals the logged-in Benutzer. Those with
+                        ' only when EquusUser equals the logged-in Benutzer. Those with
                         ' Terminart above '0' are matched for every user.
                         Dim sql2 As String =
                                 "SELECT * FROM Termine where ((UNIXTimeEnde >= '" &
@@ -530,7 +530,7 @@ Partial Public Class Kalender_neu
                                 GetTimestamp(tag) &
                                 "' and '" &
                                 GetTimestamp(tag) &
-                                "') and (BrimeroUser=@benutzer and Terminart='0')) or ((UNIXTimeEnde >= '" & GetTimestamp(tag) & "' and UNIXTime <= '" & GetTimestamp(tag) & "' or UNIXTime between '" & GetTimestamp(tag) & "' and '" & GetTimestamp(tag) & "') and (Terminart >'0')) order by UNIXTime,Zeit asc;"
+                                "') and (EquusUser=@benutzer and Terminart='0')) or ((UNIXTimeEnde >= '" & GetTimestamp(tag) & "' and UNIXTime <= '" & GetTimestamp(tag) & "' or UNIXTime between '" & GetTimestamp(tag) & "' and '" & GetTimestamp(tag) & "') and (Terminart >'0')) order by UNIXTime,Zeit asc;"
 
                         Dim sql3 As String =
                                 "SELECT * FROM Termine where ((UNIXTime >='" &

@@ -50,6 +50,10 @@ Partial Public Class MDI
         Pferde_Bestand_Grafik.Show(DockPanel_Standardansicht, DockState.Document)
 
     End Sub
+
+    Private Sub ToolStripButton_Nav_Kalender_Click(sender As Object, e As EventArgs) Handles ToolStripButton_Nav_Kalender.Click
+        Kalender.Show(DockPanel_Standardansicht, DockState.Document)
+    End Sub
     Private Sub ToolStripButton_Telefon_Auflegen_Click(sender As Object, e As EventArgs)
         Try
 
