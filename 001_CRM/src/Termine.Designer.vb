@@ -165,8 +165,8 @@ Partial Class Termine
         '
         'TabControl1
         '
-        Me.TabControl1.Controls.Add(Me.TabPage_Zuweisung)
         Me.TabControl1.Controls.Add(Me.TabPage_Allgemein)
+        Me.TabControl1.Controls.Add(Me.TabPage_Zuweisung)
         Me.TabControl1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.TabControl1.TabIndex = 1
         Me.TabControl1.Name = "TabControl1"

@@ -215,9 +215,9 @@ Partial Class Termine_Reitstunden
         '
         'TabControl1
         '
-        Me.TabControl1.Controls.Add(Me.TabPage_Zuweisung)
-        Me.TabControl1.Controls.Add(Me.TabPage_Reitstunde)
         Me.TabControl1.Controls.Add(Me.TabPage_Allgemein)
+        Me.TabControl1.Controls.Add(Me.TabPage_Reitstunde)
+        Me.TabControl1.Controls.Add(Me.TabPage_Zuweisung)
         Me.TabControl1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.TabControl1.TabIndex = 1
         Me.TabControl1.Name = "TabControl1"

@@ -246,8 +246,8 @@ Partial Class Termine_Turnier
         '
         'TabControl1
         '
-        Me.TabControl1.Controls.Add(Me.TabPage4)
         Me.TabControl1.Controls.Add(Me.TabPage3)
+        Me.TabControl1.Controls.Add(Me.TabPage4)
         Me.TabControl1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.TabControl1.TabIndex = 1
         Me.TabControl1.Name = "TabControl1"
