@@ -152,6 +152,8 @@ Partial Class Kalender
         Me.SplitContainer_Kalender.Panel2.Controls.Add(Me.Calendar_View)
         Me.SplitContainer_Kalender.Dock = System.Windows.Forms.DockStyle.Fill
         Me.SplitContainer_Kalender.FixedPanel = System.Windows.Forms.FixedPanel.Panel1
+        Me.SplitContainer_Kalender.Location = New System.Drawing.Point(0, 25)
+        Me.SplitContainer_Kalender.Size = New System.Drawing.Size(980, 615)
         Me.SplitContainer_Kalender.SplitterDistance = 240
         Me.SplitContainer_Kalender.TabIndex = 1
         Me.SplitContainer_Kalender.Name = "SplitContainer_Kalender"

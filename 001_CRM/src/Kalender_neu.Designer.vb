@@ -98,6 +98,8 @@ Partial Class Kalender_neu
         Me.SplitContainer_Haupt.Panel2.Controls.Add(Me.SplitContainer_Spalte)
         Me.SplitContainer_Haupt.Dock = System.Windows.Forms.DockStyle.Fill
         Me.SplitContainer_Haupt.FixedPanel = System.Windows.Forms.FixedPanel.Panel1
+        Me.SplitContainer_Haupt.Location = New System.Drawing.Point(0, 0)
+        Me.SplitContainer_Haupt.Size = New System.Drawing.Size(1000, 680)
         Me.SplitContainer_Haupt.SplitterDistance = 250
         Me.SplitContainer_Haupt.TabIndex = 0
         Me.SplitContainer_Haupt.Name = "SplitContainer_Haupt"
@@ -228,14 +230,14 @@ Partial Class Kalender_neu
         'TextBox_Neue_Aufgabe
         '
         Me.TextBox_Neue_Aufgabe.Location = New System.Drawing.Point(3, 19)
-        Me.TextBox_Neue_Aufgabe.Size = New System.Drawing.Size(170, 20)
+        Me.TextBox_Neue_Aufgabe.Size = New System.Drawing.Size(152, 20)
         Me.TextBox_Neue_Aufgabe.TabIndex = 0
         Me.TextBox_Neue_Aufgabe.Name = "TextBox_Neue_Aufgabe"
         '
         'Button_Task_Speichern
         '
-        Me.Button_Task_Speichern.Location = New System.Drawing.Point(178, 17)
-        Me.Button_Task_Speichern.Size = New System.Drawing.Size(62, 23)
+        Me.Button_Task_Speichern.Location = New System.Drawing.Point(160, 17)
+        Me.Button_Task_Speichern.Size = New System.Drawing.Size(80, 23)
         Me.Button_Task_Speichern.Text = "Speichern"
         Me.Button_Task_Speichern.TabIndex = 1
         Me.Button_Task_Speichern.Name = "Button_Task_Speichern"
