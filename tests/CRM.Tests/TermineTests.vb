@@ -300,6 +300,42 @@ Public Class TermineTests
     End Sub
 
     <Fact>
+    Public Sub Pferd_in_Ausbildung_mit_seinem_Besitzer_zuweisen_und_entfernen()
+        Dim Besitzerin As Integer = Kontakt_anlegen("Eva Stein", "0")
+        Dim Pferd As Integer = Kontakt_anlegen("Fuego", "2", Besitzer:=CStr(Besitzerin))
+        SQL("UPDATE Kontakt SET Briefanrede = 'J' WHERE ID_Kontakt = @p0", Pferd)
+        Kontakt_anlegen("Ohne Ausbildung", "2")
+
+        Dim Beritt As New CRM.Termine_Beritt
+        Beritt.Show()
+        Beritt.NeuerTermin()
+        Dim ID As Integer = Neue_ID("Termine", "ID_Termine")
+        Beritt.ComboBox_Betreff.Text = "Korrekturberitt"
+        Beritt.NumericUpDown_Einheiten.Value = 2
+        Beritt.TabControl1.SelectedTab = Beritt.TabPage_Reitstunde
+        Dim Besitzer_gewählt As Object = Nothing
+        Dialoge.Bedienen(Sub() Beritt.Button_BP_Hinzufügen.PerformClick(),
+                         Sub(Fenster)
+                             Dim Zuweisung = CType(Fenster, CRM.Reitstunden_Paarung_Zuweisung)
+                             Assert.Equal(1, Zuweisung.ComboBox_Pferd.Items.Count)
+                             Assert.False(Zuweisung.ComboBox_Reitschüler.Enabled)
+                             Besitzer_gewählt = Zuweisung.ComboBox_Reitschüler.SelectedValue
+                             Zuweisung.TextBox_Betrag.Text = "40"
+                             Zuweisung.Button_Buchen.PerformClick()
+                         End Sub)
+        Assert.Equal(Besitzerin, CInt(Besitzer_gewählt))
+        Assert.Equal(1, Anzahl("SELECT COUNT(*) FROM Kontakt_Termine WHERE ID_Termine = @p0 AND ID_Kontakt = @p1 AND ID_Pferd = @p2", ID, Besitzerin, Pferd))
+        Assert.Equal("80,00", SQL("SELECT Bruttobetrag FROM Posten WHERE ID = @p0 AND ID_Kontakt = @p1 AND Postentyp = '1'", ID, Besitzerin))
+        Assert.Equal("Fuego", Beritt.DataGridView_Reitstunde.Rows(0).Cells(2).Value)
+        Assert.Equal("Eva Stein", Beritt.DataGridView_Reitstunde.Rows(0).Cells(3).Value)
+
+        Beritt.DataGridView_Reitstunde.CurrentCell = Beritt.DataGridView_Reitstunde.Rows(0).Cells(2)
+        Beritt.Button_RS_Entfernen.PerformClick()
+        Assert.Equal(0, Anzahl("SELECT COUNT(*) FROM Kontakt_Termine WHERE ID_Termine = @p0", ID))
+        Assert.Equal(0, Anzahl("SELECT COUNT(*) FROM Posten WHERE ID = @p0", ID))
+    End Sub
+
+    <Fact>
     Public Sub Wochenplaner_zeigt_Termin_Feiertag_und_Geburtstag_am_Tag()
         Kontakt_anlegen("Clara Hof", "0", "22.04.1990")
         Termin_anlegen("Hufschmied", "2", "1", New Date(2025, 4, 21))
