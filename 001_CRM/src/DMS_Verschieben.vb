@@ -51,8 +51,7 @@ Public Class DMS_Verschieben
     End Function
 
     ''' <summary>
-    ''' DBconnect has to come first. Ordner is still 0 here, so the first list is the one for ID_Art
-    ''' 0.
+    ''' DBconnect has to come first. Ordner is still 0 here, so the first list shows all folders.
     ''' </summary>
     Private Sub main_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
@@ -134,7 +133,7 @@ Public Class DMS_Verschieben
         '1 = alle
         '2 = nach Ordner
 
-        Select Case Dokuauswahl
+        Select Case If(Dokuauswahl = 2 AndAlso Ordner = 0, 1, Dokuauswahl)
 
             Case 1
 
@@ -183,10 +182,6 @@ Public Class DMS_Verschieben
                         reader.Item("Titel"), reader.Item("Art"), reader.Item("Richtung"))
 
                     End While
-
-                    ' The title is updated only when rows were found, so an empty category keeps
-                    ' the previous number.
-                    Me.Text = Ordner
 
                 End If
 
@@ -433,7 +428,7 @@ Public Class DMS_Verschieben
                 .Nodes.Add("Alle")
 
                 ' The "Alle" node is tagged 0. Selecting it sets Ordner to 0, and mode 2 then
-                ' filters on ID_Art = '0' rather than listing everything.
+                ' lists everything.
                 .Nodes(i).Tag = 0
 
                 .Nodes(i).ImageIndex = 0

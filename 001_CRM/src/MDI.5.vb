@@ -77,13 +77,17 @@ Partial Public Class MDI
 
     End Function
 
+    Private Sub ToolStripButton_Nav_DMS_Click(sender As Object, e As EventArgs) Handles ToolStripButton_Nav_DMS.Click
+        DMS.Show(DockPanel_Standardansicht, WeifenLuo.WinFormsUI.Docking.DockState.Document)
+    End Sub
+
     Private Sub QuelleWählToolStripMenuItem_Click_1(ByVal sender As System.Object,
-        ByVal e As System.EventArgs)
+        ByVal e As System.EventArgs) Handles QuelleWählToolStripMenuItem.Click
         EZTwain.SelectImageSource(Me.Handle)
     End Sub
 
     Private Sub ScanControlToolStripMenuItem_Click_1(ByVal sender As System.Object,
-        ByVal e As System.EventArgs)
+        ByVal e As System.EventArgs) Handles ScanControlToolStripMenuItem.Click
         ' The check mark mirrors EZTwain's hide-UI setting; both are flipped together so they stay
         ' in step.
         If ScanControlToolStripMenuItem.Checked = False Then

@@ -14,4 +14,10 @@ Public Class EZTwain
         DialogeVerbergen = hide
     End Sub
 
+    ' Scans one page into the file; returns 0 when the file was written. Without a scanner nothing is
+    ' scanned and no file is written.
+    Public Shared Function AcquireToFilename(hwnd As IntPtr, fileName As String) As Integer
+        Return -1
+    End Function
+
 End Class
