@@ -1,30 +1,9 @@
-Partial Public Class BrimeroUser
+''' <summary>
+''' Die Schaltflächen der Benutzerverwaltung (EquusUser): neu, speichern, ändern, löschen, schließen und die
+''' Auswahl in der Benutzerliste; Felder und Steuerelemente stehen in EquusUser.vb und seinen Designer-Dateien.
+''' </summary>
+Partial Public Class EquusUser
     Inherits WeifenLuo.WinFormsUI.Docking.DockContent
-
-    Private ID_User As String
-    Private conn
-    Private cmd
-    Private DatenbankString As String
-
-    Friend WithEvents DataGrid_User As System.Windows.Forms.DataGridView
-    Friend WithEvents Text_Username As System.Windows.Forms.TextBox
-    Friend WithEvents Text_Nachname As System.Windows.Forms.TextBox
-    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
-    Friend WithEvents TextBox_Vorname As System.Windows.Forms.TextBox
-    Friend WithEvents ToolStripButton_Speichern As System.Windows.Forms.ToolStripButton
-    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ToolStripButton_Ändern As System.Windows.Forms.ToolStripButton
-    Friend WithEvents ToolStripButton_Löschen As System.Windows.Forms.ToolStripButton
-    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
-    Friend WithEvents DateTimePicker_bis As System.Windows.Forms.DateTimePicker
-    Friend WithEvents DateTimePicker_von As System.Windows.Forms.DateTimePicker
-    Friend WithEvents TextBox_Passwort_1 As System.Windows.Forms.TextBox
-    Friend WithEvents TextBox_Passwort_2 As System.Windows.Forms.TextBox
-    Friend WithEvents CheckBox_RL As System.Windows.Forms.CheckBox
-    Friend WithEvents TextBox_Email As System.Windows.Forms.TextBox
-    Friend WithEvents TextBox_Telefon As System.Windows.Forms.TextBox
-    Friend WithEvents CheckBox_Trainer As System.Windows.Forms.CheckBox
 
     ' #############################
     ' Neues Benutzerkonto
@@ -83,9 +62,10 @@ Partial Public Class BrimeroUser
 
             Try
                 conn.Open()
-                cmd.CommandText = "insert into BrimeroUser(Email,Telefon,RL,Rechte,Nachname,Vorname,Kurzzeichen,Passwort,LogInFlag,DatumAnfang,DatumAnfangUNIX,DatumEnde,DatumEndeUNIX) " & _
-                                  "values (@Email,@Telefon,@RL,@Rechte,@Nachname,@Vorname,@Kurzzeichen,@Passwort,'N',@DatumAnfang,@DatumAnfangUNIX,@DatumEnde,@DatumEndeUNIX)"
+                cmd.CommandText = "insert into EquusUser(Trainer,Email,Telefon,RL,Rechte,Nachname,Vorname,Kurzzeichen,Passwort,LogInFlag,DatumAnfang,DatumAnfangUNIX,DatumEnde,DatumEndeUNIX) " & _
+                                  "values (@Trainer,@Email,@Telefon,@RL,@Rechte,@Nachname,@Vorname,@Kurzzeichen,@Passwort,'N',@DatumAnfang,@DatumAnfangUNIX,@DatumEnde,@DatumEndeUNIX)"
                 cmd.Parameters.Clear()
+                AddParameter("@Trainer", If(CheckBox_Trainer.Checked, "J", "N"))
                 AddParameter("@Email", TextBox_Email.Text)
                 AddParameter("@Telefon", TextBox_Telefon.Text)
                 AddParameter("@RL", RL)
@@ -157,7 +137,7 @@ Partial Public Class BrimeroUser
             Dim obj As New AEScrypt
 
             Dim strUpdatePW, strUpdateNoPW, strupdate As String
-            strUpdatePW = "update BrimeroUser set " & _
+            strUpdatePW = "update EquusUser set " & _
                 "Trainer = @Trainer, " & _
                 "RL = @RL, " & _
                 "DatumAnfang = @DatumAnfang, " & _
@@ -173,7 +153,7 @@ Partial Public Class BrimeroUser
                 "Kurzzeichen = @Kurzzeichen " & _
                 "WHERE ID_User = @ID_User ;"
 
-            strUpdateNoPW = "update BrimeroUser set " & _
+            strUpdateNoPW = "update EquusUser set " & _
                 "Trainer = @Trainer, " & _
                 "RL = @RL, " & _
                 "DatumAnfang = @DatumAnfang, " & _
@@ -256,7 +236,7 @@ Partial Public Class BrimeroUser
         If nResult = MsgBoxResult.Yes Then
             Try
                 conn.Open()
-                cmd.CommandText = "delete FROM BrimeroUser where ID_User = @ID_User"
+                cmd.CommandText = "delete FROM EquusUser where ID_User = @ID_User"
                 cmd.Parameters.Clear()
                 AddParameter("@ID_User", ID_User)
 

@@ -53,10 +53,10 @@ Partial Public Class EquusUser
     ''' </summary>
     Private index As Integer
     ''' <summary>
-    ''' Both Char arrays are Nothing until something allocates them. Indexing either one before that
-    ''' throws a NullReferenceException. Dim at class level makes these Private fields.
+    ''' RechteString holds the 10000 flags (0 to 9999) from the start; Copy_RechteString stays Nothing
+    ''' until Button8 copies. Dim at class level makes these Private fields.
     ''' </summary>
-    Dim RechteString() As Char
+    Dim RechteString(9999) As Char
     ''' <summary>
     ''' Assigning one array variable to the other does not copy anything. Afterwards both names
     ''' share the same array, so a change made through one shows through the other. An independent
@@ -64,9 +64,9 @@ Partial Public Class EquusUser
     ''' </summary>
     Dim Copy_RechteString() As Char
     ''' <summary>
-    ''' This field is Nothing until it is assigned. Any call through it before that throws.
+    ''' Created with the form, with the key and salt of the licence (Funktionen.Schlüssel, Salz).
     ''' </summary>
-    Dim aes As AEScrypt
+    Dim aes As New AEScrypt
     ''' <summary>
     ''' These fields are typed As Object, so every member used on them is bound late, at run time.
     ''' That needs Option Strict Off. A misspelt member or an argument of the wrong type compiles
