@@ -60,7 +60,7 @@ Partial Public Class MDI
     Private Sub PluginsToolStripMenu_plugins_DropDownOpening(sender As Object, e As EventArgs) Handles PluginsToolStripMenu_plugins.DropDownOpening
         ' Get the menu items from the plugin manager and add it to the 
         ' menu item
-        Dim itemList As Generic.List(Of ToolStripMenuItem) = PluginManager.Instance.GetPluginManuItemList(0)
+        Dim itemList As Generic.List(Of ToolStripMenuItem) = PluginManager.Instance.GetPluginManuItemList(1)
         PluginsToolStripMenu_plugins.DropDownItems.Clear()
         PluginsToolStripMenu_plugins.DropDownItems.AddRange(itemList.ToArray())
     End Sub

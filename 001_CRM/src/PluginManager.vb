@@ -68,9 +68,10 @@ Public Class PluginManager
     End Property
     ReadOnly Property PluginPath As String
         Get
-            ' The plugin root is fixed on drive C, regardless of where the application runs.
-            Dim dir = "C:"
-            Return (dir & m_pluginPath)
+            ' The plugin root is on drive C. Mono has no drive letters: there it lies in
+            ' CommonApplicationData (/usr/share), written with "/" as GetDirectories returns it.
+            Dim dir = If(System.IO.Path.DirectorySeparatorChar = "\"c, "C:", Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData))
+            Return (dir & m_pluginPath).Replace("\", System.IO.Path.DirectorySeparatorChar)
         End Get
     End Property
     ReadOnly Property PluginUnzipPath As String
