@@ -251,6 +251,11 @@ Partial Public Class Kontakt
             If ID_Kontakt = Nothing Then
                 Exit Sub
             End If
+            ' Eine Ressource (Status 3) zeigt ihre eigene Karte
+            If New KontaktInfo().Get_Kontakt_Status(ID_Kontakt) = 3 Then
+                Ressource.Zeigen(ID_Kontakt)
+                Exit Sub
+            End If
             RadioButton1.Checked = True
             KontaktDetails()
 

@@ -167,6 +167,11 @@ Partial Public Class Kontakt
             MessageBox.Show("Sie besitzen hierfür keine Benutzerrechte!", "Hinweis", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         End If
+        ' In der Kategorie Ressourcen legt "Neu" eine Ressource an
+        If Kontaktkategorie = -1 Then
+            Ressource.Zeigen(Nothing)
+            Exit Sub
+        End If
         Dim NewKontakt As New Kontakt_neu_anlegen
         NewKontakt.ShowDialog()
 

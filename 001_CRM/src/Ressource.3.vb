@@ -12,6 +12,19 @@ Partial Public Class Ressource
         KontaktStatusFlag = True
     End Sub
 
+    ''' <summary>
+    ''' Zeigt die Karte der Ressource im Hauptfenster, eine schon offene Karte derselben Ressource kommt nach
+    ''' vorn; ohne ID eine neue Ressource (Kontaktkarte, Kategorie Ressourcen)
+    ''' </summary>
+    Public Shared Sub Zeigen(ByVal ID As String)
+        Dim Karte As Ressource = MDI.DockPanel_Standardansicht.Documents.OfType(Of Ressource).FirstOrDefault(Function(r) ID IsNot Nothing AndAlso r.ID_Kontakt = ID)
+        If Karte Is Nothing Then
+            Karte = New Ressource
+            If ID IsNot Nothing Then Karte.id(ID)
+        End If
+        Karte.Show(MDI.DockPanel_Standardansicht, WeifenLuo.WinFormsUI.Docking.DockState.Document)
+    End Sub
+
     Public Function DBconnect()
         Dim MyDB As New DBinterface
         conn = MyDB.Connection_1
