@@ -82,8 +82,9 @@ Public Class PluginManager
     End Property
     ReadOnly Property PluginConfig As String
         Get
-            ' The config file sits next to the entry executable, not in the plugin folder.
-            Dim dir = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetEntryAssembly().Location)
+            ' The config file sits next to the executable, not in the plugin folder (also where a host
+            ' without an entry assembly runs the program's code).
+            Dim dir = Application.StartupPath
             Return (dir & configPath)
         End Get
     End Property
