@@ -113,6 +113,34 @@ Public Class MandantTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Mit_mehreren_Mandanten_wird_ein_zweiter_angelegt_und_getrennt_gespeichert()
+        Using DB = Testdatenbank.SQLite()
+            Dim Hauptfenster As CRM.MDI = Testdatenbank.Hauptfenster
+            ' Wie MDI_Load mit dem Plugin 902
+            Hauptfenster.Multimandant = True
+            Try
+                Using Firmendaten As New CRM.Mandant
+                    Firmendaten.Show()
+                    Assert.True(Firmendaten.ComboBox_Mandant.Visible)
+                    Firmendaten.Button_M_neu.PerformClick()
+                    Assert.Equal(2, Firmendaten.ComboBox_Mandant.Items.Count)
+                    Assert.Equal("Neuer Mandant", Firmendaten.TextBox_Firma.Text)
+                    Firmendaten.TextBox_Firma.Text = "Reitschule Sonnenhof"
+                    Dialoge.Bedienen(Sub() Firmendaten.ButÄndern.PerformClick())
+                End Using
+                Hauptfenster.LadeMandantVariablen(2)
+                Assert.Equal("Reitschule Sonnenhof", Hauptfenster.Firma)
+                Hauptfenster.LadeMandantVariablen(1)
+                Assert.Equal("", Hauptfenster.Firma)
+            Finally
+                Hauptfenster.tEmail.Stop()
+                Hauptfenster.Dispose()
+                CRM.My.MyProject.Forms.MDI = Nothing
+            End Try
+        End Using
+    End Sub
+
     Private Shared Function Zahl(ByVal DB As Testdatenbank, ByVal SQL As String) As Long
         Using Verbindung As New SQLiteConnection(Testdatenbank.Hauptfenster.DatenbankString)
             Verbindung.Open()
