@@ -245,11 +245,18 @@ Partial Public Class Mandant
     Private Sub LadeAuswahl()
         If ComboBox_Auswahl.SelectedIndex < 0 Then Exit Sub
         Dim i As Integer = ComboBox_Auswahl.SelectedIndex
-        DataGridView_Auswahl.AllowUserToAddRows = False
-        DataGridView_Auswahl.DataSource = Tabelle("SELECT " & Auswahllisten(i, 1) & ", " & Auswahllisten(i, 2) & " FROM " & Auswahllisten(i, 0) & " order by " & Auswahllisten(i, 1) & ";")
-        DataGridView_Auswahl.Columns(0).Visible = False
-        DataGridView_Auswahl.Columns(1).HeaderText = ComboBox_Auswahl.Text
-        DataGridView_Auswahl.Columns(1).AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
+        Dim Liste As DataTable = Tabelle("SELECT " & Auswahllisten(i, 1) & ", " & Auswahllisten(i, 2) & " FROM " & Auswahllisten(i, 0) & " order by " & Auswahllisten(i, 1) & ";")
+        With DataGridView_Auswahl
+            .AllowUserToAddRows = False
+            .Rows.Clear()
+            .ColumnCount = 2
+            .Columns(0).Visible = False
+            .Columns(1).HeaderText = ComboBox_Auswahl.Text
+            .Columns(1).AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
+            For Each Zeile As DataRow In Liste.Rows
+                .Rows.Add(Zeile(0), Zeile(1))
+            Next
+        End With
     End Sub
 
     ''' <summary>Führt einen Befehl der gewählten Liste mit @Wert und @ID aus und lädt sie neu</summary>

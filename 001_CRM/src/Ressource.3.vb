@@ -38,6 +38,12 @@ Partial Public Class Ressource
 
     Private Sub Ressource_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         DBconnect()
+        ' Die Leiste (in den Terminen) oben im Fenster, wie in der Pferdeliste; ihre Reiter sind gesperrt, bis die Karte lädt
+        Dim Leiste As New ToolStripPanel With {.Dock = DockStyle.Top}
+        Leiste.Join(ToolStrip_Kontakte)
+        Leiste.BackColor = My.Settings.ToolstripColor
+        Me.Controls.Add(Leiste)
+        TabControl2.Enabled = True
         If KontaktStatusFlag Then
             RessourceDetails()
         Else
