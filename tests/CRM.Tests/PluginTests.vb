@@ -4,7 +4,7 @@ Imports System.IO.Compression
 ''' <summary>
 ''' PlugIn Manager: das Testplugin (tests/TestPlugin, implementiert IPlugin) wird als ZIP-Archiv in den
 ''' Plugin-Ordner installiert; sein Eintrag steht im Menü Plugins und öffnet seine Ansicht. Entfernt ist
-''' es nicht mehr verfügbar.
+''' es nicht mehr verfügbar. Der Start lässt den Ordner eines installierten Plugins stehen.
 ''' </summary>
 Public Class PluginTests
 
@@ -35,6 +35,11 @@ Public Class PluginTests
                 Assert.True(File.Exists(Path.Combine(Ordner, "TestPlugin.dll")))
                 Assert.True(Manager.Is_Plugin_availlable(1))
                 Assert.False(Manager.Is_Plugin_availlable(901))
+                ' Der Start (MDI_Load) räumt nur Ordner weg, die nicht eingetragen sind
+                Directory.CreateDirectory(Path.Combine(Manager.PluginPath, "unvollständig"))
+                Dialoge.Bedienen(Sub() Hauptfenster.Show())
+                Assert.True(File.Exists(Path.Combine(Ordner, "TestPlugin.dll")))
+                Assert.False(Directory.Exists(Path.Combine(Manager.PluginPath, "unvollständig")))
 
                 ' Das Menü Plugins listet den Eintrag des Plugins; er zeigt die Ansicht des Plugins
                 Hauptfenster.PluginsToolStripMenu_plugins.ShowDropDown()
