@@ -36,6 +36,7 @@ Partial Class Pferde_Training_Lot_Board
         Me.Button_Bestand_Akuallisieren = New System.Windows.Forms.Button()
         Me.Panel1 = New System.Windows.Forms.Panel()
         Me.Button_Editieren = New System.Windows.Forms.Button()
+        Me.Button_Trainingsplan = New System.Windows.Forms.Button()
         Me.ComboBox_Trainer = New System.Windows.Forms.ComboBox()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.Button3 = New System.Windows.Forms.Button()
@@ -169,6 +170,7 @@ Partial Class Pferde_Training_Lot_Board
         'Panel1
         '
         Me.Panel1.Controls.Add(Me.Button_Editieren)
+        Me.Panel1.Controls.Add(Me.Button_Trainingsplan)
         Me.Panel1.Controls.Add(Me.ComboBox_Trainer)
         Me.Panel1.Controls.Add(Me.Label2)
         Me.Panel1.Controls.Add(Me.Button3)
@@ -195,6 +197,15 @@ Partial Class Pferde_Training_Lot_Board
         Me.Button_Editieren.TabIndex = 117
         Me.Button_Editieren.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.Button_Editieren.UseVisualStyleBackColor = True
+        '
+        'Button_Trainingsplan
+        '
+        Me.Button_Trainingsplan.Location = New System.Drawing.Point(425, 8)
+        Me.Button_Trainingsplan.Name = "Button_Trainingsplan"
+        Me.Button_Trainingsplan.Size = New System.Drawing.Size(90, 23)
+        Me.Button_Trainingsplan.TabIndex = 118
+        Me.Button_Trainingsplan.Text = "Trainingsplan"
+        Me.Button_Trainingsplan.UseVisualStyleBackColor = True
         '
         'ComboBox_Trainer
         '
@@ -501,5 +512,6 @@ Partial Class Pferde_Training_Lot_Board
     Friend WithEvents TableLayoutPanel_Belegungen As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents TableLayoutPanel_FM As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents Button_Editieren As System.Windows.Forms.Button
+    Friend WithEvents Button_Trainingsplan As System.Windows.Forms.Button
 
 End Class

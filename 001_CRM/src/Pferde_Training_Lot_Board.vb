@@ -412,7 +412,7 @@ Public Class Pferde_Training_Lot_Board
         obj.TotalSeiten = ReportDocument_Futterplan.TotalPages
         obj.Show(MDI.DockPanel_Standardansicht, DockState.Document)
     End Sub
-    Private Sub Button3_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button3_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Trainingsplan.Click
         Dim Fenster_Neu As New Pferde_Training_Lot_Board
         Fenster_Neu.TabText = "Trainingdplan"
         Fenster_Neu.Show(MDI.DockPanel_Standardansicht, DockState.Document)
@@ -421,18 +421,18 @@ Public Class Pferde_Training_Lot_Board
         Raster_erstellen_neu()
     End Sub
 
-    Private Sub TableLayoutPanel_Belegungen_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
+    Private Sub TableLayoutPanel_Belegungen_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles TableLayoutPanel_Belegungen.DragDrop
         e.Effect = DragDropEffects.Copy
     End Sub
 
-    Private Sub TableLayoutPanel_Belegungen_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
+    Private Sub TableLayoutPanel_Belegungen_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles TableLayoutPanel_Belegungen.DragEnter
         e.Effect = DragDropEffects.Copy
     End Sub
 
-    Private Sub TableLayoutPanel_Belegungen_DragLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TableLayoutPanel_Belegungen_DragLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TableLayoutPanel_Belegungen.DragLeave
     End Sub
 
-    Private Sub TableLayoutPanel_Belegungen_DragOver(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
+    Private Sub TableLayoutPanel_Belegungen_DragOver(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles TableLayoutPanel_Belegungen.DragOver
         e.Effect = DragDropEffects.Copy
     End Sub
     Private Sub Button3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click

@@ -200,14 +200,14 @@ Public Class Reitstunden_Belegung_Control
                         '**************                                   
                         Dim Reiter As New Reitstunden_Label_Control
 
-                        ' The empty rider label gets Termin 0 (Nothing for Integer), while the
-                        ' empty horse label beside it carries IDTermin.
+                        ' The empty rider label carries IDTermin like the empty horse label beside
+                        ' it, so a rider dropped on it lands in this lesson.
                         Reiter.PferdID = Nothing
                         Reiter.Pferdename = " "
                         Reiter.DragDropEnabled = Me.DragDropEnabled
                         Reiter.Button_Entfernen.Visible = Me.DragDropEnabled ' wird nicht gerendert beim starten
                         Reiter.Bemerkung = " "
-                        Reiter.Termin = Nothing
+                        Reiter.Termin = IDTermin
                         Reiter.Termin_Art = 8 'Wert wird verwendet um die Filterung zu bestimmen
 
                         Reiter.BackColor = Me.BackColor

@@ -190,13 +190,13 @@ Public Class Reitstunden_Board
 
         Try
             Y_index = 0
-            ' Columns 0-5 of header row 0 show Startdatum + 1 to + 6. This relies on X_index being
-            ' 0 on entry, which the end of the previous pass leaves it at.
+            ' Columns 0-5 of header row 0 show Monday to Saturday, Startdatum + 0 to + 5. This relies
+            ' on X_index being 0 on entry, which the end of the previous pass leaves it at.
             Do Until i > 6 'Wochentage und Datum erstellen
 
                 Dim Training_namen As New Training_Board_Control
                 Training_namen.Pferdename = (Funktionen.Wochentag(i))
-                Training_namen.Bemerkung = Startdatum.AddDays(i).ToShortDateString
+                Training_namen.Bemerkung = Startdatum.AddDays(i - 1).ToShortDateString
                 Training_namen.Enabled = False
                 If datum_differenz = i Then
                     Training_namen.BackColor = System.Drawing.SystemColors.ControlLightLight
@@ -208,11 +208,11 @@ Public Class Reitstunden_Board
                 X_index += 1
                 i += 1
             Loop
-            ' The seventh header uses Wochentag(0) and Startdatum + 7 and goes in column 6, where
-            ' Sunday lessons are placed.
+            ' The seventh header uses Wochentag(0) and Startdatum + 6 (Sunday) and goes in column 6,
+            ' where Sunday lessons are placed.
             Dim Training_namen_2 As New Training_Board_Control
             Training_namen_2.Pferdename = (Funktionen.Wochentag(0))
-            Training_namen_2.Bemerkung = Startdatum.AddDays(7).ToShortDateString
+            Training_namen_2.Bemerkung = Startdatum.AddDays(6).ToShortDateString
             Training_namen_2.Enabled = False
             If datum_differenz = 7 Then
                 Training_namen_2.BackColor = System.Drawing.SystemColors.ControlLightLight
@@ -309,7 +309,6 @@ Public Class Reitstunden_Board
                     Do While reader.Read
                         Dim ID_Kontakt As String = reader("ID_Kontakt")
                         Kein_Termin = Termine_Info.Termin_Is_Free(Startdatum, Enddatum, "00:00", "23:59", ID_Kontakt, True)
-                        Kein_Termin = False
                         If Kein_Termin = True Then
                             Dim Pferdename As String = Pferde_Info.Get_Pferd_Namen_String(ID_Kontakt)
                             Dim Bemerkung As String = Pferde_Info.Get_Pferd_Lotboard_Info_String(ID_Kontakt)
@@ -426,7 +425,7 @@ Public Class Reitstunden_Board
 
 #Region "navi top"
 
-    Private Sub Button3_Click_2(sender As System.Object, e As System.EventArgs)
+    Private Sub Button3_Click_2(sender As System.Object, e As System.EventArgs) Handles Button_Trainingsplan.Click
 
         Dim win2 As New Pferde_Training_Lot_Board()
         win2.TabText = "Trainingdplan"
@@ -445,19 +444,19 @@ Public Class Reitstunden_Board
 
     End Sub
 
-    Private Sub TableLayoutPanel_Belegungen_DragDrop(sender As Object, e As System.Windows.Forms.DragEventArgs)
+    Private Sub TableLayoutPanel_Belegungen_DragDrop(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles TableLayoutPanel_Belegungen.DragDrop
         e.Effect = DragDropEffects.Copy
     End Sub
 
-    Private Sub TableLayoutPanel_Belegungen_DragEnter(sender As Object, e As System.Windows.Forms.DragEventArgs)
+    Private Sub TableLayoutPanel_Belegungen_DragEnter(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles TableLayoutPanel_Belegungen.DragEnter
         e.Effect = DragDropEffects.Copy
     End Sub
 
-    Private Sub TableLayoutPanel_Belegungen_DragLeave(sender As Object, e As System.EventArgs)
+    Private Sub TableLayoutPanel_Belegungen_DragLeave(sender As Object, e As System.EventArgs) Handles TableLayoutPanel_Belegungen.DragLeave
 
     End Sub
 
-    Private Sub TableLayoutPanel_Belegungen_DragOver(sender As Object, e As System.Windows.Forms.DragEventArgs)
+    Private Sub TableLayoutPanel_Belegungen_DragOver(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles TableLayoutPanel_Belegungen.DragOver
         e.Effect = DragDropEffects.Copy
     End Sub
 
