@@ -104,7 +104,7 @@ Public Class Drucken_Reitstundenliste
             conn.Open()
             ' Both bounds are inclusive. Ascending UNIXTime order is required for the same-day
             ' check below.
-            cmd.CommandText = "SELECT * FROM Termine where (UNIXTime >= '" + GetTimestamp(CDate(Reitstunden_Liste.DateTimePicker_Von.Value.ToString)) + "' and UNIXTime <= '" + GetTimestamp(CDate(Reitstunden_Liste.DateTimePicker_Bis.Value.ToString)) + "')and Terminart='8'order by UNIXTime asc;"
+            cmd.CommandText = "SELECT * FROM Termine where (UNIXTime >= '" & GetTimestamp(CDate(Reitstunden_Liste.DateTimePicker_Von.Value.ToString)) & "' and UNIXTime <= '" & GetTimestamp(CDate(Reitstunden_Liste.DateTimePicker_Bis.Value.ToString)) & "')and Terminart='8'order by UNIXTime asc;"
             reader = cmd.ExecuteReader
 
             bool4 = reader.HasRows()

@@ -172,4 +172,298 @@ Public Class BoardsTests
         Assert.Contains(Felder, Function(f) f.Status = 2 And f.PferdID = Comet)
     End Sub
 
+    ''' <summary>Das Trainingsboard eines Tages für Trainerin Tina im Editiermodus</summary>
+    Private Shared Function Trainingsboard(ByVal Tina As Integer, ByVal Tag As Date) As CRM.Pferde_Training_Lot_Board
+        Dim Board As New CRM.Pferde_Training_Lot_Board
+        Dim Meldungen = Dialoge.Bedienen(Sub()
+                                             Board.Show()
+                                             Board.ComboBox_Trainer.SelectedValue = Tina
+                                             Board.DateTimePicker1.Value = Tag
+                                             Board.CheckBox_Editieren.Checked = True
+                                         End Sub)
+        Assert.Empty(Meldungen)
+        Return Board
+    End Function
+
+    <Fact>
+    Public Sub Ein_Pferd_in_ein_anderes_Lot_ziehen_speichert_es_dort_mit_seiner_Buchung()
+        Dim Ben As Integer = Benutzer_anlegen("Bereiter", "Ben", "J", "N")
+        Dim Tina As Integer = Benutzer_anlegen("Trainerin", "Tina", "N", "J")
+        Dim Eva As Integer = Kontakt_anlegen("Eva Stein", "0")
+        Dim Fuego As Integer = Kontakt_anlegen("Fuego", "2", Besitzer:=CStr(Eva))
+        Dim Tag As New Date(2025, 6, 4)
+        Dim Lot1 As Integer = Termin_anlegen("Dressur", "11", Ben, Tag, "1", Tina)
+        Dim Lot3 As Integer = Termin_anlegen("Springen", "11", Ben, Tag, "3", Tina)
+        SQL("INSERT INTO Kontakt_Termine (ID_Termine, ID_Kontakt, ID_Pferd, ID_RK) VALUES (@p0, @p1, @p2, 0)", Lot1, Eva, Fuego)
+        SQL("INSERT INTO Posten (ID, ID_Kontakt, ID_Pferd, Postentyp, Postentext) VALUES (@p0, @p1, @p2, '1', 'Beritt')", Lot1, Eva, Fuego)
+
+        Dim Board = Trainingsboard(Tina, Tag)
+        Dim Tafel = Board.TableLayoutPanel_Belegungen
+        Dim Pferd = Karten(Tafel).Single(Function(k) k.PferdID = Fuego)
+        Dim Ziel = Karten(Tafel).Single(Function(k) k.Termin = Lot3)
+        Assert.Equal(0, Ziel.PferdID)
+        Assert.True(Pferd.DragDropEnabled)
+
+        Dim Meldungen = Dialoge.Bedienen(Sub() Ablegen(Pferd, Ziel))
+        Assert.Empty(Meldungen)
+        Assert.Equal(Lot3, CInt(SQL("SELECT ID_Termine FROM Kontakt_Termine WHERE ID_Pferd = @p0", Fuego)))
+        Assert.Equal(Lot3, CInt(SQL("SELECT ID FROM Posten WHERE ID_Pferd = @p0", Fuego)))
+        ' Das Board zeigt Fuego jetzt im Lot 3, Lot 1 steht leer.
+        Dim Verschoben = Karten(Tafel).Single(Function(k) k.PferdID = Fuego)
+        Assert.Equal(3, Verschoben.LotNummer)
+        Assert.Equal(3, Tafel.GetColumn(Verschoben))
+        Assert.Equal(0, Karten(Tafel).Single(Function(k) k.Termin = Lot1).PferdID)
+    End Sub
+
+    <Fact>
+    Public Sub Ein_Pferd_vom_Board_entfernen_außer_sein_Beritt_ist_berechnet()
+        Dim Ben As Integer = Benutzer_anlegen("Bereiter", "Ben", "J", "N")
+        Dim Tina As Integer = Benutzer_anlegen("Trainerin", "Tina", "N", "J")
+        Dim Eva As Integer = Kontakt_anlegen("Eva Stein", "0")
+        Dim Fuego As Integer = Kontakt_anlegen("Fuego", "2", Besitzer:=CStr(Eva))
+        Dim Tag As New Date(2025, 6, 4)
+        Dim Termin As Integer = Termin_anlegen("Dressur", "11", Ben, Tag, "2", Tina)
+        SQL("INSERT INTO Kontakt_Termine (ID_Termine, ID_Kontakt, ID_Pferd, ID_RK) VALUES (@p0, @p1, @p2, 0)", Termin, Eva, Fuego)
+        SQL("INSERT INTO Posten (ID, ID_Kontakt, ID_Pferd, Postentyp, Postentext) VALUES (@p0, @p1, @p2, '1', 'Beritt')", Termin, Eva, Fuego)
+        Dim Posten As Integer = Neue_ID("Posten", "ID_Posten")
+        SQL("INSERT INTO Rechnung (ID_Kontakt, Rechnungsnummer) VALUES (@p0, 'R-1')", Eva)
+        SQL("INSERT INTO Rechnung_Posten (ID_Posten, ID_Rechnung) VALUES (@p0, @p1)", Posten, Neue_ID("Rechnung", "ID_Rechnung"))
+
+        Dim Board = Trainingsboard(Tina, Tag)
+        Dim Pferd = Karten(Board.TableLayoutPanel_Belegungen).Single(Function(k) k.PferdID = Fuego)
+        Assert.True(Pferd.Button_Entfernen.Visible)
+        Dim Meldungen = Dialoge.Bedienen(Sub() Pferd.Button_Entfernen.PerformClick())
+        Assert.Equal({"Wichtiger Hinweis!"}, Meldungen)
+        Assert.Equal(1, CInt(SQL("SELECT COUNT(*) FROM Kontakt_Termine WHERE ID_Pferd = @p0", Fuego)))
+
+        SQL("DELETE FROM Rechnung_Posten")
+        Meldungen = Dialoge.Bedienen(Sub() Pferd.Button_Entfernen.PerformClick())
+        Assert.Empty(Meldungen)
+        Assert.Equal(0, CInt(SQL("SELECT COUNT(*) FROM Kontakt_Termine WHERE ID_Pferd = @p0", Fuego)))
+        Assert.Equal(0, CInt(SQL("SELECT COUNT(*) FROM Posten WHERE ID_Pferd = @p0", Fuego)))
+        ' Der Termin bleibt als leerer Platz im Lot 2.
+        Assert.Equal(0, Karten(Board.TableLayoutPanel_Belegungen).Single(Function(k) k.Termin = Termin).PferdID)
+    End Sub
+
+    <Fact>
+    Public Sub Reitschüler_in_eine_andere_Reitstunde_ziehen_und_sein_Pferd_entfernen()
+        Dim Anna As Integer = Kontakt_anlegen("Anna Berg", "0")
+        Dim Comet As Integer = Kontakt_anlegen("Comet", "2", Favorit:="J")
+        Dim Dienstag As Integer = Termin_anlegen("Longe", "8", 1, New Date(2025, 6, 3))
+        Dim Freitag As Integer = Termin_anlegen("Springen", "8", 1, New Date(2025, 6, 6))
+        SQL("INSERT INTO Kontakt_Termine (ID_Termine, ID_Kontakt, ID_Pferd, ID_RK) VALUES (@p0, @p1, @p2, 0)", Dienstag, Anna, Comet)
+        SQL("INSERT INTO Posten (ID, ID_Kontakt, ID_Pferd, Postentyp, Postentext) VALUES (@p0, @p1, @p2, '1', 'Longe')", Dienstag, Anna, Comet)
+
+        Dim Board As New CRM.Reitstunden_Board
+        Dim Meldungen = Dialoge.Bedienen(Sub()
+                                             Board.Show()
+                                             Board.ComboBox_Trainer.SelectedIndex = 0
+                                             Board.DateTimePicker1.Value = New Date(2025, 6, 4)
+                                             Board.CheckBox_Editieren.Checked = True
+                                         End Sub)
+        Assert.Empty(Meldungen)
+        Dim Felder = Function(ID As Integer)
+                         Dim Stunde = Board.TableLayoutPanel_Belegungen.Controls.OfType(Of CRM.Reitstunden_Board_Control)().Single(Function(s) s.Termin = ID)
+                         Dim Belegung = Stunde.TableLayoutPanel_Reitstunde.Controls.OfType(Of CRM.Reitstunden_Belegung_Control)().Single()
+                         Return Belegung.TableLayoutPanel_Reitstunde_Belegung.Controls.OfType(Of CRM.Reitstunden_Label_Control)().ToList()
+                     End Function
+        Dim Reiterin = Felder(Dienstag).Single(Function(f) f.Status = 0 And f.PferdID = Anna)
+        Dim Freier_Platz = Felder(Freitag).First(Function(f) f.PferdID = 0)
+
+        Meldungen = Dialoge.Bedienen(Sub() Ablegen(Reiterin, Freier_Platz))
+        Assert.Empty(Meldungen)
+        Assert.Equal(Freitag, CInt(SQL("SELECT ID_Termine FROM Kontakt_Termine WHERE ID_Kontakt = @p0", Anna)))
+        Assert.Equal(Freitag, CInt(SQL("SELECT ID FROM Posten WHERE ID_Kontakt = @p0", Anna)))
+        Assert.Contains(Felder(Freitag), Function(f) f.Status = 2 And f.PferdID = Comet)
+
+        Dim Pferd = Felder(Freitag).Single(Function(f) f.Status = 2 And f.PferdID = Comet)
+        Meldungen = Dialoge.Bedienen(Sub() Pferd.Button_Entfernen.PerformClick())
+        Assert.Empty(Meldungen)
+        Assert.Equal(0, CInt(SQL("SELECT ID_Pferd FROM Kontakt_Termine WHERE ID_Kontakt = @p0", Anna)))
+        Assert.Equal(Freitag, CInt(SQL("SELECT ID_Termine FROM Kontakt_Termine WHERE ID_Kontakt = @p0", Anna)))
+    End Sub
+
+    <Fact>
+    Public Sub Boardeinstellungen_ändern_Lots_und_Führmaschine()
+        Dim Vorher = {CRM.My.Settings.Anzahl_Lots, CRM.My.Settings.Anzahl_Reiter, CInt(CRM.My.Settings.Board_Fuehrmaschine), CInt(CRM.My.Settings.Board_Schmied)}
+        Try
+            Dim Board As New CRM.Pferde_Training_Lot_Board
+            Dialoge.Bedienen(Sub() Board.Show())
+            Dim Titel = Dialoge.Bedienen(Sub() Board.Button_Editieren.PerformClick(),
+                                         Sub(Fenster)
+                                             Dim Einstellungen = CType(Fenster, CRM.Board_Config)
+                                             Einstellungen.NumericUpDown_Lots.Value = 2
+                                             Einstellungen.CheckBox_Fuehrmaschine.Checked = False
+                                             Einstellungen.CheckBox_Schmied.Checked = True
+                                             Einstellungen.Button_OK.PerformClick()
+                                         End Sub)
+            Assert.Equal({"Board Einstellungen"}, Titel)
+            Assert.Equal(2, CRM.My.Settings.Anzahl_Lots)
+            Assert.False(CRM.My.Settings.Board_Fuehrmaschine)
+            Assert.True(CRM.My.Settings.Board_Schmied)
+            ' Das Board ist neu aufgebaut: zwei Lots, ohne Führmaschine, mit Schmied
+            Dim Köpfe = Karten(Board.TableLayoutPanel_Belegungen).Where(Function(k) k.Pferdename.StartsWith("Lot ")).Select(Function(k) k.Pferdename)
+            Assert.Equal({"Lot 1", "Lot 2"}, Köpfe.OrderBy(Function(k) k))
+            Assert.True(Board.SplitContainer_Lots_FM.Panel2Collapsed)
+            Assert.False(Board.SplitContainer2.Panel2Collapsed)
+        Finally
+            CRM.My.Settings.Anzahl_Lots = Vorher(0)
+            CRM.My.Settings.Anzahl_Reiter = Vorher(1)
+            CRM.My.Settings.Board_Fuehrmaschine = CBool(Vorher(2))
+            CRM.My.Settings.Board_Schmied = CBool(Vorher(3))
+            CRM.My.Settings.Save()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Reitstundenliste_zeigt_und_druckt_die_Stunden_im_Zeitraum()
+        Dim Anna As Integer = Kontakt_anlegen("Anna Berg", "0")
+        Dim Comet As Integer = Kontakt_anlegen("Comet", "2")
+        Dim Drin As Integer = Termin_anlegen("Springstunde", "8", 1, New Date(2025, 6, 10))
+        Termin_anlegen("Longenstunde", "8", 1, New Date(2025, 6, 20))
+        Termin_anlegen("Dressurarbeit", "11", 1, New Date(2025, 6, 11))
+        SQL("INSERT INTO Kontakt_Termine (ID_Termine, ID_Kontakt, ID_Pferd, ID_RK) VALUES (@p0, @p1, @p2, 0)", Drin, Anna, Comet)
+
+        Dim Liste = CRM.My.MyProject.Forms.Reitstunden_Liste
+        Dim Meldungen = Dialoge.Bedienen(Sub()
+                                             Liste.Show()
+                                             Liste.DateTimePicker_Von.Value = New Date(2025, 6, 9)
+                                             Liste.DateTimePicker_Bis.Value = New Date(2025, 6, 15)
+                                         End Sub)
+        Assert.Empty(Meldungen)
+        Assert.Equal(1, Liste.DataGridView_Reitstunden.Rows.Count)
+        Dim Zeile = Liste.DataGridView_Reitstunden.Rows(0)
+        Assert.Equal(Drin, CInt(Zeile.Cells(0).Value))
+        Assert.Equal("Springstunde (Reithalle)", Zeile.Cells(3).Value)
+        Assert.Equal("Administrator", Zeile.Cells(4).Value)
+        Assert.Equal("1/2  Comet (Anna Berg)", Zeile.Cells(5).Value)
+
+        ' Öffnen zeigt die Stunde im Terminfenster der Reitstunden.
+        Liste.DataGridView_Reitstunden.CurrentCell = Zeile.Cells(1)
+        Meldungen = Dialoge.Bedienen(Sub() Liste.ToolStripButton_Öffnen.PerformClick())
+        Assert.Empty(Meldungen)
+        Dim Fenster = Application.OpenForms.OfType(Of CRM.Termine_Reitstunden)().Single()
+        Assert.Equal("Springstunde", Fenster.ComboBox_Betreff.Text)
+
+        Liste.ToolStripButton_Drucken.PerformClick()
+        Dim Dokument = CType(Letzte_Vorschau().PrintPreviewControl_Vorschau.Document, ReportPrinting.ReportDocument)
+        Dim Bericht = CType(Dokument.ReportMaker, CRM.Drucken_Reitstundenliste)
+        Dim Gedruckt As List(Of String) = Nothing
+        Meldungen = Dialoge.Bedienen(Sub()
+                                         Bericht.DBconnect()
+                                         Gedruckt = CType(Bericht.GetReitstunden(), DataView).Cast(Of DataRowView).Select(Function(r) r(2).ToString).ToList()
+                                     End Sub)
+        Assert.Empty(Meldungen)
+        Assert.Contains("Springstunde (Reithalle)", Gedruckt)
+        Assert.Contains("Anna Berg mit Comet", Gedruckt)
+        Assert.DoesNotContain("Longenstunde (Reithalle)", Gedruckt)
+        Meldungen = Dialoge.Bedienen(Sub() Assert.Equal(1, Seiten(Dokument)))
+        Assert.Empty(Meldungen)
+    End Sub
+
+    <Fact>
+    Public Sub Ausbildungsliste_zeigt_Pferde_und_Bereiter_und_druckt()
+        Dim Ben As Integer = Benutzer_anlegen("Bereiter", "Ben", "J", "N")
+        Dim Eva As Integer = Kontakt_anlegen("Eva Stein", "0")
+        Dim Fuego As Integer = Kontakt_anlegen("Fuego", "2", Besitzer:=CStr(Eva))
+        Dim Drin As Integer = Termin_anlegen("Dressurarbeit", "11", Ben, New Date(2025, 6, 11), "2")
+        Dim Führmaschine As Integer = Termin_anlegen("Führmaschine", "11", 0, New Date(2025, 6, 12))
+        Termin_anlegen("Springstunde", "8", Ben, New Date(2025, 6, 11))
+        SQL("INSERT INTO Kontakt_Termine (ID_Termine, ID_Kontakt, ID_Pferd, ID_RK) VALUES (@p0, @p1, @p2, 0)", Drin, Eva, Fuego)
+
+        Dim Liste = CRM.My.MyProject.Forms.Beritt_Liste
+        Dim Meldungen = Dialoge.Bedienen(Sub()
+                                             Liste.Show()
+                                             Liste.DateTimePicker_Von.Value = New Date(2025, 6, 9)
+                                             Liste.DateTimePicker_Bis.Value = New Date(2025, 6, 15)
+                                         End Sub)
+        Assert.Empty(Meldungen)
+        Assert.Equal(2, Liste.DataGridView_Beritt.Rows.Count)
+        Dim Zeile = Liste.DataGridView_Beritt.Rows(0)
+        Assert.Equal(Drin, CInt(Zeile.Cells(0).Value))
+        Assert.Equal("2", Zeile.Cells(4).Value)
+        Assert.Equal("Bereiter, Ben", Zeile.Cells(5).Value)
+        Assert.Equal("Fuego (Eva Stein)", Zeile.Cells(6).Value)
+        Assert.Equal("Führmaschine", Liste.DataGridView_Beritt.Rows(1).Cells(5).Value)
+
+        Liste.ToolStripButton_Drucken.PerformClick()
+        Dim Dokument = CType(Letzte_Vorschau().PrintPreviewControl_Vorschau.Document, ReportPrinting.ReportDocument)
+        Dim Bericht = CType(Dokument.ReportMaker, CRM.Drucken_Beritt_Liste)
+        Dim Gedruckt As List(Of String) = Nothing
+        Meldungen = Dialoge.Bedienen(Sub()
+                                         Bericht.DBconnect()
+                                         Gedruckt = CType(Bericht.GetReitstunden(), DataView).Cast(Of DataRowView).Select(Function(r) r(2).ToString).ToList()
+                                     End Sub)
+        Assert.Empty(Meldungen)
+        Assert.Equal(2, Gedruckt.Count)
+        Assert.Equal("Dressurarbeit (Reithalle)" & vbLf & "Teilnehmer:" & vbLf & "Fuego (Eva Stein)" & vbLf & "Bereiter: Bereiter, Ben", Gedruckt(0))
+        Meldungen = Dialoge.Bedienen(Sub() Assert.Equal(1, Seiten(Dokument)))
+        Assert.Empty(Meldungen)
+    End Sub
+
+    <Fact>
+    Public Sub Ausbildungskarte_ausstellen_speichern_und_drucken()
+        Dim Anna As Integer = Kontakt_anlegen("Anna Berg", "0")
+        Dim Comet As Integer = Kontakt_anlegen("Comet", "2")
+
+        Dim Karten_Fenster = CRM.My.MyProject.Forms.Reitkarten
+        Dim Meldungen = Dialoge.Bedienen(Sub() Karten_Fenster.Show())
+        Assert.Empty(Meldungen)
+        ' Ohne Kontakt wird keine Karte ausgestellt.
+        Meldungen = Dialoge.Bedienen(Sub() Karten_Fenster.Button_Ausstellen.PerformClick())
+        Assert.Equal({"Hinweis"}, Meldungen)
+        Assert.Equal(0, CInt(SQL("SELECT COUNT(*) FROM Reitkarte")))
+
+        Karten_Fenster.ComboBox_Kontakt.SelectedValue = Anna
+        Karten_Fenster.NumericUpDown_Einheiten.Value = 10
+        Karten_Fenster.TextBox_Preis.Text = "120"
+        Meldungen = Dialoge.Bedienen(Sub() Karten_Fenster.Button_Ausstellen.PerformClick())
+        Assert.Empty(Meldungen)
+        Dim Nummer As Integer = Neue_ID("Reitkarte", "ID_RK")
+        Assert.Equal(CStr(Nummer), Karten_Fenster.Text_Nummer.Text)
+        Assert.Equal("Anna Berg", Karten_Fenster.Label_Kontakt.Text)
+        Assert.Equal("10", Karten_Fenster.Label_Einheiten.Text)
+        Assert.Equal("120,00", Karten_Fenster.Label_Preis.Text)
+        Assert.Equal(Date.Today.ToShortDateString, Karten_Fenster.Label_Austellungsdatum.Text)
+        Assert.Equal(1, Karten_Fenster.DataGridView_Reitkarten.Rows.Count)
+
+        Karten_Fenster.RichTextKontaktBemerkung.Text = "Nur Dressur"
+        Karten_Fenster.ToolStripButton_Speichern.PerformClick()
+        Assert.Equal("Nur Dressur", SQL("SELECT Bemerkung FROM Reitkarte WHERE ID_RK = @p0", Nummer))
+
+        ' Eine Reitstunde, die über die Karte läuft, steht auf ihr.
+        Dim Stunde As Integer = Termin_anlegen("Springstunde", "8", 1, New Date(2025, 6, 10))
+        SQL("INSERT INTO Kontakt_Termine (ID_Termine, ID_Kontakt, ID_Pferd, ID_RK) VALUES (@p0, @p1, @p2, @p3)", Stunde, Anna, Comet, Nummer)
+        Karten_Fenster.Text_Nummer.Text = CStr(Nummer)
+        Assert.True(Karten_Fenster.LadeReitkarte(Nummer))
+        Assert.Equal(1, Karten_Fenster.DataGridView_Termine.Rows.Count)
+        Assert.Equal("Springstunde", Karten_Fenster.DataGridView_Termine.Rows(0).Cells(2).Value)
+
+        Karten_Fenster.ToolStripButton_Drucken.PerformClick()
+        Dim Dokument = CType(Letzte_Vorschau().PrintPreviewControl_Vorschau.Document, ReportPrinting.ReportDocument)
+        Assert.IsType(Of CRM.Drucken_Reitkarten)(Dokument.ReportMaker)
+        Meldungen = Dialoge.Bedienen(Sub() Assert.Equal(1, Seiten(Dokument)))
+        Assert.Empty(Meldungen)
+    End Sub
+
+    <Fact>
+    Public Sub Die_Navigation_öffnet_Listen_Karten_und_Reitstundenboard()
+        Dim Hauptfenster = Testdatenbank.Hauptfenster
+        Dim Meldungen = Dialoge.Bedienen(Sub()
+                                             Hauptfenster.ToolStripMenuItem_Reitstunden.PerformClick()
+                                             Hauptfenster.BerittausbildungToolStripMenuItem.PerformClick()
+                                             Hauptfenster.ToolStripMenuItem_Reitkarten.PerformClick()
+                                             Hauptfenster.ToolStripMenuItem_Reitstundenboard.PerformClick()
+                                         End Sub)
+        Assert.Empty(Meldungen)
+        Dim Offen = Hauptfenster.DockPanel_Standardansicht.Contents.Select(Function(c) c.GetType()).ToList()
+        Assert.Contains(GetType(CRM.Reitstunden_Liste), Offen)
+        Assert.Contains(GetType(CRM.Beritt_Liste), Offen)
+        Assert.Contains(GetType(CRM.Reitkarten), Offen)
+        Assert.Contains(GetType(CRM.Reitstunden_Board), Offen)
+        ' Die Berichte lesen die Standardinstanzen: die Navigation öffnet genau diese.
+        Assert.Contains(CRM.My.MyProject.Forms.Reitstunden_Liste, Hauptfenster.DockPanel_Standardansicht.Contents.Cast(Of Object))
+        Assert.Contains(CRM.My.MyProject.Forms.Reitkarten, Hauptfenster.DockPanel_Standardansicht.Contents.Cast(Of Object))
+    End Sub
+
 End Class
