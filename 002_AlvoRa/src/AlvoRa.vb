@@ -171,6 +171,8 @@ Public Class AlvoRa
                 reader = cmd.ExecuteReader()
 
                 ToolStripStatusLabel2.Text = ("Verbunden mit der SQLite Datenbank.")
+                reader.Close()
+                conn.Close()
 
                 Return (True)
 
@@ -241,6 +243,7 @@ Public Class AlvoRa
 
             ' ##### Key einlesen und prüfen
             While (Lizenz.Lizenzprüfung = False)
+                Programmschliessen = True ' AlvoRa hat keinen Dialog, der eine Lizenz nachreicht: ohne gültige Lizenz endet der Start
                 If Programmschliessen Then
                     Return (False)
                 End If
@@ -584,7 +587,7 @@ Public Class AlvoRa
 
                         Dim Lizenz As New Lizenz
                         Dim LizenzTyp As Integer
-                        LizenzTyp = Lizenz.LizenzTyp
+                        LizenzTyp = DatenbankID
 
 
                         Select Case LizenzTyp
@@ -913,7 +916,7 @@ Public Class AlvoRa
 
                         End Try
                         Try
-                            Mahnstufe = reader.Item("")
+                            Mahnstufe = reader.Item("Rabatt_Flag")
                         Catch ex As Exception
                             Mahnstufe = "B"
 

@@ -115,6 +115,9 @@ Public Class Lizenz
         End If
     End Function
 End Class
+' AlvoRa baut die AEScrypt des CRM (001_CRM/src/AEScrypt.vb, gleiches Verfahren, Schlüssel und Salz über
+' Funktionen); diese Fassung bleibt unverändert stehen, aber außerhalb des Builds.
+#If Not ALVORA Then
 Public Class AEScrypt
 
     ''' <summary>
@@ -314,6 +317,7 @@ Public Class AEScrypt
         End Using
     End Function
 End Class
+#End If
 ''' <summary>
 ''' Hands out backend-specific objects typed as Object, chosen by AlvoRa.DatenbankID. Slots
 ''' 1 to 3 are separate instances, so three can be in use at once.
