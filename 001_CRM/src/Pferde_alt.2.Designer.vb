@@ -1,5 +1,5 @@
 Partial Class Pferde_alt
-    Inherits WeifenLuo.WinFormsUI.Docking.DockContent
+    Inherits Pferde
 
     Friend WithEvents ComboBox_Geschlecht As System.Windows.Forms.ComboBox
     Friend WithEvents TextBox_SB_14 As System.Windows.Forms.TextBox

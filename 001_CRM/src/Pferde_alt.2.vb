@@ -11,7 +11,7 @@ Imports ReportPrinting.PrintItems
 Imports CRM.CRMTools
 
 Partial Public Class Pferde_alt
-    Inherits WeifenLuo.WinFormsUI.Docking.DockContent
+    Inherits Pferde
 
 #Region "Declarations"
     ''' <summary>

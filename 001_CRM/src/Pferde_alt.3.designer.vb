@@ -1,5 +1,5 @@
 Partial Class Pferde_alt
-    Inherits WeifenLuo.WinFormsUI.Docking.DockContent
+    Inherits Pferde
 
     Friend WithEvents TabPage_Zuchtdaten_Hengst As System.Windows.Forms.TabPage
     Friend WithEvents ComboBoxSB_2 As System.Windows.Forms.ComboBox

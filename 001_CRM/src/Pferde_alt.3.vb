@@ -2,7 +2,7 @@ Imports MySql.Data.MySqlClient
 Imports PluginShared
 
 Partial Public Class Pferde_alt
-    Inherits WeifenLuo.WinFormsUI.Docking.DockContent
+    Inherits Pferde
 
 #Region "Variablen"
 
@@ -12,7 +12,7 @@ Partial Public Class Pferde_alt
     ''' ID_kat selects the listing: 0 lists all active horses, -1 to -4 are the fixed groups below,
     ''' and any other value is a Pferd_Kat ID matched against Kontakt.Kategorie.
     ''' </summary>
-    Function LadePferdeListe(ByVal ID_kat As Integer)
+    Overrides Function LadePferdeListe(ByVal ID_kat As Integer)
         DataGridKontaktListe.Rows.Clear()
         DataGridKontaktListe.ColumnCount = 2
         DataGridKontaktListe.ColumnHeadersBorderStyle = DataGridViewHeaderBorderStyle.None
@@ -99,6 +99,10 @@ Partial Public Class Pferde_alt
         DataGridKontaktListe.ClearSelection()
 
     End Function
+End Class
+
+Partial Public Class Pferde
+
     Function LadeNachkommenListeStute(ByVal ID As Integer)
         DataGridView_Nachkommen.Rows.Clear()
         DataGridView_Nachkommen.ColumnCount = 8
@@ -316,11 +320,15 @@ Partial Public Class Pferde_alt
         DataGridView_Hengstnachkommen.ClearSelection()
     End Function
 
+End Class
+
+Partial Public Class Pferde_alt
+
     ''' <summary>
     ''' A new category means no horse is selected, so the edit, delete, print and appointment
     ''' buttons are disabled and the save state is reset.
     ''' </summary>
-    Private Sub TreeViewKontakte_AfterSelect(sender As Object, e As TreeViewEventArgs)
+    Private Sub TreeViewKontakte_AfterSelect(sender As Object, e As TreeViewEventArgs) Handles TreeViewKontakte.AfterSelect
         ToolStripButton_Ändern.Enabled = False
         ToolStripButton_Ändern.Visible = True
         ToolStripButton_Speichern.Visible = False
@@ -336,6 +344,10 @@ Partial Public Class Pferde_alt
         Kontaktkategorie = TreeViewKontakte.SelectedNode.Tag
         LadePferdeListe(Kontaktkategorie)
     End Sub
+
+End Class
+
+Partial Public Class Pferde
 
     ''' <summary>
     ''' Fills the category box from Pferd_Kat sorted by Wert; ID is the bound value and Wert the

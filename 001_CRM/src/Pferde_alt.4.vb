@@ -1,5 +1,5 @@
 Partial Public Class Pferde_alt
-    Inherits WeifenLuo.WinFormsUI.Docking.DockContent
+    Inherits Pferde
 
 
     Private Sub LöschenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LöschenToolStripMenuItem.Click

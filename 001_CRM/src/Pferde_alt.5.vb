@@ -5,7 +5,7 @@ Imports Calendar
 Imports System.Security.Cryptography
 Imports WeifenLuo.WinFormsUI.Docking
 
-Partial Public Class Pferde_alt
+Partial Public Class Pferde
     Inherits DockContent
 
 
@@ -15,7 +15,7 @@ Partial Public Class Pferde_alt
 
 #Region "Detailansicht"
 
-    Public Function PferdeDetails()
+    Public Overridable Function PferdeDetails()
 
         ' Without right 47 the method leaves before any control or field is touched, so the
         ' previous horse stays on screen.
@@ -178,9 +178,15 @@ Partial Public Class Pferde_alt
             ' Strasse holds the sex as an index into ComboBox_Geschlecht, so it must lie within
             ' that combo's item range.
             ComboBox_Geschlecht.SelectedIndex = reader("Strasse")
-            kategorie = reader("Ort")
+            kategorie = reader("Kategorie")
             Text_Stockmass.Text = reader("PLZ")
             RichTextKontaktBemerkung.Text = reader("Bemerkung")
+            RichTextBox_Gesonderte_Bemerkung.Text = reader("Bemerkung2").ToString
+            RichTextBox_Futter_1.Text = reader("Futter_1").ToString
+            RichTextBox_Futter_2.Text = reader("Futter_2").ToString
+            RichTextBox_Futter_3.Text = reader("Futter_3").ToString
+            RichTextBox_Futter_4.Text = reader("Futter_4").ToString
+            RichTextBox_Futter_5.Text = reader("Futter_5").ToString
             ' Handy, Email, Homepage and Telefon_2 hold Kontakt IDs of the owner, farrier, vet and
             ' breeder, not contact data. They are compared with 0 below, so they must be numeric.
             Besitzer = reader("Handy")

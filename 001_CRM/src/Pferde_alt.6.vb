@@ -2,7 +2,7 @@ Imports System.Drawing.Printing
 Imports Microsoft.Office.Interop
 
 Partial Public Class Pferde_alt
-    Inherits WeifenLuo.WinFormsUI.Docking.DockContent
+    Inherits Pferde
 
 
     ''' <summary>
@@ -26,6 +26,10 @@ Partial Public Class Pferde_alt
             End If
         End Try
     End Sub
+End Class
+
+Partial Public Class Pferde
+
     ''' <summary>
     ''' Checked hides the pedigree tab; unchecked puts it back as the second tab. Pensionspferd is
     ''' set to J or N before SetPferdeTabs runs.
@@ -40,6 +44,10 @@ Partial Public Class Pferde_alt
         End If
         SetPferdeTabs()
     End Sub
+End Class
+
+Partial Public Class Pferde_alt
+
     Private Sub ButKontaktSuche_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         DataGridKontaktListe.Rows.Clear()
         ' Setting ColumnCount to 2 also removes the icon column left over from the last search, so
@@ -217,6 +225,10 @@ Partial Public Class Pferde_alt
             DataGridKontaktListe.ClearSelection()
         End If
     End Sub
+End Class
+
+Partial Public Class Pferde
+
     Function KontakteDMS()
         DataGridViewKontakte_DMS.Rows.Clear()
         DataGridViewKontakte_DMS.ColumnCount = 5

@@ -1,7 +1,7 @@
 Imports MySql.Data.MySqlClient
 Imports MySql.Data
 
-Partial Public Class Pferde_alt
+Partial Public Class Pferde
     Inherits WeifenLuo.WinFormsUI.Docking.DockContent
 
 #Region "Termine laden"

@@ -1,5 +1,5 @@
 Imports MySql.Data.MySqlClient
-Partial Public Class Pferde_alt
+Partial Public Class Pferde
     Inherits WeifenLuo.WinFormsUI.Docking.DockContent
 
 #Region "Deklarationen"

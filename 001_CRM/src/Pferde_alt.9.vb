@@ -1,7 +1,7 @@
 Imports MySql.Data.MySqlClient
 Imports ReportPrinting
 
-Partial Public Class Pferde_alt
+Partial Public Class Pferde
     Inherits WeifenLuo.WinFormsUI.Docking.DockContent
 
     '###############################################

@@ -5,7 +5,7 @@ Imports WeifenLuo.WinFormsUI.Docking
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class Pferde_alt
-    Inherits WeifenLuo.WinFormsUI.Docking.DockContent
+    Inherits Pferde
 
     'Die IContainer-Komponente wird vom Windows Form-Designer benötigt.
     Private components As System.ComponentModel.IContainer
