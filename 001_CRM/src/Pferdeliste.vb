@@ -273,7 +273,7 @@ Public Class Pferdeliste
                 Strsql = "SELECT *FROM Kontakt " & _
                       "JOIN Boxen_Belegung ON Kontakt.ID_Kontakt = Boxen_Belegung.ID_Kontakt " & _
                       "JOIN Boxen ON Boxen_Belegung.ID_Boxen = Boxen.ID_Boxen " & _
-                      "where (Boxen_Belegung.AnfangUNIX <='" + Funktionen.GetTimestamp(Date.Today) + "'" + " and Boxen_Belegung.EndeUNIX >='" + Funktionen.GetTimestamp(Date.Today.AddDays(1)) + "'" + ") " & _
+                      "where (Boxen_Belegung.AnfangUNIX <='" & Funktionen.GetTimestamp(Date.Today) & "'" & " and Boxen_Belegung.EndeUNIX >='" & Funktionen.GetTimestamp(Date.Today.AddDays(1)) & "'" & ") " & _
                       "order by Kontakt.Namen;"
             Case -5
                 Strsql = "SELECT * FROM Kontakt WHERE Kategorie ='-1' and Status ='2' order by Namen;"

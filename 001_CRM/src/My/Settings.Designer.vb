@@ -273,7 +273,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("True;True;True;True;True;True;True;True;True;True")>  _
         Public Property Spalte_Pferdeliste() As String
             Get
                 Return CType(Me("Spalte_Pferdeliste"),String)

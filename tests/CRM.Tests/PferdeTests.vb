@@ -1,0 +1,258 @@
+Imports WeifenLuo.WinFormsUI.Docking
+
+''' <summary>
+''' Pferde (issue 13) hinter der Lizenzprüfung: ein Pferd anlegen, in seiner Kategorie und per Suche
+''' finden, in der Karte öffnen, ändern und löschen; Impfung im Reiter; Box im Stallplan;
+''' Medikation im Bestandsbuch.
+''' </summary>
+Public Class PferdeTests
+
+    ''' <summary>
+    ''' Das Hauptfenster (Standardinstanz) mit seinem Dockbereich. MDI_Load (Anmeldung, Lizenz) läuft
+    ''' nicht: der Dockbereich wird in einem eigenen Fenster gezeigt, damit die Pferdefenster darin laden.
+    ''' </summary>
+    Private Shared Function Hauptfenster() As CRM.MDI
+        Dim MDI As CRM.MDI = Testdatenbank.Hauptfenster
+        Dim Bereich As DockPanel = MDI.DockPanel_Standardansicht
+        If Bereich.FindForm() Is MDI OrElse Bereich.FindForm() Is Nothing OrElse Bereich.FindForm().IsDisposed Then
+            Dim Fenster As New Form With {.Width = 1200, .Height = 800, .Text = "Dockbereich"}
+            Fenster.Controls.Add(Bereich)
+            Fenster.Show()
+        End If
+        Return MDI
+    End Function
+
+    ''' <summary>Schließt, was die Tests im Hauptfenster geöffnet haben (die Datenbank wird danach gelöscht).</summary>
+    Private Shared Sub Aufräumen()
+        For Each Inhalt As IDockContent In Hauptfenster().DockPanel_Standardansicht.Contents.ToList()
+            Inhalt.DockHandler.Close()
+        Next
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Function Zeilen(Tabelle As DataGridView, Spalte As Integer) As List(Of String)
+        Return Tabelle.Rows.Cast(Of DataGridViewRow).Select(Function(z) If(z.Cells(Spalte).Value, "").ToString).ToList()
+    End Function
+
+    ''' <summary>SQL mit Parametern @p0, @p1, … über die Verbindung des Programms.</summary>
+    Private Shared Function SQL(Befehl As String, ParamArray Werte() As Object) As Object
+        Dim dbif As New CRM.DBinterface
+        Dim conn As Object = dbif.Connection_1()
+        Dim cmd As Object = dbif.Command_1()
+        conn.ConnectionString = dbif.Datenbankstring
+        cmd.Connection = conn
+        conn.Open()
+        Try
+            cmd.CommandText = Befehl
+            For i As Integer = 0 To Werte.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, Werte(i))
+            Next
+            Return cmd.ExecuteScalar()
+        Finally
+            conn.Close()
+        End Try
+    End Function
+
+    ''' <summary>Die Pferdeliste, wie Navigation > Pferde sie öffnet (Standardinstanz).</summary>
+    Private Shared Function Pferdeliste() As CRM.Pferdeliste
+        ' Die Spaltenauswahl der Liste (zehn Schalter), wie Pferdeliste sie beim Schließen speichert
+        If CRM.My.MySettings.Default.Spalte_Pferdeliste.Split(";"c).Length < 10 Then CRM.My.MySettings.Default.Spalte_Pferdeliste = "True;True;True;True;True;True;True;True;True;True"
+        Dim Liste As CRM.Pferdeliste = CRM.My.MyProject.Forms.Pferdeliste
+        If Not Liste.Visible Then
+            Dim Meldungen = Dialoge.Bedienen(Sub()
+                                                 Liste.Show(Hauptfenster().DockPanel_Standardansicht, DockState.Document)
+                                                 Application.DoEvents()
+                                             End Sub)
+            Assert.Empty(Meldungen)
+        End If
+        Return Liste
+    End Function
+
+    ''' <summary>Legt ein Pferd über Pferdeliste > Neu (Dialog Pferde_neu_anlegen) an.</summary>
+    Private Shared Function Pferd_anlegen(Name As String, Lebensnummer As String, Kategorie As String, Geschlecht As Integer, Optional Bestandsbuchpflichtig As Boolean = False) As Integer
+        Dim Liste As CRM.Pferdeliste = Pferdeliste()
+        Dialoge.Bedienen(Sub() Liste.ToolStripButton_Neu.PerformClick(),
+                         Sub(Fenster)
+                             Dim Dialog = TryCast(Fenster, CRM.Pferde_neu_anlegen)
+                             If Dialog Is Nothing Then
+                                 Fenster.Close()
+                                 Return
+                             End If
+                             Dialog.Text_Pferdenamen.Text = Name
+                             Dialog.Text_Lebensnummer.Text = Lebensnummer
+                             Dialog.ComboBox_Geschlecht.SelectedIndex = Geschlecht
+                             Dialog.CheckBox_Bestandsbuchpflichtig.Checked = Bestandsbuchpflichtig
+                             If Kategorie IsNot Nothing Then Dialog.ComboBox_Kategorie.Text = Kategorie
+                             Dialog.ToolStripButton_Speichern.PerformClick()
+                         End Sub)
+        Return CInt(SQL("SELECT ID_Kontakt FROM Kontakt WHERE Namen = @p0 and Status = '2'", Name))
+    End Function
+
+    Private Shared Function Karte_öffnen(ID As Integer) As CRM.Pferde
+        Dim Karte As New CRM.Pferde
+        Karte.id(ID)
+        Dim Texte As New List(Of String)
+        Dialoge.Bedienen(Sub()
+                             Karte.Show(Hauptfenster().DockPanel_Standardansicht, DockState.Document)
+                             Application.DoEvents()
+                         End Sub, Sub(Fenster)
+                                      Texte.Add(Fenster.Text & ": " & String.Join(" ", Fenster.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+                                      Fenster.Close()
+                                  End Sub)
+        Assert.Empty(Texte)
+        Return Karte
+    End Function
+
+    <Fact>
+    Public Sub Pferd_anlegen_finden_öffnen_ändern_löschen()
+        Using DB = Testdatenbank.SQLite()
+            Try
+            Hauptfenster()
+            Dim Kat As New CRM.Kategorie With {.Tabelle = "Pferd_Kat", .Spalte = "Wert"}
+            Kat.Text_Hinzufügen.Text = "Turnierpferde"
+            Kat.Button1.PerformClick()
+            Dim ID_Kat As Integer = CInt(SQL("SELECT ID FROM Pferd_Kat WHERE Wert = 'Turnierpferde'"))
+
+            Dim ID As Integer = Pferd_anlegen("Fury", "DE 431310001", "Turnierpferde", 1)
+            Assert.True(ID > 0)
+
+            Dim Liste As CRM.Pferdeliste = Pferdeliste()
+            Dim Knoten As TreeNode = Liste.TreeViewKontakte.Nodes(0).Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "Turnierpferde")
+            Liste.TreeViewKontakte.SelectedNode = Knoten
+            Application.DoEvents()
+            Assert.Equal(ID_Kat, CInt(Knoten.Tag))
+            Assert.Equal({ID.ToString}, Zeilen(Liste.DataGridKontaktListe, 0))
+
+            Liste.TextSuche.Text = "431310"
+            Application.DoEvents()
+            Assert.Contains(ID.ToString, Zeilen(Liste.DataGridKontaktListe, 0))
+            Liste.Close()
+
+            Dim Karte As CRM.Pferde = Karte_öffnen(ID)
+            Assert.Equal("Fury", Karte.Text_Pferdenamen.Text)
+            Assert.Equal("DE 431310001", Karte.Text_Lebensnummer.Text)
+            Assert.Equal("Turnierpferde", Karte.ComboBox_Kategorie.Text)
+            Assert.Equal(1, Karte.ComboBox_Geschlecht.SelectedIndex)
+            Assert.Contains(Karte.TabPage_Zuchtdaten_Stuten, Karte.TabControl1.TabPages.Cast(Of TabPage))
+
+            Karte.Text_Rasse.Text = "Trakehner"
+            Karte.RichTextBox_Futter_1.Text = "2 kg Hafer"
+            Karte.ToolStripButton_Ändern.PerformClick()
+            Dim Info As New CRM.PferdeInfo
+            Assert.Equal("Trakehner", Info.Get_Pferd_Rasse_String(ID))
+            Assert.Equal("2 kg Hafer", Info.Get_Pferd_Futterplan_Array(CStr(ID))(0))
+            Assert.Equal("Turnierpferde", Karte_öffnen(ID).ComboBox_Kategorie.Text)
+
+            Dim Meldungen = Dialoge.Bedienen(Sub() Karte.ToolStripButton_Löschen.PerformClick(), Dialoge.Knopf("Ja", "Yes", "OK"))
+            Assert.Equal(0, CInt(SQL("SELECT count(*) FROM Kontakt WHERE ID_Kontakt = @p0", ID)))
+            Assert.True(Karte.IsDisposed)
+            Finally
+                Aufräumen()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Impfung_und_Besamung_in_den_Reitern_der_Karte()
+        Using DB = Testdatenbank.SQLite()
+            Try
+            Dim ID As Integer = Pferd_anlegen("Stella", "DE 1", Nothing, 1)
+            For Each Termin In {New Object() {"1", "2", "Tetanus", "01.03.2024"}, New Object() {"6", "2", "Besamung", "10.04.2024"}}
+                SQL("INSERT INTO Termine (Terminart, Status, Betreff, Datum, DatumEnde, UNIXTime, UNIXTimeEnde) VALUES (@p0, @p1, @p2, @p3, @p3, @p4, @p4)", Termin(0), Termin(1), Termin(2), Termin(3), CStr(CRM.Funktionen.GetTimestamp(CDate(Termin(3)))))
+                SQL("INSERT INTO Kontakt_Termine (ID_Termine, ID_Kontakt) VALUES ((SELECT max(ID_Termine) FROM Termine), @p0)", ID)
+            Next
+
+            Dim Karte As CRM.Pferde = Karte_öffnen(ID)
+            Assert.Equal({"Tetanus"}, Zeilen(Karte.DataGridView_Impfungen, 2))
+            Assert.Equal("Impfungen (1)", Karte.TabPage_Impfungen.Text)
+            Assert.Equal({"Besamung"}, Zeilen(Karte.DataGridView_Besamungen, 2))
+            Assert.Equal(New Date(2024, 4, 10).AddDays(340).ToShortDateString, Karte.Label_Abfohltermin.Text)
+            Karte.Close()
+            Finally
+                Aufräumen()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Box_mit_Pferd_im_Stallplan()
+        Using DB = Testdatenbank.SQLite()
+            Try
+            Hauptfenster()
+            Dim ID As Integer = Pferd_anlegen("Max", "DE 2", Nothing, 2)
+            Dim Stall As New CRM.Kategorie With {.Tabelle = "Boxen_Kat", .Spalte = "Wert"}
+            Stall.Text_Hinzufügen.Text = "Hauptstall"
+            Stall.Button1.PerformClick()
+            Dim ID_Stall As Integer = CInt(SQL("SELECT ID FROM Boxen_Kat WHERE Wert = 'Hauptstall'"))
+            SQL("UPDATE Boxen_Kat SET X = '3', Y = '2' WHERE ID = @p0", ID_Stall)
+
+            Dim Boxen As CRM.Pferde_Boxen = CRM.MDI.Pferde_Boxen
+            Boxen.Show(Hauptfenster().DockPanel_Standardansicht, DockState.Document)
+            Application.DoEvents()
+            Boxen.ToolStripButton_Neu.PerformClick()
+            Boxen.TextBox_Bezeichnung.Text = "Box 7"
+            Boxen.ComboBox_Box_Kategorie.SelectedValue = ID_Stall
+            Boxen.ToolStripButton_Speichern.PerformClick()
+            Assert.True(Boxen.Pferd_einstellen(ID, Date.Today.AddDays(-3), New Date(2099, 12, 31)))
+            Assert.Equal({"Max"}, Zeilen(Boxen.DataGridView_Boxen, 4))
+
+            Dim Info As New CRM.PferdeInfo
+            Assert.True(Info.Get_IstImBestand(ID, Date.Today))
+            Assert.False(Info.Get_IstImBestand(ID, Date.Today.AddDays(-4)))
+            Assert.Equal("Hauptstall - Box 7", Info.Get_Pferd_Box_String(CStr(ID)))
+
+            Dim Kachel As New CRM.Stallplan_Control_Box With {.X = 1, .Y = 0, .Boxen_Kat_ID = ID_Stall, .EditMode = True}
+            Kachel.Box_zuordnen(Info.Get_Pferd_Box_ID(ID))
+
+            Dim Plan As New CRM.Pferde_Bestand_Grafik
+            Plan.Show(Hauptfenster().DockPanel_Standardansicht, DockState.Document)
+            Plan.ComboBox_Auswahl_Kathegorie.SelectedValue = ID_Stall
+            Application.DoEvents()
+            Dim Kacheln = Plan.TableLayoutPanel_Belegungen.Controls.OfType(Of CRM.Stallplan_Control_Box).ToList()
+            Dim Belegt = Kacheln.Single(Function(k) k.Control_ID > 0)
+            Assert.Equal(1, Plan.TableLayoutPanel_Belegungen.GetColumn(Belegt))
+            Assert.Equal("Box 7", Belegt.Label_Box.Text)
+            Assert.Equal("Max", Belegt.Label_Pferd.Text)
+            Plan.Close()
+            Boxen.Close()
+            Finally
+                Aufräumen()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Medikation_mit_Pferd_im_Bestandsbuch()
+        Using DB = Testdatenbank.SQLite()
+            Try
+            Hauptfenster()
+            Dim ID As Integer = Pferd_anlegen("Luna", "DE 3", Nothing, 1, True)
+            Dim Buch As New CRM.Pferde_Bestandsbuch
+            Buch.Show(Hauptfenster().DockPanel_Standardansicht, DockState.Document)
+            Application.DoEvents()
+            Dialoge.Bedienen(Sub() Buch.Button_Neu.PerformClick(),
+                             Sub(Fenster)
+                                 Dim Medi = TryCast(Fenster, CRM.Medikation)
+                                 If Medi Is Nothing Then
+                                     Fenster.Close()
+                                     Return
+                                 End If
+                                 Dim Zeile = Medi.DataGridKontaktListe.Rows.Cast(Of DataGridViewRow).First(Function(z) CInt(z.Cells(0).Value) = ID)
+                                 Medi.DataGridKontaktListe.CurrentCell = Zeile.Cells(1)
+                                 Zeile.Selected = True
+                                 Medi.ButTerminBenutzerauswählen.PerformClick()
+                                 Medi.TextBox_Bezeichnung.Text = "Equimax"
+                                 Medi.ButKontaktSpeichern.PerformClick()
+                             End Sub)
+            Dim Zeile_im_Buch = Buch.DataGridView_Bestandsbuch.Rows.Cast(Of DataGridViewRow).Single()
+            Assert.Equal("Equimax", Zeile_im_Buch.Cells(3).Value)
+            Assert.Equal("Luna", Zeile_im_Buch.Cells(2).Value)
+            Assert.Equal({"Equimax"}, Zeilen(Karte_öffnen(ID).DataGrid_Bestandsbuch, 2))
+            Buch.Close()
+            Finally
+                Aufräumen()
+            End Try
+        End Using
+    End Sub
+
+End Class
