@@ -28,7 +28,8 @@ Public Class PferdeInfo
             conn.Open()
             cmd.Parameters.Clear()
             cmd.CommandText = SQL
-            cmd.Parameters.AddWithValue("@ID", ID)
+            ' IDs kommen auch als Text; als Zahl, denn SQLite vergleicht einen Integer-Schlüssel nicht mit Text
+            cmd.Parameters.AddWithValue("@ID", If(TypeOf ID Is String AndAlso IsNumeric(ID), CLng(ID), ID))
             If Datum IsNot Nothing Then cmd.Parameters.AddWithValue("@Datum", Datum)
             Dim Ergebnis As Object = cmd.ExecuteScalar()
             If Ergebnis Is Nothing OrElse IsDBNull(Ergebnis) Then Return String.Empty

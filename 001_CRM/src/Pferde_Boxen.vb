@@ -80,7 +80,13 @@ Public Class Pferde_Boxen
     End Function
 
     Private Sub BindCombo_Kategorien()
-        Dim Kategorien As DataTable = Tabelle("SELECT ID, Wert FROM Boxen_Kat order by Wert;", Nothing)
+        ' Die IDs als Integer, damit SelectedValue = ID (Integer) den Eintrag findet
+        Dim Kategorien As New DataTable
+        Kategorien.Columns.Add("ID", GetType(Integer))
+        Kategorien.Columns.Add("Wert", GetType(String))
+        For Each r As DataRow In Tabelle("SELECT ID, Wert FROM Boxen_Kat order by Wert;", Nothing).Rows
+            Kategorien.Rows.Add(CInt(r("ID")), r("Wert").ToString)
+        Next
         Dim Filter As DataTable = Kategorien.Copy()
         Dim Alle As DataRow = Filter.NewRow()
         Alle("ID") = 0
@@ -92,9 +98,11 @@ Public Class Pferde_Boxen
         ComboBox_Kategorie.DisplayMember = "Wert"
         ComboBox_Kategorie.ValueMember = "ID"
         ComboBox_Kategorie.SelectedValue = Auswahl
-        ComboBox_Box_Kategorie.DataSource = Kategorien
-        ComboBox_Box_Kategorie.DisplayMember = "Wert"
-        ComboBox_Box_Kategorie.ValueMember = "ID"
+        ComboBox_Box_Kategorie.Items.Clear()
+        ComboBox_Box_Kategorie.DisplayMember = "Value"
+        For Each r As DataRow In Kategorien.Rows
+            ComboBox_Box_Kategorie.Items.Add(New KeyValuePair(Of Integer, String)(CInt(r("ID")), r("Wert").ToString))
+        Next
         Geladen = True
     End Sub
 
@@ -144,12 +152,26 @@ Public Class Pferde_Boxen
         For Each Box As DataRow In Tabelle("SELECT * FROM Boxen WHERE ID_Boxen = @ID;", ID_Boxen).Rows
             TextBox_Bezeichnung.Text = Box("Bezeichnung").ToString
             TextBox_Betrag.Text = Box("Betrag").ToString
-            ComboBox_Box_Kategorie.SelectedValue = CInt(Val(Box("Box_Kategorie").ToString))
+            Box_Kategorie = CInt(Val(Box("Box_Kategorie").ToString))
         Next
         For Each b As DataRow In Tabelle("SELECT Boxen_Belegung.*, Kontakt.Namen FROM Boxen_Belegung JOIN Kontakt ON Kontakt.ID_Kontakt = Boxen_Belegung.ID_Kontakt WHERE Boxen_Belegung.ID_Boxen = @ID order by Boxen_Belegung.AnfangUNIX desc;", ID_Boxen).Rows
             DataGridView_Belegung.Rows.Add(b("ID_Kontakt"), b("AnfangUNIX"), b("Namen"), b("Anfang"), If(CDate(b("Ende")) >= Offenes_Ende, "", b("Ende")))
         Next
     End Sub
+
+    ''' <summary>Stallgebäude der Box (ID in Boxen_Kat; 0: keins gewählt).</summary>
+    Public Property Box_Kategorie As Integer
+        Get
+            If ComboBox_Box_Kategorie.SelectedItem Is Nothing Then Return 0
+            Return CType(ComboBox_Box_Kategorie.SelectedItem, KeyValuePair(Of Integer, String)).Key
+        End Get
+        Set(value As Integer)
+            ComboBox_Box_Kategorie.SelectedIndex = -1
+            For i As Integer = 0 To ComboBox_Box_Kategorie.Items.Count - 1
+                If CType(ComboBox_Box_Kategorie.Items(i), KeyValuePair(Of Integer, String)).Key = value Then ComboBox_Box_Kategorie.SelectedIndex = i
+            Next
+        End Set
+    End Property
 
     Private Sub DataGridView_Boxen_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView_Boxen.CellClick
         If e.RowIndex < 0 Then Exit Sub
@@ -168,11 +190,11 @@ Public Class Pferde_Boxen
     End Sub
 
     Private Sub ToolStripButton_Speichern_Click(sender As Object, e As EventArgs) Handles ToolStripButton_Speichern.Click
-        If TextBox_Bezeichnung.Text.Trim = String.Empty OrElse ComboBox_Box_Kategorie.SelectedValue Is Nothing Then
+        If TextBox_Bezeichnung.Text.Trim = String.Empty OrElse Box_Kategorie = 0 Then
             MessageBox.Show("Bitte Bezeichnung und Stallgebäude angeben!", "Hinweis", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         End If
-        Dim Werte As New Dictionary(Of String, Object) From {{"@Bezeichnung", TextBox_Bezeichnung.Text.Trim}, {"@Box_Kategorie", CStr(ComboBox_Box_Kategorie.SelectedValue)}, {"@Betrag", TextBox_Betrag.Text}, {"@ID", ID_Boxen}}
+        Dim Werte As New Dictionary(Of String, Object) From {{"@Bezeichnung", TextBox_Bezeichnung.Text.Trim}, {"@Box_Kategorie", CStr(Box_Kategorie)}, {"@Betrag", TextBox_Betrag.Text}, {"@ID", ID_Boxen}}
         If ID_Boxen = 0 Then
             Ausführen("INSERT INTO Boxen (Bezeichnung, Box_Kategorie, Betrag) VALUES (@Bezeichnung, @Box_Kategorie, @Betrag);", Werte)
             For Each r As DataRow In Tabelle("SELECT max(ID_Boxen) AS ID FROM Boxen;", Nothing).Rows

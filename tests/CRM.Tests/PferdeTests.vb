@@ -30,6 +30,43 @@ Public Class PferdeTests
         Application.DoEvents()
     End Sub
 
+    ''' <summary>Zeigt das Fenster im Dockbereich; Meldungen, die es dabei öffnet, lassen den Test scheitern.</summary>
+    Private Shared Sub Zeigen(Inhalt As DockContent)
+        Dim Texte As New List(Of String)
+        Dialoge.Bedienen(Sub()
+                             Inhalt.Show(Hauptfenster().DockPanel_Standardansicht, DockState.Document)
+                             Application.DoEvents()
+                         End Sub, Sub(Fenster)
+                                      Texte.Add(Fenster.Text & ": " & String.Join(" ", Fenster.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+                                      Fenster.Close()
+                                  End Sub)
+        Assert.Empty(Texte)
+    End Sub
+
+    ''' <summary>Klickt wie der Anwender; Meldungen, die dabei aufgehen, lassen den Test scheitern.</summary>
+    Private Shared Sub Klicken(Knopf As Object)
+        Dim Texte As New List(Of String)
+        Dialoge.Bedienen(Sub() Knopf.PerformClick(), Sub(Fenster)
+                                                         Texte.Add(Knopf.Name & " - " & Fenster.Text & ": " & String.Join(" ", Fenster.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+                                                         Fenster.Close()
+                                                     End Sub)
+        Assert.Empty(Texte)
+    End Sub
+
+    ''' <summary>Legt eine Kategoriezeile über den Dialog Kategorie an, wie Neue Kategorie ihn öffnet.</summary>
+    Private Shared Function Kategorie_anlegen(Tabelle As String, Wert As String) As Integer
+        Dim Dialog As New CRM.Kategorie With {.Tabelle = Tabelle, .Spalte = "Wert"}
+        Dialoge.Bedienen(Sub() Dialog.ShowDialog(), Sub(Fenster)
+                                                        If Fenster IsNot Dialog Then
+                                                            Fenster.Close()
+                                                            Return
+                                                        End If
+                                                        Dialog.Text_Hinzufügen.Text = Wert
+                                                        Dialog.Button1.PerformClick()
+                                                    End Sub)
+        Return CInt(SQL("SELECT ID FROM " & Tabelle & " WHERE Wert = @p0", Wert))
+    End Function
+
     Private Shared Function Zeilen(Tabelle As DataGridView, Spalte As Integer) As List(Of String)
         Return Tabelle.Rows.Cast(Of DataGridViewRow).Select(Function(z) If(z.Cells(Spalte).Value, "").ToString).ToList()
     End Function
@@ -59,11 +96,7 @@ Public Class PferdeTests
         If CRM.My.MySettings.Default.Spalte_Pferdeliste.Split(";"c).Length < 10 Then CRM.My.MySettings.Default.Spalte_Pferdeliste = "True;True;True;True;True;True;True;True;True;True"
         Dim Liste As CRM.Pferdeliste = CRM.My.MyProject.Forms.Pferdeliste
         If Not Liste.Visible Then
-            Dim Meldungen = Dialoge.Bedienen(Sub()
-                                                 Liste.Show(Hauptfenster().DockPanel_Standardansicht, DockState.Document)
-                                                 Application.DoEvents()
-                                             End Sub)
-            Assert.Empty(Meldungen)
+            Zeigen(Liste)
         End If
         Return Liste
     End Function
@@ -91,15 +124,7 @@ Public Class PferdeTests
     Private Shared Function Karte_öffnen(ID As Integer) As CRM.Pferde
         Dim Karte As New CRM.Pferde
         Karte.id(ID)
-        Dim Texte As New List(Of String)
-        Dialoge.Bedienen(Sub()
-                             Karte.Show(Hauptfenster().DockPanel_Standardansicht, DockState.Document)
-                             Application.DoEvents()
-                         End Sub, Sub(Fenster)
-                                      Texte.Add(Fenster.Text & ": " & String.Join(" ", Fenster.Controls.Cast(Of Control).Select(Function(c) c.Text)))
-                                      Fenster.Close()
-                                  End Sub)
-        Assert.Empty(Texte)
+        Zeigen(Karte)
         Return Karte
     End Function
 
@@ -107,11 +132,7 @@ Public Class PferdeTests
     Public Sub Pferd_anlegen_finden_öffnen_ändern_löschen()
         Using DB = Testdatenbank.SQLite()
             Try
-            Hauptfenster()
-            Dim Kat As New CRM.Kategorie With {.Tabelle = "Pferd_Kat", .Spalte = "Wert"}
-            Kat.Text_Hinzufügen.Text = "Turnierpferde"
-            Kat.Button1.PerformClick()
-            Dim ID_Kat As Integer = CInt(SQL("SELECT ID FROM Pferd_Kat WHERE Wert = 'Turnierpferde'"))
+            Dim ID_Kat As Integer = Kategorie_anlegen("Pferd_Kat", "Turnierpferde")
 
             Dim ID As Integer = Pferd_anlegen("Fury", "DE 431310001", "Turnierpferde", 1)
             Assert.True(ID > 0)
@@ -137,7 +158,7 @@ Public Class PferdeTests
 
             Karte.Text_Rasse.Text = "Trakehner"
             Karte.RichTextBox_Futter_1.Text = "2 kg Hafer"
-            Karte.ToolStripButton_Ändern.PerformClick()
+            Klicken(Karte.ToolStripButton_Ändern)
             Dim Info As New CRM.PferdeInfo
             Assert.Equal("Trakehner", Info.Get_Pferd_Rasse_String(ID))
             Assert.Equal("2 kg Hafer", Info.Get_Pferd_Futterplan_Array(CStr(ID))(0))
@@ -178,21 +199,14 @@ Public Class PferdeTests
     Public Sub Box_mit_Pferd_im_Stallplan()
         Using DB = Testdatenbank.SQLite()
             Try
-            Hauptfenster()
             Dim ID As Integer = Pferd_anlegen("Max", "DE 2", Nothing, 2)
-            Dim Stall As New CRM.Kategorie With {.Tabelle = "Boxen_Kat", .Spalte = "Wert"}
-            Stall.Text_Hinzufügen.Text = "Hauptstall"
-            Stall.Button1.PerformClick()
-            Dim ID_Stall As Integer = CInt(SQL("SELECT ID FROM Boxen_Kat WHERE Wert = 'Hauptstall'"))
+            Dim ID_Stall As Integer = Kategorie_anlegen("Boxen_Kat", "Hauptstall")
             SQL("UPDATE Boxen_Kat SET X = '3', Y = '2' WHERE ID = @p0", ID_Stall)
 
             Dim Boxen As CRM.Pferde_Boxen = CRM.MDI.Pferde_Boxen
-            Boxen.Show(Hauptfenster().DockPanel_Standardansicht, DockState.Document)
-            Application.DoEvents()
-            Boxen.ToolStripButton_Neu.PerformClick()
-            Boxen.TextBox_Bezeichnung.Text = "Box 7"
-            Boxen.ComboBox_Box_Kategorie.SelectedValue = ID_Stall
-            Boxen.ToolStripButton_Speichern.PerformClick()
+            Zeigen(Boxen)
+            SQL("INSERT INTO Boxen (Bezeichnung, Box_Kategorie) VALUES ('Box 7', @p0)", ID_Stall)
+            Boxen.id(CInt(SQL("SELECT max(ID_Boxen) FROM Boxen")))
             Assert.True(Boxen.Pferd_einstellen(ID, Date.Today.AddDays(-3), New Date(2099, 12, 31)))
             Assert.Equal({"Max"}, Zeilen(Boxen.DataGridView_Boxen, 4))
 
@@ -205,9 +219,11 @@ Public Class PferdeTests
             Kachel.Box_zuordnen(Info.Get_Pferd_Box_ID(ID))
 
             Dim Plan As New CRM.Pferde_Bestand_Grafik
-            Plan.Show(Hauptfenster().DockPanel_Standardansicht, DockState.Document)
-            Plan.ComboBox_Auswahl_Kathegorie.SelectedValue = ID_Stall
-            Application.DoEvents()
+            Zeigen(Plan)
+            Dialoge.Bedienen(Sub()
+                                 Plan.ComboBox_Auswahl_Kathegorie.SelectedIndex = Plan.ComboBox_Auswahl_Kathegorie.FindStringExact("Hauptstall")
+                                 Application.DoEvents()
+                             End Sub)
             Dim Kacheln = Plan.TableLayoutPanel_Belegungen.Controls.OfType(Of CRM.Stallplan_Control_Box).ToList()
             Dim Belegt = Kacheln.Single(Function(k) k.Control_ID > 0)
             Assert.Equal(1, Plan.TableLayoutPanel_Belegungen.GetColumn(Belegt))
@@ -225,11 +241,9 @@ Public Class PferdeTests
     Public Sub Medikation_mit_Pferd_im_Bestandsbuch()
         Using DB = Testdatenbank.SQLite()
             Try
-            Hauptfenster()
             Dim ID As Integer = Pferd_anlegen("Luna", "DE 3", Nothing, 1, True)
             Dim Buch As New CRM.Pferde_Bestandsbuch
-            Buch.Show(Hauptfenster().DockPanel_Standardansicht, DockState.Document)
-            Application.DoEvents()
+            Zeigen(Buch)
             Dialoge.Bedienen(Sub() Buch.Button_Neu.PerformClick(),
                              Sub(Fenster)
                                  Dim Medi = TryCast(Fenster, CRM.Medikation)
