@@ -115,7 +115,7 @@ Partial Public Class Rechnung_Beleg
                 Last_change_at_open = MyLast_Change
                 ComboBox_Zahlart.SelectedValue = reader.Item("Zahlart")
                 ComboBox_Lieferung.SelectedValue = reader.Item("Lieferart")
-                ComboBox_Mandant.SelectedValue = reader.Item("ID_Mandant")
+                ComboBox_Mandant.SelectedValue = CInt(reader.Item("ID_Mandant"))
 
                 RichTextBox_MWST.Text = _Rechnung.Get_MwSt(ID_Rechnung)
 

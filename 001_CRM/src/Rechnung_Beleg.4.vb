@@ -381,7 +381,7 @@ Partial Public Class Rechnung_Beleg
     End Sub
 
 
-    Private Sub ToolStripDropDownButton_Drucken_DropDownOpening(sender As Object, e As EventArgs)
+    Private Sub ToolStripDropDownButton_Drucken_DropDownOpening(sender As Object, e As EventArgs) Handles ToolStripDropDownButton_Drucken.DropDownOpening
         ' The ID is set before the list is built, so a plugin picked from the menu works on this
         ' invoice.
         PluginManager.Instance.IdentID = ID_Rechnung  'Ganz wichtig: Setzen der KundenID um die Daten nach der Benutzung abzuholen
@@ -408,7 +408,7 @@ Partial Public Class Rechnung_Beleg
 
 
     'Zahlung dieser Rechnung zuordnen
-    Private Sub ToolStripButton_Bezahlt_buchen_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripButton_Bezahlt_buchen_Click(sender As Object, e As EventArgs) Handles ToolStripButton_Bezahlt_buchen.Click
         ' Position 94 controls payment entry.
         If MDI.RechteString(94) = "N" Then
             MessageBox.Show("Sie besitzen hierfür keine Benutzerrechte!", "Hinweis", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -433,7 +433,7 @@ Partial Public Class Rechnung_Beleg
     End Sub
 
     'Anrede kopieren und einsetzen
-    Private Sub Button_Anrede_Click(sender As Object, e As EventArgs)
+    Private Sub Button_Anrede_Click(sender As Object, e As EventArgs) Handles Button_Anrede.Click
         Dim kinfo As New KontaktInfo
         TextBox_Briefanrede.Text = kinfo.Get_Kontakt_Briefanrede(ID_Kontakt)
         ' The salutation "Ohne" is shown as an empty field.
@@ -442,11 +442,11 @@ Partial Public Class Rechnung_Beleg
         End If
     End Sub
 
-    Private Sub Button_Verweis_Click(sender As Object, e As EventArgs)
+    Private Sub Button_Verweis_Click(sender As Object, e As EventArgs) Handles Button_Verweis.Click
         RichTextBox_Einleitung.Text = ""
     End Sub
 
-    Private Sub Button_Rech_Nummer_Click(sender As Object, e As EventArgs)
+    Private Sub Button_Rech_Nummer_Click(sender As Object, e As EventArgs) Handles Button_Rech_Nummer.Click
         Dim rinfo As New RechnungInfo
         ' This shows the number Set_Rechnungsnummer returns for this invoice, client and format.
         MessageBox.Show(rinfo.Set_Rechnungsnummer(ID_Rechnung, ComboBox_Mandant.SelectedValue.ToString, MDI.Rech_Format), "Rechnungsnummer", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)

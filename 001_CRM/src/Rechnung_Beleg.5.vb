@@ -1,7 +1,7 @@
 Partial Public Class Rechnung_Beleg
     Inherits WeifenLuo.WinFormsUI.Docking.DockContent
 
-    Private Sub ComboBox_Mandant_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox_Mandant_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox_Mandant.SelectedIndexChanged
         ' Ändern der variablen der Formulare in MDI
         MDI.LadeMandantVariablen(ComboBox_Mandant.SelectedValue)
         Button_Pos_aktualisieren.PerformClick()
@@ -15,7 +15,7 @@ Partial Public Class Rechnung_Beleg
         ' Ändern der variablen der Formulare in MDI
         MDI.LadeMandantVariablen(ComboBox_Mandant.SelectedValue)
     End Sub
-    Private Sub Button_BG_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button_BG_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_BG.Click
         ' Saves the document first, so the copies below work on the stored items.
         ToolStripButton_Beleg_speichern.PerformClick()
 
