@@ -76,7 +76,7 @@ Public Class Drucken_Rechnung_Journal
         Dim Builder As New ReportPrinting.ReportBuilder(reportDocument)
 
         ' Kopfzeile
-        If (Rechnungen_Journal.DateTimePicker_Von.Text And Rechnungen_Journal.DateTimePicker_Bis.Text) = DateTime.Now.ToShortDateString Then
+        If Rechnungen_Journal.DateTimePicker_Von.Text = DateTime.Now.ToShortDateString And Rechnungen_Journal.DateTimePicker_Bis.Text = DateTime.Now.ToShortDateString Then
             Builder.AddPageHeader("Bezahlte Rechnungen am " & Rechnungen_Journal.DateTimePicker_Von.Text, ReportPrinting.HorizontalAlignment.Left)
         Else
             Builder.AddPageHeader("Bezahlte Rechnungen vom " & Rechnungen_Journal.DateTimePicker_Von.Text & " bis " & Rechnungen_Journal.DateTimePicker_Bis.Text, ReportPrinting.HorizontalAlignment.Left)

@@ -74,7 +74,7 @@ Public Class Drucken_Rechnung_offene_Rechnungen
         Dim Builder As New ReportPrinting.ReportBuilder(reportDocument)
 
         ' Kopfzeile
-        If (Rechnungen_offen.DateTimePicker_Von.Text And Rechnungen_offen.DateTimePicker_Bis.Text) = DateTime.Now.ToShortDateString Then
+        If Rechnungen_offen.DateTimePicker_Von.Text = DateTime.Now.ToShortDateString And Rechnungen_offen.DateTimePicker_Bis.Text = DateTime.Now.ToShortDateString Then
             Builder.AddPageHeader("Offenen Rechnungen am " & Rechnungen_offen.DateTimePicker_Von.Text, ReportPrinting.HorizontalAlignment.Left)
         Else
             Builder.AddPageHeader("Offenen Rechnungen vom " & Rechnungen_offen.DateTimePicker_Von.Text & " bis " & Rechnungen_offen.DateTimePicker_Bis.Text, ReportPrinting.HorizontalAlignment.Left)

@@ -22,6 +22,36 @@ Partial Public Class MDI
         Kassenbuch.Show(DockPanel_Standardansicht, WeifenLuo.WinFormsUI.Docking.DockState.Document)
     End Sub
 
+    Private Sub NeueRechnungToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem_Nav_Neue_Rechnung.Click
+        Dim Beleg As New Rechnung_Beleg
+        Beleg.NeueRechnung()
+        Beleg.Show(DockPanel_Standardansicht, WeifenLuo.WinFormsUI.Docking.DockState.Document)
+    End Sub
+
+    Private Sub OffenePostenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem_Nav_offene_Posten.Click
+        Posten.Show(DockPanel_Standardansicht, WeifenLuo.WinFormsUI.Docking.DockState.Document)
+    End Sub
+
+    Private Sub PostenjournalToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem_Nav_Postenjournal.Click
+        Posten_Journal.Show(DockPanel_Standardansicht, WeifenLuo.WinFormsUI.Docking.DockState.Document)
+    End Sub
+
+    Private Sub ArtikellisteToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem_Nav_Artikelliste.Click
+        Artikel_Liste.Show(DockPanel_Standardansicht, WeifenLuo.WinFormsUI.Docking.DockState.Document)
+    End Sub
+
+    ''' <summary>
+    ''' Automatische Posten (Tabelle Posten_Auto) legt Posten_neu mit "Automatische Postenbuchung" an
+    ''' </summary>
+    Private Sub AutomPostenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem_Nav_Autom_Posten.Click
+        Dim NeuerPosten As New Posten_neu
+        NeuerPosten.DBconnect()
+        NeuerPosten.BindCombo_MWST()
+        NeuerPosten.BindCombo_Kontakte()
+        NeuerPosten.CheckBox_Auto_Posten.Checked = True
+        NeuerPosten.ShowDialog()
+    End Sub
+
     Private Sub ToolStripButton_Nav_WV_Click(sender As Object, e As EventArgs) Handles ToolStripButton_Nav_Wiedervorlage.Click
         Wiedervorlage.Show(DockPanel_Standardansicht, WeifenLuo.WinFormsUI.Docking.DockState.Document)
     End Sub

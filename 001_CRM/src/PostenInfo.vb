@@ -1621,7 +1621,7 @@ Public Class PostenInfo
                             Nettoeinzel = "0"
                         End Try
                         Try
-                            Rabatt_Flag = reader("")
+                            Rabatt_Flag = reader("Rabatt_Flag")
                         Catch ex As Exception
                             Rabatt_Flag = "B"
                         End Try
@@ -1652,9 +1652,9 @@ Public Class PostenInfo
                         End Try
                         Do Until LastDate > System.DateTime.Today
                             Select Case Faellig
-                                Case -1, 0
+                                Case -1, 0, 1 ' monatlich am Tag, jährlich am Tag im Monat
 
-                                    If Tag = LastDate.Day Then
+                                    If Tag = LastDate.Day And (Faellig <> 1 Or Monat = LastDate.Month) Then
                                         InsertSQL = "insert into Posten(ID_Pferd,ID_Mandant,Berechnen,Kostenstelle,Rabattsatz,Bruttoeinzel,Nettobetrag,Nettoeinzel,RBBrutto_gesamt,RBNetto_gesamt,Rabatt_Flag,ID_Artikel,ME,SKNR,Datum,UNIXDatum,Postentyp,Buchungsart,Status,Mahnstufe,Postentext,Menge,MWST,Bruttobetrag,Zahlart,ID_Kontakt,ID,Last_Change,EquusUser) values(" & _
                                                 "'" & ID_Pferd & "'," & _
                                                 "'" & IDMandant & "'," & _
@@ -1720,8 +1720,6 @@ Public Class PostenInfo
                                         i4 = i4 + 1
 
                                     End If
-
-                                Case 1 ' Monatliche Abrrechnung
 
                                 Case 2 ' Tagesabrechnung
 

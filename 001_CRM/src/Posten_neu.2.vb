@@ -234,7 +234,7 @@ Partial Public Class Posten_neu
 
 #End Region
 
-    Private Sub CheckBox1_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub CheckBox1_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles CheckBox_Widerruf.CheckedChanged
         If CheckBox_Widerruf.Checked = True Then
             DateTimePicker_Auto_Ende.Visible = False
             DateTimePicker_Auto_Ende.Value = DateTime.Today.Date.AddYears(40)

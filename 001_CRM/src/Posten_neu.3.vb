@@ -1,7 +1,7 @@
 Partial Public Class Posten_neu
     Inherits WeifenLuo.WinFormsUI.Docking.DockContent
 
-    Private Sub RadioButtonNetto_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButtonNetto_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonNetto.CheckedChanged
         If RadioButtonNetto.Checked = True Then
             Me.TextBox_VK_Netto.Enabled = True
             Me.TextBox_VK_brutto.Enabled = False
@@ -32,7 +32,7 @@ Partial Public Class Posten_neu
         End Try
     End Sub
 
-    Private Sub RadioButtonBrutto_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButtonBrutto_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonBrutto.CheckedChanged
         If RadioButtonBrutto.Checked = True Then
             Me.TextBox_VK_Netto.Enabled = False
             Me.TextBox_VK_brutto.Enabled = True
@@ -60,7 +60,7 @@ Partial Public Class Posten_neu
 
         End Try
     End Sub
-    Private Sub ComboBox_Mwst_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox_Mwst_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox_MwSt.SelectedIndexChanged
         Try
             Dim Info As New PostenInfo
             Dim Brutto As Double

@@ -1,0 +1,183 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Rechnungen_offen
+    Inherits WeifenLuo.WinFormsUI.Docking.DockContent
+
+    'Das Formular überschreibt den Löschvorgang, um die Komponentenliste zu bereinigen.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Wird vom Windows Form-Designer benötigt.
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Me.ToolStrip_Rechnungen_offen = New System.Windows.Forms.ToolStrip()
+        Me.ToolStripButton_Bezahlt_buchen = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ToolStripButton_Stornieren = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ToolStripButton_Drucken = New System.Windows.Forms.ToolStripButton()
+        Me.Panel_Filter = New System.Windows.Forms.Panel()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.DateTimePicker_Von = New System.Windows.Forms.DateTimePicker()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.DateTimePicker_Bis = New System.Windows.Forms.DateTimePicker()
+        Me.Button_Aktualisieren = New System.Windows.Forms.Button()
+        Me.DataGridView_Rechnungen = New System.Windows.Forms.DataGridView()
+        Me.Label_Summe = New System.Windows.Forms.Label()
+        Me.ReportDocument_offene_Rechnungen = New ReportPrinting.ReportDocument()
+        Me.ToolStrip_Rechnungen_offen.SuspendLayout()
+        Me.Panel_Filter.SuspendLayout()
+        CType(Me.DataGridView_Rechnungen, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'ToolStrip_Rechnungen_offen
+        '
+        Me.ToolStrip_Rechnungen_offen.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButton_Bezahlt_buchen, Me.ToolStripSeparator1, Me.ToolStripButton_Stornieren, Me.ToolStripSeparator2, Me.ToolStripButton_Drucken})
+        Me.ToolStrip_Rechnungen_offen.Name = "ToolStrip_Rechnungen_offen"
+        Me.ToolStrip_Rechnungen_offen.Size = New System.Drawing.Size(800, 25)
+        '
+        'ToolStripButton_Bezahlt_buchen
+        '
+        Me.ToolStripButton_Bezahlt_buchen.Image = My.Resources.Resources.bullet_tick
+        Me.ToolStripButton_Bezahlt_buchen.Name = "ToolStripButton_Bezahlt_buchen"
+        Me.ToolStripButton_Bezahlt_buchen.Text = "Bezahlt buchen"
+        '
+        'ToolStripSeparator1
+        '
+        Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
+        '
+        'ToolStripButton_Stornieren
+        '
+        Me.ToolStripButton_Stornieren.Image = My.Resources.Resources.bullet_cross
+        Me.ToolStripButton_Stornieren.Name = "ToolStripButton_Stornieren"
+        Me.ToolStripButton_Stornieren.Text = "Stornieren"
+        '
+        'ToolStripSeparator2
+        '
+        Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
+        '
+        'ToolStripButton_Drucken
+        '
+        Me.ToolStripButton_Drucken.Image = My.Resources.Resources.printer
+        Me.ToolStripButton_Drucken.Name = "ToolStripButton_Drucken"
+        Me.ToolStripButton_Drucken.Text = "Liste drucken"
+        '
+        'Panel_Filter
+        '
+        Me.Panel_Filter.Controls.Add(Me.Label1)
+        Me.Panel_Filter.Controls.Add(Me.DateTimePicker_Von)
+        Me.Panel_Filter.Controls.Add(Me.Label2)
+        Me.Panel_Filter.Controls.Add(Me.DateTimePicker_Bis)
+        Me.Panel_Filter.Controls.Add(Me.Button_Aktualisieren)
+        Me.Panel_Filter.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Panel_Filter.Name = "Panel_Filter"
+        Me.Panel_Filter.Size = New System.Drawing.Size(800, 34)
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Location = New System.Drawing.Point(8, 10)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Text = "Rechnungsdatum von:"
+        '
+        'DateTimePicker_Von
+        '
+        Me.DateTimePicker_Von.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.DateTimePicker_Von.Location = New System.Drawing.Point(130, 6)
+        Me.DateTimePicker_Von.Size = New System.Drawing.Size(100, 21)
+        Me.DateTimePicker_Von.Name = "DateTimePicker_Von"
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Location = New System.Drawing.Point(240, 10)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Text = "bis:"
+        '
+        'DateTimePicker_Bis
+        '
+        Me.DateTimePicker_Bis.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.DateTimePicker_Bis.Location = New System.Drawing.Point(270, 6)
+        Me.DateTimePicker_Bis.Size = New System.Drawing.Size(100, 21)
+        Me.DateTimePicker_Bis.Name = "DateTimePicker_Bis"
+        '
+        'Button_Aktualisieren
+        '
+        Me.Button_Aktualisieren.Location = New System.Drawing.Point(385, 5)
+        Me.Button_Aktualisieren.Size = New System.Drawing.Size(90, 23)
+        Me.Button_Aktualisieren.Name = "Button_Aktualisieren"
+        Me.Button_Aktualisieren.Text = "Aktualisieren"
+        '
+        'DataGridView_Rechnungen
+        '
+        Me.DataGridView_Rechnungen.AllowUserToAddRows = False
+        Me.DataGridView_Rechnungen.AllowUserToDeleteRows = False
+        Me.DataGridView_Rechnungen.BackgroundColor = System.Drawing.SystemColors.ControlLightLight
+        Me.DataGridView_Rechnungen.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.DataGridView_Rechnungen.MultiSelect = False
+        Me.DataGridView_Rechnungen.Name = "DataGridView_Rechnungen"
+        Me.DataGridView_Rechnungen.ReadOnly = True
+        Me.DataGridView_Rechnungen.RowHeadersVisible = False
+        Me.DataGridView_Rechnungen.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        '
+        'Label_Summe
+        '
+        Me.Label_Summe.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.Label_Summe.Name = "Label_Summe"
+        Me.Label_Summe.Size = New System.Drawing.Size(800, 24)
+        Me.Label_Summe.Text = "0,00 €"
+        Me.Label_Summe.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'ReportDocument_offene_Rechnungen
+        '
+        Me.ReportDocument_offene_Rechnungen.Body = Nothing
+        Me.ReportDocument_offene_Rechnungen.DocumentName = "Offene Rechnungen"
+        Me.ReportDocument_offene_Rechnungen.PageFooter = Nothing
+        Me.ReportDocument_offene_Rechnungen.PageHeader = Nothing
+        '
+        'Rechnungen_offen
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(800, 500)
+        Me.Controls.Add(Me.DataGridView_Rechnungen)
+        Me.Controls.Add(Me.Label_Summe)
+        Me.Controls.Add(Me.Panel_Filter)
+        Me.Controls.Add(Me.ToolStrip_Rechnungen_offen)
+        Me.Name = "Rechnungen_offen"
+        Me.Text = "Offene Rechnungen"
+        Me.ToolStrip_Rechnungen_offen.ResumeLayout(False)
+        Me.ToolStrip_Rechnungen_offen.PerformLayout()
+        Me.Panel_Filter.ResumeLayout(False)
+        Me.Panel_Filter.PerformLayout()
+        CType(Me.DataGridView_Rechnungen, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents ToolStrip_Rechnungen_offen As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripButton_Bezahlt_buchen As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton_Stornieren As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton_Drucken As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Panel_Filter As System.Windows.Forms.Panel
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents DateTimePicker_Von As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents DateTimePicker_Bis As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Button_Aktualisieren As System.Windows.Forms.Button
+    Friend WithEvents DataGridView_Rechnungen As System.Windows.Forms.DataGridView
+    Friend WithEvents Label_Summe As System.Windows.Forms.Label
+    Friend WithEvents ReportDocument_offene_Rechnungen As ReportPrinting.ReportDocument
+End Class
