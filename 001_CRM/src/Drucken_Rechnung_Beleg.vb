@@ -182,8 +182,8 @@ Public Class Drucken_Rechnung_Beleg
                     Report.PageHeader.AddSection(LogoText)
                     Report.PageHeader.AddSection(FirmenBezeichnung)
                     ' Image.Height is in pixels. The logo box is added only when the loaded header
-                    ' image is taller than 16 pixels, so a very small image produces no logo area.
-                    If HeaderImage.Image.Height > 16 Then
+                    ' image is taller than 16 pixels, so no image or a very small one produces no logo area.
+                    If HeaderImage.Image IsNot Nothing AndAlso HeaderImage.Image.Height > 16 Then
                         Report.PageHeader.AddSection(HeaderBox)
                     End If
                 End If
@@ -207,7 +207,7 @@ Public Class Drucken_Rechnung_Beleg
                 If My.Forms.MDI.Blanko_Print_Header = "N" Then
                     Report.PageHeader.AddSection(LogoText)
                     Report.PageHeader.AddSection(FirmenBezeichnung)
-                    If HeaderImage.Image.Height > 16 Then
+                    If HeaderImage.Image IsNot Nothing AndAlso HeaderImage.Image.Height > 16 Then
                         Report.PageHeader.AddSection(HeaderBox)
                     End If
                 End If

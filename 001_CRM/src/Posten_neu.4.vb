@@ -17,6 +17,11 @@ Partial Public Class Posten_neu
             ToolStripSeparator1.Visible = False
             If ComboBox_Buchungsart.SelectedIndex < 0 Then ComboBox_Buchungsart.SelectedIndex = 0
             If ComboBox_Fälligkeit.SelectedIndex < 0 Then ComboBox_Fälligkeit.SelectedIndex = 0
+        Else
+            'Geladener Posten: nur ändern
+            ToolStripButton_Buchen.Visible = False
+            ToolStripSeparator1.Visible = False
+            CheckBox_Auto_Posten.Enabled = False
         End If
         GroupBox_Auto_Posten.Enabled = CheckBox_Auto_Posten.Checked
     End Sub

@@ -219,10 +219,10 @@ Public Class RechnungInfo
         Dim Faellig As String = Lese_Rechnung(ID_Rechnung, "DatumFaellig")
         Dim d As Date
         If Not Date.TryParse(Faellig, d) Then d = Date.Today
-        Ausfuehren("insert into WV (Datum,DatumUNIX,DatumFaellig,Titel,Grund,Aktion,WVTyp,WVTyp_ID,Erledigt,EquusUser,Last_Change) values (@Datum,@DatumUNIX,@DatumFaellig,@Titel,@Grund,@Aktion,'1',@WVTyp_ID,'N',@EquusUser,@Last_Change);",
+        Ausfuehren("insert into WV (Datum,DatumUNIX,DatumFaellig,Titel,Grund,Aktion,WVTyp,WVTyp_ID,Erledigt,EquusUser) values (@Datum,@DatumUNIX,@DatumFaellig,@Titel,@Grund,@Aktion,'1',@WVTyp_ID,'N',@EquusUser);",
                    "@Datum", d.ToShortDateString, "@DatumUNIX", CStr(GetTimestamp(d)), "@DatumFaellig", d.ToShortDateString,
                    "@Titel", "Rechnung " & tmpRechnung & " fällig", "@Grund", "Zahlungseingang Rechnung " & tmpRechnung, "@Aktion", "Zahlung prüfen",
-                   "@WVTyp_ID", Lese_Rechnung(ID_Rechnung, "ID_Kontakt"), "@EquusUser", CStr(MDI.Benutzer_ID), "@Last_Change", DateTime.Now.ToString)
+                   "@WVTyp_ID", Lese_Rechnung(ID_Rechnung, "ID_Kontakt"), "@EquusUser", CStr(MDI.Benutzer_ID))
     End Sub
 
     ''' <summary>
