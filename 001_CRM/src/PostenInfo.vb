@@ -1886,7 +1886,7 @@ Public Class PostenInfo
         strMilliarde(3) = "eintausend"
         strMilliardeMehrheit(3) = "tausend"
 
-        strBetrag = LTrim(Str(Betrag))
+        strBetrag = LTrim(Str(Int(Betrag))) 'Euro in Worten, Cent als Bruch (z.B. 12,50: "zwölf 50/100")
 
         'Auf entsprechende länge auffüllen
         For i = 1 To 12 - Len(strBetrag) 'länge soll dann 12 sein
@@ -1910,6 +1910,7 @@ Public Class PostenInfo
             End If
         Next IntBetragStelle
         BetragInWorten = strBetragsAusgabe(1) & strBetragsAusgabe(2) & strBetragsAusgabe(3) & strBetragsAusgabe(4)
+        If Math.Round((Betrag - Int(Betrag)) * 100) > 0 Then BetragInWorten = Trim(BetragInWorten & " " & Math.Round((Betrag - Int(Betrag)) * 100) & "/100")
     End Function
     Private Function GetGruppe_DE(ByVal Gruppe As String) As String
         Dim strHunderter As String
