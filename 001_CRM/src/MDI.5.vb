@@ -275,7 +275,7 @@ Partial Public Class MDI
     End Sub
 
     Private Sub NavigationToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NavigationToolStripMenuItem.Click
-
+        Navigation.Show(DockPanel_Standardansicht, DockState.DockLeft)
     End Sub
 
     Private Sub OffeneAufgabenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OffeneAufgabenToolStripMenuItem.Click
@@ -326,27 +326,32 @@ Partial Public Class MDI
 
     End Sub
 
-    Private Sub OffeneTermineToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub OffeneTermineToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OffeneTermineToolStripMenuItem.Click
 
         Übersicht_Termine.Show(Übersicht.DockPanel_Übersicht, DockState.DockRightAutoHide)
+        ' Show only adds the tab of an auto-hide panel; sliding it out shows the list now.
+        Übersicht.DockPanel_Übersicht.ActiveAutoHideContent = Übersicht_Termine
 
     End Sub
 
     Private Sub GebutstageToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles GebutstageToolStripMenuItem.Click
 
         Übersicht_Geburtstage.Show(Übersicht.DockPanel_Übersicht, DockState.DockRightAutoHide)
+        Übersicht.DockPanel_Übersicht.ActiveAutoHideContent = Übersicht_Geburtstage
 
     End Sub
 
     Private Sub UngeleseneEmailsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles UngeleseneEmailsToolStripMenuItem.Click
 
         Übersicht_Email.Show(Übersicht.DockPanel_Übersicht, DockState.DockBottomAutoHide)
+        Übersicht.DockPanel_Übersicht.ActiveAutoHideContent = Übersicht_Email
 
     End Sub
 
     Private Sub DokumentenwiedervorlageToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DokumentenwiedervorlageToolStripMenuItem.Click
 
         Übersicht_Wiedervorlage.Show(Übersicht.DockPanel_Übersicht, DockState.DockRightAutoHide)
+        Übersicht.DockPanel_Übersicht.ActiveAutoHideContent = Übersicht_Wiedervorlage
 
     End Sub
 

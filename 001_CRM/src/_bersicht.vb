@@ -27,7 +27,7 @@ Public Class Übersicht
     Dim index As Integer
     Declare Sub Sleep Lib "kernel32" ( _
     ByVal dwMilliseconds As Long)
-    Dim vs2015bluetheme1 As WeifenLuo.WinFormsUI.Docking.VS2015BlueTheme
+    Dim vs2015bluetheme1 As New WeifenLuo.WinFormsUI.Docking.VS2015BlueTheme
 
     Dim UserName As String
     Dim farbe As Drawing.Color
@@ -59,8 +59,17 @@ Public Class Übersicht
 #End Region
 
     ''' <summary>
-    ''' Runs on Load and on every click of Button_Aktualisieren, so a refresh re-reads the saved
-    ''' layout and reloads the four panel lists.
+    ''' The inner DockPanel needs its theme before an Ansicht menu item docks a panel into it,
+    ''' which may happen before this page is shown.
+    ''' </summary>
+    Public Sub New()
+        InitializeComponent()
+        DockPanel_Übersicht.Theme = vs2015bluetheme1
+    End Sub
+
+    ''' <summary>
+    ''' Runs on Load and on every click of Button_Aktualisieren. The saved layout is read only into
+    ''' an empty DockPanel (at Load); a refresh reloads the four panel lists and the other open ones.
     ''' </summary>
     Private Sub main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load, Button_Aktualisieren.Click
         ' DatenbankString is only set by DBconnect, so this stays Nothing unless DBconnect ran
@@ -75,7 +84,7 @@ Public Class Übersicht
         DockPanel_Übersicht.SuspendLayout(True)
 
         ' With no saved file, the designer layout is kept.
-        If File.Exists(configFile) Then
+        If File.Exists(configFile) AndAlso DockPanel_Übersicht.Contents.Count = 0 Then
             DockPanel_Übersicht.LoadFromXml(configFile, New WeifenLuo.WinFormsUI.Docking.DeserializeDockContent(AddressOf GetContentFromPersistString))
         End If
         DockPanel_Übersicht.ResumeLayout(True, True)
@@ -84,6 +93,17 @@ Public Class Übersicht
         Übersicht_Email.LadeEmailÜbersicht()
         Übersicht_Wiedervorlage.LadeWiedevorlageÜbersicht()
         Übersicht_Pferde_Termine.LadeÜbersicht()
+        ' The other panels docked here reload too; the four above are already done.
+        For Each Liste As WeifenLuo.WinFormsUI.Docking.IDockContent In DockPanel_Übersicht.Contents.ToArray()
+            If TypeOf Liste Is Übersicht_Geburtstage Then CType(Liste, Übersicht_Geburtstage).Geburtstage()
+            If TypeOf Liste Is Übersicht_Aufgaben Then CType(Liste, Übersicht_Aufgaben).LadeÜbersicht()
+            If TypeOf Liste Is Übersicht_Pferde_Impf_Termine Then CType(Liste, Übersicht_Pferde_Impf_Termine).LadeÜbersicht()
+            If TypeOf Liste Is Übersicht_Pferde_Schmied_Termine Then CType(Liste, Übersicht_Pferde_Schmied_Termine).LadeÜbersicht()
+            If TypeOf Liste Is Übersicht_Reitstunden Then CType(Liste, Übersicht_Reitstunden).LadeÜbersicht()
+            If TypeOf Liste Is Übersicht_Beritt Then CType(Liste, Übersicht_Beritt).LadeÜbersicht()
+            If TypeOf Liste Is Übersicht_Bestand Then CType(Liste, Übersicht_Bestand).LadeÜbersicht()
+            If TypeOf Liste Is Übersicht_Tr_Stuten Then CType(Liste, Übersicht_Tr_Stuten).LadeÜbersicht()
+        Next
         FirstStart = False
         Me.Refresh()
     End Sub
