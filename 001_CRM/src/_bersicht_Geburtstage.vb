@@ -143,7 +143,7 @@ Public Class Übersicht_Geburtstage
                         ' example 2024 - 1990 = 34.
                         Myear2 = d1Year - MYear
 
-                        .Add(reader("ID_Kontakt"), d2, reader("Namen") & "  (" & Myear2 & ")", reader("Geburtstag"))
+                        .Add(reader("ID_Kontakt"), d2, reader("Namen") & "  (" & Myear2 & ")")
                         DataGridGB.Rows(index).DefaultCellStyle.BackColor = Color.FromArgb(255, 255, 128)
                         index = index + 1
 
@@ -194,16 +194,12 @@ Public Class Übersicht_Geburtstage
                             MYear = d3.Year
                             MMonat = d3.Month
 
-                            ' A birthday in an earlier month than today's falls in next year, so
-                            ' the age gets one more year. Example: in October 2024, a birthday in
-                            ' March 1990 gives 2024 - 1990 + 1 = 35.
-                            If MMonat < Date.Today.Month Then
-                                Myear2 = d1Year - MYear + 1
-                            Else
-                                Myear2 = d1Year - MYear
-                            End If
+                            ' The age is the one reached on that coming birthday, in the year of
+                            ' D_neu. Example: on 20 March 2024, a birthday on 10 March 1990 comes
+                            ' on 10 March 2025 and gives 2025 - 1990 = 35.
+                            Myear2 = D_neu.Year - MYear
 
-                            .Add(reader("ID_Kontakt"), d2, reader("Namen") & "  (" & Myear2 & ")", reader("Geburtstag"))
+                            .Add(reader("ID_Kontakt"), d2, reader("Namen") & "  (" & Myear2 & ")")
                             zähler = zähler + 1
                             If zähler = 5 Then
                                 ' Exit For skips the closes further down, so the reader and the
