@@ -478,6 +478,12 @@ Public Class UebersichtTests
                 Angedockt(CRM.My.MyProject.Forms.Übersicht_Email, DockState.DockBottomAutoHide)
                 Assert.Equal(3, Übersicht.DockPanel_Übersicht.Contents.Count)
                 Assert.Equal({"Impfung Influenza"}, Spalte(Wieder.DataGridView_Liste, "Betreff"))
+
+                ' Aktualisieren lädt die Listen neu; die Anordnung kommt nur in ein leeres DockPanel
+                Zuweisen(Termin(1, 0, Heute.AddDays(1), "Impfung Herpes"), Pferd("Max"))
+                Übersicht.Button_Aktualisieren.PerformClick()
+                Assert.Equal(3, Übersicht.DockPanel_Übersicht.Contents.Count)
+                Assert.Equal({"Impfung Influenza", "Impfung Herpes"}, Spalte(Wieder.DataGridView_Liste, "Betreff"))
             Finally
                 Schliessen(Hauptfenster)
                 For Each Konfiguration As String In Dateien
