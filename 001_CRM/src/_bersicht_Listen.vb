@@ -1,7 +1,8 @@
 ''' <summary>
 ''' Was die Listen im Übersichtsfenster (Übersicht_Termine, Übersicht_Aufgaben, Übersicht_Bestand …)
-''' gemeinsam haben: die Liste neu einrichten, eine Zeile anfügen (fällige rot) und den Datensatz
-''' einer Zeile in seinem Fenster öffnen. Die erste Spalte jeder Liste ist verborgen und hält die ID.
+''' gemeinsam haben: die Liste neu einrichten, eine Zeile anfügen (fällige rot), die ID einer Zeile
+''' und die Pferdekarte öffnen; Termine öffnet Kalender.Termin_Öffnen im Fenster ihrer Terminart. Die
+''' erste Spalte jeder Liste ist verborgen und hält die ID.
 ''' </summary>
 Public Module Übersicht_Listen
 
@@ -38,19 +39,6 @@ Public Module Übersicht_Listen
         If e.RowIndex < 0 Then Return 0
         Return CInt(Val(Liste.Rows(e.RowIndex).Cells(0).Value & ""))
     End Function
-
-    ''' <summary>
-    ''' Zeigt einen Termin im Terminfenster (Termine, Termine_Reitstunden, Termine_Beritt) wie die
-    ''' übrigen Listen des Programms: frei schwebend, die Einzelheiten erst nach dem Zeigen geladen
-    ''' </summary>
-    Public Sub Termin_öffnen(ByVal Fenster As Object, ByVal ID_Termine As Integer, ByVal Betreff As String)
-        If ID_Termine = 0 Then Exit Sub
-        Fenster.Text = Betreff
-        Fenster.Dock = DockStyle.None
-        Fenster.BringToFront()
-        Fenster.Show()
-        Fenster.LadeTermindetails(ID_Termine)
-    End Sub
 
     ''' <summary>
     ''' Öffnet die Pferdekarte wie die Pferdeliste (mit deren Benutzerrecht 47)

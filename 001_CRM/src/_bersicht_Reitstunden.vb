@@ -47,7 +47,7 @@ Public Class Übersicht_Reitstunden
     Private Sub DataGridView_Liste_CellDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DataGridView_Liste.CellDoubleClick
         Dim ID_Termine As Integer = Übersicht_Listen.ID(DataGridView_Liste, e)
         If ID_Termine = 0 Then Exit Sub
-        Übersicht_Listen.Termin_öffnen(New Termine_Reitstunden, ID_Termine, DataGridView_Liste.Rows(e.RowIndex).Cells("Betreff").Value & "")
+        Kalender.Termin_Öffnen(ID_Termine)
     End Sub
 
 End Class

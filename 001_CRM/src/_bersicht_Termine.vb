@@ -48,7 +48,7 @@ Public Class Übersicht_Termine
     Private Sub DataGridView_Liste_CellDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DataGridView_Liste.CellDoubleClick
         Dim ID_Termine As Integer = Übersicht_Listen.ID(DataGridView_Liste, e)
         If ID_Termine = 0 Then Exit Sub
-        Übersicht_Listen.Termin_öffnen(New Termine, ID_Termine, DataGridView_Liste.Rows(e.RowIndex).Cells("Betreff").Value & "")
+        Kalender.Termin_Öffnen(ID_Termine)
     End Sub
 
 End Class

@@ -412,6 +412,46 @@ Public Class UebersichtTests
         End Using
     End Sub
 
+    ''' <summary>Doppelklick auf eine Zeile einer Liste, wie mit der Maus</summary>
+    Private Shared Sub Doppelklick(ByVal Liste As DataGridView, ByVal Zeile As Integer)
+        GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Liste, {New DataGridViewCellEventArgs(1, Zeile)})
+    End Sub
+
+    <Fact>
+    Public Sub Doppelklick_oeffnet_den_Termin_und_die_Wiedervorlage_in_ihren_Fenstern()
+        Using DB = Testdatenbank.SQLite()
+            Termin(0, 0, Heute, "Sattler")
+            Zuweisen(Termin(1, 0, Heute, "Impfung Influenza"), Pferd("Stella", "1"))
+            Wiedervorlage("Vertrag Müller", Heute)
+            Dim Hauptfenster As CRM.MDI = Angemeldet()
+            Try
+                Ansicht(Hauptfenster.OffeneTermineToolStripMenuItem)
+                Ansicht(Hauptfenster.ImpfungenToolStripMenuItem)
+                Assert.Empty(Dialoge.Bedienen(Sub() Doppelklick(CRM.My.MyProject.Forms.Übersicht_Termine.DataGridView_Liste, 0)))
+                Assert.Empty(Dialoge.Bedienen(Sub() Doppelklick(CRM.My.MyProject.Forms.Übersicht_Pferde_Impf_Termine.DataGridView_Liste, 0)))
+                Dim Fenster As CRM.Termine() = Application.OpenForms.OfType(Of CRM.Termine).ToArray()
+                Assert.Equal({"Sattler", "Impfung Influenza"}, Fenster.Select(Function(f) f.TextTerminBetreff.Text))
+                For Each Terminfenster As CRM.Termine In Fenster
+                    Terminfenster.Close()
+                Next
+
+                ' Die Wiedervorlage öffnet als Dialog wie aus der Wiedervorlagenliste
+                Ansicht(Hauptfenster.DokumentenwiedervorlageToolStripMenuItem)
+                Dim Titel As String = Nothing
+                Dim Gezeigt As List(Of String) = Dialoge.Bedienen(
+                    Sub() Doppelklick(CRM.My.MyProject.Forms.Übersicht_Wiedervorlage.DataGridView_Liste, 0),
+                    Sub(Dialog)
+                        Titel = DirectCast(Dialog, CRM.Wiedervorlage_Neu).TextBox_Titel.Text
+                        Dialog.Close()
+                    End Sub)
+                Assert.Single(Gezeigt)
+                Assert.Equal("Vertrag Müller", Titel)
+            Finally
+                Schliessen(Hauptfenster)
+            End Try
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Aktualisieren_und_die_Aufrufe_anderer_Fenster_laden_die_Listen_neu()
         Using DB = Testdatenbank.SQLite()
