@@ -132,8 +132,8 @@ Public Class Email_lesen
             Mime1 = LumiSoft.Net.Mail.Mail_Message.ParseFromStream(stream, System.Text.Encoding.UTF8)
 
 
-            Me.Label_Von.Text = Mime1.From.ToString
-            Me.Label_An.Text = Mime1.To.ToString
+            Me.Label_Von.Text = If(Mime1.From Is Nothing, "", Mime1.From.ToString)
+            Me.Label_An.Text = If(Mime1.To Is Nothing, "", Mime1.To.ToString)
 
             If Mime1.Cc Is Nothing Then
                 Me.Label_Cc.Text = ""
@@ -582,6 +582,13 @@ Public Class Email_lesen
 
         End Try
 
+    End Sub
+
+    ''' <summary>
+    ''' Die Liste im Emailfenster zeigt danach den neuen Status (gelesen) der Email
+    ''' </summary>
+    Private Sub Email_lesen_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+        Email.LadeEmailÜbersicht(Email.Ordner)
     End Sub
 
     Private Sub PDFArchivierenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PDFArchivierenToolStripMenuItem.Click

@@ -350,7 +350,7 @@ Partial Public Class MDI
 
     End Sub
 
-    Private Sub EmailKontenToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub EmailKontenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EmailKontenToolStripMenuItem.Click
         ' Rights are one character per permission at a zero-based position. Only an uppercase "J"
         ' opens the dialog; any other character does nothing. A rights array shorter than the
         ' index throws.
@@ -361,7 +361,7 @@ Partial Public Class MDI
 
     End Sub
 
-    Private Sub EmailSignaturenToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub EmailSignaturenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EmailSignaturenToolStripMenuItem.Click
 
         If RechteString(37) = "J" Then
             Email_Signatur.ShowDialog()
