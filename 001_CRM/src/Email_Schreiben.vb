@@ -228,7 +228,7 @@ Public Class Email_schreiben
 
 
             Dim lizenztyp As New Lizenz
-            Select Case lizenztyp.LizenzTyp
+            Select Case MDI.DatenbankID
 
                 Case 0, 16 'Privat, Privat 2.0
 
@@ -257,7 +257,7 @@ Public Class Email_schreiben
 
             Parameter_Hinzufuegen("@Nach", TextBox_An.Text)
 
-            If Speichern Then
+            If Speichern AndAlso ID_Email > 0 Then
                 cmd.CommandText = "update Email set EquusUser='" & MDI.Benutzer_ID & "',Port_SMTP='" & Port_SMTP & "',SMTP_SSL='" & SMTP_SSL & "',Attachment='" & Mime.Attachments.Length & "',Mark='0',Server='" & server & "',Mailuser='" & mailuser & "',Passwort='" & passwort & "',Mailobject=@BLOBData, Ordner='" & EmailOrdner & "',Datum='" & Mime.MainEntity.Date.ToString & "',UNIXDatum='" & Funktionen.GetTimestamp(Mime.MainEntity.Date) & " ', Von='" & cmMailuser & "',Nach=@Nach,Betreff=@Betreff,Groesse='" & Funktionen.GetStreamSize(Stream) & "',Status='" & Status & "' where ID_Email = '" & ID_Email & "' ;"
             Else
                 cmd.CommandText = "insert into Email (EquusUser,Port_SMTP,SMTP_SSL,Attachment,Mark,Server,Mailuser,Passwort,Mailobject,Ordner,Datum,UNIXDatum,Von,Nach,Betreff,Groesse,Status) values('" & MDI.Benutzer_ID & "','" & Port_SMTP & "','" & SMTP_SSL & "','" & Mime.Attachments.Length & "','0','" & server & "','" & mailuser & "','" & passwort & "',@BLOBData,'" & EmailOrdner & "','" & Mime.MainEntity.Date.ToString & "','" & Funktionen.GetTimestamp(Mime.MainEntity.Date) & "','" & cmMailuser & "',@Nach,@Betreff,'" & Funktionen.GetStreamSize(Stream) & "','" & Status & "')"
@@ -266,6 +266,12 @@ Public Class Email_schreiben
 
 
             cmd.ExecuteNonQuery()
+            ' Ein neu gespeicherter Entwurf wird danach geändert statt noch einmal angelegt.
+            If Speichern AndAlso ID_Email = 0 Then
+                cmd.Parameters.Clear()
+                cmd.CommandText = "SELECT max(ID_Email) FROM Email;"
+                ID_Email = cmd.ExecuteScalar()
+            End If
 
             EmailSpeichern_in_DB = True
 

@@ -79,15 +79,15 @@ Partial Public Class MDI
                             mBetreff = mail.Subject
                         End If
 
-                        Dim mTo As String = mail.To.ToString
-                        Dim mfrom As String = mail.From.ToString
+                        Dim mTo As String = If(mail.To Is Nothing, "", mail.To.ToString)
+                        Dim mfrom As String = If(mail.From Is Nothing, "", mail.From.ToString)
 
                         Dim lic As New Lizenz
 
 
                         ' Each case builds the same four named parameters with the provider type
                         ' that matches the licensed database.
-                        Select Case lic.LizenzTyp()
+                        Select Case DatenbankID
                             Case Lizenz_Server.SQLite, Lizenz_Server.SQLiteVersion1Theke
 
                                 Dim paramBLOBData As New System.Data.SQLite.SQLiteParameter("@BLOBData", blob)
@@ -237,11 +237,15 @@ Partial Public Class MDI
             MessageBox.Show(ex.Message, "Fehler beim Ändern des Emailstatus!", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
         Finally
-
+            conn2.Close()
         End Try
     End Function
 
 #Region "Email"
+    Private Sub ToolStripButton_Nav_Email_Click(sender As Object, e As EventArgs) Handles ToolStripButton_Nav_Email.Click
+        Email.Show(DockPanel_Standardansicht, WeifenLuo.WinFormsUI.Docking.DockState.Document)
+    End Sub
+
     Private Sub tEmail_Tick(sender As Object, e As EventArgs) Handles tEmail.Tick
         If tEmailflag Then
             bgw_email.RunWorkerAsync()
