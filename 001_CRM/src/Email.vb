@@ -37,9 +37,11 @@ Public Class Email
     ''' Baut den Ordnerbaum neu auf und wählt den angezeigten Ordner, was seine Emails lädt
     ''' </summary>
     Public Sub Lade_Email_Ordner()
+        ' Beim Aufbau kann der Baum selbst einen Knoten wählen und damit Ordner ändern.
+        Dim Angezeigt As Integer = Ordner
         Dim Info As New EmailInfo
         Info.Ordnerbaum(TreeView_Ordner)
-        Dim Knoten As TreeNode = Suche_Ordner(TreeView_Ordner.Nodes, Ordner)
+        Dim Knoten As TreeNode = Suche_Ordner(TreeView_Ordner.Nodes, Angezeigt)
         If Knoten Is Nothing Then Knoten = TreeView_Ordner.Nodes(0)
         If TreeView_Ordner.SelectedNode Is Knoten Then
             LadeEmailÜbersicht(Knoten.Tag)
