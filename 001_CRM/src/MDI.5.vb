@@ -275,7 +275,7 @@ Partial Public Class MDI
     End Sub
 
     Private Sub NavigationToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NavigationToolStripMenuItem.Click
-
+        Navigation.Show(DockPanel_Standardansicht, DockState.DockLeft)
     End Sub
 
     Private Sub OffeneAufgabenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OffeneAufgabenToolStripMenuItem.Click
@@ -326,31 +326,36 @@ Partial Public Class MDI
 
     End Sub
 
-    Private Sub OffeneTermineToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub OffeneTermineToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OffeneTermineToolStripMenuItem.Click
 
         Übersicht_Termine.Show(Übersicht.DockPanel_Übersicht, DockState.DockRightAutoHide)
+        ' Show only adds the tab of an auto-hide panel; sliding it out shows the list now.
+        Übersicht.DockPanel_Übersicht.ActiveAutoHideContent = Übersicht_Termine
 
     End Sub
 
     Private Sub GebutstageToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles GebutstageToolStripMenuItem.Click
 
         Übersicht_Geburtstage.Show(Übersicht.DockPanel_Übersicht, DockState.DockRightAutoHide)
+        Übersicht.DockPanel_Übersicht.ActiveAutoHideContent = Übersicht_Geburtstage
 
     End Sub
 
     Private Sub UngeleseneEmailsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles UngeleseneEmailsToolStripMenuItem.Click
 
         Übersicht_Email.Show(Übersicht.DockPanel_Übersicht, DockState.DockBottomAutoHide)
+        Übersicht.DockPanel_Übersicht.ActiveAutoHideContent = Übersicht_Email
 
     End Sub
 
     Private Sub DokumentenwiedervorlageToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DokumentenwiedervorlageToolStripMenuItem.Click
 
         Übersicht_Wiedervorlage.Show(Übersicht.DockPanel_Übersicht, DockState.DockRightAutoHide)
+        Übersicht.DockPanel_Übersicht.ActiveAutoHideContent = Übersicht_Wiedervorlage
 
     End Sub
 
-    Private Sub EmailKontenToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub EmailKontenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EmailKontenToolStripMenuItem.Click
         ' Rights are one character per permission at a zero-based position. Only an uppercase "J"
         ' opens the dialog; any other character does nothing. A rights array shorter than the
         ' index throws.
@@ -361,7 +366,7 @@ Partial Public Class MDI
 
     End Sub
 
-    Private Sub EmailSignaturenToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub EmailSignaturenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EmailSignaturenToolStripMenuItem.Click
 
         If RechteString(37) = "J" Then
             Email_Signatur.ShowDialog()
