@@ -142,6 +142,7 @@ Public Class BoardsTests
         Assert.Empty(Meldungen)
         Dim Karte = Karten(Board.TableLayoutPanel_Belegungen).Single(Function(k) k.PferdID = Fuego)
         Assert.Equal(Training, Karte.Termin)
+        Assert.Equal("Fuego", Karte.Pferdename)
         Assert.Equal(2, Karte.LotNummer)
         Assert.Equal(Ben, Karte.ReiterID)
         ' Spalte 2 ist Lot 2; Zeile 1 der Administrator, Zeile 2 der zweite Reiter Ben
@@ -169,7 +170,7 @@ Public Class BoardsTests
         Dim Belegung = Stundenfeld.TableLayoutPanel_Reitstunde.Controls.OfType(Of CRM.Reitstunden_Belegung_Control)().Single()
         Dim Felder = Belegung.TableLayoutPanel_Reitstunde_Belegung.Controls.OfType(Of CRM.Reitstunden_Label_Control)().ToList()
         Assert.Contains(Felder, Function(f) f.Status = 0 And f.PferdID = Anna)
-        Assert.Contains(Felder, Function(f) f.Status = 2 And f.PferdID = Comet)
+        Assert.Contains(Felder, Function(f) f.Status = 2 And f.PferdID = Comet And f.Pferdename = "Comet")
     End Sub
 
     ''' <summary>Das Trainingsboard eines Tages für Trainerin Tina im Editiermodus</summary>
@@ -464,6 +465,52 @@ Public Class BoardsTests
         ' Die Berichte lesen die Standardinstanzen: die Navigation öffnet genau diese.
         Assert.Contains(CRM.My.MyProject.Forms.Reitstunden_Liste, Hauptfenster.DockPanel_Standardansicht.Contents.Cast(Of Object))
         Assert.Contains(CRM.My.MyProject.Forms.Reitkarten, Hauptfenster.DockPanel_Standardansicht.Contents.Cast(Of Object))
+    End Sub
+
+    <Fact>
+    Public Sub Ein_Ersatzpferd_kommt_mit_seinem_Besitzer_in_einen_freien_Termin()
+        Dim Ben As Integer = Benutzer_anlegen("Bereiter", "Ben", "J", "N")
+        Dim Tina As Integer = Benutzer_anlegen("Trainerin", "Tina", "N", "J")
+        Dim Eva As Integer = Kontakt_anlegen("Eva Stein", "0")
+        Dim Luna As Integer = Kontakt_anlegen("Luna", "2", Besitzer:=CStr(Eva))
+        Dim Ohne As Integer = Kontakt_anlegen("Ohne Besitzer", "2")
+        SQL("UPDATE Kontakt SET Briefanrede = 'J', ID_Trainer = @p0 WHERE Status = '2'", Tina)
+        Dim Tag As New Date(2025, 6, 4)
+        Dim Termin As Integer = Termin_anlegen("Dressur", "11", Ben, Tag, "2", Tina)
+
+        Dim Board = Trainingsboard(Tina, Tag)
+        Dim Ersatz = Karten(Board.TableLayoutPanel_Spare)
+        Assert.Equal({"Luna", "Ohne Besitzer"}, Ersatz.Select(Function(k) k.Pferdename).OrderBy(Function(n) n))
+        Dim Frei = Karten(Board.TableLayoutPanel_Belegungen).Single(Function(k) k.Termin = Termin)
+
+        ' Ohne Besitzer lässt sich das Pferd nicht zuweisen.
+        Dim Meldungen = Dialoge.Bedienen(Sub() Ablegen(Ersatz.Single(Function(k) k.PferdID = Ohne), Frei))
+        Assert.Equal({"Hinweis"}, Meldungen)
+        Assert.Equal(0, CInt(SQL("SELECT COUNT(*) FROM Kontakt_Termine WHERE ID_Termine = @p0", Termin)))
+
+        Meldungen = Dialoge.Bedienen(Sub() Ablegen(Ersatz.Single(Function(k) k.PferdID = Luna), Frei))
+        Assert.Empty(Meldungen)
+        Assert.Equal(Eva, CInt(SQL("SELECT ID_Kontakt FROM Kontakt_Termine WHERE ID_Termine = @p0 AND ID_Pferd = @p1", Termin, Luna)))
+        ' Luna steht jetzt im Lot 2 und nicht mehr bei den Ersatzpferden.
+        Assert.Equal(2, Karten(Board.TableLayoutPanel_Belegungen).Single(Function(k) k.PferdID = Luna).LotNummer)
+        Assert.DoesNotContain(Karten(Board.TableLayoutPanel_Spare), Function(k) k.PferdID = Luna)
+    End Sub
+
+    <Fact>
+    Public Sub Trainingsboard_drucken()
+        Dim Ben As Integer = Benutzer_anlegen("Bereiter", "Ben", "J", "N")
+        Dim Fuego As Integer = Kontakt_anlegen("Fuego", "2")
+        Dim Termin As Integer = Termin_anlegen("Dressur", "11", Ben, New Date(2025, 6, 4), "1")
+        SQL("INSERT INTO Kontakt_Termine (ID_Termine, ID_Kontakt, ID_Pferd, ID_RK) VALUES (@p0, @p1, @p1, 0)", Termin, Fuego)
+        Dim Board = Trainingsboard(0, New Date(2025, 6, 4))
+
+        Dim Meldungen = Dialoge.Bedienen(Sub() Board.Button_Drucken.PerformClick())
+        Assert.Empty(Meldungen)
+        Dim Dokument = CType(Letzte_Vorschau().PrintPreviewControl_Vorschau.Document, ReportPrinting.ReportDocument)
+        Assert.Same(Board.ReportDocument_Futterplan, Dokument)
+        Assert.IsType(Of CRM.Drucken_Kalender)(Dokument.ReportMaker)
+        Meldungen = Dialoge.Bedienen(Sub() Assert.Equal(1, Seiten(Dokument)))
+        Assert.Empty(Meldungen)
     End Sub
 
 End Class
