@@ -148,11 +148,31 @@ Partial Public Class Kontakt
 
     End Sub
 
-    Private Sub Butt_Kontakt_Telefon_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Butt_Kontakt_Telefon_Click(sender As System.Object, e As System.EventArgs) Handles Butt_Kontakt_Telefon.Click
+        Wählen(TextTelefon.Text)
     End Sub
 
-    Private Sub Button_Telefon2_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button_Telefon2_Click(sender As System.Object, e As System.EventArgs) Handles Button_Telefon2.Click
+        Wählen(TextTelefon2.Text)
+    End Sub
 
+    ''' <summary>
+    ''' Wählt die Nummer mit dem Softphone des Hauptfensters, über das Nummernfeld und den Knopf Wählen seiner
+    ''' Telefonleiste; nur in Ruhe, denn während es klingelt, nimmt derselbe Knopf den Anruf an.
+    ''' </summary>
+    Private Sub Wählen(ByVal Nummer As String)
+        If MDI.myPhoner Is Nothing OrElse MDI.PhonerStatus <> Phoner.TCallState.csIdle Then Exit Sub
+        MDI.ToolStripTextBox_Nummer.Text = Nummer
+        MDI.ToolStripButton_Telefon_Annehmen.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' Die Wahlknöpfe neben Telefon und Telefon 2 (im Designer verborgen) erscheinen, wenn das Hauptfenster ein
+    ''' Softphone hat (Anmelden mit Plugin 901).
+    ''' </summary>
+    Private Sub Telefon_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Butt_Kontakt_Telefon.Visible = MDI.myPhoner IsNot Nothing
+        Button_Telefon2.Visible = MDI.myPhoner IsNot Nothing
     End Sub
 
 

@@ -544,7 +544,7 @@ Partial Public Class MDI
     ''' A CallID of 0 skips the call query. GetCallInfo fills PhonerStatus, Direction, CallerID and
     ''' CalledID through its arguments, and both answer and hang-up then target this latest call.
     ''' </summary>
-    Private Sub myPhoner_OnChangeState(CallID As Integer)
+    Private Sub myPhoner_OnChangeState(CallID As Integer) Handles myPhoner.OnChangeState
 
         If CallID <> 0 Then
             Try
@@ -644,7 +644,7 @@ Partial Public Class MDI
 
     End Function
 
-    Private Sub Timer1_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
 
         ' Each tick consumes the flag set by the state-change handler, so a change is picked up
         ' once.
@@ -654,11 +654,12 @@ Partial Public Class MDI
             Return
         End If
         timerflag = False
+        update_text()
 
     End Sub
 
 
-    Private Sub ToolStripButton_Telefon_Annehmen_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripButton_Telefon_Annehmen_Click(sender As Object, e As EventArgs) Handles ToolStripButton_Telefon_Annehmen.Click
 
         ' One button serves two steps: in idle it dials the typed number, while ringing it answers
         ' AnnahmeID. The other states do nothing.

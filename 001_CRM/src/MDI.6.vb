@@ -54,7 +54,7 @@ Partial Public Class MDI
     Private Sub ToolStripButton_Nav_Kalender_Click(sender As Object, e As EventArgs) Handles ToolStripButton_Nav_Kalender.Click
         Kalender.Show(DockPanel_Standardansicht, DockState.Document)
     End Sub
-    Private Sub ToolStripButton_Telefon_Auflegen_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripButton_Telefon_Auflegen_Click(sender As Object, e As EventArgs) Handles ToolStripButton_Telefon_Auflegen.Click
         Try
 
             If AuflegenID = 0 Then
@@ -85,7 +85,7 @@ Partial Public Class MDI
         Try
 
 
-            conn.ConnectionString = Datenbank
+            conn.ConnectionString = DatenbankString
             cmd.Connection = conn
             conn.Open()
 
@@ -120,7 +120,7 @@ Partial Public Class MDI
 
     End Function
 
-    Private Sub ToolStripBut_Telefon_Kontaktkarte_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripBut_Telefon_Kontaktkarte_Click(sender As Object, e As EventArgs) Handles ToolStripBut_Telefon_Kontaktkarte.Click
 
         ' Unknown callers have no contact card to open.
         If ToolStripLabel_Telefon_Name.Tag = 0 Then Exit Sub
