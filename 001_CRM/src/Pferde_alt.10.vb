@@ -1,23 +1,11 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' Pferde_alt ist die Pferdekarte (Pferde) mit der Liste davor: Kategoriebaum, Suche und Pferdeliste
-''' links, die Karte rechts. Die Steuerelemente der Karte baut Pferde; die gleichnamigen Felder von
-''' Pferde_alt zeigen auf dieselben Steuerelemente.
+''' links, die Karte rechts. Die Steuerelemente der Karte baut und deklariert Pferde; Pferde_alt erbt sie.
 ''' </summary>
 Partial Public Class Pferde_alt
     Inherits Pferde
 
     Private Sub InitializeComponent()
-        ' Die Felder, die Pferde_alt mit Pferde gemeinsam hat, übernehmen die Steuerelemente der Karte.
-        Const Felder As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
-        For Each Feld As PropertyInfo In GetType(Pferde_alt).GetProperties(Felder Or BindingFlags.DeclaredOnly)
-            Dim Karte As PropertyInfo = GetType(Pferde).GetProperty(Feld.Name, Felder)
-            If Karte IsNot Nothing AndAlso Feld.CanWrite AndAlso Feld.PropertyType.IsAssignableFrom(Karte.PropertyType) Then
-                Feld.SetValue(Me, Karte.GetValue(Me, Nothing), Nothing)
-            End If
-        Next
-
         Me.SplitContainer2 = New System.Windows.Forms.SplitContainer()
         Me.TreeViewKontakte = New System.Windows.Forms.TreeView()
         Me.TextSuche = New System.Windows.Forms.TextBox()

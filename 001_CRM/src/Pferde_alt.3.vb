@@ -77,7 +77,7 @@ Partial Public Class Pferde_alt
                     While reader.Read = True
                         ' The grid has two columns, filled from the first two values, ID_Kontakt
                         ' and Namen.
-                        .Add(reader("ID_Kontakt"), reader("Namen"), reader("Ort"), reader("Telefon"), reader("Handy"), reader("Email"))
+                        .Add(reader("ID_Kontakt"), reader("Namen"))
                         itemCount = itemCount + 1
                         itemcount2 = itemcount2 + 1
                     End While

@@ -204,7 +204,7 @@ Partial Public Class Pferde_alt
                             ' The query returns contacts of every status; only Status 2 rows reach
                             ' the grid, each with the blank icon.
                             If reader("Status") = 2 Then
-                                .Add(reader("ID_Kontakt"), reader("Namen"), reader("Firma1"), reader("Firma2"), reader("Vorname"), "")
+                                .Add(reader("ID_Kontakt"), reader("Namen"))
                                 If reader("Status") = 2 Then
                                     DataGridKontaktListe.Rows(i).Cells(2).Value = LowImg
                                 End If

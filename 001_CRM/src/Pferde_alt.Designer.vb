@@ -1,66 +1,9 @@
 Partial Class Pferde_alt
     Inherits Pferde
 
-    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
-    Friend WithEvents ButHinzufügenKontakt As System.Windows.Forms.Button
-    Friend WithEvents DataGridView2 As System.Windows.Forms.DataGridView
-    Friend WithEvents Button1 As System.Windows.Forms.Button
-    Friend WithEvents DataGridView4 As System.Windows.Forms.DataGridView
-    Friend WithEvents ToolStripProgressBar1 As System.Windows.Forms.ToolStripProgressBar
-    Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
     Friend WithEvents ButKontaktSuche As System.Windows.Forms.Button
     Friend WithEvents DataGridKontaktListe As System.Windows.Forms.DataGridView
-    Friend WithEvents TabControl2 As System.Windows.Forms.TabControl
-    Friend WithEvents TabPage_Termine As System.Windows.Forms.TabPage
-    Friend WithEvents GroupBox9 As System.Windows.Forms.GroupBox
-    Friend WithEvents DataGridKontaktTermine As System.Windows.Forms.DataGridView
-    Friend WithEvents TabPage_Notizen As System.Windows.Forms.TabPage
-    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
-    Friend WithEvents Label6 As System.Windows.Forms.Label
-    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
-    Friend WithEvents TabPage_Allgemein As System.Windows.Forms.TabPage
-    Friend WithEvents TabPage_Stammbaum As System.Windows.Forms.TabPage
-    Friend WithEvents DateiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents BearbeitenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents GroupBox20 As System.Windows.Forms.GroupBox
-    Friend WithEvents SplitContainer12 As System.Windows.Forms.SplitContainer
     Friend WithEvents TreeViewKontakte As System.Windows.Forms.TreeView
-    Friend WithEvents ContextMenuKontakt_Kat As System.Windows.Forms.ContextMenuStrip
-    Friend WithEvents NeueKategorieToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents GroupBox21 As System.Windows.Forms.GroupBox
-    Friend WithEvents TabPage_Dokumente As System.Windows.Forms.TabPage
-    Friend WithEvents GroupBox11 As System.Windows.Forms.GroupBox
-    Friend WithEvents DataGridViewKontakte_DMS As System.Windows.Forms.DataGridView
-    Friend WithEvents ImageList_Kontaktliste As System.Windows.Forms.ImageList
-    Friend WithEvents ToolStrip_Kontakte As System.Windows.Forms.ToolStrip
-    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
     Friend WithEvents SplitContainer2 As System.Windows.Forms.SplitContainer
     Friend WithEvents ToolStripButton_Neu As System.Windows.Forms.ToolStripButton
-    Friend WithEvents ToolStripButton_Speichern As System.Windows.Forms.ToolStripButton
-    Friend WithEvents ToolStripButton_Ändern As System.Windows.Forms.ToolStripButton
-    Friend WithEvents ToolStripButton_Löschen As System.Windows.Forms.ToolStripButton
-    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ToolStripButton_Memo_neu As System.Windows.Forms.ToolStripButton
-    Friend WithEvents UmbenennenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents LöschenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
-    Friend WithEvents LabKategorie As System.Windows.Forms.Label
-    Friend WithEvents CheckBox_Pensionspferd As System.Windows.Forms.CheckBox
-    Friend WithEvents TextGeburtstag As System.Windows.Forms.TextBox
-    Friend WithEvents Label7 As System.Windows.Forms.Label
-    Friend WithEvents LabKontaktID As System.Windows.Forms.Label
-    Friend WithEvents LabNameORG1 As System.Windows.Forms.Label
-    Friend WithEvents LabNameORG2 As System.Windows.Forms.Label
-    Friend WithEvents LabNachname As System.Windows.Forms.Label
-    Friend WithEvents LabVorname As System.Windows.Forms.Label
-    Friend WithEvents Text_Pferdenamen As System.Windows.Forms.TextBox
-    Friend WithEvents Text_Lebensnummer As System.Windows.Forms.TextBox
-    Friend WithEvents Text_Rasse As System.Windows.Forms.TextBox
-    Friend WithEvents Text_Zuchtverband As System.Windows.Forms.TextBox
-    Friend WithEvents TextKontaktnummer As System.Windows.Forms.TextBox
-    Friend WithEvents ComboBox_Kategorie As System.Windows.Forms.ComboBox
-    Friend WithEvents Label2 As System.Windows.Forms.Label
 End Class
