@@ -337,7 +337,7 @@ Public Class Medikation
             ' Fields are decrypted with ID, which has to be the value the row was encrypted with.
             ' A row just inserted by NeueMedikation was encrypted with 0, which is why that
             ' function calls LadeMediDetails(0).
-            DateTimePicker1.Text = AES.DecryptString(reader("Medi_Datum"), ID)
+            DateTimePicker1.Value = CDate(AES.DecryptString(reader("Medi_Datum"), ID))
             TextBox_Bezeichnung.Text = AES.DecryptString(reader("Medi_Bezeichnung"), ID)
             Text_Wirkstoff.Text = AES.DecryptString(reader("Medi_Wirkstoff"), ID)
             Text_Menge.Text = AES.DecryptString(reader("Medi_Menge"), ID)
