@@ -9,10 +9,12 @@ Public Class PferdeTests
 
     ''' <summary>
     ''' Das Hauptfenster (Standardinstanz) mit seinem Dockbereich. MDI_Load (Anmeldung, Lizenz) läuft
-    ''' nicht: der Dockbereich wird in einem eigenen Fenster gezeigt, damit die Pferdefenster darin laden.
+    ''' nicht: Benutzer 1 gilt als angemeldet (wie nach LoginForm); der Dockbereich wird in einem eigenen
+    ''' Fenster gezeigt, damit die Pferdefenster darin laden.
     ''' </summary>
     Private Shared Function Hauptfenster() As CRM.MDI
         Dim MDI As CRM.MDI = Testdatenbank.Hauptfenster
+        MDI.Benutzer_ID = "1"
         Dim Bereich As DockPanel = MDI.DockPanel_Standardansicht
         If Bereich.FindForm() Is MDI OrElse Bereich.FindForm() Is Nothing OrElse Bereich.FindForm().IsDisposed Then
             Dim Fenster As New Form With {.Width = 1200, .Height = 800, .Text = "Dockbereich"}
@@ -128,6 +130,28 @@ Public Class PferdeTests
         Return Karte
     End Function
 
+    ''' <summary>
+    ''' Druckt das Dokument wie auf einen Drucker, aber in eine PostScript-Datei, und gibt den Text
+    ''' der Seiten zurück (ps2ascii aus ghostscript, das der PDF-Drucker mitbringt).
+    ''' </summary>
+    Private Shared Function Seitentext(Dokument As Printing.PrintDocument) As String
+        Dim Datei As String = IO.Path.Combine(IO.Path.GetTempPath(), "CRM_Test_" & Guid.NewGuid.ToString("N") & ".ps")
+        Try
+            Dokument.PrinterSettings.PrintToFile = True
+            Dokument.PrinterSettings.PrintFileName = Datei
+            Dokument.PrintController = New Printing.StandardPrintController
+            Dokument.Print()
+            Dim Start As New ProcessStartInfo("ps2ascii", Datei) With {.UseShellExecute = False, .RedirectStandardOutput = True}
+            Using Prozess As Process = Process.Start(Start)
+                Dim Text As String = Prozess.StandardOutput.ReadToEnd()
+                Prozess.WaitForExit()
+                Return Text
+            End Using
+        Finally
+            IO.File.Delete(Datei)
+        End Try
+    End Function
+
     <Fact>
     Public Sub Pferd_anlegen_finden_öffnen_ändern_löschen()
         Using DB = Testdatenbank.SQLite()
@@ -229,6 +253,12 @@ Public Class PferdeTests
             Assert.Equal(1, Plan.TableLayoutPanel_Belegungen.GetColumn(Belegt))
             Assert.Equal("Box 7", Belegt.Label_Box.Text)
             Assert.Equal("Max", Belegt.Label_Pferd.Text)
+
+            ' Der gedruckte Plan (Bild der Tafel) zeigt die Kachel mit ihrer Farbe
+            Klicken(Plan.Button_Drucken)
+            Dim Vorschau = Hauptfenster().DockPanel_Standardansicht.Contents.OfType(Of CRM.Drucken_Vorschau).Single()
+            Dim Bild As Bitmap = CType(CType(Vorschau.PrintPreviewControl_Vorschau.Document, ReportPrinting.ReportDocument).ReportMaker, CRM.Drucken_Kalender).dokument
+            Assert.Equal(Belegt.Label_Pferd.BackColor.ToArgb, Bild.GetPixel(Belegt.Left + 2, Belegt.Bottom - 2).ToArgb)
             Plan.Close()
             Boxen.Close()
             Finally
@@ -237,7 +267,30 @@ Public Class PferdeTests
         End Using
     End Sub
 
-    <Fact(Skip:="Offen: Medikation.NeueMedikation/LadeMediDetails können das verschlüsselte Datum des neuen Eintrags nicht lesen (String was not recognized as a valid DateTime); der Eintrag erscheint dann nicht im Zeitraum")>
+    <Fact>
+    Public Sub Pferdekarte_drucken()
+        Using DB = Testdatenbank.SQLite()
+            Try
+                Dim ID As Integer = Pferd_anlegen("Fury", "DE 431310001", Nothing, 1)
+                Dim Karte As CRM.Pferde = Karte_öffnen(ID)
+                Klicken(Karte.PferdekarteToolStripMenuItem)
+                Dim Vorschau = Hauptfenster().DockPanel_Standardansicht.Contents.OfType(Of CRM.Drucken_Vorschau).Single()
+                Dim Dokument As ReportPrinting.ReportDocument = Karte.ReportDocument_Pferdekarte
+                Assert.Same(Dokument, Vorschau.PrintPreviewControl_Vorschau.Document)
+                Assert.Equal(ID, CType(Dokument.ReportMaker, CRM.Drucken_Pferdekarte).ID_Kontakt)
+
+                Dim Seiten As New Printing.PreviewPrintController
+                Dokument.PrintController = Seiten
+                Dokument.Print()
+                Assert.Single(Seiten.GetPreviewPageInfo())
+                Assert.Contains("Pferdekarte von Fury - DE 431310001", Seitentext(Dokument))
+            Finally
+                Aufräumen()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Medikation_mit_Pferd_im_Bestandsbuch()
         Using DB = Testdatenbank.SQLite()
             Try
@@ -267,12 +320,12 @@ Public Class PferdeTests
                                      Medi.Close()
                                  End Try
                              End Sub)
-            ' Offen: Medikation.NeueMedikation meldet beim Laden des neuen Eintrags "Fehler LoadMediketionDetails"
-            ' (Datum nicht lesbar); der Eintrag wird trotzdem gespeichert.
-            Assert.True(Fehler Is Nothing OrElse Fehler.StartsWith("Fehler LoadMediketionDetails: String was not recognized as a valid DateTime"), Fehler)
+            Assert.True(Fehler Is Nothing, Fehler)
             Dim Zeile_im_Buch = Buch.DataGridView_Bestandsbuch.Rows.Cast(Of DataGridViewRow).Single()
             Assert.Equal("Equimax", Zeile_im_Buch.Cells(3).Value)
             Assert.Equal("Luna", Zeile_im_Buch.Cells(2).Value)
+            Assert.Equal(Date.Today.ToShortDateString, Zeile_im_Buch.Cells(1).Value)
+            Assert.NotEqual("Equimax", SQL("SELECT Medi_Bezeichnung FROM Medikation"))
             Assert.Equal({"Equimax"}, Zeilen(Karte_öffnen(ID).DataGrid_Bestandsbuch, 2))
             Buch.Close()
             Finally
