@@ -249,8 +249,7 @@ Partial Public Class MDI
     ''' Verbindung zur Datenbank prüfen
     ''' </summary>
     Public Function DBconnectCheck() As Boolean
-        Dim LvZ As New Lizenz
-        DatenbankID = LvZ.LizenzTyp()
+        ' DatenbankID hat CheckLicence aus der geprüften Lizenz gesetzt.
         Select Case DatenbankID
             Case 0, 16
                 Try
