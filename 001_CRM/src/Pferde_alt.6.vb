@@ -2,7 +2,7 @@ Imports System.Drawing.Printing
 Imports Microsoft.Office.Interop
 
 Partial Public Class Pferde_alt
-    Inherits WeifenLuo.WinFormsUI.Docking.DockContent
+    Inherits Pferde
 
 
     ''' <summary>
@@ -26,6 +26,10 @@ Partial Public Class Pferde_alt
             End If
         End Try
     End Sub
+End Class
+
+Partial Public Class Pferde
+
     ''' <summary>
     ''' Checked hides the pedigree tab; unchecked puts it back as the second tab. Pensionspferd is
     ''' set to J or N before SetPferdeTabs runs.
@@ -40,6 +44,10 @@ Partial Public Class Pferde_alt
         End If
         SetPferdeTabs()
     End Sub
+End Class
+
+Partial Public Class Pferde_alt
+
     Private Sub ButKontaktSuche_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         DataGridKontaktListe.Rows.Clear()
         ' Setting ColumnCount to 2 also removes the icon column left over from the last search, so
@@ -196,7 +204,7 @@ Partial Public Class Pferde_alt
                             ' The query returns contacts of every status; only Status 2 rows reach
                             ' the grid, each with the blank icon.
                             If reader("Status") = 2 Then
-                                .Add(reader("ID_Kontakt"), reader("Namen"), reader("Firma1"), reader("Firma2"), reader("Vorname"), "")
+                                .Add(reader("ID_Kontakt"), reader("Namen"))
                                 If reader("Status") = 2 Then
                                     DataGridKontaktListe.Rows(i).Cells(2).Value = LowImg
                                 End If
@@ -217,6 +225,10 @@ Partial Public Class Pferde_alt
             DataGridKontaktListe.ClearSelection()
         End If
     End Sub
+End Class
+
+Partial Public Class Pferde
+
     Function KontakteDMS()
         DataGridViewKontakte_DMS.Rows.Clear()
         DataGridViewKontakte_DMS.ColumnCount = 5
