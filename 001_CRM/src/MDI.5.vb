@@ -279,7 +279,7 @@ Partial Public Class MDI
     End Sub
 
     Private Sub NavigationToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NavigationToolStripMenuItem.Click
-
+        Navigation.Show(DockPanel_Standardansicht, DockState.DockLeft)
     End Sub
 
     Private Sub OffeneAufgabenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OffeneAufgabenToolStripMenuItem.Click
@@ -330,31 +330,36 @@ Partial Public Class MDI
 
     End Sub
 
-    Private Sub OffeneTermineToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub OffeneTermineToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OffeneTermineToolStripMenuItem.Click
 
         Übersicht_Termine.Show(Übersicht.DockPanel_Übersicht, DockState.DockRightAutoHide)
+        ' Show only adds the tab of an auto-hide panel; sliding it out shows the list now.
+        Übersicht.DockPanel_Übersicht.ActiveAutoHideContent = Übersicht_Termine
 
     End Sub
 
     Private Sub GebutstageToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles GebutstageToolStripMenuItem.Click
 
         Übersicht_Geburtstage.Show(Übersicht.DockPanel_Übersicht, DockState.DockRightAutoHide)
+        Übersicht.DockPanel_Übersicht.ActiveAutoHideContent = Übersicht_Geburtstage
 
     End Sub
 
     Private Sub UngeleseneEmailsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles UngeleseneEmailsToolStripMenuItem.Click
 
         Übersicht_Email.Show(Übersicht.DockPanel_Übersicht, DockState.DockBottomAutoHide)
+        Übersicht.DockPanel_Übersicht.ActiveAutoHideContent = Übersicht_Email
 
     End Sub
 
     Private Sub DokumentenwiedervorlageToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DokumentenwiedervorlageToolStripMenuItem.Click
 
         Übersicht_Wiedervorlage.Show(Übersicht.DockPanel_Übersicht, DockState.DockRightAutoHide)
+        Übersicht.DockPanel_Übersicht.ActiveAutoHideContent = Übersicht_Wiedervorlage
 
     End Sub
 
-    Private Sub EmailKontenToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub EmailKontenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EmailKontenToolStripMenuItem.Click
         ' Rights are one character per permission at a zero-based position. Only an uppercase "J"
         ' opens the dialog; any other character does nothing. A rights array shorter than the
         ' index throws.
@@ -365,7 +370,7 @@ Partial Public Class MDI
 
     End Sub
 
-    Private Sub EmailSignaturenToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub EmailSignaturenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EmailSignaturenToolStripMenuItem.Click
 
         If RechteString(37) = "J" Then
             Email_Signatur.ShowDialog()
@@ -543,7 +548,7 @@ Partial Public Class MDI
     ''' A CallID of 0 skips the call query. GetCallInfo fills PhonerStatus, Direction, CallerID and
     ''' CalledID through its arguments, and both answer and hang-up then target this latest call.
     ''' </summary>
-    Private Sub myPhoner_OnChangeState(CallID As Integer)
+    Private Sub myPhoner_OnChangeState(CallID As Integer) Handles myPhoner.OnChangeState
 
         If CallID <> 0 Then
             Try
@@ -643,7 +648,7 @@ Partial Public Class MDI
 
     End Function
 
-    Private Sub Timer1_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
 
         ' Each tick consumes the flag set by the state-change handler, so a change is picked up
         ' once.
@@ -653,11 +658,12 @@ Partial Public Class MDI
             Return
         End If
         timerflag = False
+        update_text()
 
     End Sub
 
 
-    Private Sub ToolStripButton_Telefon_Annehmen_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripButton_Telefon_Annehmen_Click(sender As Object, e As EventArgs) Handles ToolStripButton_Telefon_Annehmen.Click
 
         ' One button serves two steps: in idle it dials the typed number, while ringing it answers
         ' AnnahmeID. The other states do nothing.
