@@ -110,7 +110,7 @@ Partial Public Class DMS_alt
         Dim Gewählt As Integer = Wert(Liste)
         Liste.Items.Clear()
         Liste.DisplayMember = "Value"
-        For Each Zeile In Lesen(Liste.Name, SQL)
+        For Each Zeile As Object() In Lesen(Liste.Name, SQL)
             Liste.Items.Add(New KeyValuePair(Of Integer, String)(CInt(Zeile(0)), Convert.ToString(Zeile(1))))
         Next
         Wählen(Liste, Gewählt)
@@ -191,7 +191,7 @@ Partial Public Class DMS_alt
             .Columns(2).Name = "Titel"
             .Columns(3).Name = "Kategorie"
             .Columns(4).Name = "Richtung"
-            For Each Zeile In Zeilen
+            For Each Zeile As Object() In Zeilen
                 .Rows.Add(Zeile)
             Next
             .ClearSelection()
@@ -237,7 +237,7 @@ Partial Public Class DMS_alt
         If ComboBoxDMS_Kat.Items.Count = 0 Then LadeKategorieBaum()
         If ComboBoxDMS_Richtung.Items.Count = 0 Then BindComboDMS_Richtung()
         Details_leeren()
-        For Each Zeile In Lesen("LoadDMS_Details", "SELECT Titel, Datum, ID_Art, ID_Richtung, Beschreibung FROM DMS where ID_DMS = @ID;", "@ID", ID)
+        For Each Zeile As Object() In Lesen("LoadDMS_Details", "SELECT Titel, Datum, ID_Art, ID_Richtung, Beschreibung FROM DMS where ID_DMS = @ID;", "@ID", ID)
             TextDMSTitel.Text = Convert.ToString(Zeile(0))
             Dim Datum As Date
             If Date.TryParse(Convert.ToString(Zeile(1)), Datum) Then DateTimePickerDMS.Value = Datum
@@ -245,7 +245,7 @@ Partial Public Class DMS_alt
             Wählen(ComboBoxDMS_Richtung, CInt(Val(Convert.ToString(Zeile(3)))))
             RichTextBoxDMS_Beschreibung.Text = Convert.ToString(Zeile(4))
         Next
-        For Each Zeile In Lesen("Wiedervorlage", "SELECT ID_WV, Datum, DatumFaellig, Grund, Aktion FROM WV where WVTyp = '2' and WVTyp_ID = @ID and Erledigt = 'N';", "@ID", ID)
+        For Each Zeile As Object() In Lesen("Wiedervorlage", "SELECT ID_WV, Datum, DatumFaellig, Grund, Aktion FROM WV where WVTyp = '2' and WVTyp_ID = @ID and Erledigt = 'N';", "@ID", ID)
             ID_WV = CInt(Zeile(0))
             CheckBox_Wiedervorlage.Checked = True
             Dim Datum As Date
@@ -370,7 +370,7 @@ Partial Public Class DMS_alt
             .ColumnCount = 2
             .Columns(0).Visible = False
             If Val(ID_DMS) > 0 Then
-                For Each Zeile In Lesen("DMSKontakte", "SELECT Kontakt.ID_Kontakt, Kontakt.Namen FROM Kontakt JOIN DMS_Kontakt ON Kontakt.ID_Kontakt = DMS_Kontakt.ID_Kontakt " &
+                For Each Zeile As Object() In Lesen("DMSKontakte", "SELECT Kontakt.ID_Kontakt, Kontakt.Namen FROM Kontakt JOIN DMS_Kontakt ON Kontakt.ID_Kontakt = DMS_Kontakt.ID_Kontakt " &
                                         "where DMS_Kontakt.ID_DMS = @ID order by Kontakt.Namen;", "@ID", ID_DMS)
                     .Rows.Add(Zeile)
                 Next
@@ -428,7 +428,7 @@ Partial Public Class DMS_alt
                 .SelectionMode = DataGridViewSelectionMode.FullRowSelect
                 .AllowUserToResizeRows = False
             End If
-            For Each Zeile In Lesen("LoadBlobToMinis", "SELECT ID_Doku, Doku FROM Dokument where ID_DMS = @ID order by ID_Doku;", "@ID", ID)
+            For Each Zeile As Object() In Lesen("LoadBlobToMinis", "SELECT ID_Doku, Doku FROM Dokument where ID_DMS = @ID order by ID_Doku;", "@ID", ID)
                 Dim Mini As Image = Miniatur(Bild_aus(Zeile(1)))
                 Dim Nr As Integer = .Rows.Add(Zeile(0), Mini)
                 .Rows(Nr).Tag = Zeile(1)
