@@ -138,8 +138,8 @@ Partial Public Class DMS_alt
         With TreeView_DMS_Kategorie
             .ImageList = ImageList_DMS
             .Nodes.Clear()
-            Dim Alle As TreeNode = .Nodes.Add("Alle")
-            Alle.Tag = "0"
+            Dim Alle As New TreeNode("Alle") With {.Tag = "0", .ImageIndex = 0, .SelectedImageIndex = 0}
+            .Nodes.Add(Alle)
             Dim Info As New DMSInfo
             Info.AddNodes(Alle)
             Alle.Expand()
