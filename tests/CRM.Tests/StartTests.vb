@@ -44,4 +44,20 @@ Public Class StartTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub Datenbankpruefung_verbindet_die_eingestellte_Datenbank_und_meldet_eine_fehlende()
+        Using DB As Testdatenbank = Testdatenbank.SQLite()
+            Dim Hauptfenster As CRM.MDI = Testdatenbank.Hauptfenster
+            Assert.True(Hauptfenster.DBconnectCheck())
+            Assert.Equal("Verbunden mit der Datenbank.", Hauptfenster.ToolStripStatusLabel2.Text)
+
+            ' Eine Datenbankdatei, die es nicht gibt: MDI_Load zeigt dann das Feld der Datenbankkonfiguration
+            Dim ini As New CRM.INIDatei(Testdatenbank.IniDatei)
+            ini.WertSchreiben("DatabasepathSQLITE", "Path", DB.Pfad & ".fehlt")
+            Assert.False(Hauptfenster.DBconnectCheck())
+            Assert.Equal("Keine Verbindung zur Datenbank", Hauptfenster.ToolStripStatusLabel2.Text)
+            Assert.False(File.Exists(DB.Pfad & ".fehlt"))
+        End Using
+    End Sub
+
 End Class
