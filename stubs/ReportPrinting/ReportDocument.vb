@@ -114,18 +114,36 @@ Public Class ReportDocument
         End Get
     End Property
 
+    ''' <summary>
+    ''' True while Mono prints to a printer or file (not a preview). CUPS takes one sheet size and
+    ''' orientation for the whole job from DefaultPageSettings, so the sheets stay upright and
+    ''' landscape pages are drawn turned onto them.
+    ''' </summary>
+    Private ReadOnly Property MonoDruck As Boolean
+        Get
+            Return Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Not (PrintController IsNot Nothing AndAlso PrintController.IsPreview)
+        End Get
+    End Property
+
+    ''' <summary>The orientation the maker gave, while a Mono print keeps DefaultPageSettings upright.</summary>
+    Private makerQuer As Boolean?
+
     Protected Overrides Sub OnBeginPrint(e As PrintEventArgs)
         MyBase.OnBeginPrint(e)
         Layout()
         printIndex = 0
+        If MonoDruck Then
+            makerQuer = DefaultPageSettings.Landscape
+            DefaultPageSettings.Landscape = False
+        End If
     End Sub
 
     Protected Overrides Sub OnQueryPageSettings(e As QueryPageSettingsEventArgs)
         MyBase.OnQueryPageSettings(e)
-        If pages Is Nothing OrElse printIndex >= pages.Count Then Return
+        If pages Is Nothing OrElse printIndex >= pages.Count OrElse MonoDruck Then Return
         Dim quer = pages(printIndex).Landscape
         If quer AndAlso Type.GetType("Mono.Runtime") IsNot Nothing Then
-            ' Mono keeps the sheet upright for landscape pages; turned paper gives the page its width.
+            ' Mono's preview keeps the sheet upright for landscape pages; turned paper gives the page its width.
             Dim papier = e.PageSettings.PaperSize
             e.PageSettings.Landscape = False
             If papier.Width < papier.Height Then e.PageSettings.PaperSize = New PaperSize(papier.PaperName, papier.Height, papier.Width)
@@ -137,8 +155,30 @@ Public Class ReportDocument
     Protected Overrides Sub OnPrintPage(e As PrintPageEventArgs)
         MyBase.OnPrintPage(e)
         If pages IsNot Nothing AndAlso printIndex < pages.Count Then
-            e.Graphics.PageUnit = GraphicsUnit.Display
-            pages(printIndex).Draw(e.Graphics, e.MarginBounds.Left, e.MarginBounds.Top)
+            Dim g = e.Graphics
+            Dim zustand = g.Save()
+            If MonoDruck Then
+                ' Mono's printer graphics (72 dpi) places text in points whatever the page unit and
+                ' takes font sizes as 96 dpi pixels: the page is drawn in points scaled to hundredths
+                ' of an inch, so that text lands where lines do, and text gets fonts sized in world
+                ' units (Textsatz.Drucker). A landscape page is turned onto the upright sheet, its
+                ' top along the left edge.
+                g.PageUnit = GraphicsUnit.Point
+                g.ScaleTransform(72 / LayoutContext.Inch, 72 / LayoutContext.Inch)
+                If pages(printIndex).Landscape Then
+                    g.TranslateTransform(0, Math.Max(e.PageSettings.PaperSize.Width, e.PageSettings.PaperSize.Height))
+                    g.RotateTransform(-90)
+                End If
+                Textsatz.Drucker = g
+            Else
+                g.PageUnit = GraphicsUnit.Display
+            End If
+            Try
+                pages(printIndex).Draw(g, e.MarginBounds.Left, e.MarginBounds.Top)
+            Finally
+                Textsatz.Drucker = Nothing
+                g.Restore(zustand)
+            End Try
         End If
         printIndex += 1
         e.HasMorePages = pages IsNot Nothing AndAlso printIndex < pages.Count
@@ -147,6 +187,8 @@ Public Class ReportDocument
     ''' <summary>Has the maker build the report and splits it into pages.</summary>
     Private Sub Layout()
         pages = New List(Of PageLayout)
+        If makerQuer.HasValue Then DefaultPageSettings.Landscape = makerQuer.Value
+        makerQuer = Nothing
         If _maker Is Nothing Then Return
         Body = Nothing
         PageHeader = Nothing

@@ -214,13 +214,19 @@ Friend Module Textsatz
         Return b
     End Function
 
+    ''' <summary>The graphics of the page Mono is printing (see ReportDocument.OnPrintPage), else Nothing.</summary>
+    <ThreadStatic> Friend Drucker As Graphics
+
     ''' <summary>Draws lines one below the other in a box of the given width.</summary>
     Friend Sub ZeilenZeichnen(g As Graphics, zeilen As IList(Of String), font As Font, brush As Brush, x As Single, y As Single, breite As Single, hoehe As Single, ausrichtung As HorizontalAlignment)
+        ' On Mono's printer graphics a font in pixels is sized in world units, here hundredths of an inch.
+        Dim schrift = If(g Is Drucker, New Font(font.FontFamily, font.SizeInPoints * LayoutContext.Inch / 72, font.Style, GraphicsUnit.Pixel), font)
         Using f = NeuesFormat(CType(ausrichtung, StringAlignment))
             For i = 0 To zeilen.Count - 1
-                g.DrawString(zeilen(i), font, brush, New RectangleF(x, y + i * hoehe, breite, hoehe), f)
+                g.DrawString(zeilen(i), schrift, brush, New RectangleF(x, y + i * hoehe, breite, hoehe), f)
             Next
         End Using
+        If schrift IsNot font Then schrift.Dispose()
     End Sub
 
     ''' <summary>The offset that puts something of width w at the alignment within the space.</summary>
