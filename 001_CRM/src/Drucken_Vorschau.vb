@@ -73,6 +73,8 @@ Public Class Drucken_Vorschau
         ' Some openers give only the preview its document.
         If PrintDialog_Vorschau.Document Is Nothing Then PrintDialog_Vorschau.Document = PrintPreviewControl_Vorschau.Document
         If PrintDialog_Vorschau.Document Is Nothing Then Exit Sub
+        ' Mono's preview control leaves its preview controller on the document; print to the printer.
+        If PrintDialog_Vorschau.Document.PrintController.IsPreview Then PrintDialog_Vorschau.Document.PrintController = New Printing.StandardPrintController
         If PrintDialog_Vorschau.ShowDialog() = DialogResult.OK Then PrintDialog_Vorschau.Document.Print()
     End Sub
 End Class
