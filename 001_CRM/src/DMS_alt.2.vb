@@ -20,7 +20,6 @@ Partial Public Class DMS_alt
         cmd2 = DBI.Command_2
         reader2 = DBI.DataReader_2
         DatenbankString = DBI.Datenbankstring
-        Datenbank = DatenbankString
     End Sub
 
     ''' <summary>

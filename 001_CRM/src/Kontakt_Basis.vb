@@ -27,8 +27,8 @@ Partial Public MustInherit Class Kontakt_Basis
 
     ''' <summary>
     ''' conn, conn2, cmd, cmd2, reader and reader2 are declared without a type, so they are Object.
-    ''' Every member call on them is late-bound, which compiles only because the file sets Option
-    ''' Strict Off. A misspelled member or wrong argument type therefore fails at run time, not at
+    ''' Every member call on them is late-bound, which compiles only because the project sets
+    ''' Option Strict Off. A misspelled member or wrong argument type therefore fails at run time, not at
     ''' build time. Any provider's connection, command or reader can be stored here.
     ''' </summary>
     Public conn
