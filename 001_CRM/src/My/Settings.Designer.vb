@@ -273,18 +273,6 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
-        Public Property Onlineupdate_Server() As String
-            Get
-                Return CType(Me("Onlineupdate_Server"),String)
-            End Get
-            Set
-                Me("Onlineupdate_Server") = value
-            End Set
-        End Property
-
-        <Global.System.Configuration.UserScopedSettingAttribute(),  _
-         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("True;True;True;True;True;True;True;True;True;True")>  _
         Public Property Spalte_Pferdeliste() As String
             Get
