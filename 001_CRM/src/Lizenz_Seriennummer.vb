@@ -1,9 +1,8 @@
 ''' <summary>
 ''' Öffnet Lizenz.Lizenzprüfung, wenn die Lizenzdatei fehlt oder nicht gültig ist. "Lizenzieren"
-''' legt die Seriennummer in der Konfiguration ab und lässt die Prüfung wiederholen; die Lizenz
-''' selbst kommt nur aus einer gültigen Lizenzdatei. Wer aufgibt ("Beenden" oder Fenster
-''' schließen), setzt MDI.Programmschliessen: damit endet die Schleife in MDI.CheckLicence, und
-''' das Hauptfenster zeigt nur "Neu Lizenzieren...".
+''' lässt die Prüfung wiederholen; die Lizenz selbst kommt nur aus einer gültigen Lizenzdatei.
+''' Wer aufgibt ("Beenden" oder Fenster schließen), setzt MDI.Programmschliessen: damit endet die
+''' Schleife in MDI.CheckLicence, und das Hauptfenster zeigt nur "Neu Lizenzieren...".
 ''' </summary>
 Public Class Lizenz_Seriennummer
 
@@ -17,9 +16,6 @@ Public Class Lizenz_Seriennummer
             Label_Meldung.Text = "Bitte eine Seriennummer eingeben."
             Exit Sub
         End If
-        Dim Lizdat As String = System.Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData)
-        Dim ini As New INIDatei(Lizdat & "\EquusCRMconfig.ini")
-        ini.WertSchreiben("Licence", "Serialnumber", Trim(TextBox_Seriennummer.Text))
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub

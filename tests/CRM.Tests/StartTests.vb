@@ -36,7 +36,6 @@ Public Class StartTests
             Assert.False(Hauptfenster.Controls.Contains(Hauptfenster.MenuStrip))
             Assert.False(Hauptfenster.Panel_DB_Konf.Visible)
             Assert.False(Hauptfenster.DockPanel_Standardansicht.Visible)
-            Assert.Equal("EQ-TEST-0001", New CRM.INIDatei(Ini).WertLesen("Licence", "Serialnumber", "", 1024))
         Finally
             Hauptfenster.Close()
             Hauptfenster.Dispose()
