@@ -38,7 +38,8 @@ Partial Public Class Ressource
 
     Private Sub Ressource_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         DBconnect()
-        ' Die Leiste (in den Terminen) oben im Fenster, wie in der Pferdeliste; ihre Reiter sind gesperrt, bis die Karte lädt
+        ' Die Leiste liegt im Designer im Reiter Termine und kommt wie in der Pferdeliste oben ins Fenster;
+        ' die Reiter Termine, Dokumente und Notizen sind im Designer gesperrt
         Dim Leiste As New ToolStripPanel With {.Dock = DockStyle.Top}
         Leiste.Join(ToolStrip_Kontakte)
         Leiste.BackColor = My.Settings.ToolstripColor
