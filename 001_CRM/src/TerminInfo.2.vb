@@ -12,30 +12,34 @@ Partial Public Class TerminInfo
     Private Const SerieOhneEndeJahre As Integer = 1
 
     ''' <summary>
-    ''' Schreibt die Serienangaben eines Termins; Root = ID macht ihn zur Wurzel, Root = 0 hebt die
-    ''' Serie auf.
+    ''' Für das Kästchen "Serie" der Terminfenster: angehakt wird der Termin zur Wurzel einer Serie
+    ''' ohne Enddatum im Rhythmus (0 Tage bis 3 Jahre), abgehakt wird die noch nicht angelegte Serie
+    ''' aufgehoben; eine angelegte Serie bleibt. Gibt zurück, ob der Termin zu einer Serie gehört.
     ''' </summary>
-    Public Function Setze_Serie(ByVal ID As Integer, ByVal Root As Integer, ByVal Rythmus As Integer, ByVal Anzahl As Integer, ByVal Anzahl_Termine As Integer, ByVal Enddatum As String) As Boolean
+    Public Function Serie_Festlegen(ByVal ID As Integer, ByVal Serie As Boolean, ByVal Rythmus As Integer) As Boolean
+        Dim Root As Integer = Termin_Serie_Get_Root(ID)
+        If Root <> 0 AndAlso Termin_Serie_erstellt(Root) Then
+            MessageBox.Show("Der Termin gehört zu einer angelegten Serie.", "Serie", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Return True
+        End If
         DBconnect()
         Try
             conn.ConnectionString = DatenbankString
             cmd.Connection = conn
             conn.open()
-            cmd.CommandText = "Update Termine set Root = @Root, S_Rythmus = @S_Rythmus, S_Anzahl = @S_Anzahl, S_Anzahl_Termine = @S_Anzahl_Termine, S_Enddatum = @S_Enddatum WHERE ID_Termine = @ID_Termine ;"
+            cmd.CommandText = "Update Termine set Root = @Root, S_Rythmus = @S_Rythmus, S_Anzahl = '1', S_Anzahl_Termine = '100000000', S_Enddatum = '' WHERE ID_Termine = @ID_Termine ;"
             cmd.Parameters.Clear()
-            AddParameter(cmd, "@Root", Root)
+            AddParameter(cmd, "@Root", If(Serie, ID, 0))
             AddParameter(cmd, "@S_Rythmus", Rythmus)
-            AddParameter(cmd, "@S_Anzahl", Anzahl)
-            AddParameter(cmd, "@S_Anzahl_Termine", Anzahl_Termine)
-            AddParameter(cmd, "@S_Enddatum", Enddatum)
             AddParameter(cmd, "@ID_Termine", ID)
-            Return cmd.ExecuteNonQuery() > 0
+            cmd.ExecuteNonQuery()
         Catch ex As Exception
-            MessageBox.Show(ex.Message, "Fehler: TerminInfo: Setze_Serie", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            Return False
+            MessageBox.Show(ex.Message, "Fehler: TerminInfo: Serie_Festlegen", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
+            cmd.Parameters.Clear()
             conn.close()
         End Try
+        Return Serie
     End Function
 
     ''' <summary>

@@ -216,7 +216,7 @@ Partial Public Class Termine_Beritt
     End Sub
 
     Private Sub CheckBox_Serie_Click(sender As Object, e As EventArgs) Handles CheckBox_Serie.Click
-        CheckBox_Serie.Checked = Termin_Serie.Festlegen(ID_Termine, CheckBox_Serie.Checked, -1) >= 0
+        CheckBox_Serie.Checked = New TerminInfo().Serie_Festlegen(ID_Termine, CheckBox_Serie.Checked, 1)
     End Sub
 
     ''' <summary>

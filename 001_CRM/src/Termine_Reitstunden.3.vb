@@ -428,10 +428,8 @@ Partial Public Class Termine_Reitstunden
         DateTerminEnde.Value = DateTermin.Value
     End Sub
 
-    Private Sub CheckBox_Serie_Click(sender As Object, e As EventArgs) Handles CheckBox_Serie.Click
-        Dim Rythmus As Integer = Termin_Serie.Festlegen(ID_Termine, CheckBox_Serie.Checked, ComboBox_häufigkeit.SelectedIndex)
-        CheckBox_Serie.Checked = Rythmus >= 0
-        If Rythmus >= 0 Then ComboBox_häufigkeit.SelectedIndex = Rythmus
+    Private Sub CheckBox_Serie_Click(sender As Object, e As EventArgs) Handles CheckBox_Serie.Click, ComboBox_häufigkeit.SelectionChangeCommitted
+        CheckBox_Serie.Checked = New TerminInfo().Serie_Festlegen(ID_Termine, CheckBox_Serie.Checked, ComboBox_häufigkeit.SelectedIndex)
     End Sub
 
     ''' <summary>

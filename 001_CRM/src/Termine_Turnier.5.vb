@@ -262,7 +262,7 @@ Partial Public Class Termine_Turnier
     End Sub
 
     Private Sub CheckBox_Serie_Click(sender As Object, e As EventArgs) Handles CheckBox_Serie.Click
-        CheckBox_Serie.Checked = Termin_Serie.Festlegen(ID_Termine, CheckBox_Serie.Checked, -1) >= 0
+        CheckBox_Serie.Checked = New TerminInfo().Serie_Festlegen(ID_Termine, CheckBox_Serie.Checked, 1)
     End Sub
 
     Private Sub DataGridView_Reitstunde_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView_Reitstunde.CellDoubleClick

@@ -420,22 +420,15 @@ Public Class TermineTests
         Dim ID As Integer = CInt(Neu.Get_ID())
         Neu.TextTerminBetreff.Text = "Wurmkur"
         Neu.DateTermin.Value = New Date(2025, 1, 31)
-        Dim Dialoge_gesehen = Dialoge.Bedienen(Sub() Klicken(Neu.CheckBox_Serie),
-                                               Sub(Fenster)
-                                                   Dim Serie = CType(Fenster, CRM.Termin_Serie)
-                                                   Serie.ComboBox_Rythmus.SelectedIndex = 2
-                                                   Serie.NumericUpDown_Anzahl.Value = 3
-                                                   Serie.Button_OK.PerformClick()
-                                               End Sub)
-        Assert.Equal({"Serie festlegen"}, Dialoge_gesehen)
+        Klicken(Neu.CheckBox_Serie)
         Assert.True(Neu.CheckBox_Serie.Checked)
         Neu.ToolStripButton_Speichern.PerformClick()
 
-        ' Monatlich, drei Termine: die Wurzel und zwei Folgetermine am Monatsende
-        Assert.Equal(3, Anzahl("SELECT COUNT(*) FROM Termine WHERE Root = @p0", ID))
-        Assert.Equal("28.02.2025", SQL("SELECT Datum FROM Termine WHERE Root = @p0 AND ID_Termine > @p0 ORDER BY ID_Termine", ID))
-        Assert.Equal("Wurmkur", SQL("SELECT Betreff FROM Termine WHERE Datum = '31.03.2025'"))
-        Assert.Equal("Serie   Monatlich,  endet nach 3 Termien ", New CRM.TerminInfo().Termin_Serie_Info(ID))
+        ' Wöchentlich ohne Enddatum: die Wurzel und die Folgetermine eines Jahres
+        Assert.Equal(53, Anzahl("SELECT COUNT(*) FROM Termine WHERE Root = @p0", ID))
+        Assert.Equal("07.02.2025", SQL("SELECT Datum FROM Termine WHERE Root = @p0 AND ID_Termine > @p0 ORDER BY ID_Termine", ID))
+        Assert.Equal("Wurmkur", SQL("SELECT Betreff FROM Termine WHERE Datum = '30.01.2026'"))
+        Assert.Equal("Serie   Wöchentlich, ohne Enddatum", New CRM.TerminInfo().Termin_Serie_Info(ID))
 
         Dim Löschen As New CRM.Termine
         Löschen.Show()
