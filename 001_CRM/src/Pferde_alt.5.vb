@@ -376,7 +376,7 @@ Partial Public Class Pferde
 
             reader.Close()
             cmd.Parameters.Clear()
-            ' Ort holds the category ID. Its text comes from Pferd_Kat, with 0 or a missing entry
+            ' Kategorie holds the category ID. Its text comes from Pferd_Kat, with 0 or a missing entry
             ' giving an empty combo.
             cmd.CommandText = "SELECT Wert FROM Pferd_Kat where ID = @ID;"
             cmd.Parameters.AddWithValue("@ID", kategorie)

@@ -220,31 +220,11 @@ Partial Public Class Termine_Beritt
     End Sub
 
     ''' <summary>
-    ''' Eine Vorlage (Reitvorlage) gibt die Anzahl der Pferde vor.
+    ''' Die gewählte Vorlage (Reitvorlage) gibt der Zuweisung die Preise vor.
     ''' </summary>
     Private Sub ComboBox_Betreff_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles ComboBox_Betreff.SelectionChangeCommitted
         ID_RV = CInt(ComboBox_Betreff.SelectedValue)
-        Dim Vorlage As Integer = Reitvorlage_Anzahl(ID_RV)
-        If Vorlage > 0 Then NumericUpDown_Anzahl_Reiter.Value = Vorlage
     End Sub
-
-    Private Function Reitvorlage_Anzahl(ByVal ID As Integer) As Integer
-        Dim Anzahl As Integer = 0
-        Try
-            conn.ConnectionString = DatenbankString
-            cmd.Connection = conn
-            conn.Open()
-            cmd.CommandText = "SELECT Anzahl FROM Reitvorlage where ID_RV = @ID_RV"
-            cmd.Parameters.Clear()
-            cmd.Parameters.AddWithValue("@ID_RV", ID)
-            Anzahl = CInt(Val(cmd.ExecuteScalar() & ""))
-        Catch ex As Exception
-        Finally
-            cmd.Parameters.Clear()
-            conn.Close()
-        End Try
-        Return Anzahl
-    End Function
 
     ''' <summary>
     ''' Entfernt das gewählte Pferd mit seiner Buchung, solange diese nicht in Rechnung gestellt ist.

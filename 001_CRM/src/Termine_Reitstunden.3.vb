@@ -323,7 +323,7 @@ Partial Public Class Termine_Reitstunden
     End Sub
 
     ''' <summary>
-    ''' Löscht Termine mit ihren Zuweisungen und nicht abgerechneten Buchungen.
+    ''' Löscht Termine mit ihren Zuweisungen.
     ''' </summary>
     Private Sub Lösche_Termine(ByVal IDs As List(Of Integer))
         Try
@@ -433,24 +433,10 @@ Partial Public Class Termine_Reitstunden
     End Sub
 
     ''' <summary>
-    ''' Eine Vorlage (Reitvorlage) gibt die Anzahl der Reitschüler vor.
+    ''' Die gewählte Vorlage (Reitvorlage) gibt der Zuweisung die Preise vor.
     ''' </summary>
     Private Sub ComboBox_Betreff_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles ComboBox_Betreff.SelectionChangeCommitted
         ID_RV = CInt(ComboBox_Betreff.SelectedValue)
-        Try
-            conn.ConnectionString = DatenbankString
-            cmd.Connection = conn
-            conn.Open()
-            cmd.CommandText = "SELECT Anzahl FROM Reitvorlage where ID_RV = @ID_RV"
-            cmd.Parameters.Clear()
-            cmd.Parameters.AddWithValue("@ID_RV", ID_RV)
-            Dim Anzahl As Integer = CInt(Val(cmd.ExecuteScalar() & ""))
-            If Anzahl > 0 Then NumericUpDown_Anzahl_Reiter.Value = Anzahl
-        Catch ex As Exception
-        Finally
-            cmd.Parameters.Clear()
-            conn.Close()
-        End Try
     End Sub
 
 End Class
