@@ -19,43 +19,9 @@ Public Class BoardsTests
         DB.Dispose()
     End Sub
 
-    ''' <summary>SQL mit den Werten als Parametern @p0, @p1, ...; gibt den ersten Wert zurück</summary>
-    Private Shared Function SQL(ByVal Text As String, ByVal ParamArray Werte() As Object) As Object
-        Dim Schnittstelle As New CRM.DBinterface
-        Dim Verbindung = Schnittstelle.Connection_1()
-        Dim Befehl = Schnittstelle.Command_1()
-        Verbindung.ConnectionString = Schnittstelle.Datenbankstring()
-        Verbindung.Open()
-        Try
-            Befehl.Connection = Verbindung
-            Befehl.CommandText = Text
-            For i As Integer = 0 To Werte.Length - 1
-                Befehl.Parameters.AddWithValue("@p" & i, Werte(i))
-            Next
-            Return Befehl.ExecuteScalar()
-        Finally
-            Verbindung.Close()
-        End Try
-    End Function
-
-    Private Shared Function Neue_ID(ByVal Tabelle As String, ByVal Spalte As String) As Integer
-        Return CInt(SQL("SELECT MAX(" & Spalte & ") FROM " & Tabelle))
-    End Function
-
-    Private Shared Function Kontakt_anlegen(ByVal Namen As String, ByVal Status As String, Optional ByVal Favorit As String = "N", Optional ByVal Besitzer As String = "") As Integer
-        SQL("INSERT INTO Kontakt (Namen, Status, Favorit, Handy, Kategorie) VALUES (@p0, @p1, @p2, @p3, '1')", Namen, Status, Favorit, Besitzer)
-        Return Neue_ID("Kontakt", "ID_Kontakt")
-    End Function
-
     Private Shared Function Benutzer_anlegen(ByVal Nachname As String, ByVal Vorname As String, ByVal RL As String, ByVal Trainer As String) As Integer
         SQL("INSERT INTO EquusUser (Nachname, Vorname, RL, Trainer) VALUES (@p0, @p1, @p2, @p3)", Nachname, Vorname, RL, Trainer)
-        Return Neue_ID("EquusUser", "ID_User")
-    End Function
-
-    Private Shared Function Termin_anlegen(ByVal Betreff As String, ByVal Terminart As String, ByVal Benutzer As Integer, ByVal Tag As Date, Optional ByVal Lot As String = "1", Optional ByVal Trainer As Integer = 0) As Integer
-        SQL("INSERT INTO Termine (Terminart, Status, Datum, Zeit, DatumEnde, ZeitEnde, UNIXTime, UNIXTimeEnde, Betreff, Ort, EquusUser, Lot, ID_Trainer, R, G, B, AZ) VALUES (@p0, '0', @p1, '10:00', @p1, '11:00', @p2, @p2, @p3, 'Reithalle', @p4, @p5, @p6, 255, 255, 255, '2')",
-            Terminart, Tag.ToShortDateString, CStr(CRM.Funktionen.GetTimestamp(Tag)), Betreff, CStr(Benutzer), Lot, Trainer)
-        Return Neue_ID("Termine", "ID_Termine")
+        Return TermineTests.Neue_ID("EquusUser", "ID_User")
     End Function
 
     ''' <summary>Bucht eine Paarung im offenen Terminfenster über den Zuweisungsdialog</summary>
@@ -85,33 +51,21 @@ Public Class BoardsTests
         GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Ziel, {Ereignis})
     End Sub
 
-    ''' <summary>Die Seiten eines Berichts, wie die Vorschau sie erzeugt</summary>
-    Private Shared Function Seiten(ByVal Dokument As Printing.PrintDocument) As Integer
-        Dim Vorschau As New Printing.PreviewPrintController
-        Dokument.PrintController = Vorschau
-        Dokument.Print()
-        Return Vorschau.GetPreviewPageInfo().Length
-    End Function
-
-    Private Shared Function Letzte_Vorschau() As CRM.Drucken_Vorschau
-        Return Testdatenbank.Hauptfenster.DockPanel_Standardansicht.Contents.OfType(Of CRM.Drucken_Vorschau)().Last()
-    End Function
-
     <Fact>
     Public Sub Ausbildungstermin_und_Reitstunde_aus_den_Terminfenstern_stehen_auf_ihren_Boards()
         Dim Ben As Integer = Benutzer_anlegen("Bereiter", "Ben", "J", "N")
         Dim Tina As Integer = Benutzer_anlegen("Trainerin", "Tina", "N", "J")
-        Dim Eva As Integer = Kontakt_anlegen("Eva Stein", "0")
-        Dim Fuego As Integer = Kontakt_anlegen("Fuego", "2", Besitzer:=CStr(Eva))
+        Dim Eva As Integer = TermineTests.Kontakt_anlegen("Eva Stein", "0")
+        Dim Fuego As Integer = TermineTests.Kontakt_anlegen("Fuego", "2", Besitzer:=CStr(Eva))
         SQL("UPDATE Kontakt SET Briefanrede = 'J', ID_Trainer = @p0 WHERE ID_Kontakt = @p1", Tina, Fuego)
-        Dim Anna As Integer = Kontakt_anlegen("Anna Berg", "0")
-        Dim Comet As Integer = Kontakt_anlegen("Comet", "2", Favorit:="J")
+        Dim Anna As Integer = TermineTests.Kontakt_anlegen("Anna Berg", "0")
+        Dim Comet As Integer = TermineTests.Kontakt_anlegen("Comet", "2", Favorit:="J")
 
         ' Ausbildung am Mittwoch, 04.06.2025: Ben reitet Fuego im Lot 2 für Trainerin Tina
         Dim Beritt As New CRM.Termine_Beritt
         Beritt.Show()
         Beritt.NeuerTermin()
-        Dim Training As Integer = Neue_ID("Termine", "ID_Termine")
+        Dim Training As Integer = TermineTests.Neue_ID("Termine", "ID_Termine")
         Beritt.ComboBox_Betreff.Text = "Dressurarbeit"
         Beritt.DateTermin.Value = New Date(2025, 6, 4)
         Beritt.ComboBox_Ausbilder.SelectedValue = Ben
@@ -125,7 +79,7 @@ Public Class BoardsTests
         Dim Stunde As New CRM.Termine_Reitstunden
         Stunde.Show()
         Stunde.NeuerTermin()
-        Dim Reitstunde As Integer = Neue_ID("Termine", "ID_Termine")
+        Dim Reitstunde As Integer = TermineTests.Neue_ID("Termine", "ID_Termine")
         Stunde.ComboBox_Betreff.Text = "Springstunde"
         Stunde.DateTermin.Value = New Date(2025, 6, 5)
         Stunde.NumericUpDown_Anzahl_Reiter.Value = 2
@@ -190,11 +144,11 @@ Public Class BoardsTests
     Public Sub Ein_Pferd_in_ein_anderes_Lot_ziehen_speichert_es_dort_mit_seiner_Buchung()
         Dim Ben As Integer = Benutzer_anlegen("Bereiter", "Ben", "J", "N")
         Dim Tina As Integer = Benutzer_anlegen("Trainerin", "Tina", "N", "J")
-        Dim Eva As Integer = Kontakt_anlegen("Eva Stein", "0")
-        Dim Fuego As Integer = Kontakt_anlegen("Fuego", "2", Besitzer:=CStr(Eva))
+        Dim Eva As Integer = TermineTests.Kontakt_anlegen("Eva Stein", "0")
+        Dim Fuego As Integer = TermineTests.Kontakt_anlegen("Fuego", "2", Besitzer:=CStr(Eva))
         Dim Tag As New Date(2025, 6, 4)
-        Dim Lot1 As Integer = Termin_anlegen("Dressur", "11", Ben, Tag, "1", Tina)
-        Dim Lot3 As Integer = Termin_anlegen("Springen", "11", Ben, Tag, "3", Tina)
+        Dim Lot1 As Integer = TermineTests.Termin_anlegen("Dressur", "11", Ben, Tag, Lot:="1", Trainer:=Tina)
+        Dim Lot3 As Integer = TermineTests.Termin_anlegen("Springen", "11", Ben, Tag, Lot:="3", Trainer:=Tina)
         SQL("INSERT INTO Kontakt_Termine (ID_Termine, ID_Kontakt, ID_Pferd, ID_RK) VALUES (@p0, @p1, @p2, 0)", Lot1, Eva, Fuego)
         SQL("INSERT INTO Posten (ID, ID_Kontakt, ID_Pferd, Postentyp, Postentext) VALUES (@p0, @p1, @p2, '1', 'Beritt')", Lot1, Eva, Fuego)
 
@@ -220,15 +174,15 @@ Public Class BoardsTests
     Public Sub Ein_Pferd_vom_Board_entfernen_außer_sein_Beritt_ist_berechnet()
         Dim Ben As Integer = Benutzer_anlegen("Bereiter", "Ben", "J", "N")
         Dim Tina As Integer = Benutzer_anlegen("Trainerin", "Tina", "N", "J")
-        Dim Eva As Integer = Kontakt_anlegen("Eva Stein", "0")
-        Dim Fuego As Integer = Kontakt_anlegen("Fuego", "2", Besitzer:=CStr(Eva))
+        Dim Eva As Integer = TermineTests.Kontakt_anlegen("Eva Stein", "0")
+        Dim Fuego As Integer = TermineTests.Kontakt_anlegen("Fuego", "2", Besitzer:=CStr(Eva))
         Dim Tag As New Date(2025, 6, 4)
-        Dim Termin As Integer = Termin_anlegen("Dressur", "11", Ben, Tag, "2", Tina)
+        Dim Termin As Integer = TermineTests.Termin_anlegen("Dressur", "11", Ben, Tag, Lot:="2", Trainer:=Tina)
         SQL("INSERT INTO Kontakt_Termine (ID_Termine, ID_Kontakt, ID_Pferd, ID_RK) VALUES (@p0, @p1, @p2, 0)", Termin, Eva, Fuego)
         SQL("INSERT INTO Posten (ID, ID_Kontakt, ID_Pferd, Postentyp, Postentext) VALUES (@p0, @p1, @p2, '1', 'Beritt')", Termin, Eva, Fuego)
-        Dim Posten As Integer = Neue_ID("Posten", "ID_Posten")
+        Dim Posten As Integer = TermineTests.Neue_ID("Posten", "ID_Posten")
         SQL("INSERT INTO Rechnung (ID_Kontakt, Rechnungsnummer) VALUES (@p0, 'R-1')", Eva)
-        SQL("INSERT INTO Rechnung_Posten (ID_Posten, ID_Rechnung) VALUES (@p0, @p1)", Posten, Neue_ID("Rechnung", "ID_Rechnung"))
+        SQL("INSERT INTO Rechnung_Posten (ID_Posten, ID_Rechnung) VALUES (@p0, @p1)", Posten, TermineTests.Neue_ID("Rechnung", "ID_Rechnung"))
 
         Dim Board = Trainingsboard(Tina, Tag)
         Dim Pferd = Karten(Board.TableLayoutPanel_Belegungen).Single(Function(k) k.PferdID = Fuego)
@@ -248,10 +202,10 @@ Public Class BoardsTests
 
     <Fact>
     Public Sub Reitschüler_in_eine_andere_Reitstunde_ziehen_und_sein_Pferd_entfernen()
-        Dim Anna As Integer = Kontakt_anlegen("Anna Berg", "0")
-        Dim Comet As Integer = Kontakt_anlegen("Comet", "2", Favorit:="J")
-        Dim Dienstag As Integer = Termin_anlegen("Longe", "8", 1, New Date(2025, 6, 3))
-        Dim Freitag As Integer = Termin_anlegen("Springen", "8", 1, New Date(2025, 6, 6))
+        Dim Anna As Integer = TermineTests.Kontakt_anlegen("Anna Berg", "0")
+        Dim Comet As Integer = TermineTests.Kontakt_anlegen("Comet", "2", Favorit:="J")
+        Dim Dienstag As Integer = TermineTests.Termin_anlegen("Longe", "8", 1, New Date(2025, 6, 3))
+        Dim Freitag As Integer = TermineTests.Termin_anlegen("Springen", "8", 1, New Date(2025, 6, 6))
         SQL("INSERT INTO Kontakt_Termine (ID_Termine, ID_Kontakt, ID_Pferd, ID_RK) VALUES (@p0, @p1, @p2, 0)", Dienstag, Anna, Comet)
         SQL("INSERT INTO Posten (ID, ID_Kontakt, ID_Pferd, Postentyp, Postentext) VALUES (@p0, @p1, @p2, '1', 'Longe')", Dienstag, Anna, Comet)
 
@@ -318,11 +272,11 @@ Public Class BoardsTests
 
     <Fact>
     Public Sub Reitstundenliste_zeigt_und_druckt_die_Stunden_im_Zeitraum()
-        Dim Anna As Integer = Kontakt_anlegen("Anna Berg", "0")
-        Dim Comet As Integer = Kontakt_anlegen("Comet", "2")
-        Dim Drin As Integer = Termin_anlegen("Springstunde", "8", 1, New Date(2025, 6, 10))
-        Termin_anlegen("Longenstunde", "8", 1, New Date(2025, 6, 20))
-        Termin_anlegen("Dressurarbeit", "11", 1, New Date(2025, 6, 11))
+        Dim Anna As Integer = TermineTests.Kontakt_anlegen("Anna Berg", "0")
+        Dim Comet As Integer = TermineTests.Kontakt_anlegen("Comet", "2")
+        Dim Drin As Integer = TermineTests.Termin_anlegen("Springstunde", "8", 1, New Date(2025, 6, 10))
+        TermineTests.Termin_anlegen("Longenstunde", "8", 1, New Date(2025, 6, 20))
+        TermineTests.Termin_anlegen("Dressurarbeit", "11", 1, New Date(2025, 6, 11))
         SQL("INSERT INTO Kontakt_Termine (ID_Termine, ID_Kontakt, ID_Pferd, ID_RK) VALUES (@p0, @p1, @p2, 0)", Drin, Anna, Comet)
 
         Dim Liste = CRM.My.MyProject.Forms.Reitstunden_Liste
@@ -347,7 +301,7 @@ Public Class BoardsTests
         Assert.Equal("Springstunde", Fenster.ComboBox_Betreff.Text)
 
         Liste.ToolStripButton_Drucken.PerformClick()
-        Dim Dokument = CType(Letzte_Vorschau().PrintPreviewControl_Vorschau.Document, ReportPrinting.ReportDocument)
+        Dim Dokument = Bericht_in_der_Vorschau()
         Dim Bericht = CType(Dokument.ReportMaker, CRM.Drucken_Reitstundenliste)
         Dim Gedruckt As List(Of String) = Nothing
         Meldungen = Dialoge.Bedienen(Sub()
@@ -358,18 +312,17 @@ Public Class BoardsTests
         Assert.Contains("Springstunde (Reithalle)", Gedruckt)
         Assert.Contains("Anna Berg mit Comet", Gedruckt)
         Assert.DoesNotContain("Longenstunde (Reithalle)", Gedruckt)
-        Meldungen = Dialoge.Bedienen(Sub() Assert.Equal(1, Seiten(Dokument)))
-        Assert.Empty(Meldungen)
+        Assert.Empty(Dialoge.Bedienen(Sub() Assert.Equal(1, Seiten(Dokument))))
     End Sub
 
     <Fact>
     Public Sub Ausbildungsliste_zeigt_Pferde_und_Bereiter_und_druckt()
         Dim Ben As Integer = Benutzer_anlegen("Bereiter", "Ben", "J", "N")
-        Dim Eva As Integer = Kontakt_anlegen("Eva Stein", "0")
-        Dim Fuego As Integer = Kontakt_anlegen("Fuego", "2", Besitzer:=CStr(Eva))
-        Dim Drin As Integer = Termin_anlegen("Dressurarbeit", "11", Ben, New Date(2025, 6, 11), "2")
-        Dim Führmaschine As Integer = Termin_anlegen("Führmaschine", "11", 0, New Date(2025, 6, 12))
-        Termin_anlegen("Springstunde", "8", Ben, New Date(2025, 6, 11))
+        Dim Eva As Integer = TermineTests.Kontakt_anlegen("Eva Stein", "0")
+        Dim Fuego As Integer = TermineTests.Kontakt_anlegen("Fuego", "2", Besitzer:=CStr(Eva))
+        Dim Drin As Integer = TermineTests.Termin_anlegen("Dressurarbeit", "11", Ben, New Date(2025, 6, 11), Lot:="2")
+        Dim Führmaschine As Integer = TermineTests.Termin_anlegen("Führmaschine", "11", 0, New Date(2025, 6, 12))
+        TermineTests.Termin_anlegen("Springstunde", "8", Ben, New Date(2025, 6, 11))
         SQL("INSERT INTO Kontakt_Termine (ID_Termine, ID_Kontakt, ID_Pferd, ID_RK) VALUES (@p0, @p1, @p2, 0)", Drin, Eva, Fuego)
 
         Dim Liste = CRM.My.MyProject.Forms.Beritt_Liste
@@ -388,7 +341,7 @@ Public Class BoardsTests
         Assert.Equal("Führmaschine", Liste.DataGridView_Beritt.Rows(1).Cells(5).Value)
 
         Liste.ToolStripButton_Drucken.PerformClick()
-        Dim Dokument = CType(Letzte_Vorschau().PrintPreviewControl_Vorschau.Document, ReportPrinting.ReportDocument)
+        Dim Dokument = Bericht_in_der_Vorschau()
         Dim Bericht = CType(Dokument.ReportMaker, CRM.Drucken_Beritt_Liste)
         Dim Gedruckt As List(Of String) = Nothing
         Meldungen = Dialoge.Bedienen(Sub()
@@ -398,14 +351,13 @@ Public Class BoardsTests
         Assert.Empty(Meldungen)
         Assert.Equal(2, Gedruckt.Count)
         Assert.Equal("Dressurarbeit (Reithalle)" & vbLf & "Teilnehmer:" & vbLf & "Fuego (Eva Stein)" & vbLf & "Bereiter: Bereiter, Ben", Gedruckt(0))
-        Meldungen = Dialoge.Bedienen(Sub() Assert.Equal(1, Seiten(Dokument)))
-        Assert.Empty(Meldungen)
+        Assert.Empty(Dialoge.Bedienen(Sub() Assert.Equal(1, Seiten(Dokument))))
     End Sub
 
     <Fact>
     Public Sub Ausbildungskarte_ausstellen_speichern_und_drucken()
-        Dim Anna As Integer = Kontakt_anlegen("Anna Berg", "0")
-        Dim Comet As Integer = Kontakt_anlegen("Comet", "2")
+        Dim Anna As Integer = TermineTests.Kontakt_anlegen("Anna Berg", "0")
+        Dim Comet As Integer = TermineTests.Kontakt_anlegen("Comet", "2")
 
         Dim Karten_Fenster = CRM.My.MyProject.Forms.Reitkarten
         Dim Meldungen = Dialoge.Bedienen(Sub() Karten_Fenster.Show())
@@ -420,7 +372,7 @@ Public Class BoardsTests
         Karten_Fenster.TextBox_Preis.Text = "120"
         Meldungen = Dialoge.Bedienen(Sub() Karten_Fenster.Button_Ausstellen.PerformClick())
         Assert.Empty(Meldungen)
-        Dim Nummer As Integer = Neue_ID("Reitkarte", "ID_RK")
+        Dim Nummer As Integer = TermineTests.Neue_ID("Reitkarte", "ID_RK")
         Assert.Equal(CStr(Nummer), Karten_Fenster.Text_Nummer.Text)
         Assert.Equal("Anna Berg", Karten_Fenster.Label_Kontakt.Text)
         Assert.Equal("10", Karten_Fenster.Label_Einheiten.Text)
@@ -433,7 +385,7 @@ Public Class BoardsTests
         Assert.Equal("Nur Dressur", SQL("SELECT Bemerkung FROM Reitkarte WHERE ID_RK = @p0", Nummer))
 
         ' Eine Reitstunde, die über die Karte läuft, steht auf ihr.
-        Dim Stunde As Integer = Termin_anlegen("Springstunde", "8", 1, New Date(2025, 6, 10))
+        Dim Stunde As Integer = TermineTests.Termin_anlegen("Springstunde", "8", 1, New Date(2025, 6, 10))
         SQL("INSERT INTO Kontakt_Termine (ID_Termine, ID_Kontakt, ID_Pferd, ID_RK) VALUES (@p0, @p1, @p2, @p3)", Stunde, Anna, Comet, Nummer)
         Karten_Fenster.Text_Nummer.Text = CStr(Nummer)
         Assert.True(Karten_Fenster.LadeReitkarte(Nummer))
@@ -441,10 +393,9 @@ Public Class BoardsTests
         Assert.Equal("Springstunde", Karten_Fenster.DataGridView_Termine.Rows(0).Cells(2).Value)
 
         Karten_Fenster.ToolStripButton_Drucken.PerformClick()
-        Dim Dokument = CType(Letzte_Vorschau().PrintPreviewControl_Vorschau.Document, ReportPrinting.ReportDocument)
+        Dim Dokument = Bericht_in_der_Vorschau()
         Assert.IsType(Of CRM.Drucken_Reitkarten)(Dokument.ReportMaker)
-        Meldungen = Dialoge.Bedienen(Sub() Assert.Equal(1, Seiten(Dokument)))
-        Assert.Empty(Meldungen)
+        Assert.Empty(Dialoge.Bedienen(Sub() Assert.Equal(1, Seiten(Dokument))))
     End Sub
 
     <Fact>
@@ -471,12 +422,12 @@ Public Class BoardsTests
     Public Sub Ein_Ersatzpferd_kommt_mit_seinem_Besitzer_in_einen_freien_Termin()
         Dim Ben As Integer = Benutzer_anlegen("Bereiter", "Ben", "J", "N")
         Dim Tina As Integer = Benutzer_anlegen("Trainerin", "Tina", "N", "J")
-        Dim Eva As Integer = Kontakt_anlegen("Eva Stein", "0")
-        Dim Luna As Integer = Kontakt_anlegen("Luna", "2", Besitzer:=CStr(Eva))
-        Dim Ohne As Integer = Kontakt_anlegen("Ohne Besitzer", "2")
+        Dim Eva As Integer = TermineTests.Kontakt_anlegen("Eva Stein", "0")
+        Dim Luna As Integer = TermineTests.Kontakt_anlegen("Luna", "2", Besitzer:=CStr(Eva))
+        Dim Ohne As Integer = TermineTests.Kontakt_anlegen("Ohne Besitzer", "2")
         SQL("UPDATE Kontakt SET Briefanrede = 'J', ID_Trainer = @p0 WHERE Status = '2'", Tina)
         Dim Tag As New Date(2025, 6, 4)
-        Dim Termin As Integer = Termin_anlegen("Dressur", "11", Ben, Tag, "2", Tina)
+        Dim Termin As Integer = TermineTests.Termin_anlegen("Dressur", "11", Ben, Tag, Lot:="2", Trainer:=Tina)
 
         Dim Board = Trainingsboard(Tina, Tag)
         Dim Ersatz = Karten(Board.TableLayoutPanel_Spare)
@@ -499,18 +450,17 @@ Public Class BoardsTests
     <Fact>
     Public Sub Trainingsboard_drucken()
         Dim Ben As Integer = Benutzer_anlegen("Bereiter", "Ben", "J", "N")
-        Dim Fuego As Integer = Kontakt_anlegen("Fuego", "2")
-        Dim Termin As Integer = Termin_anlegen("Dressur", "11", Ben, New Date(2025, 6, 4), "1")
+        Dim Fuego As Integer = TermineTests.Kontakt_anlegen("Fuego", "2")
+        Dim Termin As Integer = TermineTests.Termin_anlegen("Dressur", "11", Ben, New Date(2025, 6, 4), Lot:="1")
         SQL("INSERT INTO Kontakt_Termine (ID_Termine, ID_Kontakt, ID_Pferd, ID_RK) VALUES (@p0, @p1, @p1, 0)", Termin, Fuego)
         Dim Board = Trainingsboard(0, New Date(2025, 6, 4))
 
         Dim Meldungen = Dialoge.Bedienen(Sub() Board.Button_Drucken.PerformClick())
         Assert.Empty(Meldungen)
-        Dim Dokument = CType(Letzte_Vorschau().PrintPreviewControl_Vorschau.Document, ReportPrinting.ReportDocument)
+        Dim Dokument = Bericht_in_der_Vorschau()
         Assert.Same(Board.ReportDocument_Futterplan, Dokument)
         Assert.IsType(Of CRM.Drucken_Kalender)(Dokument.ReportMaker)
-        Meldungen = Dialoge.Bedienen(Sub() Assert.Equal(1, Seiten(Dokument)))
-        Assert.Empty(Meldungen)
+        Assert.Empty(Dialoge.Bedienen(Sub() Assert.Equal(1, Seiten(Dokument))))
     End Sub
 
 End Class

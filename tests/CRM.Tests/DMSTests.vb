@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports WeifenLuo.WinFormsUI.Docking
 
 ''' <summary>
@@ -8,7 +7,7 @@ Imports WeifenLuo.WinFormsUI.Docking
 ''' </summary>
 Public Class DMSTests
 
-    Private ReadOnly Host As New Form With {.Size = New Size(1400, 900)}
+    Private Host As Form
     Private Datenbank As Testdatenbank
 
     Public Sub New()
@@ -18,52 +17,20 @@ Public Class DMSTests
     Private Function Starten(Optional ByVal MariaDB As Boolean = False) As CRM.DMS
         Datenbank = If(MariaDB, Testdatenbank.MariaDB(), Testdatenbank.SQLite())
         Testdatenbank.Hauptfenster.Benutzer_ID = "1"
-        Host.Controls.Add(Testdatenbank.Hauptfenster.DockPanel_Standardansicht)
-        Host.Show()
+        Host = Dockbereich()
         Testdatenbank.Hauptfenster.ToolStripButton_Nav_DMS.PerformClick()
         Application.DoEvents()
         Return CRM.My.MyProject.Forms.DMS
     End Function
 
     Private Sub Beenden()
-        For Each Fenster In Testdatenbank.Hauptfenster.DockPanel_Standardansicht.Contents.ToList()
-            Fenster.DockHandler.Form.Dispose()
-        Next
-        Host.Dispose()
-        CRM.My.MyProject.Forms.DMS = Nothing
-        CRM.My.MyProject.Forms.Kontakt = Nothing
-        CRM.My.MyProject.Forms.MDI = Nothing
+        Dockbereich_schliessen(Host)
         Datenbank.Dispose()
     End Sub
-
-    Private Shared Function SQL(ByVal Befehl As String, ByVal ParamArray Werte() As Object) As Object
-        Dim DBI As New CRM.DBinterface
-        Dim Verbindung = DBI.Connection_1
-        Verbindung.ConnectionString = DBI.Datenbankstring
-        Verbindung.Open()
-        Try
-            Dim Kommando = DBI.Command_1
-            Kommando.Connection = Verbindung
-            Kommando.CommandText = Befehl
-            For i As Integer = 0 To Werte.Length - 1
-                Kommando.Parameters.AddWithValue("@p" & i, Werte(i))
-            Next
-            Return Kommando.ExecuteScalar()
-        Finally
-            Verbindung.Close()
-        End Try
-    End Function
 
     Private Shared Function Zahl(ByVal Befehl As String, ByVal ParamArray Werte() As Object) As Long
         Return Convert.ToInt64(SQL(Befehl, Werte))
     End Function
-
-    Private Shared Sub Klicken(ByVal Liste As DataGridView, ByVal Zeile As Integer, Optional ByVal Doppelt As Boolean = False)
-        Liste.CurrentCell = Liste.Rows(Zeile).Cells(Liste.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.Visible).Index)
-        GetType(DataGridView).GetMethod(If(Doppelt, "OnCellDoubleClick", "OnCellClick"), BindingFlags.Instance Or BindingFlags.NonPublic) _
-            .Invoke(Liste, {New DataGridViewCellEventArgs(Liste.CurrentCell.ColumnIndex, Zeile)})
-        Application.DoEvents()
-    End Sub
 
     Private Shared Function Knoten(ByVal Baum As TreeView, ByVal Text As String) As TreeNode
         Return Baum.Nodes(0).Nodes.Cast(Of TreeNode).FirstOrDefault(Function(n) n.Text = Text)
@@ -136,21 +103,21 @@ Public Class DMSTests
             ' In eine Mappe der Kategorie Verträge verschieben
             Mappe_anlegen(Fenster, "Hufbeschlag Vertrag", "Verträge")
             Fenster.TreeView_DMS_Kategorie.SelectedNode = Knoten(Fenster.TreeView_DMS_Kategorie, "Allgemein")
-            Klicken(Fenster.DataGridDokumentListe, 0)
+            Zeile_klicken(Fenster.DataGridDokumentListe, 0)
             Fenster.DataGridDMS_Minis.Rows(0).Selected = True
             Dim Fenstertitel = Dialoge.Bedienen(Sub() Fenster.ButtonDMS_Move.PerformClick(),
                                                 Sub(Dialog)
                                                     Dim Verschieben = DirectCast(Dialog, CRM.DMS_Verschieben)
                                                     Assert.Equal(2, Verschieben.DataGridDokumentListe.Rows.Count)
                                                     Verschieben.TreeView_DMS_Kategorie.SelectedNode = Verschieben.TreeView_DMS_Kategorie.Nodes(0).Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "Verträge")
-                                                    Klicken(Verschieben.DataGridDokumentListe, 0)
+                                                    Zeile_klicken(Verschieben.DataGridDokumentListe, 0)
                                                     Verschieben.ButtonDMS_Verschieben.PerformClick()
                                                 End Sub)
             Assert.Equal({"Dokument verschieben"}, Fenstertitel)
             Assert.Equal(0, Fenster.DataGridDMS_Minis.Rows.Count)
             Fenster.TreeView_DMS_Kategorie.SelectedNode = Knoten(Fenster.TreeView_DMS_Kategorie, "Verträge")
             Assert.Equal({"Hufbeschlag Vertrag"}, Titel(Fenster.DataGridDokumentListe))
-            Klicken(Fenster.DataGridDokumentListe, 0)
+            Zeile_klicken(Fenster.DataGridDokumentListe, 0)
             Assert.Equal(1, Fenster.DataGridDMS_Minis.Rows.Count)
             Dim Ziel As Long = Zahl("SELECT ID_DMS FROM DMS WHERE Titel = 'Hufbeschlag Vertrag'")
             Assert.Equal(Ziel, Zahl("SELECT ID_DMS FROM Dokument"))
@@ -166,7 +133,7 @@ Public Class DMSTests
             Karte.KontaktDetails()
             Assert.Equal("Dokumente (1)", Karte.TabPage_Dokumente.Text)
             Assert.Equal("Hufbeschlag Vertrag", Karte.DataGridViewKontakte_DMS.Rows(0).Cells(2).Value)
-            Klicken(Karte.DataGridViewKontakte_DMS, 0, True)
+            Zeile_klicken(Karte.DataGridViewKontakte_DMS, 0, True)
             Dim Geöffnet = Testdatenbank.Hauptfenster.DockPanel_Standardansicht.Contents.OfType(Of CRM.DMS_Mappe).Single()
             Assert.Equal("Dokumentenmappe Hufbeschlag Vertrag", Geöffnet.Text)
             Assert.True(Geöffnet.SplitContainer2.Panel1Collapsed)
@@ -240,7 +207,7 @@ Public Class DMSTests
             Assert.Equal({"Hufschmied März"}, Titel(Fenster.DataGridDokumentListe))
 
             ' Ohne Haken keine Wiedervorlage mehr; ohne das Recht kein Löschen
-            Klicken(Fenster.DataGridDokumentListe, 0)
+            Zeile_klicken(Fenster.DataGridDokumentListe, 0)
             Assert.True(Fenster.CheckBox_Wiedervorlage.Checked)
             Fenster.CheckBox_Wiedervorlage.Checked = False
             Fenster.ButtonDMS_Ändern.PerformClick()
@@ -298,12 +265,12 @@ Public Class DMSTests
             Dim Fenstertitel = Dialoge.Bedienen(Sub() Email.PDFArchivierenToolStripMenuItem.PerformClick(),
                                                 Sub(Dialog)
                                                     Dim Archiv = DirectCast(Dialog, CRM.DMS_Verschieben)
-                                                    Klicken(Archiv.DataGridDokumentListe, 0)
+                                                    Zeile_klicken(Archiv.DataGridDokumentListe, 0)
                                                     Archiv.Button_Auswählen.PerformClick()
                                                 End Sub)
             Assert.Equal({"PDF Anhang archivieren "}, Fenstertitel)
             Assert.Equal(2L, Zahl("SELECT count(*) FROM Dokument WHERE ID_DMS = (SELECT ID_DMS FROM DMS WHERE Titel = 'Post')"))
-            Klicken(Fenster.DataGridDokumentListe, 0)
+            Zeile_klicken(Fenster.DataGridDokumentListe, 0)
             Assert.Equal(2, Fenster.DataGridDMS_Minis.Rows.Count)
             Assert.Equal(New Size(417, 208), Fenster.PictureBoxDokument.Image.Size)
             Email.Dispose()
@@ -322,15 +289,12 @@ Public Class DMSTests
             Seite_archivieren(Fenster, Bild)
             Seite_archivieren(Fenster, Bild)
             Fenster.Button5.PerformClick()
-            Dim Vorschau = Testdatenbank.Hauptfenster.DockPanel_Standardansicht.Contents.OfType(Of CRM.Drucken_Vorschau).Single()
-            Dim Dokument = DirectCast(Vorschau.PrintPreviewControl_Vorschau.Document, ReportPrinting.ReportDocument)
+            Dim Dokument = Bericht_in_der_Vorschau()
             Assert.IsType(Of CRM.Drucken_DMS_Mappe)(Dokument.ReportMaker)
             Assert.Equal(2, Dokument.TotalPages)
-            Vorschau.Close()
 
             Fenster.ToolStripMenuItemDMS_PicBox_Drucken.PerformClick()
-            Vorschau = Testdatenbank.Hauptfenster.DockPanel_Standardansicht.Contents.OfType(Of CRM.Drucken_Vorschau).Single()
-            Dokument = DirectCast(Vorschau.PrintPreviewControl_Vorschau.Document, ReportPrinting.ReportDocument)
+            Dokument = Bericht_in_der_Vorschau()
             Dim Seite = DirectCast(Dokument.ReportMaker, CRM.Drucken_DMS_Dokument)
             Assert.Equal("Equidenpass Luna", Seite.DocumentHeaderText)
             Assert.Equal(New Size(300, 400), Seite.dokument.Size)

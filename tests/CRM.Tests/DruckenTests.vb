@@ -1,6 +1,5 @@
 Imports System.Globalization
 Imports System.Text.RegularExpressions
-Imports WeifenLuo.WinFormsUI.Docking
 
 ''' <summary>
 ''' Drucken (issue 3): die offenen Posten, deren Tabelle über mehrere Seiten läuft, aus der Vorschau
@@ -14,24 +13,6 @@ Public Class DruckenTests
         Public Text As String
         Public Links, Oben, Unten As Double
     End Class
-
-    Private Shared Function SQL(Befehl As String, ParamArray Werte() As Object) As Object
-        Dim dbif As New CRM.DBinterface
-        Dim conn As Object = dbif.Connection_1()
-        Dim cmd As Object = dbif.Command_1()
-        conn.ConnectionString = dbif.Datenbankstring()
-        cmd.Connection = conn
-        cmd.CommandText = Befehl
-        For i As Integer = 0 To Werte.Length - 1
-            cmd.Parameters.AddWithValue("@p" & i, Werte(i))
-        Next
-        conn.Open()
-        Try
-            Return cmd.ExecuteScalar()
-        Finally
-            conn.Close()
-        End Try
-    End Function
 
     ''' <summary>Die Wörter jeder Seite einer PDF-Datei</summary>
     Private Shared Function Seiten(Datei As String) As List(Of List(Of Wort))
@@ -70,9 +51,7 @@ Public Class DruckenTests
             Dim MDI As CRM.MDI = Testdatenbank.Hauptfenster
             MDI.Benutzer_ID = "1"
             MDI.LadeMandantVariablen(1)
-            Dim Bereich As New Form With {.Width = 1200, .Height = 800}
-            Bereich.Controls.Add(MDI.DockPanel_Standardansicht)
-            Bereich.Show()
+            Dim Bereich As Form = Dockbereich()
             Dim Ordner As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
             Dim Datei As String = Nothing
             Try
@@ -116,12 +95,7 @@ Public Class DruckenTests
                 Next
             Finally
                 If Datei IsNot Nothing Then IO.File.Delete(Datei)
-                For Each Inhalt As IDockContent In MDI.DockPanel_Standardansicht.Contents.ToList()
-                    Inhalt.DockHandler.Form.Dispose()
-                Next
-                Bereich.Dispose()
-                CRM.My.MyProject.Forms.Posten = Nothing
-                CRM.My.MyProject.Forms.MDI = Nothing
+                Dockbereich_schliessen(Bereich)
             End Try
         End Using
     End Sub

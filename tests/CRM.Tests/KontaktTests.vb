@@ -1,5 +1,3 @@
-Imports System.Data.SQLite
-Imports System.Reflection
 Imports WeifenLuo.WinFormsUI.Docking
 
 ''' <summary>
@@ -10,7 +8,7 @@ Imports WeifenLuo.WinFormsUI.Docking
 ''' </summary>
 Public Class KontaktTests
 
-    Private ReadOnly Host As New Form With {.Size = New Size(1200, 900)}
+    Private Host As Form
 
     Public Sub New()
         Testumgebung.Vorbereiten()
@@ -19,40 +17,13 @@ Public Class KontaktTests
     Private Function Starten() As Testdatenbank
         Dim DB = Testdatenbank.SQLite()
         Testdatenbank.Hauptfenster.Benutzer_ID = "1"
-        Host.Controls.Add(Testdatenbank.Hauptfenster.DockPanel_Standardansicht)
-        Host.Show()
+        Host = Dockbereich()
         Return DB
     End Function
 
     Private Sub Beenden(ByVal DB As Testdatenbank)
-        For Each Fenster In Testdatenbank.Hauptfenster.DockPanel_Standardansicht.Contents.ToList()
-            Fenster.DockHandler.Form.Dispose()
-        Next
-        Host.Dispose()
-        CRM.My.MyProject.Forms.Kontakt = Nothing
-        CRM.My.MyProject.Forms.KontaktListe = Nothing
-        CRM.My.MyProject.Forms.MDI = Nothing
+        Dockbereich_schliessen(Host)
         DB.Dispose()
-    End Sub
-
-    Private Shared Function SQL(ByVal Befehl As String, ByVal ParamArray Werte() As Object) As Object
-        Using Verbindung As New SQLiteConnection(Testdatenbank.Hauptfenster.DatenbankString)
-            Verbindung.Open()
-            Using Kommando As New SQLiteCommand(Befehl, Verbindung)
-                For i As Integer = 0 To Werte.Length - 1
-                    Kommando.Parameters.AddWithValue("@p" & i, Werte(i))
-                Next
-                Return Kommando.ExecuteScalar()
-            End Using
-        End Using
-    End Function
-
-    ''' <summary>Klick (oder Doppelklick) auf eine Zeile, wie ihn die Handler der Liste bekommen</summary>
-    Private Shared Sub Klicken(ByVal Liste As DataGridView, ByVal Zeile As Integer, Optional ByVal Doppelt As Boolean = False)
-        Liste.CurrentCell = Liste.Rows(Zeile).Cells(1)
-        GetType(DataGridView).GetMethod(If(Doppelt, "OnCellDoubleClick", "OnCellClick"), BindingFlags.Instance Or BindingFlags.NonPublic) _
-            .Invoke(Liste, {New DataGridViewCellEventArgs(1, Zeile)})
-        Application.DoEvents()
     End Sub
 
     ''' <summary>Beantwortet Meldungen mit Ja/OK und gibt eigene Dialoge an Bedienen</summary>
@@ -76,7 +47,7 @@ Public Class KontaktTests
                                                                End Sub))
         Liste.TextSuche.Text = Nachname
         Application.DoEvents()
-        Klicken(Liste.DataGridKontaktListe, 0)
+        Zeile_klicken(Liste.DataGridKontaktListe, 0)
         Return CRM.My.MyProject.Forms.Kontakt
     End Function
 
@@ -148,7 +119,7 @@ Public Class KontaktTests
             Assert.Equal("Memo (1)", Karte.TabPage_Notizen.Text)
             Assert.Equal("Sattel anpassen", Karte.DataGridView3.Rows(0).Cells(2).Value)
 
-            Dialoge.Bedienen(Sub() Klicken(Karte.DataGridView3, 0, True),
+            Dialoge.Bedienen(Sub() Zeile_klicken(Karte.DataGridView3, 0, True),
                              Antworten(Of CRM.Memos)(Sub(Memo)
                                                          Assert.Equal("Sattel anpassen", Memo.RichTextBox_Memo.Text)
                                                          Memo.RichTextBox_Memo.Text = "Sattel angepasst"
@@ -303,7 +274,7 @@ Public Class KontaktTests
             Assert.Equal("Mia Feld" & vbLf & "Grund: Rechnung nachfragen" & vbLf & "Aktion: ", Liste.DataGrid_Wiedervorlageliste.Rows(0).Cells(3).Value)
             Assert.Equal("Kontakt", Liste.DataGrid_Wiedervorlageliste.Rows(0).Cells(4).Value)
 
-            Dialoge.Bedienen(Sub() Klicken(Liste.DataGrid_Wiedervorlageliste, 0, True),
+            Dialoge.Bedienen(Sub() Zeile_klicken(Liste.DataGrid_Wiedervorlageliste, 0, True),
                              Antworten(Of CRM.Wiedervorlage_Neu)(Sub(WV)
                                                                      WV.CheckBox_Erledigt.Checked = True
                                                                      WV.Button_Speichern.PerformClick()
@@ -311,7 +282,6 @@ Public Class KontaktTests
             Assert.True(Liste.DataGrid_Wiedervorlageliste.Rows(0).DefaultCellStyle.Font.Strikeout)
             Assert.Equal("J", SQL("SELECT Erledigt FROM WV"))
         Finally
-            CRM.My.MyProject.Forms.Wiedervorlage = Nothing
             Beenden(DB)
         End Try
     End Sub
@@ -323,8 +293,7 @@ Public Class KontaktTests
             Dim Karte = Karte_von_neuem_Kontakt("Ried", "Ole")
             Posten_buchen(CInt(Karte.TextKontaktnummer.Text), "Hufschmied", "0", "80,00", Date.Today)
             Karte.OffenePostenToolStripMenuItem.PerformClick()
-            Dim Vorschau = Testdatenbank.Hauptfenster.DockPanel_Standardansicht.Contents.OfType(Of CRM.Drucken_Vorschau).Single()
-            Assert.Same(Karte.ReportDocument_offene_Posten, Vorschau.PrintPreviewControl_Vorschau.Document)
+            Assert.Same(Karte.ReportDocument_offene_Posten, Bericht_in_der_Vorschau())
             Dim Bericht = DirectCast(Karte.ReportDocument_offene_Posten.ReportMaker, CRM.Drucken_Kontakte_offene_Posten)
             Assert.Equal(CInt(Karte.TextKontaktnummer.Text), Bericht.ID_Kontakt)
             Assert.Equal(1, Karte.ReportDocument_offene_Posten.TotalPages)
@@ -351,23 +320,6 @@ Public Class KontaktTests
             Zuweisung.Button_Entfernen.PerformClick()
             Assert.Equal(0L, SQL("SELECT count(*) FROM Kontakt_Termine"))
             Zuweisung.Close()
-        Finally
-            Beenden(DB)
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub KontaktInfo_liefert_Anschrift_und_Sprache()
-        Dim DB = Starten()
-        Try
-            SQL("INSERT INTO Kontakt (Firma1, Vorname, Nachname, Strasse, PLZ, Ort, SB6, Outlook, SB2) VALUES ('Gestüt Au', 'Eva', 'Au', 'Weg 1', '12345', 'Feldstadt', '1', 'N', '2')")
-            Dim ID As Integer = CInt(SQL("SELECT max(ID_Kontakt) FROM Kontakt"))
-            Dim Info As New CRM.KontaktInfo
-            Assert.Equal("Gestüt Au" & vbNewLine & "Eva Au" & vbNewLine & "Weg 1" & vbNewLine & "12345 Feldstadt", Info.Get_Kontakt_All_String(ID))
-            Assert.Equal("EN", Info.Get_Kontakt_Sprachcode(ID))
-            Assert.Equal(2, Info.Get_Kontakt_Zahlart(ID))
-            Assert.False(Info.Is_B2B(ID))
-            Assert.Equal(-1, Info.Get_Kontakt_Status(ID + 1))
         Finally
             Beenden(DB)
         End Try

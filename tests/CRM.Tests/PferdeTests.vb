@@ -8,51 +8,25 @@ Imports WeifenLuo.WinFormsUI.Docking
 Public Class PferdeTests
 
     ''' <summary>
-    ''' Das Hauptfenster (Standardinstanz) mit seinem Dockbereich. MDI_Load (Anmeldung, Lizenz) läuft
-    ''' nicht: Benutzer 1 gilt als angemeldet (wie nach LoginForm); der Dockbereich wird in einem eigenen
-    ''' Fenster gezeigt, damit die Pferdefenster darin laden.
+    ''' MDI_Load (Anmeldung, Lizenz) läuft nicht: Benutzer 1 gilt als angemeldet (wie nach LoginForm); die
+    ''' Pferdefenster laden im Dockbereich des Hauptfensters.
     ''' </summary>
-    Private Shared Function Hauptfenster() As CRM.MDI
-        Dim MDI As CRM.MDI = Testdatenbank.Hauptfenster
-        MDI.Benutzer_ID = "1"
-        Dim Bereich As DockPanel = MDI.DockPanel_Standardansicht
-        If Bereich.FindForm() Is MDI OrElse Bereich.FindForm() Is Nothing OrElse Bereich.FindForm().IsDisposed Then
-            Dim Fenster As New Form With {.Width = 1200, .Height = 800, .Text = "Dockbereich"}
-            Fenster.Controls.Add(Bereich)
-            Fenster.Show()
-        End If
-        Return MDI
+    Private Shared Function Starten() As Form
+        Testdatenbank.Hauptfenster.Benutzer_ID = "1"
+        Return Dockbereich()
     End Function
 
-    ''' <summary>Schließt, was die Tests im Hauptfenster geöffnet haben (die Datenbank wird danach gelöscht).</summary>
-    Private Shared Sub Aufräumen()
-        For Each Inhalt As IDockContent In Hauptfenster().DockPanel_Standardansicht.Contents.ToList()
-            Inhalt.DockHandler.Close()
-        Next
-        Application.DoEvents()
-    End Sub
-
-    ''' <summary>Zeigt das Fenster im Dockbereich; Meldungen, die es dabei öffnet, lassen den Test scheitern.</summary>
+    ''' <summary>Zeigt das Fenster im Dockbereich; eine Meldung dabei lässt den Test scheitern.</summary>
     Private Shared Sub Zeigen(Inhalt As DockContent)
-        Dim Texte As New List(Of String)
-        Dialoge.Bedienen(Sub()
-                             Inhalt.Show(Hauptfenster().DockPanel_Standardansicht, DockState.Document)
-                             Application.DoEvents()
-                         End Sub, Sub(Fenster)
-                                      Texte.Add(Fenster.Text & ": " & String.Join(" ", Fenster.Controls.Cast(Of Control).Select(Function(c) c.Text)))
-                                      Fenster.Close()
-                                  End Sub)
-        Assert.Empty(Texte)
+        Assert.Empty(Dialoge.Bedienen(Sub()
+                                          Inhalt.Show(Testdatenbank.Hauptfenster.DockPanel_Standardansicht, DockState.Document)
+                                          Application.DoEvents()
+                                      End Sub))
     End Sub
 
-    ''' <summary>Klickt wie der Anwender; Meldungen, die dabei aufgehen, lassen den Test scheitern.</summary>
+    ''' <summary>Klickt wie der Anwender; eine Meldung dabei lässt den Test scheitern.</summary>
     Private Shared Sub Klicken(Knopf As Object)
-        Dim Texte As New List(Of String)
-        Dialoge.Bedienen(Sub() Knopf.PerformClick(), Sub(Fenster)
-                                                         Texte.Add(Knopf.Name & " - " & Fenster.Text & ": " & String.Join(" ", Fenster.Controls.Cast(Of Control).Select(Function(c) c.Text)))
-                                                         Fenster.Close()
-                                                     End Sub)
-        Assert.Empty(Texte)
+        Assert.Empty(Dialoge.Bedienen(Sub() Knopf.PerformClick()))
     End Sub
 
     ''' <summary>Legt eine Kategoriezeile über den Dialog Kategorie an, wie Neue Kategorie ihn öffnet.</summary>
@@ -71,25 +45,6 @@ Public Class PferdeTests
 
     Private Shared Function Zeilen(Tabelle As DataGridView, Spalte As Integer) As List(Of String)
         Return Tabelle.Rows.Cast(Of DataGridViewRow).Select(Function(z) If(z.Cells(Spalte).Value, "").ToString).ToList()
-    End Function
-
-    ''' <summary>SQL mit Parametern @p0, @p1, … über die Verbindung des Programms.</summary>
-    Private Shared Function SQL(Befehl As String, ParamArray Werte() As Object) As Object
-        Dim dbif As New CRM.DBinterface
-        Dim conn As Object = dbif.Connection_1()
-        Dim cmd As Object = dbif.Command_1()
-        conn.ConnectionString = dbif.Datenbankstring
-        cmd.Connection = conn
-        conn.Open()
-        Try
-            cmd.CommandText = Befehl
-            For i As Integer = 0 To Werte.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, Werte(i))
-            Next
-            Return cmd.ExecuteScalar()
-        Finally
-            conn.Close()
-        End Try
     End Function
 
     ''' <summary>Die Pferdeliste, wie Navigation > Pferde sie öffnet (Standardinstanz).</summary>
@@ -155,44 +110,45 @@ Public Class PferdeTests
     <Fact>
     Public Sub Pferd_anlegen_finden_öffnen_ändern_löschen()
         Using DB = Testdatenbank.SQLite()
+            Dim Host As Form = Starten()
             Try
-            Dim ID_Kat As Integer = Kategorie_anlegen("Pferd_Kat", "Turnierpferde")
+                Dim ID_Kat As Integer = Kategorie_anlegen("Pferd_Kat", "Turnierpferde")
 
-            Dim ID As Integer = Pferd_anlegen("Fury", "DE 431310001", "Turnierpferde", 1)
-            Assert.True(ID > 0)
+                Dim ID As Integer = Pferd_anlegen("Fury", "DE 431310001", "Turnierpferde", 1)
+                Assert.True(ID > 0)
 
-            Dim Liste As CRM.Pferdeliste = Pferdeliste()
-            Dim Knoten As TreeNode = Liste.TreeViewKontakte.Nodes(0).Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "Turnierpferde")
-            Liste.TreeViewKontakte.SelectedNode = Knoten
-            Application.DoEvents()
-            Assert.Equal(ID_Kat, CInt(Knoten.Tag))
-            Assert.Equal({ID.ToString}, Zeilen(Liste.DataGridKontaktListe, 0))
+                Dim Liste As CRM.Pferdeliste = Pferdeliste()
+                Dim Knoten As TreeNode = Liste.TreeViewKontakte.Nodes(0).Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "Turnierpferde")
+                Liste.TreeViewKontakte.SelectedNode = Knoten
+                Application.DoEvents()
+                Assert.Equal(ID_Kat, CInt(Knoten.Tag))
+                Assert.Equal({ID.ToString}, Zeilen(Liste.DataGridKontaktListe, 0))
 
-            Liste.TextSuche.Text = "431310"
-            Application.DoEvents()
-            Assert.Contains(ID.ToString, Zeilen(Liste.DataGridKontaktListe, 0))
-            Liste.Close()
+                Liste.TextSuche.Text = "431310"
+                Application.DoEvents()
+                Assert.Contains(ID.ToString, Zeilen(Liste.DataGridKontaktListe, 0))
+                Liste.Close()
 
-            Dim Karte As CRM.Pferde = Karte_öffnen(ID)
-            Assert.Equal("Fury", Karte.Text_Pferdenamen.Text)
-            Assert.Equal("DE 431310001", Karte.Text_Lebensnummer.Text)
-            Assert.Equal("Turnierpferde", Karte.ComboBox_Kategorie.Text)
-            Assert.Equal(1, Karte.ComboBox_Geschlecht.SelectedIndex)
-            Assert.Contains(Karte.TabPage_Zuchtdaten_Stuten, Karte.TabControl1.TabPages.Cast(Of TabPage))
+                Dim Karte As CRM.Pferde = Karte_öffnen(ID)
+                Assert.Equal("Fury", Karte.Text_Pferdenamen.Text)
+                Assert.Equal("DE 431310001", Karte.Text_Lebensnummer.Text)
+                Assert.Equal("Turnierpferde", Karte.ComboBox_Kategorie.Text)
+                Assert.Equal(1, Karte.ComboBox_Geschlecht.SelectedIndex)
+                Assert.Contains(Karte.TabPage_Zuchtdaten_Stuten, Karte.TabControl1.TabPages.Cast(Of TabPage))
 
-            Karte.Text_Rasse.Text = "Trakehner"
-            Karte.RichTextBox_Futter_1.Text = "2 kg Hafer"
-            Klicken(Karte.ToolStripButton_Ändern)
-            Dim Info As New CRM.PferdeInfo
-            Assert.Equal("Trakehner", Info.Get_Pferd_Rasse_String(ID))
-            Assert.Equal("2 kg Hafer", Info.Get_Pferd_Futterplan_Array(CStr(ID))(0))
-            Assert.Equal("Turnierpferde", Karte_öffnen(ID).ComboBox_Kategorie.Text)
+                Karte.Text_Rasse.Text = "Trakehner"
+                Karte.RichTextBox_Futter_1.Text = "2 kg Hafer"
+                Klicken(Karte.ToolStripButton_Ändern)
+                Dim Info As New CRM.PferdeInfo
+                Assert.Equal("Trakehner", Info.Get_Pferd_Rasse_String(ID))
+                Assert.Equal("2 kg Hafer", Info.Get_Pferd_Futterplan_Array(CStr(ID))(0))
+                Assert.Equal("Turnierpferde", Karte_öffnen(ID).ComboBox_Kategorie.Text)
 
-            Dim Meldungen = Dialoge.Bedienen(Sub() Karte.ToolStripButton_Löschen.PerformClick(), Dialoge.Knopf("Ja", "Yes", "OK"))
-            Assert.Equal(0, CInt(SQL("SELECT count(*) FROM Kontakt WHERE ID_Kontakt = @p0", ID)))
-            Assert.True(Karte.IsDisposed)
+                Dim Meldungen = Dialoge.Bedienen(Sub() Karte.ToolStripButton_Löschen.PerformClick(), Dialoge.Knopf("Ja", "Yes", "OK"))
+                Assert.Equal(0, CInt(SQL("SELECT count(*) FROM Kontakt WHERE ID_Kontakt = @p0", ID)))
+                Assert.True(Karte.IsDisposed)
             Finally
-                Aufräumen()
+                Dockbereich_schliessen(Host)
             End Try
         End Using
     End Sub
@@ -200,21 +156,22 @@ Public Class PferdeTests
     <Fact>
     Public Sub Impfung_und_Besamung_in_den_Reitern_der_Karte()
         Using DB = Testdatenbank.SQLite()
+            Dim Host As Form = Starten()
             Try
-            Dim ID As Integer = Pferd_anlegen("Stella", "DE 1", Nothing, 1)
-            For Each Termin In {New Object() {"1", "2", "Tetanus", "01.03.2024"}, New Object() {"6", "2", "Besamung", "10.04.2024"}}
-                SQL("INSERT INTO Termine (Terminart, Status, Betreff, Datum, DatumEnde, UNIXTime, UNIXTimeEnde) VALUES (@p0, @p1, @p2, @p3, @p3, @p4, @p4)", Termin(0), Termin(1), Termin(2), Termin(3), CStr(CRM.Funktionen.GetTimestamp(CDate(Termin(3)))))
-                SQL("INSERT INTO Kontakt_Termine (ID_Termine, ID_Kontakt) VALUES ((SELECT max(ID_Termine) FROM Termine), @p0)", ID)
-            Next
+                Dim ID As Integer = Pferd_anlegen("Stella", "DE 1", Nothing, 1)
+                For Each Termin In {New Object() {"1", "2", "Tetanus", "01.03.2024"}, New Object() {"6", "2", "Besamung", "10.04.2024"}}
+                    SQL("INSERT INTO Termine (Terminart, Status, Betreff, Datum, DatumEnde, UNIXTime, UNIXTimeEnde) VALUES (@p0, @p1, @p2, @p3, @p3, @p4, @p4)", Termin(0), Termin(1), Termin(2), Termin(3), CStr(CRM.Funktionen.GetTimestamp(CDate(Termin(3)))))
+                    SQL("INSERT INTO Kontakt_Termine (ID_Termine, ID_Kontakt) VALUES ((SELECT max(ID_Termine) FROM Termine), @p0)", ID)
+                Next
 
-            Dim Karte As CRM.Pferde = Karte_öffnen(ID)
-            Assert.Equal({"Tetanus"}, Zeilen(Karte.DataGridView_Impfungen, 2))
-            Assert.Equal("Impfungen (1)", Karte.TabPage_Impfungen.Text)
-            Assert.Equal({"Besamung"}, Zeilen(Karte.DataGridView_Besamungen, 2))
-            Assert.Equal(New Date(2024, 4, 10).AddDays(340).ToShortDateString, Karte.Label_Abfohltermin.Text)
-            Karte.Close()
+                Dim Karte As CRM.Pferde = Karte_öffnen(ID)
+                Assert.Equal({"Tetanus"}, Zeilen(Karte.DataGridView_Impfungen, 2))
+                Assert.Equal("Impfungen (1)", Karte.TabPage_Impfungen.Text)
+                Assert.Equal({"Besamung"}, Zeilen(Karte.DataGridView_Besamungen, 2))
+                Assert.Equal(New Date(2024, 4, 10).AddDays(340).ToShortDateString, Karte.Label_Abfohltermin.Text)
+                Karte.Close()
             Finally
-                Aufräumen()
+                Dockbereich_schliessen(Host)
             End Try
         End Using
     End Sub
@@ -222,47 +179,47 @@ Public Class PferdeTests
     <Fact>
     Public Sub Box_mit_Pferd_im_Stallplan()
         Using DB = Testdatenbank.SQLite()
+            Dim Host As Form = Starten()
             Try
-            Dim ID As Integer = Pferd_anlegen("Max", "DE 2", Nothing, 2)
-            Dim ID_Stall As Integer = Kategorie_anlegen("Boxen_Kat", "Hauptstall")
-            SQL("UPDATE Boxen_Kat SET X = '3', Y = '2' WHERE ID = @p0", ID_Stall)
+                Dim ID As Integer = Pferd_anlegen("Max", "DE 2", Nothing, 2)
+                Dim ID_Stall As Integer = Kategorie_anlegen("Boxen_Kat", "Hauptstall")
+                SQL("UPDATE Boxen_Kat SET X = '3', Y = '2' WHERE ID = @p0", ID_Stall)
 
-            Dim Boxen As CRM.Pferde_Boxen = CRM.MDI.Pferde_Boxen
-            Zeigen(Boxen)
-            SQL("INSERT INTO Boxen (Bezeichnung, Box_Kategorie) VALUES ('Box 7', @p0)", ID_Stall)
-            Boxen.id(CInt(SQL("SELECT max(ID_Boxen) FROM Boxen")))
-            Assert.True(Boxen.Pferd_einstellen(ID, Date.Today.AddDays(-3), New Date(2099, 12, 31)))
-            Assert.Equal({"Max"}, Zeilen(Boxen.DataGridView_Boxen, 4))
+                Dim Boxen As CRM.Pferde_Boxen = CRM.MDI.Pferde_Boxen
+                Zeigen(Boxen)
+                SQL("INSERT INTO Boxen (Bezeichnung, Box_Kategorie) VALUES ('Box 7', @p0)", ID_Stall)
+                Boxen.id(CInt(SQL("SELECT max(ID_Boxen) FROM Boxen")))
+                Assert.True(Boxen.Pferd_einstellen(ID, Date.Today.AddDays(-3), New Date(2099, 12, 31)))
+                Assert.Equal({"Max"}, Zeilen(Boxen.DataGridView_Boxen, 4))
 
-            Dim Info As New CRM.PferdeInfo
-            Assert.True(Info.Get_IstImBestand(ID, Date.Today))
-            Assert.False(Info.Get_IstImBestand(ID, Date.Today.AddDays(-4)))
-            Assert.Equal("Hauptstall - Box 7", Info.Get_Pferd_Box_String(CStr(ID)))
+                Dim Info As New CRM.PferdeInfo
+                Assert.True(Info.Get_IstImBestand(ID, Date.Today))
+                Assert.False(Info.Get_IstImBestand(ID, Date.Today.AddDays(-4)))
+                Assert.Equal("Hauptstall - Box 7", Info.Get_Pferd_Box_String(CStr(ID)))
 
-            Dim Kachel As New CRM.Stallplan_Control_Box With {.X = 1, .Y = 0, .Boxen_Kat_ID = ID_Stall, .EditMode = True}
-            Kachel.Box_zuordnen(Info.Get_Pferd_Box_ID(ID))
+                Dim Kachel As New CRM.Stallplan_Control_Box With {.X = 1, .Y = 0, .Boxen_Kat_ID = ID_Stall, .EditMode = True}
+                Kachel.Box_zuordnen(Info.Get_Pferd_Box_ID(ID))
 
-            Dim Plan As New CRM.Pferde_Bestand_Grafik
-            Zeigen(Plan)
-            Dialoge.Bedienen(Sub()
-                                 Plan.ComboBox_Auswahl_Kathegorie.SelectedIndex = Plan.ComboBox_Auswahl_Kathegorie.FindStringExact("Hauptstall")
-                                 Application.DoEvents()
-                             End Sub)
-            Dim Kacheln = Plan.TableLayoutPanel_Belegungen.Controls.OfType(Of CRM.Stallplan_Control_Box).ToList()
-            Dim Belegt = Kacheln.Single(Function(k) k.Control_ID > 0)
-            Assert.Equal(1, Plan.TableLayoutPanel_Belegungen.GetColumn(Belegt))
-            Assert.Equal("Box 7", Belegt.Label_Box.Text)
-            Assert.Equal("Max", Belegt.Label_Pferd.Text)
+                Dim Plan As New CRM.Pferde_Bestand_Grafik
+                Zeigen(Plan)
+                Dialoge.Bedienen(Sub()
+                                     Plan.ComboBox_Auswahl_Kathegorie.SelectedIndex = Plan.ComboBox_Auswahl_Kathegorie.FindStringExact("Hauptstall")
+                                     Application.DoEvents()
+                                 End Sub)
+                Dim Kacheln = Plan.TableLayoutPanel_Belegungen.Controls.OfType(Of CRM.Stallplan_Control_Box).ToList()
+                Dim Belegt = Kacheln.Single(Function(k) k.Control_ID > 0)
+                Assert.Equal(1, Plan.TableLayoutPanel_Belegungen.GetColumn(Belegt))
+                Assert.Equal("Box 7", Belegt.Label_Box.Text)
+                Assert.Equal("Max", Belegt.Label_Pferd.Text)
 
-            ' Der gedruckte Plan (Bild der Tafel) zeigt die Kachel mit ihrer Farbe
-            Klicken(Plan.Button_Drucken)
-            Dim Vorschau = Hauptfenster().DockPanel_Standardansicht.Contents.OfType(Of CRM.Drucken_Vorschau).Single()
-            Dim Bild As Bitmap = CType(CType(Vorschau.PrintPreviewControl_Vorschau.Document, ReportPrinting.ReportDocument).ReportMaker, CRM.Drucken_Kalender).dokument
-            Assert.Equal(Belegt.Label_Pferd.BackColor.ToArgb, Bild.GetPixel(Belegt.Left + 2, Belegt.Bottom - 2).ToArgb)
-            Plan.Close()
-            Boxen.Close()
+                ' Der gedruckte Plan (Bild der Tafel) zeigt die Kachel mit ihrer Farbe
+                Klicken(Plan.Button_Drucken)
+                Dim Bild As Bitmap = CType(Bericht_in_der_Vorschau().ReportMaker, CRM.Drucken_Kalender).dokument
+                Assert.Equal(Belegt.Label_Pferd.BackColor.ToArgb, Bild.GetPixel(Belegt.Left + 2, Belegt.Bottom - 2).ToArgb)
+                Plan.Close()
+                Boxen.Close()
             Finally
-                Aufräumen()
+                Dockbereich_schliessen(Host)
             End Try
         End Using
     End Sub
@@ -270,22 +227,18 @@ Public Class PferdeTests
     <Fact>
     Public Sub Pferdekarte_drucken()
         Using DB = Testdatenbank.SQLite()
+            Dim Host As Form = Starten()
             Try
                 Dim ID As Integer = Pferd_anlegen("Fury", "DE 431310001", Nothing, 1)
                 Dim Karte As CRM.Pferde = Karte_öffnen(ID)
                 Klicken(Karte.PferdekarteToolStripMenuItem)
-                Dim Vorschau = Hauptfenster().DockPanel_Standardansicht.Contents.OfType(Of CRM.Drucken_Vorschau).Single()
                 Dim Dokument As ReportPrinting.ReportDocument = Karte.ReportDocument_Pferdekarte
-                Assert.Same(Dokument, Vorschau.PrintPreviewControl_Vorschau.Document)
+                Assert.Same(Dokument, Bericht_in_der_Vorschau())
                 Assert.Equal(ID, CType(Dokument.ReportMaker, CRM.Drucken_Pferdekarte).ID_Kontakt)
-
-                Dim Seiten As New Printing.PreviewPrintController
-                Dokument.PrintController = Seiten
-                Dokument.Print()
-                Assert.Single(Seiten.GetPreviewPageInfo())
+                Assert.Equal(1, Seiten(Dokument))
                 Assert.Contains("Pferdekarte von Fury - DE 431310001", Seitentext(Dokument))
             Finally
-                Aufräumen()
+                Dockbereich_schliessen(Host)
             End Try
         End Using
     End Sub
@@ -293,43 +246,43 @@ Public Class PferdeTests
     <Fact>
     Public Sub Medikation_mit_Pferd_im_Bestandsbuch()
         Using DB = Testdatenbank.SQLite()
+            Dim Host As Form = Starten()
             Try
-            Dim ID As Integer = Pferd_anlegen("Luna", "DE 3", Nothing, 1, True)
-            Dim Buch As New CRM.Pferde_Bestandsbuch
-            Zeigen(Buch)
-            Dim Fehler As String = Nothing
-            Dialoge.Bedienen(Sub() Buch.Button_Neu.PerformClick(),
-                             Sub(Fenster)
-                                 Dim Medi = TryCast(Fenster, CRM.Medikation)
-                                 If Medi Is Nothing Then
-                                     Dim f = Fenster.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
-                                     Fehler &= Fenster.Text & ": " & If(f Is Nothing, "", CStr(f.GetValue(Fenster))) & " "
-                                     Fenster.Close()
-                                     Return
-                                 End If
-                                 Try
-                                     Dim Zeile = Medi.DataGridKontaktListe.Rows.Cast(Of DataGridViewRow).First(Function(z) CInt(z.Cells(0).Value) = ID)
-                                     Medi.DataGridKontaktListe.CurrentCell = Zeile.Cells(1)
-                                     Zeile.Selected = True
-                                     Medi.ButTerminBenutzerauswählen.PerformClick()
-                                     Medi.TextBox_Bezeichnung.Text = "Equimax"
-                                     ' Speichern nach dem Timer-Tick, damit seine Meldungen wieder bedient werden
-                                     Medi.BeginInvoke(New Action(Sub() Medi.ButKontaktSpeichern.PerformClick()))
-                                 Catch ex As Exception
-                                     Fehler &= ex.ToString
-                                     Medi.Close()
-                                 End Try
-                             End Sub)
-            Assert.True(Fehler Is Nothing, Fehler)
-            Dim Zeile_im_Buch = Buch.DataGridView_Bestandsbuch.Rows.Cast(Of DataGridViewRow).Single()
-            Assert.Equal("Equimax", Zeile_im_Buch.Cells(3).Value)
-            Assert.Equal("Luna", Zeile_im_Buch.Cells(2).Value)
-            Assert.Equal(Date.Today.ToShortDateString, Zeile_im_Buch.Cells(1).Value)
-            Assert.NotEqual("Equimax", SQL("SELECT Medi_Bezeichnung FROM Medikation"))
-            Assert.Equal({"Equimax"}, Zeilen(Karte_öffnen(ID).DataGrid_Bestandsbuch, 2))
-            Buch.Close()
+                Dim ID As Integer = Pferd_anlegen("Luna", "DE 3", Nothing, 1, True)
+                Dim Buch As New CRM.Pferde_Bestandsbuch
+                Zeigen(Buch)
+                Dim Fehler As String = Nothing
+                Dim Titel = Dialoge.Bedienen(Sub() Buch.Button_Neu.PerformClick(),
+                                 Sub(Fenster)
+                                     Dim Medi = TryCast(Fenster, CRM.Medikation)
+                                     If Medi Is Nothing Then
+                                         Fenster.Close()
+                                         Return
+                                     End If
+                                     Try
+                                         Dim Zeile = Medi.DataGridKontaktListe.Rows.Cast(Of DataGridViewRow).First(Function(z) CInt(z.Cells(0).Value) = ID)
+                                         Medi.DataGridKontaktListe.CurrentCell = Zeile.Cells(1)
+                                         Zeile.Selected = True
+                                         Medi.ButTerminBenutzerauswählen.PerformClick()
+                                         Medi.TextBox_Bezeichnung.Text = "Equimax"
+                                         ' Speichern nach dem Timer-Tick, damit seine Meldungen wieder bedient werden
+                                         Medi.BeginInvoke(New Action(Sub() Medi.ButKontaktSpeichern.PerformClick()))
+                                     Catch ex As Exception
+                                         Fehler &= ex.ToString
+                                         Medi.Close()
+                                     End Try
+                                 End Sub)
+                Assert.True(Fehler Is Nothing, Fehler)
+                Assert.Equal({"Neue Medikation"}, Titel)
+                Dim Zeile_im_Buch = Buch.DataGridView_Bestandsbuch.Rows.Cast(Of DataGridViewRow).Single()
+                Assert.Equal("Equimax", Zeile_im_Buch.Cells(3).Value)
+                Assert.Equal("Luna", Zeile_im_Buch.Cells(2).Value)
+                Assert.Equal(Date.Today.ToShortDateString, Zeile_im_Buch.Cells(1).Value)
+                Assert.NotEqual("Equimax", SQL("SELECT Medi_Bezeichnung FROM Medikation"))
+                Assert.Equal({"Equimax"}, Zeilen(Karte_öffnen(ID).DataGrid_Bestandsbuch, 2))
+                Buch.Close()
             Finally
-                Aufräumen()
+                Dockbereich_schliessen(Host)
             End Try
         End Using
     End Sub

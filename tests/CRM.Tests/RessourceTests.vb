@@ -1,5 +1,3 @@
-Imports System.Data.SQLite
-Imports System.Reflection
 Imports WeifenLuo.WinFormsUI.Docking
 
 ''' <summary>
@@ -13,17 +11,8 @@ Public Class RessourceTests
         Testumgebung.Vorbereiten()
     End Sub
 
-    Private Shared Function Zeilen(ByVal SQL As String) As List(Of String)
-        Dim Liste As New List(Of String)
-        Using Verbindung As New SQLiteConnection(Testdatenbank.Hauptfenster.DatenbankString)
-            Verbindung.Open()
-            Using Befehl As New SQLiteCommand(SQL, Verbindung), Leser = Befehl.ExecuteReader()
-                While Leser.Read()
-                    Liste.Add(String.Join("|", Enumerable.Range(0, Leser.FieldCount).Select(Function(i) Leser(i).ToString)))
-                End While
-            End Using
-        End Using
-        Return Liste
+    Private Shared Function Zeilen(ByVal Befehl As String) As List(Of String)
+        Return Abfrage(Befehl).Rows.Cast(Of DataRow).Select(Function(Zeile) String.Join("|", Zeile.ItemArray)).ToList()
     End Function
 
     <Fact>
@@ -73,11 +62,10 @@ Public Class RessourceTests
 
     <Fact>
     Public Sub Kontaktliste_oeffnet_Ressourcen_in_ihrer_Karte()
-        Using DB = Testdatenbank.SQLite(), Host As New Form With {.Size = New Size(1200, 900)}
+        Using DB = Testdatenbank.SQLite()
             Dim Hauptfenster As CRM.MDI = Testdatenbank.Hauptfenster
             Hauptfenster.RechteString(113) = "J"c
-            Host.Controls.Add(Hauptfenster.DockPanel_Standardansicht)
-            Host.Show()
+            Dim Host As Form = Dockbereich()
             Dim Liste As CRM.KontaktListe = CRM.My.MyProject.Forms.KontaktListe
             Try
                 Liste.Show(Hauptfenster.DockPanel_Standardansicht, DockState.Document)
@@ -94,16 +82,11 @@ Public Class RessourceTests
                 Liste.TreeViewKontakte.SelectedNode = Liste.TreeViewKontakte.Nodes(0)
                 Liste.TreeViewKontakte.SelectedNode = Ressourcen
                 Assert.Equal("Springplatz, Sand", Liste.DataGridKontaktListe.Rows(0).Cells(1).Value)
-                Liste.DataGridKontaktListe.CurrentCell = Liste.DataGridKontaktListe.Rows(0).Cells(1)
-                GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Liste.DataGridKontaktListe, {New DataGridViewCellEventArgs(1, 0)})
+                Zeile_klicken(Liste.DataGridKontaktListe, 0)
                 Assert.Same(Karte, Hauptfenster.DockPanel_Standardansicht.Documents.OfType(Of CRM.Ressource).Single())
                 Assert.Same(Karte, Hauptfenster.DockPanel_Standardansicht.ActiveDocument)
             Finally
-                For Each Fenster In Hauptfenster.DockPanel_Standardansicht.Contents.ToList()
-                    Fenster.DockHandler.Form.Dispose()
-                Next
-                CRM.My.MyProject.Forms.KontaktListe = Nothing
-                CRM.My.MyProject.Forms.MDI = Nothing
+                Dockbereich_schliessen(Host)
             End Try
         End Using
     End Sub

@@ -1,4 +1,3 @@
-Imports System.Data.SQLite
 Imports WeifenLuo.WinFormsUI.Docking
 
 ''' <summary>
@@ -9,7 +8,7 @@ Imports WeifenLuo.WinFormsUI.Docking
 ''' </summary>
 Public Class TelefonTests
 
-    Private ReadOnly Host As New Form With {.Size = New Size(1200, 900)}
+    Private Host As Form
     Private ReadOnly Softphone As New Phoner.Softphone
 
     Public Sub New()
@@ -28,19 +27,12 @@ Public Class TelefonTests
         ' Was MDI_Load nach der Lizenzprüfung tut (DBconnectCheck), und Anmelden mit dem Softphone
         Hauptfenster.DBconnect()
         Hauptfenster.myPhoner = Softphone
-        Host.Controls.Add(Hauptfenster.DockPanel_Standardansicht)
-        Host.Show()
+        Host = Dockbereich()
         Return DB
     End Function
 
     Private Sub Beenden(ByVal DB As Testdatenbank)
-        For Each Fenster In Hauptfenster.DockPanel_Standardansicht.Contents.ToList()
-            Fenster.DockHandler.Form.Dispose()
-        Next
-        Host.Dispose()
-        CRM.My.MyProject.Forms.Kontakt = Nothing
-        CRM.My.MyProject.Forms.KontaktListe = Nothing
-        CRM.My.MyProject.Forms.MDI = Nothing
+        Dockbereich_schliessen(Host)
         DB.Dispose()
     End Sub
 
@@ -62,23 +54,9 @@ Public Class TelefonTests
         Neu.TextBox_Vorname.Text = "Anna"
         Neu.TextBox_Telefon.Text = Telefon
         Neu.Button_Speichern.PerformClick()
-        Using Verbindung As New SQLiteConnection(Hauptfenster.DatenbankString)
-            Verbindung.Open()
-            Using Kommando As New SQLiteCommand("UPDATE Kontakt SET Telefon_2 = @T WHERE Nachname = @N", Verbindung)
-                Kommando.Parameters.AddWithValue("@T", Telefon2)
-                Kommando.Parameters.AddWithValue("@N", Nachname)
-                Kommando.ExecuteNonQuery()
-                Kommando.CommandText = "SELECT ID_Kontakt FROM Kontakt WHERE Nachname = @N"
-                Return CInt(Kommando.ExecuteScalar())
-            End Using
-        End Using
+        SQL("UPDATE Kontakt SET Telefon_2 = @p0 WHERE Nachname = @p1", Telefon2, Nachname)
+        Return CInt(SQL("SELECT ID_Kontakt FROM Kontakt WHERE Nachname = @p0", Nachname))
     End Function
-
-    <Fact>
-    Public Sub Ohne_COM_gibt_es_kein_Phoner()
-        ' New Phoner.CPhoner verlangt die COM-Aktivierung, die es unter Mono nicht gibt: wie ohne installiertes Phoner
-        Assert.False(CRM.IsPhoner.PhonerExists())
-    End Sub
 
     <Fact>
     Public Sub Anruf_eines_Kontakts_zeigt_seinen_Namen_und_öffnet_seine_Karte()
@@ -173,6 +151,9 @@ Public Class TelefonTests
     Public Sub Ohne_Softphone_zeigt_die_Kontaktkarte_keine_Wahlknöpfe()
         Dim DB = Starten()
         Try
+            ' New Phoner.CPhoner verlangt die COM-Aktivierung, die es unter Mono nicht gibt: wie ohne installiertes
+            ' Phoner legt Anmelden dann kein Softphone an
+            Assert.False(CRM.IsPhoner.PhonerExists())
             Hauptfenster.myPhoner = Nothing
             Dim ID As Integer = Kontakt_anlegen("Kern", "030 777", "")
             Dim Karte = CRM.My.MyProject.Forms.Kontakt

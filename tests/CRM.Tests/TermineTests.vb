@@ -20,41 +20,25 @@ Public Class TermineTests
         DB.Dispose()
     End Sub
 
-    ''' <summary>SQL mit den Werten als Parametern @p0, @p1, ...; gibt den ersten Wert zurück</summary>
-    Private Shared Function SQL(ByVal Text As String, ByVal ParamArray Werte() As Object) As Object
-        Dim Schnittstelle As New CRM.DBinterface
-        Dim Verbindung = Schnittstelle.Connection_1()
-        Dim Befehl = Schnittstelle.Command_1()
-        Verbindung.ConnectionString = Schnittstelle.Datenbankstring()
-        Verbindung.Open()
-        Try
-            Befehl.Connection = Verbindung
-            Befehl.CommandText = Text
-            For i As Integer = 0 To Werte.Length - 1
-                Befehl.Parameters.AddWithValue("@p" & i, Werte(i))
-            Next
-            Return Befehl.ExecuteScalar()
-        Finally
-            Verbindung.Close()
-        End Try
-    End Function
-
     Private Shared Function Anzahl(ByVal Text As String, ByVal ParamArray Werte() As Object) As Integer
         Return CInt(SQL(Text, Werte))
     End Function
 
-    Private Shared Function Neue_ID(ByVal Tabelle As String, ByVal Spalte As String) As Integer
+    Friend Shared Function Neue_ID(ByVal Tabelle As String, ByVal Spalte As String) As Integer
         Return CInt(SQL("SELECT MAX(" & Spalte & ") FROM " & Tabelle))
     End Function
 
-    Private Shared Function Kontakt_anlegen(ByVal Namen As String, ByVal Status As String, Optional ByVal Geburtstag As String = "", Optional ByVal Favorit As String = "N", Optional ByVal Besitzer As String = "") As Integer
+    Friend Shared Function Kontakt_anlegen(ByVal Namen As String, ByVal Status As String, Optional ByVal Geburtstag As String = "", Optional ByVal Favorit As String = "N", Optional ByVal Besitzer As String = "") As Integer
         SQL("INSERT INTO Kontakt (Namen, Status, Geburtstag, Favorit, Handy, Kategorie) VALUES (@p0, @p1, @p2, @p3, @p4, '1')", Namen, Status, Geburtstag, Favorit, Besitzer)
         Return Neue_ID("Kontakt", "ID_Kontakt")
     End Function
 
-    Private Shared Function Termin_anlegen(ByVal Betreff As String, ByVal Terminart As String, ByVal Benutzer As String, ByVal Tag As Date, Optional ByVal Zeit As String = "10:00", Optional ByVal ZeitEnde As String = "11:00") As Integer
-        SQL("INSERT INTO Termine (Terminart, Status, Datum, Zeit, DatumEnde, ZeitEnde, UNIXTime, UNIXTimeEnde, Betreff, Ort, EquusUser) VALUES (@p0, '0', @p1, @p2, @p1, @p3, @p4, @p4, @p5, 'Reithalle', @p6)",
-            Terminart, Tag.ToShortDateString, Zeit, ZeitEnde, CStr(CRM.Funktionen.GetTimestamp(Tag)), Betreff, Benutzer)
+    ''' <summary>Ein eintägiger Termin in der Reithalle, wie die Terminfenster ihn speichern</summary>
+    Friend Shared Function Termin_anlegen(ByVal Betreff As String, ByVal Terminart As String, ByVal Benutzer As String, ByVal Tag As Date,
+                                          Optional ByVal Zeit As String = "10:00", Optional ByVal ZeitEnde As String = "11:00",
+                                          Optional ByVal Lot As String = "1", Optional ByVal Trainer As Integer = 0) As Integer
+        SQL("INSERT INTO Termine (Terminart, Status, Datum, Zeit, DatumEnde, ZeitEnde, UNIXTime, UNIXTimeEnde, Betreff, Ort, EquusUser, Lot, ID_Trainer, R, G, B, AZ) VALUES (@p0, '0', @p1, @p2, @p1, @p3, @p4, @p4, @p5, 'Reithalle', @p6, @p7, @p8, 255, 255, 255, '2')",
+            Terminart, Tag.ToShortDateString, Zeit, ZeitEnde, CStr(CRM.Funktionen.GetTimestamp(Tag)), Betreff, Benutzer, Lot, Trainer)
         Return Neue_ID("Termine", "ID_Termine")
     End Function
 
@@ -112,24 +96,16 @@ Public Class TermineTests
     End Sub
 
     <Fact>
-    Public Sub Ein_neuer_Termin_ohne_Speichern_wird_beim_Schließen_verworfen()
+    Public Sub Ohne_Betreff_wird_nicht_gespeichert_und_beim_Schließen_verworfen()
         Dim Vorher As Integer = Anzahl("SELECT COUNT(*) FROM Termine")
         Dim Neu As New CRM.Termine
         Neu.Show()
         Neu.NeuerTermin()
         Assert.Equal(Vorher + 1, Anzahl("SELECT COUNT(*) FROM Termine"))
+        Assert.Equal({"Hinweis"}, Dialoge.Bedienen(Sub() Neu.ToolStripButton_Speichern.PerformClick()))
+        Assert.False(Neu.IsDisposed)
         Neu.Close()
         Assert.Equal(Vorher, Anzahl("SELECT COUNT(*) FROM Termine"))
-    End Sub
-
-    <Fact>
-    Public Sub Ohne_Betreff_wird_nicht_gespeichert()
-        Dim Neu As New CRM.Termine
-        Neu.Show()
-        Neu.NeuerTermin()
-        Dim Meldungen = Dialoge.Bedienen(Sub() Neu.ToolStripButton_Speichern.PerformClick())
-        Assert.Equal({"Hinweis"}, Meldungen)
-        Assert.False(Neu.IsDisposed)
     End Sub
 
     <Fact>
@@ -369,6 +345,22 @@ Public Class TermineTests
     End Sub
 
     <Fact>
+    Public Sub Wochenplaner_zeigt_die_Feiertage_des_Bundeslands()
+        Dim Planer As New CRM.Kalender_neu
+        Planer.Show()
+        ' Fronleichnam (60 Tage nach Ostern) gilt unter anderem in Bayern, der Buß- und Bettag nur in Sachsen
+        For Each Fall In {(CRM.Land.Bayern, "Donnerstag Fronleichnam", "Mittwoch "), (CRM.Land.Sachsen, "Donnerstag ", "Mittwoch Buß- und Bettag")}
+            Testdatenbank.Hauptfenster.Bundesland = Fall.Item1
+            Planer.MonthCalendar1.SetDate(New Date(2025, 6, 19))
+            Planer.LadeWochentageListe(Planer.ChooseDisplay)
+            Assert.Equal(Fall.Item2, Planer.DataGridViewDo.Rows(0).Cells(3).Value)
+            Planer.MonthCalendar1.SetDate(New Date(2025, 11, 19))
+            Planer.LadeWochentageListe(Planer.ChooseDisplay)
+            Assert.Equal(Fall.Item3, Planer.DataGridViewMi.Rows(0).Cells(3).Value)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub Kalender_zeigt_die_Termine_des_Benutzers_einer_Woche_und_öffnet_sie()
         Dim Eigener As Integer = Termin_anlegen("Zahnkontrolle", "0", "1", New Date(2025, 9, 9), "08:00", "08:30")
         Dim Stunde As Integer = Termin_anlegen("Reitstunde Gruppe", "8", "2", New Date(2025, 9, 11))
@@ -398,19 +390,6 @@ Public Class TermineTests
     Private Shared Sub Klicken(ByVal Kästchen As CheckBox)
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Kästchen, {EventArgs.Empty})
     End Sub
-
-    ''' <summary>Die Seiten eines Berichts, wie die Vorschau sie erzeugt</summary>
-    Private Shared Function Seiten(ByVal Dokument As Printing.PrintDocument) As Integer
-        Dim Vorschau As New Printing.PreviewPrintController
-        Dokument.PrintController = Vorschau
-        Dokument.Print()
-        Return Vorschau.GetPreviewPageInfo().Length
-    End Function
-
-    ''' <summary>Die zuletzt im Hauptfenster angedockte Druckvorschau</summary>
-    Private Shared Function Letzte_Vorschau() As CRM.Drucken_Vorschau
-        Return Testdatenbank.Hauptfenster.DockPanel_Standardansicht.Contents.OfType(Of CRM.Drucken_Vorschau)().Last()
-    End Function
 
     <Fact>
     Public Sub Serientermin_anlegen_und_mit_den_Folgeterminen_löschen()
@@ -452,12 +431,11 @@ Public Class TermineTests
         Beritt.NeuerTermin()
         Beritt.ComboBox_Betreff.Text = "Dressurarbeit"
         Beritt.ToolStripButton_Drucken.PerformClick()
-        Dim Dokument = CType(Letzte_Vorschau().PrintPreviewControl_Vorschau.Document, ReportPrinting.ReportDocument)
+        Dim Dokument = Bericht_in_der_Vorschau()
         Dim Bericht = CType(Dokument.ReportMaker, CRM.Drucken_Beritt_Details)
         Assert.Equal("Dressurarbeit", Bericht.betreff)
         Assert.Equal("Beritt/Ausbildung", Bericht.terminart)
-        Dim Meldungen = Dialoge.Bedienen(Sub() Assert.Equal(1, Seiten(Dokument)))
-        Assert.Empty(Meldungen)
+        Assert.Empty(Dialoge.Bedienen(Sub() Assert.Equal(1, Seiten(Dokument))))
 
         Dim Stunde As Integer = Termin_anlegen("Springstunde", "8", "1", New Date(2025, 6, 4))
         Dim Reiter As Integer = Kontakt_anlegen("Anna Berg", "0")
@@ -465,10 +443,9 @@ Public Class TermineTests
         SQL("INSERT INTO Kontakt_Termine (ID_Termine, ID_Kontakt, ID_Pferd) VALUES (@p0, @p1, @p2)", Stunde, Reiter, Pferd)
         Dim Fenster = CType(CRM.Kalender.Termin_Öffnen(Stunde), CRM.Termine_Reitstunden)
         Fenster.ToolStripButton_Drucken.PerformClick()
-        Dim Blatt = CType(Letzte_Vorschau().PrintPreviewControl_Vorschau.Document, ReportPrinting.ReportDocument)
+        Dim Blatt = Bericht_in_der_Vorschau()
         Assert.Equal(8, CType(Blatt.ReportMaker, CRM.Drucken_Termine_Details).terminart_int)
-        Meldungen = Dialoge.Bedienen(Sub() Assert.Equal(1, Seiten(Blatt)))
-        Assert.Empty(Meldungen)
+        Assert.Empty(Dialoge.Bedienen(Sub() Assert.Equal(1, Seiten(Blatt))))
     End Sub
 
     <Fact>
@@ -482,10 +459,9 @@ Public Class TermineTests
         Assert.Equal("1", SQL("SELECT EquusUser FROM Task WHERE Betreff = 'Sattelkammer aufräumen'"))
 
         GetType(DataGridView).GetMethod("OnCellContentDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Planer.DataGridView_Aufgaben, {New DataGridViewCellEventArgs(1, 0)})
-        Dim Dokument = CType(Letzte_Vorschau().PrintPreviewControl_Vorschau.Document, ReportPrinting.ReportDocument)
+        Dim Dokument = Bericht_in_der_Vorschau()
         Assert.Equal("Sattelkammer aufräumen", CType(Dokument.ReportMaker, CRM.Drucken_Aufgaben_Details).betreff)
-        Dim Meldungen = Dialoge.Bedienen(Sub() Assert.Equal(1, Seiten(Dokument)))
-        Assert.Empty(Meldungen)
+        Assert.Empty(Dialoge.Bedienen(Sub() Assert.Equal(1, Seiten(Dokument))))
     End Sub
 
 End Class

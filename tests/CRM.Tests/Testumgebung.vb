@@ -1,9 +1,11 @@
 Imports System.Globalization
+Imports System.Reflection
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' Gemeinsame Vorbereitung der Tests: deutsche Kultur wie beim Anwender
+''' Gemeinsame Helfer der Tests: deutsche Kultur wie beim Anwender, SQL über die Datenbankobjekte des
+''' Programms (DBinterface), Klicks in Listen, der Dockbereich des Hauptfensters und seine Druckvorschau.
 ''' </summary>
 Public Module Testumgebung
 
@@ -11,5 +13,79 @@ Public Module Testumgebung
         CultureInfo.DefaultThreadCurrentCulture = New CultureInfo("de-DE")
         Threading.Thread.CurrentThread.CurrentCulture = New CultureInfo("de-DE")
     End Sub
+
+    ''' <summary>SQL mit den Werten als Parametern @p0, @p1, …; gibt den ersten Wert der ersten Zeile zurück</summary>
+    Public Function SQL(ByVal Befehl As String, ByVal ParamArray Werte() As Object) As Object
+        Return Ausführen(Befehl, Werte, Function(cmd) cmd.ExecuteScalar())
+    End Function
+
+    ''' <summary>Die Zeilen einer Abfrage, Werte als Parameter wie bei SQL</summary>
+    Public Function Abfrage(ByVal Befehl As String, ByVal ParamArray Werte() As Object) As DataTable
+        Return Ausführen(Befehl, Werte, Function(cmd)
+                                            Dim Tabelle As New DataTable
+                                            Tabelle.Load(cmd.ExecuteReader())
+                                            Return Tabelle
+                                        End Function)
+    End Function
+
+    Private Function Ausführen(ByVal Befehl As String, ByVal Werte() As Object, ByVal Ergebnis As Func(Of Object, Object)) As Object
+        Dim dbif As New CRM.DBinterface
+        Dim conn As Object = dbif.Connection_1()
+        Dim cmd As Object = dbif.Command_1()
+        conn.ConnectionString = dbif.Datenbankstring()
+        cmd.Connection = conn
+        cmd.CommandText = Befehl
+        For i As Integer = 0 To Werte.Length - 1
+            cmd.Parameters.AddWithValue("@p" & i, Werte(i))
+        Next
+        conn.Open()
+        Try
+            Return Ergebnis(cmd)
+        Finally
+            conn.Close()
+        End Try
+    End Function
+
+    ''' <summary>Ein Klick (oder Doppelklick) auf eine Zeile, wie ihn die Handler der Liste bekommen</summary>
+    Public Sub Zeile_klicken(ByVal Liste As DataGridView, ByVal Zeile As Integer, Optional ByVal Doppelt As Boolean = False)
+        Liste.CurrentCell = Liste.Rows(Zeile).Cells(Liste.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.Visible).Index)
+        GetType(DataGridView).GetMethod(If(Doppelt, "OnCellDoubleClick", "OnCellClick"), BindingFlags.Instance Or BindingFlags.NonPublic) _
+            .Invoke(Liste, {New DataGridViewCellEventArgs(Liste.CurrentCell.ColumnIndex, Zeile)})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>
+    ''' Zeigt den Dockbereich des Hauptfensters in einem eigenen Fenster: das Hauptfenster bleibt ohne
+    ''' Lizenz verborgen, die Fenster im Dockbereich laden wie beim Anwender.
+    ''' </summary>
+    Public Function Dockbereich() As Form
+        Dim Fenster As New Form With {.Size = New Size(1400, 900)}
+        Fenster.Controls.Add(Testdatenbank.Hauptfenster.DockPanel_Standardansicht)
+        Fenster.Show()
+        Return Fenster
+    End Function
+
+    ''' <summary>Schließt die Fenster im Dockbereich und ihn selbst; der nächste Test bekommt ein neues Hauptfenster</summary>
+    Public Sub Dockbereich_schliessen(ByVal Fenster As Form)
+        For Each Inhalt In Testdatenbank.Hauptfenster.DockPanel_Standardansicht.Contents.ToList()
+            Inhalt.DockHandler.Form.Dispose()
+        Next
+        Fenster.Dispose()
+        CRM.My.MyProject.Forms.Kontakt = Nothing
+        CRM.My.MyProject.Forms.MDI = Nothing
+    End Sub
+
+    ''' <summary>Der Bericht der zuletzt im Hauptfenster angedockten Druckvorschau</summary>
+    Public Function Bericht_in_der_Vorschau() As ReportPrinting.ReportDocument
+        Return Testdatenbank.Hauptfenster.DockPanel_Standardansicht.Contents.OfType(Of CRM.Drucken_Vorschau)().Last().PrintPreviewControl_Vorschau.Document
+    End Function
+
+    ''' <summary>Die Seiten eines Berichts, wie die Vorschau sie erzeugt</summary>
+    Public Function Seiten(ByVal Dokument As Printing.PrintDocument) As Integer
+        Dim Vorschau As New Printing.PreviewPrintController
+        Dokument.PrintController = Vorschau
+        Dokument.Print()
+        Return Vorschau.GetPreviewPageInfo().Length
+    End Function
 
 End Module
