@@ -1,4 +1,3 @@
-Imports System.Data.SQLite
 Imports System.Reflection
 Imports System.Text
 
@@ -29,20 +28,6 @@ Public Class AlvoRaTests
         Global.AlvoRa.My.MyProject.Forms.AlvoRa = Nothing
     End Sub
 
-    Private Shared Function Zeilen(ByVal DB As Testdatenbank, ByVal SQL As String, ParamArray Werte() As Object) As DataTable
-        Using Verbindung As New SQLiteConnection("Data Source=" & DB.Pfad)
-            Verbindung.Open()
-            Using Befehl As New SQLiteCommand(SQL, Verbindung)
-                For i As Integer = 0 To Werte.Length - 1
-                    Befehl.Parameters.AddWithValue("@p" & i, Werte(i))
-                Next
-                Dim Tabelle As New DataTable
-                Tabelle.Load(Befehl.ExecuteReader())
-                Return Tabelle
-            End Using
-        End Using
-    End Function
-
     Private Shared Function Datum(ByVal Tag As Date) As String
         Return Tag.ToString("dd.MM.yyyy")
     End Function
@@ -67,7 +52,7 @@ Public Class AlvoRaTests
             Try
                 Dim Fenster = Hilfsprogramm(DB)
                 Dim Heute As Date = Date.Today
-                Zeilen(DB, "INSERT INTO Posten_Auto (ID_Kontakt, ID_Artikel, Postentext, Bruttobetrag, Rabatt_Flag, Tag, Monat, Datum, UNIXDatum, EndetDatum, EndetUNIXDatum, LastCheckDatum, LastCheckUNIXDatum, EquusUser) " &
+                SQL("INSERT INTO Posten_Auto (ID_Kontakt, ID_Artikel, Postentext, Bruttobetrag, Rabatt_Flag, Tag, Monat, Datum, UNIXDatum, EndetDatum, EndetUNIXDatum, LastCheckDatum, LastCheckUNIXDatum, EquusUser) " &
                     "VALUES (7, 3, 'Boxenmiete', '350,00', 'N', @p0, '1', @p1, @p2, @p3, @p4, @p5, @p6, '1')",
                     CStr(Heute.Day), Datum(Heute.AddMonths(-2)), Unix(Heute.AddMonths(-2)), Datum(Heute.AddYears(1)), Unix(Heute.AddYears(1)), Datum(Heute.AddDays(-3)), Unix(Heute.AddDays(-3)))
 
@@ -75,7 +60,7 @@ Public Class AlvoRaTests
                 Fenster.DBconnect()
                 Assert.Empty(Dialoge.Bedienen(Sub() Fenster.Auto_Posten_Buchung()))
 
-                Dim Posten = Zeilen(DB, "SELECT * FROM Posten")
+                Dim Posten = Abfrage("SELECT * FROM Posten")
                 Assert.Equal(1, Posten.Rows.Count)
                 Assert.Equal("4", CStr(Posten.Rows(0)("Postentyp")))
                 Assert.Equal("Boxenmiete  " & Heute.Month & "/" & Heute.Year, CStr(Posten.Rows(0)("Postentext")))
@@ -83,12 +68,12 @@ Public Class AlvoRaTests
                 Assert.Equal("350,00", CStr(Posten.Rows(0)("Bruttobetrag")))
                 Assert.Equal("N", CStr(Posten.Rows(0)("Rabatt_Flag")))
                 Assert.Equal("7", CStr(Posten.Rows(0)("ID_Kontakt")))
-                Assert.Equal(Datum(Heute), CStr(Zeilen(DB, "SELECT LastCheckDatum FROM Posten_Auto").Rows(0)(0)))
+                Assert.Equal(Datum(Heute), CStr(Abfrage("SELECT LastCheckDatum FROM Posten_Auto").Rows(0)(0)))
                 Assert.Contains("Automatische Posten wurden gebucht.", Protokoll(Fenster))
 
                 ' Nächster Zyklus am selben Tag: nichts mehr fällig
                 Assert.Empty(Dialoge.Bedienen(Sub() Fenster.Auto_Posten_Buchung()))
-                Assert.Equal(1, Zeilen(DB, "SELECT * FROM Posten").Rows.Count)
+                Assert.Equal(1, Abfrage("SELECT * FROM Posten").Rows.Count)
                 Assert.Contains("Die Posten wurden bereits gebucht.", Protokoll(Fenster))
             Finally
                 Schliessen()
@@ -102,7 +87,7 @@ Public Class AlvoRaTests
             Try
                 Dim Fenster = Hilfsprogramm(DB)
                 Dim AES As New Global.AlvoRa.AEScrypt
-                Zeilen(DB, "INSERT INTO Email (EquusUser, Server, Mailuser, Passwort, Port_SMTP, SMTP_SSL, Mailobject, Ordner, UNIXDatum, Betreff, Status) " &
+                SQL("INSERT INTO Email (EquusUser, Server, Mailuser, Passwort, Port_SMTP, SMTP_SSL, Mailobject, Ordner, UNIXDatum, Betreff, Status) " &
                     "VALUES ('1', @p0, @p1, @p2, @p3, 'N', @p4, '-1', @p5, 'Rechnung', '0')",
                     AES.CryptString("127.0.0.1", "1"), AES.CryptString(Absender, "1"), AES.CryptString(Kennwort, "1"), CStr(Server.SmtpPort),
                     Nachricht(Absender, "Kunde <kunde@kunde.test>", "tierarzt@praxis.test", "Rechnung"), Unix(Date.Now))
@@ -113,7 +98,7 @@ Public Class AlvoRaTests
                 Assert.Equal(Absender, Server.Eingang(0).Absender)
                 Assert.Equal({"kunde@kunde.test", "tierarzt@praxis.test"}, Server.Eingang(0).Empfänger)
                 Assert.Contains("Subject: Rechnung", Encoding.UTF8.GetString(Server.Eingang(0).Daten))
-                Dim Email = Zeilen(DB, "SELECT Ordner, Status FROM Email")
+                Dim Email = Abfrage("SELECT Ordner, Status FROM Email")
                 Assert.Equal("-2", CStr(Email.Rows(0)("Ordner")))
                 Assert.Equal("2", CStr(Email.Rows(0)("Status")))
                 Assert.Contains("Email 1 von 1 erfogreich gesendet", Protokoll(Fenster))
@@ -137,7 +122,7 @@ Public Class AlvoRaTests
                 Assert.Empty(Dialoge.Bedienen(Sub() Ergebnis = CBool(EmpfangeEmails.Invoke(Fenster, New Object() {"127.0.0.1", Absender, Kennwort, "1", CStr(Server.Pop3Port), "N"}))))
 
                 Assert.True(Ergebnis)
-                Dim Email = Zeilen(DB, "SELECT * FROM Email")
+                Dim Email = Abfrage("SELECT * FROM Email")
                 Assert.Equal(1, Email.Rows.Count)
                 Assert.Equal("0", CStr(Email.Rows(0)("Ordner")))
                 Assert.Equal("0", CStr(Email.Rows(0)("Status")))

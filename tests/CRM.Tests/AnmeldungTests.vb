@@ -1,5 +1,3 @@
-Imports System.Data.SQLite
-
 ''' <summary>
 ''' Anmelden und Abmelden hinter der Lizenzprüfung (die Testdatenbank setzt, was eine gültige Lizenz
 ''' setzt): ein Benutzer aus der Benutzerverwaltung meldet sich mit LoginForm an, Anmelden zeigt die
@@ -12,42 +10,21 @@ Public Class AnmeldungTests
         Testumgebung.Vorbereiten()
     End Sub
 
-    Private Shared Function Kästen(ByVal Behälter As Control) As IEnumerable(Of CheckBox)
-        Return Behälter.Controls.OfType(Of CheckBox).Concat(Behälter.Controls.Cast(Of Control).SelectMany(Function(c) Kästen(c)))
-    End Function
-
     ''' <summary>
     ''' Legt über die Benutzerverwaltung einen Benutzer an, der von der Navigation nur Kontakte und
     ''' Kalender sehen und von den allgemeinen Rechten nur Scanner und Plugin-Manager nutzen darf,
     ''' gültig von gestern bis zum angegebenen Tag
     ''' </summary>
     Private Shared Sub Benutzer_anlegen(ByVal Kurzzeichen As String, ByVal Passwort As String, ByVal GültigBis As Date)
-        Dim Verwaltung As New CRM.EquusUser
-        Verwaltung.Show()
-        Try
-            Verwaltung.ToolStripButton_Neu.PerformClick()
-            Verwaltung.TextBox_Vorname.Text = "Lena"
-            Verwaltung.Text_Nachname.Text = "Reiter"
-            Verwaltung.Text_Username.Text = Kurzzeichen
-            Verwaltung.TextBox_Passwort_1.Text = Passwort
-            Verwaltung.TextBox_Passwort_2.Text = Passwort
-            Verwaltung.DateTimePicker_von.Value = Date.Today.AddDays(-1)
-            Verwaltung.DateTimePicker_bis.Value = GültigBis
-            For Each Kasten In Kästen(Verwaltung.TabControl_Rechte)
-                Kasten.Checked = False
-            Next
-            Verwaltung.CheckBox_Navigation_Kontakte.Checked = True
-            Verwaltung.CheckBox_Navigation_Termine.Checked = True
-            Verwaltung.CheckBox_Allgemein_Scanner.Checked = True
-            Verwaltung.CheckBox_Allgemein_PluginManager.Checked = True
-            Dialoge.Bedienen(Sub() Verwaltung.ToolStripButton_Speichern.PerformClick())
-        Finally
-            Verwaltung.Close()
-        End Try
+        Using Verwaltung As New CRM.EquusUser
+            Verwaltung.Show()
+            BenutzerverwaltungTests.Benutzer_speichern(Verwaltung, "Lena", "Reiter", Kurzzeichen, Passwort, GültigBis,
+                Verwaltung.CheckBox_Navigation_Kontakte, Verwaltung.CheckBox_Navigation_Termine, Verwaltung.CheckBox_Allgemein_Scanner, Verwaltung.CheckBox_Allgemein_PluginManager)
+        End Using
     End Sub
 
     ''' <summary>Meldet sich im Anmeldedialog an; gibt dessen Meldung zurück</summary>
-    Private Shared Function Anmelden_als(ByVal Kurzzeichen As String, ByVal Passwort As String) As String
+    Friend Shared Function Anmelden_als(ByVal Kurzzeichen As String, ByVal Passwort As String) As String
         Dim Login As New CRM.LoginForm
         Login.Show()
         Login.TextBox_Benutzername.Text = Kurzzeichen
@@ -59,13 +36,7 @@ Public Class AnmeldungTests
     End Function
 
     Private Shared Function LogInFlag(ByVal Kurzzeichen As String) As String
-        Using Verbindung As New SQLiteConnection(Testdatenbank.Hauptfenster.DatenbankString)
-            Verbindung.Open()
-            Using Befehl As New SQLiteCommand("SELECT LogInFlag FROM EquusUser WHERE Kurzzeichen = @K", Verbindung)
-                Befehl.Parameters.AddWithValue("@K", Kurzzeichen)
-                Return CStr(Befehl.ExecuteScalar())
-            End Using
-        End Using
+        Return CStr(SQL("SELECT LogInFlag FROM EquusUser WHERE Kurzzeichen = @p0", Kurzzeichen))
     End Function
 
     ''' <summary>
@@ -74,7 +45,7 @@ Public Class AnmeldungTests
     ''' Lizenz auf seinem eigenen Thread erneut ab; ohne gültige Lizenz bleibt er in diesen Tests aus
     ''' (Anmelden fängt den Fehler beim Start des Abrufs ab).
     ''' </summary>
-    Private Shared Function Hauptfenster_nach_dem_Start() As CRM.MDI
+    Friend Shared Function Hauptfenster_nach_dem_Start() As CRM.MDI
         Dim Hauptfenster As CRM.MDI = Testdatenbank.Hauptfenster
         Hauptfenster.DBconnect()
         Hauptfenster.LadeMandantVariablen(1)
@@ -82,7 +53,7 @@ Public Class AnmeldungTests
         Return Hauptfenster
     End Function
 
-    Private Shared Sub Schliessen(ByVal Hauptfenster As CRM.MDI)
+    Friend Shared Sub Schliessen(ByVal Hauptfenster As CRM.MDI)
         Hauptfenster.tEmail.Stop()
         Hauptfenster.Dispose()
     End Sub

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' Benutzerverwaltung: ein Benutzer wird über die Schaltflächen der Verwaltung mit Rechten angelegt,
 ''' geändert und gelöscht; die Anmeldung (LoginForm) liest seine Rechte so, wie die Verwaltung sie
@@ -15,24 +13,37 @@ Public Class BenutzerverwaltungTests
         Return Behälter.Controls.OfType(Of CheckBox).Concat(Behälter.Controls.Cast(Of Control).SelectMany(Function(c) Kästen(c)))
     End Function
 
+    ''' <summary>
+    ''' Legt in der Benutzerverwaltung einen Benutzer an, gültig von gestern bis GültigBis, der nur die
+    ''' angegebenen Rechte hat; gibt die Titel der Meldungen beim Speichern zurück
+    ''' </summary>
+    Friend Shared Function Benutzer_speichern(ByVal Verwaltung As CRM.EquusUser, ByVal Vorname As String, ByVal Nachname As String, ByVal Kurzzeichen As String,
+                                              ByVal Passwort As String, ByVal GültigBis As Date, ByVal ParamArray Rechte() As CheckBox) As List(Of String)
+        Verwaltung.ToolStripButton_Neu.PerformClick()
+        Verwaltung.TextBox_Vorname.Text = Vorname
+        Verwaltung.Text_Nachname.Text = Nachname
+        Verwaltung.Text_Username.Text = Kurzzeichen
+        Verwaltung.TextBox_Passwort_1.Text = Passwort
+        Verwaltung.TextBox_Passwort_2.Text = Passwort
+        Verwaltung.DateTimePicker_von.Value = Date.Today.AddDays(-1)
+        Verwaltung.DateTimePicker_bis.Value = GültigBis
+        For Each Kasten In Kästen(Verwaltung.TabControl_Rechte)
+            Kasten.Checked = False
+        Next
+        For Each Recht In Rechte
+            Recht.Checked = True
+        Next
+        Return Dialoge.Bedienen(Sub() Verwaltung.ToolStripButton_Speichern.PerformClick())
+    End Function
+
     Private Shared Function Benutzerliste(ByVal Verwaltung As CRM.EquusUser) As List(Of String)
         Return Verwaltung.DataGrid_User.Rows.Cast(Of DataGridViewRow).Select(Function(z) CStr(z.Cells(3).Value)).ToList()
     End Function
 
     ''' <summary>Klickt in der Benutzerliste auf die Zeile des Benutzers</summary>
     Private Shared Sub Wählen(ByVal Verwaltung As CRM.EquusUser, ByVal Kurzzeichen As String)
-        Dim Liste As DataGridView = Verwaltung.DataGrid_User
-        Dim Zeile As DataGridViewRow = Liste.Rows.Cast(Of DataGridViewRow).First(Function(z) CStr(z.Cells(3).Value) = Kurzzeichen)
-        Liste.CurrentCell = Zeile.Cells(1)
-        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Liste, {New DataGridViewCellEventArgs(1, Zeile.Index)})
+        Zeile_klicken(Verwaltung.DataGrid_User, Benutzerliste(Verwaltung).IndexOf(Kurzzeichen))
     End Sub
-
-    Private Shared Function Anmelden(ByVal Kurzzeichen As String, ByVal Passwort As String) As Boolean
-        Using Login As New CRM.LoginForm
-            Login.Show()
-            Return Login.BenutzerPrüfen(Kurzzeichen, Passwort)
-        End Using
-    End Function
 
     <Fact>
     Public Sub Benutzer_mit_Rechten_anlegen_aendern_loeschen()
@@ -40,24 +51,11 @@ Public Class BenutzerverwaltungTests
             Dim Hauptfenster As CRM.MDI = Testdatenbank.Hauptfenster
             Using Verwaltung As New CRM.EquusUser
                 Verwaltung.Show()
-                Verwaltung.ToolStripButton_Neu.PerformClick()
-                Verwaltung.TextBox_Vorname.Text = "Mia"
-                Verwaltung.Text_Nachname.Text = "Hufschmidt"
-                Verwaltung.Text_Username.Text = "mh"
-                Verwaltung.TextBox_Passwort_1.Text = "Trense4"
-                Verwaltung.TextBox_Passwort_2.Text = "Trense4"
-                Verwaltung.DateTimePicker_von.Value = Date.Today.AddDays(-1)
-                Verwaltung.DateTimePicker_bis.Value = Date.Today.AddYears(1)
-                For Each Kasten In Kästen(Verwaltung.TabControl_Rechte)
-                    Kasten.Checked = False
-                Next
-                Verwaltung.CheckBox_Navigation_DMS.Checked = True
-                Verwaltung.CheckBox_Kontakt_Ressourcen.Checked = True
-                Verwaltung.CheckBox_Trainer.Checked = True
-                Assert.Equal({"Benutzerkonto Speichern"}, Dialoge.Bedienen(Sub() Verwaltung.ToolStripButton_Speichern.PerformClick()))
+                Assert.Equal({"Benutzerkonto Speichern"}, Benutzer_speichern(Verwaltung, "Mia", "Hufschmidt", "mh", "Trense4", Date.Today.AddYears(1),
+                    Verwaltung.CheckBox_Navigation_DMS, Verwaltung.CheckBox_Kontakt_Ressourcen, Verwaltung.CheckBox_Trainer))
                 Assert.Contains("mh", Benutzerliste(Verwaltung))
 
-                Assert.True(Anmelden("mh", "Trense4"))
+                Assert.Equal("", AnmeldungTests.Anmelden_als("mh", "Trense4"))
                 Assert.Equal("NNJN", String.Concat(Hauptfenster.RechteString.Take(4)))
                 Assert.Equal("J"c, Hauptfenster.RechteString(113))
 
@@ -73,14 +71,14 @@ Public Class BenutzerverwaltungTests
                 Verwaltung.CheckBox_Navigation_DMS.Checked = False
                 Verwaltung.CheckBox_Navigation_Email.Checked = True
                 Assert.Equal({"Benutzerkonto Speichern"}, Dialoge.Bedienen(Sub() Verwaltung.ToolStripButton_Ändern.PerformClick()))
-                Assert.True(Anmelden("mh", "Trense4"))
+                Assert.Equal("", AnmeldungTests.Anmelden_als("mh", "Trense4"))
                 Assert.Equal("Mia Hufschmied", Hauptfenster.Benutzername)
                 Assert.Equal("NNNJ", String.Concat(Hauptfenster.RechteString.Take(4)))
 
                 Wählen(Verwaltung, "mh")
                 Dialoge.Bedienen(Sub() Verwaltung.ToolStripButton_Löschen.PerformClick(), Dialoge.Knopf("Ja", "Yes"))
                 Assert.DoesNotContain("mh", Benutzerliste(Verwaltung))
-                Assert.False(Anmelden("mh", "Trense4"))
+                Assert.Equal("Benutzername oder Passwort ist falsch.", AnmeldungTests.Anmelden_als("mh", "Trense4"))
             End Using
         End Using
     End Sub
@@ -93,7 +91,7 @@ Public Class BenutzerverwaltungTests
                 Wählen(Verwaltung, "admin")
                 Assert.Equal({"Hinweis"}, Dialoge.Bedienen(Sub() Verwaltung.ToolStripButton_Löschen.PerformClick()))
                 Assert.Contains("admin", Benutzerliste(Verwaltung))
-                Assert.True(Anmelden("admin", "admin"))
+                Assert.Equal("", AnmeldungTests.Anmelden_als("admin", "admin"))
             End Using
         End Using
     End Sub

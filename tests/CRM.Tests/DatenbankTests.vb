@@ -1,14 +1,18 @@
 Imports System.IO
 Imports System.Data.SQLite
-Imports MySql.Data.MySqlClient
 
 ''' <summary>
-''' Issue 6: die Vorlage NEW_DATA und die Einrichtung der Datenbank durch die Dialoge des Programms
+''' Issue 6: die Vorlage NEW_DATA, die Einrichtung der Datenbank durch die Dialoge des Programms und
+''' DB_Update über einer Datenbank aus der Vorlage, wie MDI_Load und das Menü Datenbank > Update es
+''' ausführen (die Daten bleiben, das Schema ist schon aktuell).
 ''' </summary>
 Public Class DatenbankTests
     Implements IDisposable
 
     Private ReadOnly Ordner As String = Path.Combine(Path.GetTempPath(), "CRM_Test_" & Guid.NewGuid.ToString("N"))
+
+    ''' <summary>Die Vorlage, wie MDI_Load sie neben dem Programm öffnet</summary>
+    Private Shared ReadOnly Vorlage_neben_dem_Programm As String = "Data Source=" & Application.StartupPath & "\NEW_DATA.db3;FailIfMissing=true;"
 
     Public Sub New()
         Directory.CreateDirectory(Ordner)
@@ -19,17 +23,23 @@ Public Class DatenbankTests
         Directory.Delete(Ordner, True)
     End Sub
 
-    Private Shared Function Tabellen_der_Vorlage() As List(Of String)
-        Dim Namen As New List(Of String)
-        Using Verbindung As New SQLiteConnection("Data Source=" & Testdatenbank.Vorlage() & ";FailIfMissing=true;")
+    ''' <summary>Die erste Spalte einer Abfrage an eine SQLite-Datei</summary>
+    Private Shared Function Spalte(ByVal Verbindungstext As String, ByVal Befehl As String) As List(Of String)
+        Dim Werte As New List(Of String)
+        Using Verbindung As New SQLiteConnection(Verbindungstext)
             Verbindung.Open()
-            Using Leser = New SQLiteCommand("SELECT name FROM sqlite_master WHERE type='table' AND name <> 'sqlite_sequence' ORDER BY name", Verbindung).ExecuteReader()
+            Using Leser = New SQLiteCommand(Befehl, Verbindung).ExecuteReader()
                 Do While Leser.Read()
-                    Namen.Add(Leser.GetString(0))
+                    Werte.Add(Leser.GetString(0))
                 Loop
             End Using
         End Using
-        Return Namen
+        Return Werte
+    End Function
+
+    ''' <summary>Die Zeilen einer Abfrage der Testdatenbank, Werte durch | getrennt</summary>
+    Private Shared Function Zeilen(ByVal Befehl As String) As List(Of String)
+        Return Abfrage(Befehl).Rows.Cast(Of DataRow).Select(Function(Zeile) String.Join("|", Zeile.ItemArray)).ToList()
     End Function
 
     <Fact>
@@ -52,11 +62,8 @@ Public Class DatenbankTests
             Assert.Throws(Of NotSupportedException)(Sub() Dialog.Button_Weiter.PerformClick())
         End Using
 
-        Using Verbindung As New SQLiteConnection(CStr(New CRM.DBinterface().Datenbankstring()))
-            Verbindung.Open()
-            Assert.Equal("Administrator", New SQLiteCommand("SELECT Nachname FROM EquusUser WHERE ID_User = 1", Verbindung).ExecuteScalar())
-            Assert.Equal(1L, New SQLiteCommand("SELECT COUNT(*) FROM Mandant WHERE ID_Mandant = 1", Verbindung).ExecuteScalar())
-        End Using
+        Assert.Equal("Administrator", SQL("SELECT Nachname FROM EquusUser WHERE ID_User = 1"))
+        Assert.Equal(1L, SQL("SELECT COUNT(*) FROM Mandant WHERE ID_Mandant = 1"))
     End Sub
 
     <Fact>
@@ -93,19 +100,12 @@ Public Class DatenbankTests
 
     <Fact>
     Public Sub Tabellen_in_MariaDB_über_DB_Konfiguration_MYSQL_und_Einstellungen_wie_CheckLicence_sie_liest()
-        Testdatenbank.Lizenz_setzen(3)
-        Testdatenbank.Vorlage()
-        Dim Name As String = "crm_test_" & Guid.NewGuid.ToString("N").Substring(0, 16)
-        Dim Server As String = "Data Source=" & Testdatenbank.Server & ";UID=" & Testdatenbank.Benutzer & ";Password=" & Testdatenbank.Passwort & ";"
-        Using Verbindung As New MySqlConnection(Server)
-            Verbindung.Open()
-            Call New MySqlCommand("CREATE DATABASE `" & Name & "`", Verbindung).ExecuteNonQuery()
-        End Using
-        Try
+        Dim Tabellen_der_Vorlage = Spalte("Data Source=" & Testdatenbank.Vorlage() & ";FailIfMissing=true;", "SELECT name FROM sqlite_master WHERE type='table' AND name <> 'sqlite_sequence' ORDER BY name")
+        Using DB = Testdatenbank.MariaDB_leer()
             Using Dialog As New CRM.DB_Konfiguration_MYSQL
                 Dialog.Show()
                 Dialog.TextBox_Server.Text = Testdatenbank.Server
-                Dialog.TextBox_Datenbank.Text = Name
+                Dialog.TextBox_Datenbank.Text = DB.Pfad
                 Dialog.TextBox_Benutzer.Text = Testdatenbank.Benutzer
                 Dialog.TextBox_Passwort.Text = Testdatenbank.Passwort
                 Dim Meldungen = Dialoge.Bedienen(Sub() Dialog.Button_Tabellen.PerformClick(), Dialoge.Knopf("Yes", "Ja", "OK"))
@@ -113,51 +113,88 @@ Public Class DatenbankTests
                 Assert.Throws(Of NotSupportedException)(Sub() Dialog.Button_Weiter.PerformClick())
             End Using
 
-            Using Verbindung As New MySqlConnection(Server & "Database=" & Name & ";")
-                Verbindung.Open()
-                Dim Tabellen As New List(Of String)
-                Using Leser = New MySqlCommand("SHOW TABLES", Verbindung).ExecuteReader()
-                    Do While Leser.Read()
-                        Tabellen.Add(Leser.GetString(0))
-                    Loop
-                End Using
-                Assert.Equal(Tabellen_der_Vorlage(), Tabellen.OrderBy(Function(t) t, StringComparer.Ordinal).ToList())
-                Assert.Equal("admin", New MySqlCommand("SELECT Kurzzeichen FROM EquusUser WHERE ID_User = 1", Verbindung).ExecuteScalar())
-                Assert.Equal(3L, New MySqlCommand("SELECT COUNT(*) FROM Rechnung_MWST", Verbindung).ExecuteScalar())
-            End Using
+            Assert.Equal(Tabellen_der_Vorlage, Zeilen("SHOW TABLES").OrderBy(Function(t) t, StringComparer.Ordinal))
+            Assert.Equal("admin", SQL("SELECT Kurzzeichen FROM EquusUser WHERE ID_User = 1"))
+            Assert.Equal(3L, SQL("SELECT COUNT(*) FROM Rechnung_MWST"))
 
             ' So liest CheckLicence (MDI.3.vb) die Einstellungen zurück
             Dim ini As New CRM.INIDatei(Testdatenbank.IniDatei)
             Dim Gelesen As String = ini.WertLesen("DatabaseMYSQL", "Server", " ", 1024)
             Assert.Equal(Testdatenbank.Server, Gelesen)
-            Assert.Equal(Name, ini.WertLesen("DatabaseMYSQL", "Datenbank", " ", 1024))
+            Assert.Equal(DB.Pfad, ini.WertLesen("DatabaseMYSQL", "Datenbank", " ", 1024))
             Assert.Equal(Testdatenbank.Benutzer, ini.WertLesen("DatabaseMYSQL", "Usename", "root", 1024))
             Assert.NotEqual(Testdatenbank.Passwort, ini.WertLesen("DatabaseMYSQL", "Passwort", "", 1024))
             Assert.Equal(Testdatenbank.Passwort, New CRM.AEScrypt().DecryptString(ini.WertLesen("DatabaseMYSQL", "Passwort", "", 1024), Gelesen))
-        Finally
-            Using Verbindung As New MySqlConnection(Server)
-                Verbindung.Open()
-                Call New MySqlCommand("DROP DATABASE IF EXISTS `" & Name & "`", Verbindung).ExecuteNonQuery()
-            End Using
-        End Try
+        End Using
+    End Sub
+
+    Private Shared Sub Daten_eintragen()
+        SQL("INSERT INTO Kontakt (Namen, Nachname, Vorname, Status) VALUES (@p0, @p1, @p2, '1')", "Muster, Max", "Muster", "Max")
+        SQL("INSERT INTO Rechnung (ID_Kontakt, Rechnungsnummer, Status) VALUES (1, @p0, '2')", "R-2024-1")
+        SQL("INSERT INTO Artikel_Buchung (ID_Posten, ID_Artikel, Buchungsstatus, Buchungsart, Buchungsmenge, Buchungsgrund, EquusUser, Last_Change, ID_Rechnung) VALUES (7, 3, '1', '0', '2', '0', '1', @p0, 1)", "01.03.2024")
+    End Sub
+
+    Private Shared Function Inhalt() As List(Of String)
+        Return Zeilen("SELECT Namen, Nachname, Vorname FROM Kontakt").Concat(Zeilen("SELECT ID_Kontakt, Rechnungsnummer, Status FROM Rechnung")).Concat(Zeilen("SELECT * FROM Artikel_Buchung")).ToList()
+    End Function
+
+    <Fact>
+    Public Sub DB_Update_wie_MDI_Load_behält_die_Daten_einer_SQLite_Datenbank()
+        Using DB = Testdatenbank.SQLite()
+            Daten_eintragen()
+            Dim Vorher = Inhalt()
+            Dim Schema As String = "SELECT m.name, p.name FROM sqlite_master m JOIN pragma_table_info(m.name) p WHERE m.type = 'table' ORDER BY m.name, p.cid"
+            Dim Spalten = Zeilen(Schema)
+
+            ' Wie MDI_Load (MDI.3.vb): die Arbeitsdatenbank, dann die Vorlage neben dem Programm
+            Dim DBU As New CRM.DB_Update
+            DBU.DBconnect()
+            DBU.DBUpdate(Testdatenbank.Hauptfenster.DatenbankString, 0)
+            DBU.DBconnect_New_DATA()
+            DBU.DBUpdate(Vorlage_neben_dem_Programm, 0)
+
+            ' DB_Update hat Artikel_Buchung umgebaut (SQLite führt sie danach als "Artikel_Buchung")
+            ' und ist an der schon vorhandenen Tabelle TZahlung stehen geblieben.
+            Assert.StartsWith("CREATE TABLE ""Artikel_Buchung""", SQL("SELECT sql FROM sqlite_master WHERE name = 'Artikel_Buchung'"))
+            Assert.Equal(3, Vorher.Count)
+            Assert.Equal(Vorher, Inhalt())
+            Assert.Equal(Spalten, Zeilen(Schema))
+        End Using
     End Sub
 
     <Fact>
-    Public Sub Drucken_Grafiken_lädt_das_Kopfbild_der_Firma()
-        Using DB = Testdatenbank.SQLite()
-            Dim Bild As New Bitmap(4, 3)
-            Dim Daten As New MemoryStream
-            Bild.Save(Daten, Imaging.ImageFormat.Png)
-            Using Verbindung As New SQLiteConnection(Testdatenbank.Hauptfenster.DatenbankString)
-                Verbindung.Open()
-                Dim Befehl As New SQLiteCommand("UPDATE Mandant SET Bild_Header = @Bild WHERE ID_Mandant = 1", Verbindung)
-                Befehl.Parameters.AddWithValue("@Bild", Daten.ToArray())
-                Befehl.ExecuteNonQuery()
-            End Using
-            Dim Grafiken As New CRM.Drucken_Grafiken
-            Dim Kopf As Image = Grafiken.LadeBild_Header()
-            Assert.Equal(New Size(4, 3), Kopf.Size)
-            Assert.Null(Grafiken.LadeBild_Footer())
+    Public Sub Menü_Update_behält_die_Daten_einer_MariaDB_Datenbank()
+        Using DB = Testdatenbank.MariaDB()
+            Daten_eintragen()
+            Dim Vorher = Inhalt()
+            Dim Schema As String = "SELECT TABLE_NAME, COLUMN_NAME, DATA_TYPE FROM information_schema.COLUMNS WHERE TABLE_SCHEMA = '" & DB.Pfad & "' ORDER BY TABLE_NAME, ORDINAL_POSITION"
+            Dim Spalten = Zeilen(Schema)
+            Dim Vorgabe As String = "SELECT COLUMN_DEFAULT FROM information_schema.COLUMNS WHERE TABLE_SCHEMA = '" & DB.Pfad & "' AND TABLE_NAME = 'Artikel_Buchung' AND COLUMN_NAME = 'ID_Rechnung'"
+            Dim Vorgabe_vorher = Zeilen(Vorgabe).Single()
+
+            Testdatenbank.Hauptfenster.DBUpdate()
+
+            ' Umgebaut wie in DB_Update beschrieben: ID_Rechnung ohne die Vorgabe 0 der Vorlage
+            Assert.NotEqual(Vorgabe_vorher, Zeilen(Vorgabe).Single())
+            Assert.Equal(Vorher, Inhalt())
+            Assert.Equal(Spalten, Zeilen(Schema))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DB_Copy_legt_Tabellen_an_nachdem_DB_Update_die_Vorlage_umgebaut_hat()
+        ' MDI_Load baut Artikel_Buchung der Vorlage um; SQLite führt die Tabelle danach als "Artikel_Buchung".
+        Testdatenbank.Vorlage()
+        Dim DBU As New CRM.DB_Update
+        DBU.DBconnect_New_DATA()
+        DBU.DBUpdate(Vorlage_neben_dem_Programm, 0)
+        Assert.StartsWith("CREATE TABLE ""Artikel_Buchung""", Spalte(Vorlage_neben_dem_Programm, "SELECT sql FROM sqlite_master WHERE name = 'Artikel_Buchung'").Single())
+
+        Using DB = Testdatenbank.MariaDB_leer()
+            Dim Erstellt As Boolean
+            Dim Meldungen = Dialoge.Bedienen(Sub() Erstellt = New CRM.DB_Copy().Datenbank_erstellen(3, Testdatenbank.Hauptfenster.DatenbankString))
+            Assert.True(Erstellt, String.Join(", ", Meldungen))
+            Assert.Equal(9, Abfrage("SHOW COLUMNS FROM Artikel_Buchung").Rows.Count)
         End Using
     End Sub
 

@@ -1,6 +1,5 @@
 Imports System.IO
 Imports System.Reflection
-Imports System.Data.SQLite
 
 ''' <summary>
 ''' Issue 11, Email: Konto, schreiben, senden (MDI.SendeEmail), abholen (MDI.EmpfangeEmails), lesen,
@@ -26,14 +25,6 @@ Public Class EmailTests
         Server.Dispose()
         DB.Dispose()
     End Sub
-
-    Private Function Abfrage(ByVal SQL As String) As DataTable
-        Dim Tabelle As New DataTable
-        Using Verbindung As New SQLiteConnection(Haupt.DatenbankString)
-            Call New SQLiteDataAdapter(SQL, Verbindung).Fill(Tabelle)
-        End Using
-        Return Tabelle
-    End Function
 
     ''' <summary>Füllt ein neues Konto aus wie ein Anwender in Einstellungen > Kontoeinstellungen</summary>
     Private Function Konto_ausfuellen(ByVal Passwort As String) As CRM.Email_Konten
@@ -102,7 +93,7 @@ Public Class EmailTests
         Konten.Close()
         Assert.Equal("Testmail", Gesendet(0).Subject)
         Assert.Equal({"info@mailtest.example"}, Server.Eingang(0).Empfänger)
-        Abfrage("insert into Kontakt (Namen,Email,Status) values ('Kunde, Karl','kunde@example.de','0')")
+        SQL("insert into Kontakt (Namen,Email,Status) values ('Kunde, Karl','kunde@example.de','0')")
         Dim Anhang As String = Path.Combine(Path.GetTempPath(), "Rechnung_" & Guid.NewGuid.ToString("N") & ".pdf")
         File.WriteAllBytes(Anhang, {37, 80, 68, 70, 0, 255})
 
@@ -300,13 +291,9 @@ Public Class EmailTests
         Lesen.LadeEmailDetails(Abfrage("SELECT ID_Email FROM Email").Rows(0)(0))
         Lesen.ToolStripButton_Drucken.PerformClick()
 
-        Dim Vorschau As CRM.Drucken_Vorschau = Haupt.DockPanel_Standardansicht.Contents.OfType(Of CRM.Drucken_Vorschau)().Single()
-        Dim Dokument As ReportPrinting.ReportDocument = Vorschau.PrintPreviewControl_Vorschau.Document
+        Dim Dokument As ReportPrinting.ReportDocument = Bericht_in_der_Vorschau()
         Assert.Equal("Rechnung", CType(Dokument.ReportMaker, CRM.Drucken_Email_Details).betreff)
-        Dim Seiten As New Printing.PreviewPrintController
-        Dokument.PrintController = Seiten
-        Dokument.Print()
-        Assert.Single(Seiten.GetPreviewPageInfo())
+        Assert.Equal(1, Seiten(Dokument))
     End Sub
 
 End Class

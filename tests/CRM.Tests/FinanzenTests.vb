@@ -19,25 +19,6 @@ Public Class FinanzenTests
         Return DB
     End Function
 
-    ''' <summary>Führt SQL mit Parametern (@p0, @p1 ...) aus; gibt den ersten Wert der ersten Zeile</summary>
-    Private Shared Function SQL(ByVal Text As String, ByVal ParamArray Werte() As Object) As Object
-        Dim DB As New DBinterface
-        Dim conn = DB.Connection_1
-        Dim cmd = DB.Command_1
-        conn.ConnectionString = DB.Datenbankstring
-        cmd.Connection = conn
-        cmd.CommandText = Text
-        For i As Integer = 0 To Werte.Length - 1
-            cmd.Parameters.AddWithValue("@p" & i, Werte(i))
-        Next
-        conn.Open()
-        Try
-            Return cmd.ExecuteScalar()
-        Finally
-            conn.Close()
-        End Try
-    End Function
-
     Private Shared Function Neuer_Kontakt(ByVal Name As String) As Integer
         SQL("insert into Kontakt (Namen,Nachname,Status) values (@p0,@p0,'1')", Name)
         Return CInt(SQL("select max(ID_Kontakt) from Kontakt"))

@@ -1,5 +1,3 @@
-Imports System.Data.SQLite
-
 ''' <summary>
 ''' Datei > Mandant verwalten: die Firmendaten samt Briefkopf werden gespeichert und nach dem Dialog
 ''' ins Hauptfenster geladen; die Auswahllisten bekommen Einträge, die sich umbenennen und löschen lassen.
@@ -103,12 +101,12 @@ Public Class MandantTests
                 Liste.CurrentCell = Liste.Rows(Anzahl).Cells(1)
                 Dialoge.Bedienen(Sub() Firmendaten.UmbenennenToolStripMenuItem.PerformClick(), Eingabe("Teilzahlung"))
                 Assert.Equal("Teilzahlung", Liste.Rows(Anzahl).Cells(1).Value)
-                Assert.Equal(1L, Zahl(DB, "SELECT count(*) FROM Rechnung_Zahlart WHERE Zahlart = 'Teilzahlung'"))
+                Assert.Equal(1L, SQL("SELECT count(*) FROM Rechnung_Zahlart WHERE Zahlart = 'Teilzahlung'"))
 
                 Liste.CurrentCell = Liste.Rows(Anzahl).Cells(1)
                 Dialoge.Bedienen(Sub() Firmendaten.LöschenToolStripMenuItem.PerformClick(), Dialoge.Knopf("Ja", "Yes"))
                 Assert.Equal(Anzahl, Liste.Rows.Count)
-                Assert.Equal(0L, Zahl(DB, "SELECT count(*) FROM Rechnung_Zahlart WHERE Zahlart = 'Teilzahlung'"))
+                Assert.Equal(0L, SQL("SELECT count(*) FROM Rechnung_Zahlart WHERE Zahlart = 'Teilzahlung'"))
             End Using
         End Using
     End Sub
@@ -140,14 +138,5 @@ Public Class MandantTests
             End Try
         End Using
     End Sub
-
-    Private Shared Function Zahl(ByVal DB As Testdatenbank, ByVal SQL As String) As Long
-        Using Verbindung As New SQLiteConnection(Testdatenbank.Hauptfenster.DatenbankString)
-            Verbindung.Open()
-            Using Befehl As New SQLiteCommand(SQL, Verbindung)
-                Return CLng(Befehl.ExecuteScalar())
-            End Using
-        End Using
-    End Function
 
 End Class

@@ -1,4 +1,3 @@
-Imports System.Data.SQLite
 Imports Outlook = Microsoft.Office.Interop.Outlook
 
 ''' <summary>
@@ -12,15 +11,7 @@ Public Class OutlookTests
     End Sub
 
     Private Shared Function Einfügen(ByVal Befehl As String, ByVal ParamArray Werte() As Object) As Long
-        Using Verbindung As New SQLiteConnection(Testdatenbank.Hauptfenster.DatenbankString)
-            Verbindung.Open()
-            Using Kommando As New SQLiteCommand(Befehl & "; SELECT last_insert_rowid();", Verbindung)
-                For i As Integer = 0 To Werte.Length - 1
-                    Kommando.Parameters.AddWithValue("@p" & i, Werte(i))
-                Next
-                Return CLng(Kommando.ExecuteScalar())
-            End Using
-        End Using
+        Return CLng(SQL(Befehl & "; SELECT last_insert_rowid();", Werte))
     End Function
 
     Private Shared Function Ordner(Of T)(ByVal Art As Outlook.OlDefaultFolders) As List(Of T)

@@ -11,7 +11,7 @@ Public Class StartTests
 
     <Fact>
     Public Sub Abgelehnte_Lizenz_fuehrt_nach_aufgegebener_Seriennummer_zum_Lizenzfeld()
-        Dim Ini As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "EquusCRMconfig.ini")
+        Dim Ini As String = Testdatenbank.IniDatei
         Dim IniVorher As String = If(File.Exists(Ini), File.ReadAllText(Ini), Nothing)
         Dim Hauptfenster As CRM.MDI = CRM.My.MyProject.Forms.MDI
         Try

@@ -5,10 +5,10 @@ Imports MySql.Data.MySqlClient
 ''' Eine Testdatenbank, wie das Programm sie anlegt, und was eine gültige Lizenz setzt
 ''' (MDI.DatenbankID, AES_Key, AES_Salt, MDI.DatenbankString):
 ''' SQLite() kopiert die Vorlage NEW_DATA.db3 und schreibt ihren Pfad in die ini
-''' ([DatabasepathSQLITE] Path), wie DB_Konfiguration_SQLite; MariaDB() legt auf 127.0.0.1:3306
-''' (Benutzer crm/crm wie .ci/run) eine Datenbank an, deren Tabellen und Startzeilen DB_Copy aus der
-''' Vorlage erstellt. Dispose löscht sie wieder. Die Standardinstanz MDI gilt je Thread: im Test selbst
-''' anlegen.
+''' ([DatabasepathSQLITE] Path), wie DB_Konfiguration_SQLite; MariaDB_leer() legt auf 127.0.0.1:3306
+''' (Benutzer crm/crm wie .ci/run) eine leere Datenbank an, MariaDB() eine, deren Tabellen und
+''' Startzeilen DB_Copy aus der Vorlage erstellt. Dispose löscht sie wieder. Die Standardinstanz MDI
+''' gilt je Thread: im Test selbst anlegen.
 ''' </summary>
 Public Class Testdatenbank
     Implements IDisposable
@@ -73,10 +73,9 @@ Public Class Testdatenbank
         Return New Testdatenbank(0, Datei)
     End Function
 
-    ''' <summary>Neue MariaDB-Datenbank, Tabellen und Startzeilen durch DB_Copy aus der Vorlage</summary>
-    Public Shared Function MariaDB() As Testdatenbank
+    ''' <summary>Neue leere MariaDB-Datenbank, eingetragen wie eine MySQL-Lizenz sie einträgt</summary>
+    Public Shared Function MariaDB_leer() As Testdatenbank
         Dim Name As String = "crm_test_" & Guid.NewGuid.ToString("N").Substring(0, 16)
-        Vorlage()
         Using Verbindung As New MySqlConnection(Serververbindung())
             Verbindung.Open()
             Using Befehl As New MySqlCommand("CREATE DATABASE `" & Name & "`", Verbindung)
@@ -89,13 +88,18 @@ Public Class Testdatenbank
         Hauptfenster.mysqlUsername = Benutzer
         Hauptfenster.mysqlPasswort = Passwort
         Hauptfenster.DatenbankString = New CRM.DBinterface().Datenbankstring()
-        Dim Kopie As New CRM.DB_Copy
+        Return New Testdatenbank(3, Name)
+    End Function
+
+    ''' <summary>Neue MariaDB-Datenbank, Tabellen und Startzeilen durch DB_Copy aus der Vorlage</summary>
+    Public Shared Function MariaDB() As Testdatenbank
+        Vorlage()
+        Dim DB As Testdatenbank = MariaDB_leer()
         Dim Erstellt As Boolean
-        Dialoge.Bedienen(Sub() Erstellt = Kopie.Datenbank_erstellen(3, Hauptfenster.DatenbankString))
-        Dim DB As New Testdatenbank(3, Name)
+        Dialoge.Bedienen(Sub() Erstellt = New CRM.DB_Copy().Datenbank_erstellen(3, Hauptfenster.DatenbankString))
         If Not Erstellt Then
             DB.Dispose()
-            Throw New InvalidOperationException("DB_Copy konnte die Tabellen in " & Name & " nicht anlegen")
+            Throw New InvalidOperationException("DB_Copy konnte die Tabellen in " & DB.Pfad & " nicht anlegen")
         End If
         Return DB
     End Function

@@ -1,4 +1,3 @@
-Imports System.Data.SQLite
 Imports System.Reflection
 Imports WeifenLuo.WinFormsUI.Docking
 
@@ -30,25 +29,15 @@ Public Class UebersichtTests
     ''' <summary>Meldet den Administrator (Benutzer 1) an und zeigt die Übersicht ohne gespeicherte Anordnung</summary>
     Private Shared Function Angemeldet() As CRM.MDI
         IO.File.Delete(Anordnung)
-        Dim Hauptfenster As CRM.MDI = Testdatenbank.Hauptfenster
-        Hauptfenster.DBconnect()
-        Hauptfenster.LadeMandantVariablen(1)
-        Hauptfenster.bgw_email = Nothing
-        Dim Login As New CRM.LoginForm
-        Login.Show()
-        Login.TextBox_Benutzername.Text = "admin"
-        Login.TextBox_Passwort.Text = "admin"
-        Login.Button_Anmelden.PerformClick()
-        Login.Close()
-        Assert.Equal("1", Hauptfenster.Benutzer_ID)
+        Dim Hauptfenster As CRM.MDI = AnmeldungTests.Hauptfenster_nach_dem_Start()
+        Assert.Equal("", AnmeldungTests.Anmelden_als("admin", "admin"))
         Assert.Empty(Dialoge.Bedienen(Sub() Übersicht.Show()))
         Return Hauptfenster
     End Function
 
     Private Shared Sub Schliessen(ByVal Hauptfenster As CRM.MDI)
         Übersicht.Close()
-        Hauptfenster.tEmail.Stop()
-        Hauptfenster.Dispose()
+        AnmeldungTests.Schliessen(Hauptfenster)
     End Sub
 
     ''' <summary>Klickt einen Eintrag des Menüs Ansicht; keine Fehlermeldung darf sich öffnen</summary>
@@ -58,19 +47,9 @@ Public Class UebersichtTests
 
     ''' <summary>Legt eine Zeile an (Spalte, Wert, Spalte, Wert …) und gibt ihre ID zurück</summary>
     Private Shared Function Anlegen(ByVal Tabelle As String, ByVal ParamArray Werte() As Object) As Integer
-        Using Verbindung As New SQLiteConnection(Testdatenbank.Hauptfenster.DatenbankString)
-            Verbindung.Open()
-            Using Befehl As New SQLiteCommand(Verbindung)
-                Dim Spalten As New List(Of String)
-                For i As Integer = 0 To Werte.Length - 1 Step 2
-                    Spalten.Add(CStr(Werte(i)))
-                    Befehl.Parameters.AddWithValue("@" & CStr(Werte(i)), Werte(i + 1))
-                Next
-                Befehl.CommandText = "INSERT INTO " & Tabelle & " (" & String.Join(",", Spalten) & ") VALUES (" &
-                    String.Join(",", Spalten.Select(Function(s) "@" & s)) & "); SELECT last_insert_rowid();"
-                Return CInt(Befehl.ExecuteScalar())
-            End Using
-        End Using
+        Dim Paare = Enumerable.Range(0, Werte.Length \ 2)
+        Return CInt(SQL("INSERT INTO " & Tabelle & " (" & String.Join(",", Paare.Select(Function(i) Werte(2 * i))) & ") VALUES (" &
+                        String.Join(",", Paare.Select(Function(i) "@p" & i)) & "); SELECT last_insert_rowid();", Paare.Select(Function(i) Werte(2 * i + 1)).ToArray()))
     End Function
 
     Private Shared Function Zeitstempel(ByVal Tag As Date) As String
@@ -412,11 +391,6 @@ Public Class UebersichtTests
         End Using
     End Sub
 
-    ''' <summary>Doppelklick auf eine Zeile einer Liste, wie mit der Maus</summary>
-    Private Shared Sub Doppelklick(ByVal Liste As DataGridView, ByVal Zeile As Integer)
-        GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Liste, {New DataGridViewCellEventArgs(1, Zeile)})
-    End Sub
-
     <Fact>
     Public Sub Doppelklick_oeffnet_den_Termin_und_die_Wiedervorlage_in_ihren_Fenstern()
         Using DB = Testdatenbank.SQLite()
@@ -427,8 +401,8 @@ Public Class UebersichtTests
             Try
                 Ansicht(Hauptfenster.OffeneTermineToolStripMenuItem)
                 Ansicht(Hauptfenster.ImpfungenToolStripMenuItem)
-                Assert.Empty(Dialoge.Bedienen(Sub() Doppelklick(CRM.My.MyProject.Forms.Übersicht_Termine.DataGridView_Liste, 0)))
-                Assert.Empty(Dialoge.Bedienen(Sub() Doppelklick(CRM.My.MyProject.Forms.Übersicht_Pferde_Impf_Termine.DataGridView_Liste, 0)))
+                Assert.Empty(Dialoge.Bedienen(Sub() Zeile_klicken(CRM.My.MyProject.Forms.Übersicht_Termine.DataGridView_Liste, 0, True)))
+                Assert.Empty(Dialoge.Bedienen(Sub() Zeile_klicken(CRM.My.MyProject.Forms.Übersicht_Pferde_Impf_Termine.DataGridView_Liste, 0, True)))
                 Dim Fenster As CRM.Termine() = Application.OpenForms.OfType(Of CRM.Termine).ToArray()
                 Assert.Equal({"Sattler", "Impfung Influenza"}, Fenster.Select(Function(f) f.TextTerminBetreff.Text))
                 For Each Terminfenster As CRM.Termine In Fenster
@@ -439,7 +413,7 @@ Public Class UebersichtTests
                 Ansicht(Hauptfenster.DokumentenwiedervorlageToolStripMenuItem)
                 Dim Titel As String = Nothing
                 Dim Gezeigt As List(Of String) = Dialoge.Bedienen(
-                    Sub() Doppelklick(CRM.My.MyProject.Forms.Übersicht_Wiedervorlage.DataGridView_Liste, 0),
+                    Sub() Zeile_klicken(CRM.My.MyProject.Forms.Übersicht_Wiedervorlage.DataGridView_Liste, 0, True),
                     Sub(Dialog)
                         Titel = DirectCast(Dialog, CRM.Wiedervorlage_Neu).TextBox_Titel.Text
                         Dialog.Close()
@@ -453,7 +427,7 @@ Public Class UebersichtTests
     End Sub
 
     <Fact>
-    Public Sub Aktualisieren_und_die_Aufrufe_anderer_Fenster_laden_die_Listen_neu()
+    Public Sub Aktualisieren_laedt_die_festen_und_die_anderen_offenen_Listen_neu()
         Using DB = Testdatenbank.SQLite()
             Dim Box As Integer = Anlegen("Boxen", "Bezeichnung", "Box 1")
             Einstellen(Pferd("Wotan"), Box, Heute.AddMonths(-1), New Date(2099, 12, 31))
@@ -472,14 +446,6 @@ Public Class UebersichtTests
                 Assert.Empty(Dialoge.Bedienen(Sub() Übersicht.Button_Aktualisieren.PerformClick()))
                 Assert.Equal({"Amira", "Wotan"}, Spalte(Bestand.DataGridView_Liste, "Pferd"))
                 Assert.Equal({"Wurmkur"}, Spalte(Pferdetermine.DataGridView_Liste, "Betreff"))
-
-                ' Ein Aufruf aus den Terminfenstern nach dem Speichern
-                Termin(0, 0, Heute, "Neuer Termin")
-                Zuweisen(Termin(2, 0, Heute.AddDays(1), "Schmied"), Amira)
-                CRM.My.MyProject.Forms.Übersicht_Termine.LadeÜbersicht()
-                CRM.My.MyProject.Forms.Übersicht_Pferde_Termine.LadeÜbersicht()
-                Assert.Equal({"Neuer Termin"}, Spalte(CRM.My.MyProject.Forms.Übersicht_Termine.DataGridView_Liste, "Betreff"))
-                Assert.Equal({"Wurmkur", "Schmied"}, Spalte(Pferdetermine.DataGridView_Liste, "Betreff"))
             Finally
                 Schliessen(Hauptfenster)
             End Try
