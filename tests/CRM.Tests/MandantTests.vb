@@ -78,8 +78,7 @@ Public Class MandantTests
                     Assert.False(Firmendaten.ComboBox_Mandant.Visible)
                 End Using
             Finally
-                Hauptfenster.tEmail.Stop()
-                Hauptfenster.Dispose()
+                AnmeldungTests.Schliessen(Hauptfenster)
                 IO.File.Delete(Briefkopf)
             End Try
         End Using
@@ -132,9 +131,7 @@ Public Class MandantTests
                 Hauptfenster.LadeMandantVariablen(1)
                 Assert.Equal("", Hauptfenster.Firma)
             Finally
-                Hauptfenster.tEmail.Stop()
-                Hauptfenster.Dispose()
-                CRM.My.MyProject.Forms.MDI = Nothing
+                AnmeldungTests.Schliessen(Hauptfenster)
             End Try
         End Using
     End Sub

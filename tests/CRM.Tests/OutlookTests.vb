@@ -58,7 +58,6 @@ Public Class OutlookTests
                 Assert.False(Termine(1).ReminderSet)
             Finally
                 Hauptfenster.Dispose()
-                CRM.My.MyProject.Forms.MDI = Nothing
             End Try
         End Using
     End Sub

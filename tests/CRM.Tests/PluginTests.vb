@@ -62,7 +62,6 @@ Public Class PluginTests
             End Using
         Finally
             Hauptfenster.Dispose()
-            CRM.My.MyProject.Forms.MDI = Nothing
             File.Delete(Archiv)
             File.Delete(Manager.PluginConfig)
             If Directory.Exists(Manager.PluginUnzipPath) Then Directory.Delete(Manager.PluginUnzipPath, True)

@@ -17,8 +17,8 @@ Public Class Testmailserver
 
     Public ReadOnly Eingang As New List(Of Eingegangen)
     Public ReadOnly Postfach As New List(Of Byte())
-    Public ReadOnly Benutzer As String
-    Public ReadOnly Passwort As String
+    Private ReadOnly Benutzer As String
+    Private ReadOnly Passwort As String
     Private ReadOnly SmtpListener As New TcpListener(IPAddress.Loopback, 0)
     Private ReadOnly Pop3Listener As New TcpListener(IPAddress.Loopback, 0)
 
@@ -97,22 +97,12 @@ Public Class Testmailserver
             Select Case teile(0).ToUpperInvariant()
                 Case "EHLO"
                     Schreibe(s, "250-127.0.0.1")
-                    Schreibe(s, "250-SIZE 10485760")
-                    Schreibe(s, "250 AUTH LOGIN PLAIN")
-                Case "HELO", "NOOP" : Schreibe(s, "250 OK")
+                    Schreibe(s, "250 AUTH LOGIN")
                 Case "AUTH"
-                    Dim user, pass As String
-                    If teile(1).ToUpperInvariant() = "PLAIN" Then
-                        If teile.Length < 3 Then Schreibe(s, "334 ")
-                        Dim f As String() = B64(If(teile.Length > 2, teile(2), Zeile(s))).Split(ChrW(0))
-                        user = f(1) : pass = f(2)
-                    Else
-                        Schreibe(s, "334 VXNlcm5hbWU6")
-                        user = B64(Zeile(s))
-                        Schreibe(s, "334 UGFzc3dvcmQ6")
-                        pass = B64(Zeile(s))
-                    End If
-                    angemeldet = Anmeldung(user, pass)
+                    Schreibe(s, "334 VXNlcm5hbWU6")
+                    Dim user As String = B64(Zeile(s))
+                    Schreibe(s, "334 UGFzc3dvcmQ6")
+                    angemeldet = Anmeldung(user, B64(Zeile(s)))
                     Schreibe(s, If(angemeldet, "235 Authentication successful", "535 Authentication failed"))
                 Case "MAIL"
                     If Not angemeldet Then Schreibe(s, "530 Authentication required") : Continue Do
@@ -137,7 +127,6 @@ Public Class Testmailserver
                     End SyncLock
                     neu = Nothing
                     Schreibe(s, "250 OK queued")
-                Case "RSET" : neu = Nothing : Schreibe(s, "250 OK")
                 Case "QUIT" : Schreibe(s, "221 Bye") : Return
                 Case Else : Schreibe(s, "502 Command not implemented")
             End Select
@@ -159,7 +148,7 @@ Public Class Testmailserver
             If nr > 0 AndAlso (nr > Postfach.Count OrElse gelöscht.Contains(nr)) Then Schreibe(s, "-ERR no such message") : Continue Do
             Select Case befehl
                 Case "CAPA"
-                    Schreibe(s, "+OK") : Schreibe(s, "USER") : Schreibe(s, "UIDL") : Schreibe(s, ".")
+                    Schreibe(s, "+OK") : Schreibe(s, "USER") : Schreibe(s, ".")
                 Case "USER" : user = teile(1) : Schreibe(s, "+OK")
                 Case "PASS"
                     angemeldet = Anmeldung(user, z.Substring(5))
@@ -167,16 +156,6 @@ Public Class Testmailserver
                 Case "STAT"
                     Dim n = Enumerable.Range(1, Postfach.Count).Where(Function(i) Not gelöscht.Contains(i))
                     Schreibe(s, "+OK " & n.Count() & " " & n.Sum(Function(i) Postfach(i - 1).Length))
-                Case "LIST", "UIDL"
-                    If nr > 0 Then
-                        Schreibe(s, "+OK " & nr & " " & If(befehl = "LIST", CStr(Postfach(nr - 1).Length), "m" & nr))
-                    Else
-                        Schreibe(s, "+OK")
-                        For i As Integer = 1 To Postfach.Count
-                            If Not gelöscht.Contains(i) Then Schreibe(s, i & " " & If(befehl = "LIST", CStr(Postfach(i - 1).Length), "m" & i))
-                        Next
-                        Schreibe(s, ".")
-                    End If
                 Case "RETR"
                     Schreibe(s, "+OK")
                     Dim text As String = Encoding.GetEncoding(28591).GetString(Postfach(nr - 1)).Replace(vbCrLf, vbLf)
@@ -185,8 +164,6 @@ Public Class Testmailserver
                     Next
                     Schreibe(s, ".")
                 Case "DELE" : gelöscht.Add(nr) : Schreibe(s, "+OK deleted")
-                Case "NOOP" : Schreibe(s, "+OK")
-                Case "RSET" : gelöscht.Clear() : Schreibe(s, "+OK")
                 Case "QUIT"
                     SyncLock Postfach
                         For Each i As Integer In gelöscht.OrderByDescending(Function(x) x)
