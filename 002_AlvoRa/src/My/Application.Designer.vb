@@ -1,6 +1,3 @@
-Option Strict On
-Option Explicit On
-
 Namespace My
 
     'HINWEIS: Diese Datei wird automatisch generiert; ändern Sie sie nicht direkt. Zum Ändern
