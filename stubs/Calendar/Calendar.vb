@@ -1,17 +1,12 @@
 ' Stand-in for the calendar control System.Windows.Forms.Calendar (an outside control library
 ' that no registry serves). The control shows the appointments in Items for the days from
-' ViewStart to ViewEnd (a day or a week), one column a day and one row for each TimeScale
-' minutes, and lets a time range be selected with the mouse or with SetSelection.
+' ViewStart to ViewEnd (a day, a week or a month), one column a day and one row for each TimeScale
+' minutes, and lets a time range be selected with the mouse.
 Namespace Global.System.Windows.Forms.Calendar
 
     ' Minutes of one row.
     Public Enum CalendarTimeScale
-        SixtyMinutes = 60
         ThirtyMinutes = 30
-        FifteenMinutes = 15
-        TenMinutes = 10
-        SixMinutes = 6
-        FiveMinutes = 5
     End Enum
 
     Public Interface ICalendarSelectableElement
@@ -92,7 +87,7 @@ Namespace Global.System.Windows.Forms.Calendar
         Private Const Zeitspalte As Integer = 48
         Private m_ViewStart As Date = Date.Today
         Private m_ViewEnd As Date = Date.Today
-        Private m_TimeScale As CalendarTimeScale = CalendarTimeScale.ThirtyMinutes
+        Private Const m_TimeScale As CalendarTimeScale = CalendarTimeScale.ThirtyMinutes
         ' First and last selected row, in the order they were chosen; Nothing without a selection.
         Private AuswahlAnfang, AuswahlEnde As Date?
         Private Gescrollt As Boolean
@@ -132,15 +127,10 @@ Namespace Global.System.Windows.Forms.Calendar
             End Set
         End Property
 
-        Public Property TimeScale As CalendarTimeScale
+        Public ReadOnly Property TimeScale As CalendarTimeScale
             Get
                 Return m_TimeScale
             End Get
-            Set(value As CalendarTimeScale)
-                m_TimeScale = value
-                Größe()
-                Neu()
-            End Set
         End Property
 
         ' The first row of the selection, Nothing without a selection.
@@ -158,13 +148,6 @@ Namespace Global.System.Windows.Forms.Calendar
                 Return New CalendarTimeScaleUnit(If(AuswahlAnfang.Value < AuswahlEnde.Value, AuswahlEnde, AuswahlAnfang).Value)
             End Get
         End Property
-
-        ' Selects the rows that cover the time from von to bis (bis not included; at least one row).
-        Public Sub SetSelection(von As Date, bis As Date)
-            AuswahlAnfang = Zeile(von)
-            AuswahlEnde = If(bis > von, Zeile(bis.AddTicks(-1)), AuswahlAnfang)
-            Invalidate()
-        End Sub
 
         Private ReadOnly Property Tage As Integer
             Get
@@ -189,11 +172,6 @@ Namespace Global.System.Windows.Forms.Calendar
                 Return Math.Max(1, (ClientSize.Width - Zeitspalte) \ Tage)
             End Get
         End Property
-
-        ' The start of the row that holds the time.
-        Private Function Zeile(zeit As Date) As Date
-            Return zeit.Date.AddMinutes(((zeit.Hour * 60 + zeit.Minute) \ m_TimeScale) * m_TimeScale)
-        End Function
 
         Private Function Oben(zeit As Date, tag As Date) As Integer
             Return Kopfhöhe + AutoScrollPosition.Y + CInt((zeit - tag).TotalMinutes * Zeilenhöhe / m_TimeScale)

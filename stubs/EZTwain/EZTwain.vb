@@ -1,17 +1,14 @@
 ' Stand-in for the TWAIN scanner wrapper EZTwain (a device library). No scanner is attached
-' here: there is no image source to select, and the setting for the scanner's dialogs is kept.
+' here: there is no image source to select, no scanner dialog to hide and nothing to scan.
 Public Class EZTwain
-
-    Private Shared DialogeVerbergen As Integer
 
     ' Returns 1 when a source was selected, 0 when there is none.
     Public Shared Function SelectImageSource(hwnd As IntPtr) As Integer
         Return 0
     End Function
 
-    ' 1 hides the scanner's dialogs, 0 shows them.
+    ' 1 hides the scanner's dialogs, 0 shows them; without a scanner there are none.
     Public Shared Sub SetHideUI(hide As Integer)
-        DialogeVerbergen = hide
     End Sub
 
     ' Scans one page into the file; returns 0 when the file was written. Without a scanner nothing is

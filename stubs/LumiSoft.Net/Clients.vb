@@ -165,15 +165,3 @@ Namespace LumiSoft.Net.POP3.Client
     End Class
 
 End Namespace
-
-Namespace LumiSoft.Net.IMAP.Client
-    ' The files import this namespace without using anything from it.
-    Friend Module Platzhalter
-    End Module
-End Namespace
-
-Namespace LumiSoft.Net.SIP.Message
-    ' Imported by a file without using anything from it.
-    Friend Module Platzhalter
-    End Module
-End Namespace

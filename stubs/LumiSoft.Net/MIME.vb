@@ -136,19 +136,12 @@ Namespace LumiSoft.Net.MIME
         Public ReadOnly Property ChildEntities As New MimeEntityCollection
 
         ''' <summary>Setzt Data als Text im Zeichensatz ContentType_CharSet (ohne ihn UTF-8)</summary>
-        Public Property DataText As String
-            Get
-                Return Zeichensatz().GetString(Data)
-            End Get
+        Public WriteOnly Property DataText As String
             Set(value As String)
                 If ContentType_CharSet Is Nothing Then ContentType_CharSet = "utf-8"
-                Data = Zeichensatz().GetBytes(value)
+                Data = System.Text.Encoding.GetEncoding(ContentType_CharSet).GetBytes(value)
             End Set
         End Property
-
-        Private Function Zeichensatz() As System.Text.Encoding
-            Return System.Text.Encoding.GetEncoding(If(ContentType_CharSet, "utf-8"))
-        End Function
 
         Friend Iterator Function MitAllenTeilen() As IEnumerable(Of MimeEntity)
             Yield Me

@@ -17,8 +17,6 @@ Namespace Global.Phoner
         Private ReadOnly Anrufe As New Dictionary(Of Integer, Anruf)
         Private LetzteID As Integer
 
-        ' The own number, given as the called number of incoming and the caller of outgoing calls.
-        Public Property EigeneNummer As String = ""
         Public ReadOnly Property GewählteNummern As New List(Of String)
         Public ReadOnly Property AngenommeneAnrufe As New List(Of Integer)
         Public ReadOnly Property AufgelegteAnrufe As New List(Of Integer)
@@ -29,18 +27,13 @@ Namespace Global.Phoner
 
         ' A call from the given number rings; returns its id.
         Public Function EingehenderAnruf(Nummer As String) As Integer
-            Return NeuerAnruf(TDirection.dirIN, Nummer, EigeneNummer, TCallState.csRinging)
+            Return NeuerAnruf(TDirection.dirIN, Nummer, "", TCallState.csRinging)
         End Function
-
-        ' The other side of the call hangs up.
-        Public Sub GegenstelleLegtAuf(CallID As Integer)
-            Beenden(CallID)
-        End Sub
 
         ' Dials the number; the other side answers at once.
         Public Sub MakeCall(Number As String) Implements ICPhoner.MakeCall
             GewählteNummern.Add(Number)
-            Dim CallID As Integer = NeuerAnruf(TDirection.dirOUT, EigeneNummer, Number, TCallState.csConnecting)
+            Dim CallID As Integer = NeuerAnruf(TDirection.dirOUT, "", Number, TCallState.csConnecting)
             Wechseln(CallID, TCallState.csConnected)
         End Sub
 
