@@ -3,19 +3,29 @@ Imports System.Reflection
 ''' <summary>
 ''' Bedient die modalen Fenster (MessageBox, Datei- und Ordnerwahl), die der Code während einer Aktion
 ''' öffnet: ein Timer reicht jedes neue modale Fenster an Antwort weiter; ohne Antwort wird es
-''' geschlossen. Gibt die Titel der Fenster in ihrer Reihenfolge zurück.
+''' geschlossen. Gibt die Titel der Fenster in ihrer Reihenfolge zurück; ein Fehler einer Antwort
+''' kommt danach beim Aufrufer an.
 ''' </summary>
 Public Module Dialoge
 
     Public Function Bedienen(ByVal Aktion As Action, Optional ByVal Antwort As Action(Of Form) = Nothing) As List(Of String)
         Dim Titel As New List(Of String)
         Dim Bedient As New HashSet(Of Form)
+        Dim Fehler As Exception = Nothing
         Dim Uhr As New Timer With {.Interval = 100}
         AddHandler Uhr.Tick, Sub()
                                  For Each Fenster As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                     If Fenster.Modal AndAlso Bedient.Add(Fenster) Then
+                                     If Fenster.Modal AndAlso Fenster.IsHandleCreated AndAlso Bedient.Add(Fenster) Then
                                          Titel.Add(Fenster.Text)
-                                         If Antwort Is Nothing Then Fenster.Close() Else Antwort(Fenster)
+                                         ' Nach dem Tick: so bedient der Timer auch ein Fenster, das die Antwort öffnet
+                                         Fenster.BeginInvoke(New MethodInvoker(Sub()
+                                                                                   Try
+                                                                                       If Antwort Is Nothing Then Fenster.Close() Else Antwort(Fenster)
+                                                                                   Catch ex As Exception
+                                                                                       Fehler = ex
+                                                                                       Fenster.Close()
+                                                                                   End Try
+                                                                               End Sub))
                                      End If
                                  Next
                              End Sub
@@ -26,6 +36,7 @@ Public Module Dialoge
             Uhr.Stop()
             Uhr.Dispose()
         End Try
+        If Fehler IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(Fehler).Throw()
         Return Titel
     End Function
 

@@ -50,8 +50,7 @@ Public Class MandantTests
                             Dialoge.Datei(Briefkopf)(Fenster)
                             Return
                         End If
-                        ' Nach dieser Antwort, damit der Timer die Dateiauswahl und die Meldung bedient
-                        Firmendaten.BeginInvoke(New MethodInvoker(Sub() Ausfüllen(Firmendaten, Briefkopf)))
+                        Ausfüllen(Firmendaten, Briefkopf)
                     End Sub)
                 Assert.Equal({"Firmendaten konfigurieren", "Open", "Mandant"}, Titel)
 

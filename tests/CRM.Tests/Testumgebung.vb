@@ -12,6 +12,34 @@ Public Module Testumgebung
     Public Sub Vorbereiten()
         CultureInfo.DefaultThreadCurrentCulture = New CultureInfo("de-DE")
         Threading.Thread.CurrentThread.CurrentCulture = New CultureInfo("de-DE")
+        If Wächter IsNot Nothing Then Return
+        Wächter = New Threading.Timer(AddressOf Wachen, Nothing, 5000, 5000)
+        ' Ohne Handler beendet Mono außerhalb einer Sitzung bei einem Fehler im Zeichnen (libgdiplus) die
+        ' Anwendung und schließt alle Fenster, ein offener modaler Dialog wartet dann für immer
+        AddHandler Application.ThreadException, Sub(Sender, e) Console.Error.WriteLine(e.Exception)
+    End Sub
+
+    Private Wächter As Threading.Timer
+    Private ReadOnly Geöffnet As New Dictionary(Of Form, Date)
+
+    ''' <summary>
+    ''' Schließt ein modales Fenster, das kein Test bedient und das länger als eine Minute offen ist
+    ''' (etwa eine Meldung ohne Drucker): der Test schlägt fehl, statt den Lauf anzuhalten.
+    ''' </summary>
+    Private Sub Wachen(ByVal Zustand As Object)
+        Try
+            For Each Fenster As Form In Application.OpenForms.Cast(Of Form).ToList()
+                If Not Fenster.Modal OrElse Not Fenster.IsHandleCreated Then Continue For
+                If Not Geöffnet.ContainsKey(Fenster) Then
+                    Geöffnet(Fenster) = Date.Now
+                ElseIf Date.Now - Geöffnet(Fenster) > TimeSpan.FromMinutes(1) Then
+                    Console.Error.WriteLine("Nicht bedientes Fenster geschlossen: " & Fenster.Text)
+                    Fenster.BeginInvoke(New MethodInvoker(AddressOf Fenster.Close))
+                End If
+            Next
+        Catch ex As InvalidOperationException
+            ' Die Liste der Fenster hat sich während des Durchlaufs geändert: beim nächsten Mal
+        End Try
     End Sub
 
     ''' <summary>SQL mit den Werten als Parametern @p0, @p1, …; gibt den ersten Wert der ersten Zeile zurück</summary>
