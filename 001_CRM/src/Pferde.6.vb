@@ -47,6 +47,7 @@ Partial Public Class Pferde
         BindCombo_Kontakte(ComboBox_Zuechter, "Status <= '1'")
         BindCombo_Kontakte(ComboBoxSB_1, "Status = '2' and Strasse <> '1'")
         BindCombo_Kontakte(ComboBoxSB_2, "Status = '2' and Strasse = '1'")
+        BindCombo_Kontakte(ComboBox_Trainer, "Trainer = 'J'", "SELECT ID_User AS ID_Kontakt, Nachname AS Namen FROM EquusUser")
         ComboBox_Kurzwahl.SelectedIndex = 4
         Comboox_Auswahl.SelectedIndex = 0
 
@@ -61,9 +62,10 @@ Partial Public Class Pferde
     End Sub
 
     ''' <summary>
-    ''' Füllt eine Kontaktauswahl (ID_Kontakt/Namen) mit den Kontakten, die die Bedingung erfüllen.
+    ''' Füllt eine Kontaktauswahl (ID_Kontakt/Namen) mit den Kontakten, die die Bedingung erfüllen
+    ''' (die Trainerauswahl mit den Benutzern aus EquusUser).
     ''' </summary>
-    Private Sub BindCombo_Kontakte(Auswahl As ComboBox, Bedingung As String)
+    Private Sub BindCombo_Kontakte(Auswahl As ComboBox, Bedingung As String, Optional Abfrage As String = "SELECT ID_Kontakt, Namen FROM Kontakt")
         Dim dtb As New DataTable("Bind")
         dtb.Columns.Add("ID_Kontakt", GetType(Integer))
         dtb.Columns.Add("Namen", GetType(String))
@@ -73,7 +75,7 @@ Partial Public Class Pferde
             cmd.Connection = conn
             conn.Open()
             cmd.Parameters.Clear()
-            cmd.CommandText = "SELECT ID_Kontakt, Namen FROM Kontakt WHERE " & Bedingung & " order by Namen;"
+            cmd.CommandText = Abfrage & " WHERE " & Bedingung & " order by Namen;"
             reader = cmd.ExecuteReader()
             While reader.Read()
                 dtb.Rows.Add(reader("ID_Kontakt"), reader("Namen").ToString)
@@ -154,6 +156,8 @@ Partial Public Class Pferde
             New KeyValuePair(Of String, Object)("Favorit", JN(CheckBox_Schulpferd)),
             New KeyValuePair(Of String, Object)("Telefon", JN(CheckBox_Bestandsbuchpflichtig)),
             New KeyValuePair(Of String, Object)("Email_3", JN(CheckBox_Trächtig)),
+            New KeyValuePair(Of String, Object)("Briefanrede", JN(CheckBox_Beritt)),
+            New KeyValuePair(Of String, Object)("ID_Trainer", Auswahl_ID(ComboBox_Trainer)),
             New KeyValuePair(Of String, Object)("SB1", CStr(Auswahl_ID(ComboBoxSB_1))),
             New KeyValuePair(Of String, Object)("SB2", CStr(Auswahl_ID(ComboBoxSB_2))),
             New KeyValuePair(Of String, Object)("SB1A", ComboBoxSB_1.Text),
@@ -225,6 +229,23 @@ Partial Public Class Pferde
         Speichere_Pferd()
         TabText = Text_Pferdenamen.Text
         LadePferdeListe(Kontaktkategorie)
+    End Sub
+
+    ''' <summary>
+    ''' Besitzer, Schmied, Tierarzt und Züchter wählt der Anwender in Kontakte_Auswahl (wie
+    ''' Rechnung_Beleg); der gewählte Kontakt steht danach in seinem Feld und wird mit dem Pferd gespeichert.
+    ''' </summary>
+    Private Sub Button_Auswahl_Click(sender As Object, e As EventArgs) Handles Button_Auswahl_Besitzer.Click, Button_Auswahl_Schmied.Click, Button_Auswahl_TA.Click, Button_Auswahl_Züchter.Click
+        Dim Felder As New Dictionary(Of Object, ComboBox) From {{Button_Auswahl_Besitzer, ComboBox_Besitzer}, {Button_Auswahl_Schmied, ComboBox_Schmied}, {Button_Auswahl_TA, ComboBox_TA}, {Button_Auswahl_Züchter, ComboBox_Zuechter}}
+        Dim Kontakt As New Kontakte_Auswahl
+        Kontakt.Status = 1
+        Kontakt.ShowDialog()
+        If MDI.Kontaktauswahl_ID_Kontakt <> "0" Then Felder(sender).SelectedValue = CInt(MDI.Kontaktauswahl_ID_Kontakt)
+    End Sub
+
+    ''' <summary>Den Trainer wählt der Anwender, wenn das Pferd in Ausbildung ist.</summary>
+    Private Sub CheckBox_Beritt_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox_Beritt.CheckedChanged
+        GroupBox_Ausb_Train.Visible = CheckBox_Beritt.Checked
     End Sub
 
     Private Sub ComboBoxSB_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxSB_1.SelectedIndexChanged, ComboBoxSB_2.SelectedIndexChanged

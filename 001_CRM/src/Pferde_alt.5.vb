@@ -29,6 +29,7 @@ Partial Public Class Pferde
         Dim Telefon As String
         Dim Email As String
         Dim Lieferant As String
+        Dim Briefanrede As String
 
 
         Dim Besitzer As String
@@ -162,6 +163,7 @@ Partial Public Class Pferde
             Favorit = reader("Favorit")
             Email = reader("Email_3")
             Lieferant = reader("Lieferant")
+            Briefanrede = reader("Briefanrede").ToString
             ID_Kontakt = reader("ID_Kontakt")
             Kontakt_ID = reader("Kontakt_ID")
             TextKontaktnummer.Text = reader("ID_Kontakt")
@@ -193,6 +195,7 @@ Partial Public Class Pferde
             Schmied = reader("Email")
             TA = reader("Homepage")
             Züchter = reader("Telefon_2")
+            ComboBox_Trainer.SelectedValue = CInt(Val(reader("ID_Trainer").ToString))
 
             '' Eigene Sprechblase
             SB_1 = reader("SB1")
@@ -459,6 +462,10 @@ Partial Public Class Pferde
         Else
             CheckBox_Trächtig.Checked = False
         End If
+
+        ' Briefanrede is the J/N flag "in Ausbildung", the one the list's node "Ausbildung und
+        ' Training" reads.
+        CheckBox_Beritt.Checked = (Briefanrede = "J")
 
         ' The lists load even if the record block failed, using the ID_Kontakt held at that point.
         ' One failing loader skips all loaders after it and clears the memo.

@@ -18,6 +18,7 @@ Partial Public Class Pferde_neu_anlegen
         BindCombo("SELECT ID_Kontakt, Namen FROM Kontakt WHERE Status <= '1' order by Namen;", ComboBox_Besitzer, ComboBox_Schmied, ComboBox_TA, ComboBox_Zuechter)
         BindCombo("SELECT ID_Kontakt, Namen FROM Kontakt WHERE Status = '2' and Strasse <> '1' order by Namen;", ComboBoxSB_1)
         BindCombo("SELECT ID_Kontakt, Namen FROM Kontakt WHERE Status = '2' and Strasse = '1' order by Namen;", ComboBoxSB_2)
+        BindCombo("SELECT ID_User AS ID_Kontakt, Nachname AS Namen FROM EquusUser WHERE Trainer = 'J' order by Nachname;", ComboBox_Trainer)
         Clear_Pferde()
         Pensionspferd = "N"
     End Sub
@@ -56,6 +57,23 @@ Partial Public Class Pferde_neu_anlegen
         Next
     End Sub
 
+    ''' <summary>
+    ''' Besitzer, Schmied, Tierarzt und Züchter wählt der Anwender in Kontakte_Auswahl (wie
+    ''' Rechnung_Beleg); der gewählte Kontakt steht danach in seinem Feld und wird mit dem Pferd gespeichert.
+    ''' </summary>
+    Private Sub Button_Auswahl_Click(sender As Object, e As EventArgs) Handles Button_Auswahl_Besitzer.Click, Button_Auswahl_Schmied.Click, Button_Auswahl_TA.Click, Button_Auswahl_Züchter.Click
+        Dim Felder As New Dictionary(Of Object, ComboBox) From {{Button_Auswahl_Besitzer, ComboBox_Besitzer}, {Button_Auswahl_Schmied, ComboBox_Schmied}, {Button_Auswahl_TA, ComboBox_TA}, {Button_Auswahl_Züchter, ComboBox_Zuechter}}
+        Dim Kontakt As New Kontakte_Auswahl
+        Kontakt.Status = 1
+        Kontakt.ShowDialog()
+        If MDI.Kontaktauswahl_ID_Kontakt <> "0" Then Felder(sender).SelectedValue = CInt(MDI.Kontaktauswahl_ID_Kontakt)
+    End Sub
+
+    ''' <summary>Den Trainer wählt der Anwender, wenn das Pferd in Ausbildung ist.</summary>
+    Private Sub CheckBox_Beritt_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox_Beritt.CheckedChanged
+        ComboBox_Trainer.Visible = CheckBox_Beritt.Checked
+    End Sub
+
     Private Function Auswahl_ID(Auswahl As ComboBox) As String
         If Auswahl.Text = String.Empty OrElse Auswahl.SelectedValue Is Nothing Then Return "0"
         Return CStr(Auswahl.SelectedValue)
@@ -85,6 +103,7 @@ Partial Public Class Pferde_neu_anlegen
             {"Homepage", Auswahl_ID(ComboBox_TA)}, {"Telefon_2", Auswahl_ID(ComboBox_Zuechter)},
             {"Lieferant", JN(CheckBox_Verleihpferd)}, {"SK", JN(CheckBox_Pensionspferd)}, {"Favorit", JN(CheckBox_Schulpferd)},
             {"Telefon", JN(CheckBox_Bestandsbuchpflichtig)}, {"Email_3", "N"},
+            {"Briefanrede", JN(CheckBox_Beritt)}, {"ID_Trainer", Auswahl_ID(ComboBox_Trainer)},
             {"SB1", Auswahl_ID(ComboBoxSB_1)}, {"SB2", Auswahl_ID(ComboBoxSB_2)}, {"SB1A", ComboBoxSB_1.Text}, {"SB2A", ComboBoxSB_2.Text},
             {"Futter_1", RichTextBox_Futter_1.Text}, {"Futter_2", RichTextBox_Futter_2.Text}, {"Futter_3", RichTextBox_Futter_3.Text},
             {"Futter_4", RichTextBox_Futter_4.Text}, {"Futter_5", RichTextBox_Futter_5.Text}}

@@ -58,11 +58,27 @@ Public Class PferdeTests
         Return Liste
     End Function
 
-    ''' <summary>Legt ein Pferd über Pferdeliste > Neu (Dialog Pferde_neu_anlegen) an.</summary>
-    Private Shared Function Pferd_anlegen(Name As String, Lebensnummer As String, Kategorie As String, Geschlecht As Integer, Optional Bestandsbuchpflichtig As Boolean = False) As Integer
+    ''' <summary>Antwort für Kontakte_Auswahl: sucht den Namen und übernimmt den Kontakt per Doppelklick.</summary>
+    Private Shared Function Kontakt_wählen(Name As String) As Action(Of Form)
+        Return Sub(Fenster)
+                   Dim Auswahl = CType(Fenster, CRM.Kontakte_Auswahl)
+                   Auswahl.TextBox_Suche.Text = Name
+                   Zeile_klicken(Auswahl.DataGridView_Kontakte, 0, True)
+               End Sub
+    End Function
+
+    ''' <summary>
+    ''' Legt ein Pferd über Pferdeliste > Neu (Dialog Pferde_neu_anlegen) an; den Besitzer wählt der Knopf
+    ''' neben seinem Feld, mit einem Trainer ist das Pferd in Ausbildung.
+    ''' </summary>
+    Private Shared Function Pferd_anlegen(Name As String, Lebensnummer As String, Kategorie As String, Geschlecht As Integer, Optional Bestandsbuchpflichtig As Boolean = False, Optional Besitzer As String = Nothing, Optional Trainer As String = Nothing) As Integer
         Dim Liste As CRM.Pferdeliste = Pferdeliste()
         Dialoge.Bedienen(Sub() Liste.ToolStripButton_Neu.PerformClick(),
                          Sub(Fenster)
+                             If TypeOf Fenster Is CRM.Kontakte_Auswahl Then
+                                 Kontakt_wählen(Besitzer)(Fenster)
+                                 Return
+                             End If
                              Dim Dialog = TryCast(Fenster, CRM.Pferde_neu_anlegen)
                              If Dialog Is Nothing Then
                                  Fenster.Close()
@@ -73,6 +89,9 @@ Public Class PferdeTests
                              Dialog.ComboBox_Geschlecht.SelectedIndex = Geschlecht
                              Dialog.CheckBox_Bestandsbuchpflichtig.Checked = Bestandsbuchpflichtig
                              If Kategorie IsNot Nothing Then Dialog.ComboBox_Kategorie.Text = Kategorie
+                             If Besitzer IsNot Nothing Then Dialog.Button_Auswahl_Besitzer.PerformClick()
+                             Dialog.CheckBox_Beritt.Checked = Trainer IsNot Nothing
+                             If Trainer IsNot Nothing Then Dialog.ComboBox_Trainer.Text = Trainer
                              Dialog.ToolStripButton_Speichern.PerformClick()
                          End Sub)
         Return CInt(SQL("SELECT ID_Kontakt FROM Kontakt WHERE Namen = @p0 and Status = '2'", Name))
@@ -113,8 +132,12 @@ Public Class PferdeTests
             Dim Host As Form = Starten()
             Try
                 Dim ID_Kat As Integer = Kategorie_anlegen("Pferd_Kat", "Turnierpferde")
+                For Each Name In {"Anna Berger", "Sepp Huber"}
+                    SQL("INSERT INTO Kontakt (Status, Kontakt_ID, Namen) VALUES ('1', 0, @p0)", Name)
+                Next
+                SQL("INSERT INTO EquusUser (Nachname, Trainer) VALUES ('Tina', 'J'), ('Tom', 'J')")
 
-                Dim ID As Integer = Pferd_anlegen("Fury", "DE 431310001", "Turnierpferde", 1)
+                Dim ID As Integer = Pferd_anlegen("Fury", "DE 431310001", "Turnierpferde", 1, Besitzer:="Anna Berger", Trainer:="Tina")
                 Assert.True(ID > 0)
 
                 Dim Liste As CRM.Pferdeliste = Pferdeliste()
@@ -122,6 +145,9 @@ Public Class PferdeTests
                 Liste.TreeViewKontakte.SelectedNode = Knoten
                 Application.DoEvents()
                 Assert.Equal(ID_Kat, CInt(Knoten.Tag))
+                Assert.Equal({ID.ToString}, Zeilen(Liste.DataGridKontaktListe, 0))
+                Liste.TreeViewKontakte.SelectedNode = Liste.TreeViewKontakte.Nodes(0).Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "Ausbildung und Training")
+                Application.DoEvents()
                 Assert.Equal({ID.ToString}, Zeilen(Liste.DataGridKontaktListe, 0))
 
                 Liste.TextSuche.Text = "431310"
@@ -135,14 +161,20 @@ Public Class PferdeTests
                 Assert.Equal("Turnierpferde", Karte.ComboBox_Kategorie.Text)
                 Assert.Equal(1, Karte.ComboBox_Geschlecht.SelectedIndex)
                 Assert.Contains(Karte.TabPage_Zuchtdaten_Stuten, Karte.TabControl1.TabPages.Cast(Of TabPage))
+                Assert.Equal({"Anna Berger", "Tina"}, {Karte.ComboBox_Besitzer.Text, Karte.ComboBox_Trainer.Text})
+                Assert.True(Karte.CheckBox_Beritt.Checked)
 
                 Karte.Text_Rasse.Text = "Trakehner"
                 Karte.RichTextBox_Futter_1.Text = "2 kg Hafer"
+                Dialoge.Bedienen(Sub() Karte.Button_Auswahl_Schmied.PerformClick(), Kontakt_wählen("Sepp Huber"))
+                Karte.ComboBox_Trainer.Text = "Tom"
                 Klicken(Karte.ToolStripButton_Ändern)
                 Dim Info As New CRM.PferdeInfo
                 Assert.Equal("Trakehner", Info.Get_Pferd_Rasse_String(ID))
                 Assert.Equal("2 kg Hafer", Info.Get_Pferd_Futterplan_Array(CStr(ID))(0))
-                Assert.Equal("Turnierpferde", Karte_öffnen(ID).ComboBox_Kategorie.Text)
+                Dim Wieder As CRM.Pferde = Karte_öffnen(ID)
+                Assert.Equal({"Turnierpferde", "Anna Berger", "Sepp Huber", "Tom"}, {Wieder.ComboBox_Kategorie.Text, Wieder.ComboBox_Besitzer.Text, Wieder.ComboBox_Schmied.Text, Wieder.ComboBox_Trainer.Text})
+                Assert.True(Wieder.CheckBox_Beritt.Checked)
 
                 Dim Meldungen = Dialoge.Bedienen(Sub() Karte.ToolStripButton_Löschen.PerformClick(), Dialoge.Knopf("Ja", "Yes", "OK"))
                 Assert.Equal(0, CInt(SQL("SELECT count(*) FROM Kontakt WHERE ID_Kontakt = @p0", ID)))
