@@ -1,7 +1,8 @@
 ''' <summary>
 ''' Angaben zu einem Pferd (Kontakt mit Status 2) und seiner Box, für Karten, Drucke und Boards.
 ''' Spalten: Namen, Firma1 Lebensnummer, Firma2 Rasse, Nachname Farbe, Vorname Zuchtverband,
-''' Strasse Geschlecht, PLZ Stockmaß, Email_2 Chipnummer, Handy Besitzer, Kontakt_ID Abrechnung,
+''' Strasse Geschlecht, PLZ Stockmaß, Email_2 Chipnummer, Handy Besitzer, Email Schmied, Homepage
+''' Tierarzt, Telefon_2 Züchter, Kontakt_ID Abrechnung,
 ''' SB1A/SB2A Vater/Mutter, Bemerkung2 gesonderte Bemerkung, Futter_1..5 Futterplan.
 ''' </summary>
 Public Class PferdeInfo
@@ -99,6 +100,18 @@ Public Class PferdeInfo
 
     Public Function Get_Pferd_Besitzer_ID(ByVal ID_Pferd As Integer) As Integer
         Return CInt(Val(Spalte(ID_Pferd, "Handy")))
+    End Function
+
+    Public Function Get_Pferd_Schmied_ID(ByVal ID_Pferd As Integer) As Integer
+        Return CInt(Val(Spalte(ID_Pferd, "Email")))
+    End Function
+
+    Public Function Get_Pferd_TA_ID(ByVal ID_Pferd As Integer) As Integer
+        Return CInt(Val(Spalte(ID_Pferd, "Homepage")))
+    End Function
+
+    Public Function Get_Pferd_Züchter_ID(ByVal ID_Pferd As Integer) As Integer
+        Return CInt(Val(Spalte(ID_Pferd, "Telefon_2")))
     End Function
 
     Public Function Get_Pferd_Abrechnung_ID(ByVal ID_Pferd As Integer) As Integer

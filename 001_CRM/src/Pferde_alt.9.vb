@@ -455,15 +455,15 @@ Partial Public Class Pferde
 
     Private Sub PferdekarteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PferdekarteToolStripMenuItem.Click
 
-        ' Pferdekarte ausdrucken
-        Dim Drucker_Karte As New Drucken_Pferdekarte
+        ' Pferdekarte ausdrucken: der Dialog wählt die Abschnitte und zeigt die Vorschau
+        Dim Drucker_Karte As New Drucken_Pferdekarte_Auswahl
         Drucker_Karte.ID_Kontakt = CInt(ID_Kontakt)
-        ReportDocument_Pferdekarte.ReportMaker = Drucker_Karte
-
-        Dim frm As New Drucken_Vorschau
-        frm.PrintDialog_Vorschau.Document = ReportDocument_Pferdekarte
-        frm.PrintPreviewControl_Vorschau.Document = ReportDocument_Pferdekarte
-        frm.Show(MDI.DockPanel_Standardansicht, WeifenLuo.WinFormsUI.Docking.DockState.Document)
+        Drucker_Karte.ID_Besitzer = CStr(Auswahl_ID(ComboBox_Besitzer))
+        Drucker_Karte.ID_Züchter = CStr(Auswahl_ID(ComboBox_Zuechter))
+        Drucker_Karte.PferdGeschlecht = CStr(ComboBox_Geschlecht.SelectedIndex)
+        Drucker_Karte.Pferdebemerkung = RichTextKontaktBemerkung.Text
+        Drucker_Karte.Pensionspferd = CheckBox_Pensionspferd.Checked
+        Drucker_Karte.ShowDialog()
 
     End Sub
 
@@ -567,15 +567,13 @@ Partial Public Class Pferde
 
     Private Sub BoxenschildToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BoxenschildToolStripMenuItem.Click
 
-        ' Boxenschild
-        Dim Drucker_Karte As New Drucken_Boxenschild
+        ' Boxenschild: der Dialog wählt die Angaben und zeigt die Vorschau
+        Dim Drucker_Karte As New Drucken_Boxenschild_Auswahl
         Drucker_Karte.ID_Kontakt = CInt(ID_Kontakt)
-        ReportDocument_Boxenschild.ReportMaker = Drucker_Karte
-
-        Dim frm As New Drucken_Vorschau
-        frm.PrintDialog_Vorschau.Document = ReportDocument_Boxenschild
-        frm.PrintPreviewControl_Vorschau.Document = ReportDocument_Boxenschild
-        frm.Show(MDI.DockPanel_Standardansicht, WeifenLuo.WinFormsUI.Docking.DockState.Document)
+        Drucker_Karte.ID_Besitzer = CStr(Auswahl_ID(ComboBox_Besitzer))
+        Drucker_Karte.ID_Schmied = CStr(Auswahl_ID(ComboBox_Schmied))
+        Drucker_Karte.ID_TA = CStr(Auswahl_ID(ComboBox_TA))
+        Drucker_Karte.ShowDialog()
 
     End Sub
 

@@ -875,17 +875,18 @@ Public Class Pferdeliste
     ''' <summary>
     ''' Each print handler assigns a new ReportMaker to the form's own ReportDocument. It then hands
     ''' that same document to both the print dialog and the preview, so a second preview of the same
-    ''' kind shares the document with the first.
+    ''' kind shares the document with the first. Pferdekarte and Boxenschild instead open their
+    ''' selection dialog with the horse's data; it sets the sections and shows the preview.
     ''' </summary>
     Private Sub PferdekarteToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles PferdekarteToolStripMenuItem.Click
-        Dim report1 As New Drucken_Pferdekarte
+        Dim PI As New PferdeInfo
+        Dim report1 As New Drucken_Pferdekarte_Auswahl
         report1.ID_Kontakt = ID_Kontakt
-        ReportDocument_Pferdekarte.ReportMaker = report1
-
-        Dim vorsc As New Drucken_Vorschau
-        vorsc.PrintDialog_Vorschau.Document = Me.ReportDocument_Pferdekarte
-        vorsc.PrintPreviewControl_Vorschau.Document = Me.ReportDocument_Pferdekarte
-        vorsc.Show(MDI.DockPanel_Standardansicht, WeifenLuo.WinFormsUI.Docking.DockState.Document)
+        report1.ID_Besitzer = CStr(PI.Get_Pferd_Besitzer_ID(ID_Kontakt))
+        report1.ID_Züchter = CStr(PI.Get_Pferd_Züchter_ID(ID_Kontakt))
+        report1.PferdGeschlecht = CStr(PI.Get_Pferd_Geschlecht_ID(ID_Kontakt))
+        report1.Pferdebemerkung = DataGridKontaktListe.CurrentRow.Cells(9).Value.ToString
+        report1.ShowDialog()
     End Sub
 
     Private Sub MedikationenToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles MedikationenToolStripMenuItem.Click
@@ -925,15 +926,13 @@ Public Class Pferdeliste
     End Sub
 
     Private Sub BoxenschildToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles BoxenschildToolStripMenuItem.Click
-        Dim report7 As New Drucken_Boxenschild
+        Dim PI As New PferdeInfo
+        Dim report7 As New Drucken_Boxenschild_Auswahl
         report7.ID_Kontakt = ID_Kontakt
-        ReportDocument_Boxenschild.ReportMaker = report7
-
-        Dim vorsc As New Drucken_Vorschau
-        vorsc.PrintDialog_Vorschau.Document = Me.ReportDocument_Boxenschild
-        vorsc.PrintPreviewControl_Vorschau.Document = Me.ReportDocument_Boxenschild
-
-        vorsc.Show(MDI.DockPanel_Standardansicht, WeifenLuo.WinFormsUI.Docking.DockState.Document)
+        report7.ID_Besitzer = CStr(PI.Get_Pferd_Besitzer_ID(ID_Kontakt))
+        report7.ID_Schmied = CStr(PI.Get_Pferd_Schmied_ID(ID_Kontakt))
+        report7.ID_TA = CStr(PI.Get_Pferd_TA_ID(ID_Kontakt))
+        report7.ShowDialog()
 
     End Sub
 

@@ -261,14 +261,34 @@ Public Class PferdeTests
         Using DB = Testdatenbank.SQLite()
             Dim Host As Form = Starten()
             Try
-                Dim ID As Integer = Pferd_anlegen("Fury", "DE 431310001", Nothing, 1)
+                SQL("INSERT INTO Kontakt (Status, Kontakt_ID, Namen, Vorname, Nachname) VALUES ('1', 0, 'Anna Berger', 'Anna', 'Berger')")
+                Dim ID As Integer = Pferd_anlegen("Fury", "DE 431310001", Nothing, 1, Besitzer:="Anna Berger")
                 Dim Karte As CRM.Pferde = Karte_öffnen(ID)
-                Klicken(Karte.PferdekarteToolStripMenuItem)
-                Dim Dokument As ReportPrinting.ReportDocument = Karte.ReportDocument_Pferdekarte
-                Assert.Same(Dokument, Bericht_in_der_Vorschau())
+                Karte.RichTextKontaktBemerkung.Text = "scheut vor Planen"
+                ' Der Dialog Drucken_Pferdekarte_Auswahl wählt die Abschnitte (Stammdaten und Bemerkungen sind vorgewählt)
+                Dialoge.Bedienen(Sub() Karte.PferdekarteToolStripMenuItem.PerformClick(),
+                                 Sub(Fenster)
+                                     Dim Auswahl = CType(Fenster, CRM.Drucken_Pferdekarte_Auswahl)
+                                     Auswahl.CheckBox_Impfungen.Checked = True
+                                     Auswahl.Button_Drucken.PerformClick()
+                                 End Sub)
+                Dim Dokument As ReportPrinting.ReportDocument = Bericht_in_der_Vorschau()
                 Assert.Equal(ID, CType(Dokument.ReportMaker, CRM.Drucken_Pferdekarte).ID_Kontakt)
                 Assert.Equal(1, Seiten(Dokument))
-                Assert.Contains("Pferdekarte von Fury - DE 431310001", Seitentext(Dokument))
+                Dim Text As String = Seitentext(Dokument)
+                For Each Inhalt In {"Pferdekarte von Fury - DE 431310001", "Allgemeine Daten", "Anna Berger", "scheut vor Planen", "Impfungen"}
+                    Assert.Contains(Inhalt, Text)
+                Next
+                Assert.DoesNotContain("Wurmkuren", Text)
+
+                ' Das Boxenschild aus der Pferdeliste mit den vorgewählten Angaben (Stammdaten, Besitzer)
+                Dim Liste As CRM.Pferdeliste = Pferdeliste()
+                Liste.TreeViewKontakte.SelectedNode = Liste.TreeViewKontakte.Nodes(0)
+                Zeile_klicken(Liste.DataGridKontaktListe, 0)
+                Dialoge.Bedienen(Sub() Liste.BoxenschildToolStripMenuItem.PerformClick(), Sub(Fenster) CType(Fenster, CRM.Drucken_Boxenschild_Auswahl).Button_Drucken.PerformClick())
+                Dim Schild = CType(Bericht_in_der_Vorschau().ReportMaker, CRM.Drucken_Boxenschild)
+                Assert.True(Schild.cbstammdaten And Schild.cbbesitzer)
+                Assert.Equal({ID.ToString, SQL("SELECT ID_Kontakt FROM Kontakt WHERE Namen = 'Anna Berger'").ToString}, {Schild.ID_Kontakt.ToString, Schild.ID_Besitzer})
             Finally
                 Dockbereich_schliessen(Host)
             End Try
