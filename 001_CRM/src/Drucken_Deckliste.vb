@@ -3,7 +3,7 @@ Imports ReportPrinting
 
 ''' <summary>
 ''' Builds the breeding list of the stallion ID_Kontakt for covers between Datum_Anfang and
-''' Datum_Ende. The layout is set up in MakeDocument, and the rows come from GetDataKopfdaten and
+''' Datum_Ende (both days included; Termine.UNIXTime is compared with their timestamps). The layout is set up in MakeDocument, and the rows come from GetDataKopfdaten and
 ''' GetDataDeckliste.
 ''' </summary>
 Public Class Drucken_Deckliste
@@ -158,7 +158,7 @@ Public Class Drucken_Deckliste
 
 
         'Uberprüfen der Kupplung mit Stute und Besitzer sowie deren Daten
-        Dim sql_string_a As String = "SELECT Termine.Beschreibung,Termine.Terminart,Termine.ID_Termine,Termine.UNIXTime,Termine.UNIXTimeEnde,Termine.Datum,Termine.Zeit,Termine.ZeitEnde,Termine.Ort,Termine.Betreff,Termine.Status FROM Kontakt JOIN Kontakt_Termine ON Kontakt.ID_Kontakt = Kontakt_Termine.ID_Kontakt JOIN Termine ON Kontakt_Termine.ID_Termine = Termine.ID_Termine where (Kontakt.ID_Kontakt = '" & ID_Kontakt & "' and (Termine.Terminart='6' or Termine.Terminart='7') and Termine.Status='2' and (Termine.UNIXTime >= '" & Datum_Anfang & "' and Termine.UNIXTimeEnde <= '" & Datum_Ende & "')) order by Termine.UNIXTime desc;"
+        Dim sql_string_a As String = "SELECT Termine.Beschreibung,Termine.Terminart,Termine.ID_Termine,Termine.UNIXTime,Termine.UNIXTimeEnde,Termine.Datum,Termine.Zeit,Termine.ZeitEnde,Termine.Ort,Termine.Betreff,Termine.Status FROM Kontakt JOIN Kontakt_Termine ON Kontakt.ID_Kontakt = Kontakt_Termine.ID_Kontakt JOIN Termine ON Kontakt_Termine.ID_Termine = Termine.ID_Termine where (Kontakt.ID_Kontakt = '" & ID_Kontakt & "' and (Termine.Terminart='6' or Termine.Terminart='7') and Termine.Status='2' and (Termine.UNIXTime >= '" & GetTimestamp(Datum_Anfang) & "' and Termine.UNIXTimeEnde <= '" & GetTimestamp(Datum_Ende.AddDays(1)) & "')) order by Termine.UNIXTime desc;"
 
         Try
             'Verbindung zur Datenbank herstellen

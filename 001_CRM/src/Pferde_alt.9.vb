@@ -442,6 +442,8 @@ Partial Public Class Pferde
         ' ID_Kontakt is set before the maker is attached, so the report is built for this horse.
         ' The print dialog and preview share one document.
         Drucker_Deckliste.ID_Kontakt = CInt(ID_Kontakt)
+        Drucker_Deckliste.Datum_Anfang = DateTimePicker_Von_Deckliste.Value.Date
+        Drucker_Deckliste.Datum_Ende = DateTimePicker_Bis_Deckliste.Value.Date
         ReportDocument_Deckliste.ReportMaker = Drucker_Deckliste
 
         Dim frm As New Drucken_Vorschau
@@ -526,6 +528,8 @@ Partial Public Class Pferde
         ' Deckliste ausdrucken
         Dim Drucker_Deckliste As New Drucken_Deckliste
         Drucker_Deckliste.ID_Kontakt = CInt(ID_Kontakt)
+        Drucker_Deckliste.Datum_Anfang = DateTimePicker_Von_Deckliste.Value.Date
+        Drucker_Deckliste.Datum_Ende = DateTimePicker_Bis_Deckliste.Value.Date
         ReportDocument_Deckliste.ReportMaker = Drucker_Deckliste
 
         Dim frm As New Drucken_Vorschau

@@ -916,6 +916,9 @@ Public Class Pferdeliste
     Private Sub DecklisteToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles DecklisteToolStripMenuItem.Click
         Dim report6 As New Drucken_Deckliste
         report6.ID_Kontakt = ID_Kontakt
+        ' Das Jahr, das die Deckliste der Pferdekarte beim Öffnen zeigt
+        report6.Datum_Anfang = New Date(Date.Today.Year, 1, 1)
+        report6.Datum_Ende = New Date(Date.Today.Year, 12, 31)
         ReportDocument_Deckliste.ReportMaker = report6
 
         Dim vorsc As New Drucken_Vorschau

@@ -296,6 +296,31 @@ Public Class PferdeTests
     End Sub
 
     <Fact>
+    Public Sub Deckliste_des_Hengstes_drucken()
+        Using DB = Testdatenbank.SQLite()
+            Dim Host As Form = Starten()
+            Try
+                Dim Hengst As Integer = Pferd_anlegen("Donnerhall", "DE 10", Nothing, 0)
+                ' Abgeschlossene Besamungen: Stella in diesem Jahr (Zeitraum der Deckliste), Luna vor zwei Jahren
+                For Each Deckung In {New Object() {"Stella", Date.Today}, New Object() {"Luna", Date.Today.AddYears(-2)}}
+                    Dim Stute As Integer = Pferd_anlegen(Deckung(0), "DE 2", Nothing, 1)
+                    SQL("INSERT INTO Termine (Terminart, Status, Betreff, Datum, DatumEnde, UNIXTime, UNIXTimeEnde) VALUES ('6', '2', 'Besamung', @p0, @p0, @p1, @p1)", CDate(Deckung(1)).ToShortDateString, CStr(CRM.Funktionen.GetTimestamp(CDate(Deckung(1)))))
+                    For Each Pferd In {Hengst, Stute}
+                        SQL("INSERT INTO Kontakt_Termine (ID_Termine, ID_Kontakt) VALUES ((SELECT max(ID_Termine) FROM Termine), @p0)", Pferd)
+                    Next
+                Next
+
+                Klicken(Karte_öffnen(Hengst).DecklisteToolStripMenuItem)
+                Dim Text As String = Seitentext(Bericht_in_der_Vorschau())
+                Assert.Contains("Stella - DE 2", Text)
+                Assert.DoesNotContain("Luna", Text)
+            Finally
+                Dockbereich_schliessen(Host)
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Medikation_mit_Pferd_im_Bestandsbuch()
         Using DB = Testdatenbank.SQLite()
             Dim Host As Form = Starten()
