@@ -158,9 +158,9 @@ Public Class Drucken_Textvorlage_Standard
         If MDI.Blanko_Print_Header = "N" Then
             b1.PageHeader.AddSection(ReportDrucken1)
             b1.PageHeader.AddSection(ReportDrucken2)
-            ' A header image 16 pixels tall or less is left out, and the address text stands
-            ' alone.
-            If Image0.Image.Height > 16 Then
+            ' A missing header image (a company without Bild_Header, as the template's) or one 16
+            ' pixels tall or less is left out, and the address text stands alone.
+            If Image0.Image IsNot Nothing AndAlso Image0.Image.Height > 16 Then
                 b1.PageHeader.AddSection(Deckblatt)
             End If
 

@@ -235,6 +235,36 @@ Partial Public Class Mandant
 
 #End Region
 
+#Region "Textvorlagen"
+
+    ''' <summary>
+    ''' Der Einstellervertrag (Spalte einstellervertrag), den Pferdekarte und Pferdeliste mit den Daten
+    ''' des Pferdes drucken: Platzhalter wie [Pferdename] füllt TextParser, Angaben wie [H1]…# und [END]
+    ''' setzt Drucken_Textvorlage_Standard.
+    ''' </summary>
+    Private Sub Button_Textvorlage_Einstellervertrag_Click(sender As Object, e As EventArgs) Handles Button_Textvorlage_Einstellervertrag.Click
+        Dim Vorlage As String = InputBox("Text des Einstellervertrags:", "Einstellervertrag", MDI.Einstellervertrag)
+        If Vorlage = String.Empty Then Exit Sub
+        conn.ConnectionString = DatenbankString
+        cmd.Connection = conn
+        Try
+            conn.Open()
+            cmd.Parameters.Clear()
+            cmd.CommandText = "update Mandant set einstellervertrag = @einstellervertrag where ID_Mandant = @ID_Mandant;"
+            cmd.Parameters.AddWithValue("@einstellervertrag", Vorlage)
+            cmd.Parameters.AddWithValue("@ID_Mandant", ID_Mandant)
+            cmd.ExecuteNonQuery()
+            MDI.Einstellervertrag = Vorlage
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Mandant: Einstellervertrag", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            cmd.Parameters.Clear()
+            conn.Close()
+        End Try
+    End Sub
+
+#End Region
+
 #Region "Auswahllisten"
 
     Private Sub ComboBox_Auswahl_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox_Auswahl.SelectedIndexChanged

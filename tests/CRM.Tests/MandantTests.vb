@@ -9,7 +9,7 @@ Public Class MandantTests
     End Sub
 
     ''' <summary>Antwort für eine Eingabe (InputBox): trägt den Text ein und bestätigt</summary>
-    Private Shared Function Eingabe(ByVal Text As String) As Action(Of Form)
+    Friend Shared Function Eingabe(ByVal Text As String) As Action(Of Form)
         Return Sub(Fenster)
                    Fenster.Controls.OfType(Of TextBox).First().Text = Text
                    Dialoge.Knopf("OK")(Fenster)

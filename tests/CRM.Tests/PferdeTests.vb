@@ -321,6 +321,37 @@ Public Class PferdeTests
     End Sub
 
     <Fact>
+    Public Sub Einstellervertrag_aus_Mandant_drucken()
+        Using DB = Testdatenbank.SQLite()
+            Dim Host As Form = Starten()
+            Try
+                ' Datei > Mandant verwalten, Textvorlagen > Einstellervertrag; danach lädt das Hauptfenster den Mandanten der Vorlage (ohne Briefkopf)
+                Dim Vertrag As String = "[H2]Einstellervertrag#Pferd [Pferdename], Lebensnummer [Lebensnummer][END]"
+                Dialoge.Bedienen(Sub() Testdatenbank.Hauptfenster.MandantVerwaltenToolStripMenuItem.PerformClick(),
+                                 Sub(Fenster)
+                                     Dim Firmendaten = TryCast(Fenster, CRM.Mandant)
+                                     If Firmendaten Is Nothing Then
+                                         MandantTests.Eingabe(Vertrag)(Fenster)
+                                         Return
+                                     End If
+                                     Firmendaten.TabControl1.SelectedTab = Firmendaten.TabPage_Textvorlagen
+                                     Firmendaten.Button_Textvorlage_Einstellervertrag.PerformClick()
+                                     Firmendaten.Butt_Schließen.PerformClick()
+                                 End Sub)
+                Assert.Equal(Vertrag, SQL("SELECT einstellervertrag FROM Mandant WHERE ID_Mandant = 1"))
+
+                Dim Karte As CRM.Pferde = Karte_öffnen(Pferd_anlegen("Fury", "DE 431310001", Nothing, 1))
+                Klicken(Karte.EinstellervertragToolStripMenuItem)
+                Dim Text As String = Seitentext(Bericht_in_der_Vorschau())
+                Assert.Contains("Einstellervertrag", Text)
+                Assert.Contains("Pferd Fury, Lebensnummer DE 431310001", Text)
+            Finally
+                Dockbereich_schliessen(Host)
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Medikation_mit_Pferd_im_Bestandsbuch()
         Using DB = Testdatenbank.SQLite()
             Dim Host As Form = Starten()
