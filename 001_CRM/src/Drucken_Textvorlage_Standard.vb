@@ -412,8 +412,10 @@ Public Class Drucken_Textvorlage_Standard
                 index = index + 1
             End If
         Loop
-        ' Text after the last tag is only printed if an [END] tag follows it. Plain text is
-        ' flushed to the document only when a tag is reached, never after the loop.
+        ' Text after the last tag is printed as well, also without an [END] tag.
+        If newStart.Length > 0 Then
+            b1.AddTextSection(newStart, Normal)
+        End If
         b1.FinishLinearLayout()
 
     End Sub

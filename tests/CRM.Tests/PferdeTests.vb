@@ -326,7 +326,7 @@ Public Class PferdeTests
             Dim Host As Form = Starten()
             Try
                 ' Datei > Mandant verwalten, Textvorlagen > Einstellervertrag; danach lädt das Hauptfenster den Mandanten der Vorlage (ohne Briefkopf)
-                Dim Vertrag As String = "[H2]Einstellervertrag#Pferd [Pferdename], Lebensnummer [Lebensnummer][END]"
+                Dim Vertrag As String = "[H2]Einstellervertrag#Pferd [Pferdename], Lebensnummer [Lebensnummer]"
                 Dialoge.Bedienen(Sub() Testdatenbank.Hauptfenster.MandantVerwaltenToolStripMenuItem.PerformClick(),
                                  Sub(Fenster)
                                      Dim Firmendaten = TryCast(Fenster, CRM.Mandant)
