@@ -325,8 +325,9 @@ Partial Public Class Rechnung_Beleg
             Exit Sub
         End If
 
-        ' The invoice is saved first, so the printout reads the values now on screen.
-        ToolStripButton_Beleg_speichern.PerformClick()
+        ' A draft is saved first, so the printout reads the values now on screen. A booked, paid
+        ' or cancelled invoice is printed as stored.
+        If rInfo.Get_Status_Int(ID_Rechnung) <= 1 Then ToolStripButton_Beleg_speichern.PerformClick()
         'offene Rechung_drucken
         Dim plugins As List(Of ToolStripMenuItem) = PluginManager.Instance.GetPluginManuItemList(7999)  'Rechungsdruck als Plugin laden
         If plugins.Count > 0 Then
@@ -390,9 +391,9 @@ Partial Public Class Rechnung_Beleg
         ToolStripDropDownButton_Drucken.DropDownItems.Clear()               'Wichtig: Liste immer löschen, wenn sie aufgerufen wird
         ToolStripDropDownButton_Drucken.DropDownItems.AddRange(plugins.ToArray)
 
-        ' Opening this menu runs the whole save. Unless one of its checks stops it, the save also
-        ' closes this window.
-        ToolStripButton_Beleg_speichern.PerformClick()
+        ' Opening this menu runs the whole save for a draft. Unless one of its checks stops it, the
+        ' save also closes this window.
+        If rInfo.Get_Status_Int(ID_Rechnung) <= 1 Then ToolStripButton_Beleg_speichern.PerformClick()
     End Sub
 
     Private Sub ToolStripDropDownButton_Erweitert_DropDownOpening(sender As Object, e As EventArgs) Handles ToolStripDropDownButton_Erweitert.DropDownOpening
@@ -401,9 +402,9 @@ Partial Public Class Rechnung_Beleg
         ToolStripDropDownButton_Erweitert.DropDownItems.Clear()               'Wichtig: Liste immer löschen, wenn sie aufgerufen wird
         ToolStripDropDownButton_Erweitert.DropDownItems.AddRange(plugins.ToArray)
 
-        ' Opening this menu runs the whole save. Unless one of its checks stops it, the save also
-        ' closes this window.
-        ToolStripButton_Beleg_speichern.PerformClick()
+        ' Opening this menu runs the whole save for a draft. Unless one of its checks stops it, the
+        ' save also closes this window.
+        If rInfo.Get_Status_Int(ID_Rechnung) <= 1 Then ToolStripButton_Beleg_speichern.PerformClick()
     End Sub
 
 

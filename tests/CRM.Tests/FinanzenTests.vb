@@ -131,6 +131,14 @@ Public Class FinanzenTests
             Assert.Equal(1, Journal.DataGridView_Rechnungen.Rows.Count)
             Assert.Equal("1", Journal.DataGridView_Rechnungen.Rows(0).Cells(2).Value)
             Assert.Equal("Summe Zahlbetrag: 345,50 €", Journal.Label_Summe.Text)
+
+            'Drucken aus dem Journal lässt die bezahlte Rechnung, wie sie ist
+            Zeile_klicken(Journal.DataGridView_Rechnungen, 0, True)
+            Dim Bezahlt = Testdatenbank.Hauptfenster.DockPanel_Standardansicht.Contents.OfType(Of Rechnung_Beleg)().Last()
+            Bezahlt.ToolStripButton_Beleg_drucken.PerformClick()
+            Assert.Equal(3, RI.Get_Status_Int(ID))
+            Assert.Equal("1", SQL("select Rechnungsnummer from Rechnung where ID_Rechnung = @p0", ID))
+            Bezahlt.Close()
             Offen.Close()
             Journal.Close()
         End Using
