@@ -246,13 +246,13 @@ Public Class Artikel_Karte
             RichTextBox_Artikel_lang.Text = reader("Bezeichnung_lang")
             TextBox_VK_brutto.Text = reader("VK_Brutto")
             ComboBox_Mwst.Text = reader("MwstSatz")
-            ComboBox_Warengruppe.SelectedValue = reader("Warengruppe")
+            ComboBox_Warengruppe.SelectedValue = CInt(reader("Warengruppe"))
             ' The current stock is not read from the row. The field always shows "k.A.".
             TextBox_Aktuelle_Lagermenge.Text = "k.A."
             TextBox_ME_Einheit.Text = reader("ME")
             TextBox_EK_brutto.Text = reader("EK_Brutto")
             TextBox_VP_Einheit.Text = reader("VP_Einheit")
-            ComboBox_Lieferant.SelectedValue = reader("Lieferant")
+            ComboBox_Lieferant.SelectedValue = CInt(reader("Lieferant"))
             ' NumericUpDown.Value throws when the value lies outside Minimum to Maximum, which the
             ' designer leaves at the defaults of 0 to 100. The Catch then skips every field read
             ' after this one, including Mandant and both check boxes.
@@ -260,7 +260,7 @@ Public Class Artikel_Karte
             NumericUpDown_Max_Bestand.Value = reader("MaxBestand")
             NumericUpDown_Losgroesse_EK.Value = reader("Losgroesse_EK")
 
-            ComboBox_Mandant.SelectedValue = reader("ID_Mandant")
+            ComboBox_Mandant.SelectedValue = CInt(reader("ID_Mandant"))
 
             Dim Bestandskontrolle As String = reader("Bestandskontrolle")
             Dim Decktaxe As String = reader("Decktaxe")

@@ -249,6 +249,22 @@ Public Class FinanzenTests
     End Sub
 
     <Fact>
+    Public Sub Artikelkarte_speichert_Warengruppe_Lieferant_und_Mandant()
+        Using Anmelden()
+            Dim Lieferant = Neuer_Kontakt("Futterhandel")
+            SQL("update Kontakt set Lieferant = 'J' where ID_Kontakt = @p0", Lieferant)
+            SQL("insert into Artikel (Bezeichnung_kurz,VK_Brutto,EK_Brutto,MwstSatz,Warengruppe,Lieferant,ID_Mandant) values ('Heu','9,00','6,00','7',1,@p0,1)", Lieferant)
+            Dim Liste As New Artikel_Liste
+            Liste.Show()
+            Zeile_klicken(Liste.DataGridView_Artikel, 0, True)
+            Dim Karte = Testdatenbank.Hauptfenster.DockPanel_Standardansicht.Contents.OfType(Of Artikel_Karte)().Last()
+            Dialoge.Bedienen(Sub() Karte.ToolStripButton_Speichern.PerformClick())
+            Assert.Equal({"1", CStr(Lieferant), "1"}, Abfrage("select Warengruppe,Lieferant,ID_Mandant from Artikel").Rows(0).ItemArray.Select(Function(w) w.ToString()))
+            Liste.Close()
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Kassenbuch_zeigt_Bestand_aus_Einnahme_und_Ausgabe()
         Using Anmelden()
             Dim Kasse As New Kassenbuch
