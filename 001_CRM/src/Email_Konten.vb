@@ -169,6 +169,7 @@ Public Class Email_Konten
         CheckBox_SSL_POP.Enabled = True
         CheckBox_SSL_SMTP.Enabled = True
         ButÄndern.Enabled = True
+        ButLöschenKontakt.Enabled = True
         ButKontaktSpeichern.Enabled = False
         Text_Username.Enabled = True
         Text_Passwort.Enabled = True
@@ -243,6 +244,7 @@ Public Class Email_Konten
     ''' </summary>
     Private Sub ButNeuerKontakt_Click(sender As System.Object, e As System.EventArgs) Handles ButNeuerKontakt.Click
         ButÄndern.Enabled = False
+        ButLöschenKontakt.Enabled = False
         ButKontaktSpeichern.Enabled = True
         Text_Username.Enabled = True
         Text_Passwort.Enabled = True

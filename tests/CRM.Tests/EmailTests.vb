@@ -123,6 +123,16 @@ Public Class EmailTests
         Assert.Equal(File.ReadAllBytes(Anhang), Teil.Body.Data)
         Assert.Equal("Termin", Gesendet(2).Subject)
         Assert.Equal(2, Abfrage("SELECT * FROM Email where Ordner = '-2' and Status = '2'").Rows.Count)
+
+        ' Löschen geht für das gewählte Konto, nicht für ein neues
+        Konten = New CRM.Email_Konten
+        Konten.Show()
+        Zeile_klicken(Konten.DataGridKontaktListe, 0, True)
+        Konten.ButNeuerKontakt.PerformClick()
+        Assert.False(Konten.ButLöschenKontakt.Enabled)
+        Zeile_klicken(Konten.DataGridKontaktListe, 0, True)
+        Dialoge.Bedienen(Sub() Konten.ButLöschenKontakt.PerformClick(), Dialoge.Knopf("Ja", "Yes"))
+        Assert.Empty(Abfrage("SELECT * FROM Email_Konto").Rows)
     End Sub
 
     <Fact>
