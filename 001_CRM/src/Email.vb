@@ -219,7 +219,7 @@ Public Class Email
         If Mail Is Nothing Then Exit Sub
         Dim Antwort As New Email_schreiben
         Antwort.Show()
-        Antwort.ID(ID_Email)
+        Antwort.ID_Original = ID_Email
         Antwort.Antworten = True
         Antwort.TextBox_An.Text = Adressen(Mail.From)
         Antwort.TextBox_Betreff.Text = "AW: " & Mail.Subject
@@ -231,7 +231,7 @@ Public Class Email
         If Mail Is Nothing Then Exit Sub
         Dim Weiter As New Email_schreiben
         Weiter.Show()
-        Weiter.ID(ID_Email)
+        Weiter.ID_Original = ID_Email
         Weiter.Weiterleiten = True
         Weiter.TextBox_Betreff.Text = "WG: " & Mail.Subject
         Weiter.RichTextBox_Mailtext.Text = Zitat(Mail)

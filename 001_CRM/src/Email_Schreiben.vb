@@ -10,6 +10,8 @@ Public Class Email_schreiben
     'erstellt / ist im Ordner unter Entwürfe
     Private mime As LumiSoft.Net.Mail.Mail_Message
     Public Antworten As Boolean = False
+    'Die beantwortete oder weitergeleitete Email; Antwort und Entwurf sind eine eigene Zeile (ID_Email)
+    Public ID_Original As Integer = 0
     Public Weiterleiten As Boolean = False
     Public Speichern As Boolean = False
     Private EmailOrdner As Integer = -1
@@ -109,13 +111,13 @@ Public Class Email_schreiben
         If EmailSpeichern_in_DB(Server, Mailuser, Passwort) = True Then
 
             Dim emailinfo As New EmailInfo
-            If ID_Email > 0 Then
+            If ID_Email > 0 OrElse ID_Original > 0 Then
                 If Antworten = True Then
-                    emailinfo.Set_Emailstatus(ID_Email, 3)
+                    emailinfo.Set_Emailstatus(ID_Original, 3)
                 End If
 
                 If Weiterleiten = True Then
-                    emailinfo.Set_Emailstatus(ID_Email, 4)
+                    emailinfo.Set_Emailstatus(ID_Original, 4)
                 End If
 
                 Email.LadeEmailÜbersicht(Email.Ordner)

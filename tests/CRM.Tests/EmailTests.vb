@@ -196,7 +196,12 @@ Public Class EmailTests
 
         Fenster.Email_antworten(ID)
         Assert.Equal("AW: Befund", Offen().TextBox_Betreff.Text)
+        ' Der Entwurf der Antwort ist eine eigene Zeile, die empfangene Email bleibt, wie sie ist
+        Offen().ToolStripButton_Speichern.PerformClick()
+        Assert.Equal("Befund", Wert("Betreff", ID))
         Senden(Offen())
+        Assert.Equal("3", Wert("Status", ID))
+        Haupt.SendeEmail()
         Fenster.Email_weiterleiten(ID)
         Offen().TextBox_An.Text = "tierarzt@example.de"
         Senden(Offen())
