@@ -76,7 +76,7 @@ Public Class DMS_Erweitert
 
     ''' <summary>
     ''' Archiviert die Datei in TextBox1 in die Mappe und schließt das Fenster, auch nach einer Meldung, denn aus
-    ''' Email_lesen ist es gesperrt.
+    ''' Email_lesen ist es gesperrt: Mono schließt ein gesperrtes Fenster nicht, daher wird es vorher freigegeben.
     ''' </summary>
     Public Sub Archiv_email_pdf()
         If conn Is Nothing Then DBconnect()
@@ -102,6 +102,7 @@ Public Class DMS_Erweitert
             cmd.Parameters.Clear()
             conn.Close()
         End Try
+        Enabled = True
         Close()
     End Sub
 

@@ -269,6 +269,7 @@ Public Class DMSTests
                                                     Archiv.Button_Auswählen.PerformClick()
                                                 End Sub)
             Assert.Equal({"PDF Anhang archivieren "}, Fenstertitel)
+            Assert.Empty(Application.OpenForms.OfType(Of CRM.DMS_Erweitert)())
             Assert.Equal(2L, Zahl("SELECT count(*) FROM Dokument WHERE ID_DMS = (SELECT ID_DMS FROM DMS WHERE Titel = 'Post')"))
             Zeile_klicken(Fenster.DataGridDokumentListe, 0)
             Assert.Equal(2, Fenster.DataGridDMS_Minis.Rows.Count)
