@@ -131,6 +131,14 @@ Public Class FinanzenTests
             Assert.Equal(1, Journal.DataGridView_Rechnungen.Rows.Count)
             Assert.Equal("1", Journal.DataGridView_Rechnungen.Rows(0).Cells(2).Value)
             Assert.Equal("Summe Zahlbetrag: 345,50 €", Journal.Label_Summe.Text)
+
+            'Drucken aus dem Journal lässt die bezahlte Rechnung, wie sie ist
+            Zeile_klicken(Journal.DataGridView_Rechnungen, 0, True)
+            Dim Bezahlt = Testdatenbank.Hauptfenster.DockPanel_Standardansicht.Contents.OfType(Of Rechnung_Beleg)().Last()
+            Bezahlt.ToolStripButton_Beleg_drucken.PerformClick()
+            Assert.Equal(3, RI.Get_Status_Int(ID))
+            Assert.Equal("1", SQL("select Rechnungsnummer from Rechnung where ID_Rechnung = @p0", ID))
+            Bezahlt.Close()
             Offen.Close()
             Journal.Close()
         End Using
@@ -236,6 +244,22 @@ Public Class FinanzenTests
             Dim Liste As New Artikel_Liste
             Liste.Show()
             Assert.Equal("8", Liste.DataGridView_Artikel.Rows(0).Cells(5).Value)
+            Liste.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Artikelkarte_speichert_Warengruppe_Lieferant_und_Mandant()
+        Using Anmelden()
+            Dim Lieferant = Neuer_Kontakt("Futterhandel")
+            SQL("update Kontakt set Lieferant = 'J' where ID_Kontakt = @p0", Lieferant)
+            SQL("insert into Artikel (Bezeichnung_kurz,VK_Brutto,EK_Brutto,MwstSatz,Warengruppe,Lieferant,ID_Mandant) values ('Heu','9,00','6,00','7',1,@p0,1)", Lieferant)
+            Dim Liste As New Artikel_Liste
+            Liste.Show()
+            Zeile_klicken(Liste.DataGridView_Artikel, 0, True)
+            Dim Karte = Testdatenbank.Hauptfenster.DockPanel_Standardansicht.Contents.OfType(Of Artikel_Karte)().Last()
+            Dialoge.Bedienen(Sub() Karte.ToolStripButton_Speichern.PerformClick())
+            Assert.Equal({"1", CStr(Lieferant), "1"}, Abfrage("select Warengruppe,Lieferant,ID_Mandant from Artikel").Rows(0).ItemArray.Select(Function(w) w.ToString()))
             Liste.Close()
         End Using
     End Sub
