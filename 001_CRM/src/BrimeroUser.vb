@@ -27,6 +27,14 @@ Partial Public Class EquusUser
 
         ID_User = 0
         GroupBox1.Enabled = True
+        ' Wie bei einem Benutzer ohne Adminrechte: nach dem Administratorkonto waren Gültigkeit und Rechte gesperrt
+        DateTimePicker_von.Visible = True
+        DateTimePicker_bis.Visible = True
+        Label_von.Visible = True
+        Label_bis.Visible = True
+        For Each Seite As TabPage In TabControl_Rechte.TabPages
+            Seite.Enabled = True
+        Next
         TextBox_Vorname.Select()
     End Sub
 

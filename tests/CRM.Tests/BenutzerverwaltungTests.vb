@@ -51,6 +51,11 @@ Public Class BenutzerverwaltungTests
             Dim Hauptfenster As CRM.MDI = Testdatenbank.Hauptfenster
             Using Verwaltung As New CRM.EquusUser
                 Verwaltung.Show()
+                ' Neu gleich nach dem Administratorkonto: Gültigkeit und Rechte sind einstellbar
+                Wählen(Verwaltung, "admin")
+                Verwaltung.ToolStripButton_Neu.PerformClick()
+                Assert.True(Verwaltung.DateTimePicker_bis.Visible)
+                Assert.True(Verwaltung.CheckBox_Navigation_DMS.Enabled)
                 Assert.Equal({"Benutzerkonto Speichern"}, Benutzer_speichern(Verwaltung, "Mia", "Hufschmidt", "mh", "Trense4", Date.Today.AddYears(1),
                     Verwaltung.CheckBox_Navigation_DMS, Verwaltung.CheckBox_Kontakt_Ressourcen, Verwaltung.CheckBox_Trainer))
                 Assert.Contains("mh", Benutzerliste(Verwaltung))
