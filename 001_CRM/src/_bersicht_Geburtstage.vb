@@ -50,10 +50,6 @@ Public Class Übersicht_Geburtstage
     End Function
     Private Sub main_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        ' DBconnect has to run first, because Geburtstage opens conn using Datenbank.
-        DBconnect()
-        Datenbank = DatenbankString
-
         Me.Geburtstage()
     End Sub
 
@@ -63,6 +59,9 @@ Public Class Übersicht_Geburtstage
     ''' is shown in a message box.
     ''' </summary>
     Function Geburtstage()
+        ' Die Übersicht ruft dies auch für eine wiederhergestellte Liste vor ihrem Load auf: erst verbinden
+        DBconnect()
+        Datenbank = DatenbankString
         Dim gefunden As Boolean
         Dim zähler, i, index As Integer
         Dim d1Month, d1Day, d1Year As String

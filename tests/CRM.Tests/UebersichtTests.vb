@@ -462,6 +462,7 @@ Public Class UebersichtTests
                 Ansicht(Hauptfenster.ImpfungenToolStripMenuItem)
                 Ansicht(Hauptfenster.BerittHeuteToolStripMenuItem)
                 Ansicht(Hauptfenster.UngeleseneEmailsToolStripMenuItem)
+                Ansicht(Hauptfenster.GebutstageToolStripMenuItem)
                 Hauptfenster.NavigationToolStripMenuItem.PerformClick()
                 Dim Impfungen As CRM.Übersicht_Pferde_Impf_Termine = CRM.My.MyProject.Forms.Übersicht_Pferde_Impf_Termine
                 Dim Navigation As CRM.Navigation = CRM.My.MyProject.Forms.Navigation
@@ -482,13 +483,14 @@ Public Class UebersichtTests
                 Angedockt(Wieder, DockState.DockRight)
                 Angedockt(CRM.My.MyProject.Forms.Übersicht_Beritt, DockState.DockTop)
                 Angedockt(CRM.My.MyProject.Forms.Übersicht_Email, DockState.DockBottomAutoHide)
-                Assert.Equal(3, Übersicht.DockPanel_Übersicht.Contents.Count)
+                Assert.Equal(4, Übersicht.DockPanel_Übersicht.Contents.Count)
                 Assert.Equal({"Impfung Influenza"}, Spalte(Wieder.DataGridView_Liste, "Betreff"))
+                Assert.Contains("in nächster Zeit", Spalte(CRM.My.MyProject.Forms.Übersicht_Geburtstage.DataGridGB, "Betreff"))
 
                 ' Aktualisieren lädt die Listen neu; die Anordnung kommt nur in ein leeres DockPanel
                 Zuweisen(Termin(1, 0, Heute.AddDays(1), "Impfung Herpes"), Pferd("Max"))
                 Übersicht.Button_Aktualisieren.PerformClick()
-                Assert.Equal(3, Übersicht.DockPanel_Übersicht.Contents.Count)
+                Assert.Equal(4, Übersicht.DockPanel_Übersicht.Contents.Count)
                 Assert.Equal({"Impfung Influenza", "Impfung Herpes"}, Spalte(Wieder.DataGridView_Liste, "Betreff"))
             Finally
                 Schliessen(Hauptfenster)
