@@ -298,7 +298,7 @@ Partial Public Class Kontakt
         TextBox_Anteil.Visible = CheckBoxBG.Checked
         TextBox_Rabatt.Enabled = Not CheckBoxBG.Checked
         Button_Anteile_berechnen.Visible = CheckBoxBG.Checked And KontaktStatusFlag
-        Label10.Visible = Button_Anteile_berechnen.Visible
+        Label10.Visible = CheckBoxBG.Checked And KontaktStatusFlag
     End Sub
 
     ''' <summary>

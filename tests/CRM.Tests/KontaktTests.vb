@@ -226,8 +226,12 @@ Public Class KontaktTests
             Dim ID As Integer = CInt(Karte.TextKontaktnummer.Text)
             Karte.TabControl1.SelectedTab = Karte.TabPage5
             Assert.False(Karte.Button_Anteile_berechnen.Visible)
+            ' Der Haken steht auf dem ersten Reiter, Knopf und Summe der Anteile auf dem der Personen
+            Karte.TabControl1.SelectedIndex = 0
             Karte.CheckBoxBG.Checked = True
+            Karte.TabControl1.SelectedTab = Karte.TabPage5
             Assert.True(Karte.Button_Anteile_berechnen.Visible)
+            Assert.True(Karte.Label10.Visible)
             Assert.False(Karte.TextBox_Rabatt.Enabled)
             Dialoge.Bedienen(Sub() Karte.ToolStripButton_Ändern.PerformClick(), Dialoge.Knopf("OK"))
             For Each Vorname In {"Ada", "Ben", "Cem"}
