@@ -333,6 +333,13 @@ Partial Public Class Kontakt
         LadePersonenListe(ID_Kontakt)
     End Sub
 
+    ''' <summary>
+    ''' Ein leerer Ort wird aus einem Kontakt mit derselben PLZ übernommen.
+    ''' </summary>
+    Private Sub TextPLZ_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextPLZ.TextChanged
+        If TextOrt.Text = String.Empty AndAlso TextPLZ.Text <> String.Empty Then TextOrt.Text = New KontaktInfo().Get_Ort_zur_PLZ(TextPLZ.Text)
+    End Sub
+
     Private Sub DataGridView3_CellDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DataGridView3.CellDoubleClick
         If MDI.RechteString(21) = "N" Then
             MessageBox.Show("Sie besitzen hierfür keine Benutzerrechte!", "Hinweis", MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -90,6 +90,15 @@ Public Class KontaktInfo
         Return Trim(F(0) & " " & F(1))
     End Function
 
+    ''' <summary>
+    ''' Der Ort eines Kontakts oder einer Person mit dieser PLZ, leer wenn keiner einen hat.
+    ''' </summary>
+    Public Function Get_Ort_zur_PLZ(ByVal PLZ As String) As String
+        Dim Zeilen As List(Of String()) = Lesen("SELECT Ort FROM Kontakt WHERE PLZ = @ID and Ort <> '' and Status in ('0','1') order by ID_Kontakt desc;", PLZ)
+        If Zeilen.Count = 0 Then Return String.Empty
+        Return Zeilen(0)(0)
+    End Function
+
     Public Function Get_Kontakt_Briefanrede(ByVal ID_Kontakt As String) As String
         Return Feld(ID_Kontakt, "Briefanrede")
     End Function

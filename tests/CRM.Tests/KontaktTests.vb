@@ -79,10 +79,15 @@ Public Class KontaktTests
 
             Karte.TabControl1.SelectedIndex = 0
             Karte.TextTelefon.Text = "0171 555"
+            ' Eine PLZ, die schon eine Person hat, ergänzt den leeren Ort
+            SQL("INSERT INTO Kontakt (Status, Namen, PLZ, Ort) VALUES ('0', 'Heide, Jan', '21335', 'Lüneburg')")
+            Karte.TextPLZ.Text = "21335"
+            Assert.Equal("Lüneburg", Karte.TextOrt.Text)
             Karte.CheckBox_Reitschüler.Checked = True
             Assert.Equal({"Hinweis"}, Dialoge.Bedienen(Sub() Karte.ToolStripButton_Ändern.PerformClick(), Dialoge.Knopf("OK")))
             Assert.Equal("0171 555", SQL("SELECT Telefon FROM Kontakt WHERE ID_Kontakt = @p0", ID))
             Assert.Equal("J", SQL("SELECT SB4 FROM Kontakt WHERE ID_Kontakt = @p0", ID))
+            Assert.Equal("Lüneburg", SQL("SELECT Ort FROM Kontakt WHERE ID_Kontakt = @p0", ID))
 
             Dialoge.Bedienen(Sub() Karte.ToolStripButton_Löschen.PerformClick(), Dialoge.Knopf("Yes", "Ja", "OK"))
             Assert.Equal(0L, SQL("SELECT count(*) FROM Kontakt WHERE ID_Kontakt = @p0", ID))
