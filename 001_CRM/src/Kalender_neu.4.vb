@@ -210,6 +210,7 @@ Partial Public Class Kalender_neu
         Termin.Show()
         Termin.NeuerTermin()
         Termin.DateTermin.Value = MonthCalendar1.SelectionRange.Start
+        Termin.DateTerminEnde.Value = MonthCalendar1.SelectionRange.End
     End Sub
 
     Private Sub ComboBox_Benutzerwechsel_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox_Benutzerwechsel.SelectedIndexChanged

@@ -345,6 +345,17 @@ Public Class TermineTests
     End Sub
 
     <Fact>
+    Public Sub Neuer_Termin_im_Wochenplaner_liegt_am_gewählten_Tag()
+        Dim Planer As New CRM.Kalender_neu
+        Planer.Show()
+        Planer.MonthCalendar1.SetDate(New Date(2025, 4, 23))
+        Planer.Button_Neuer_Termin.PerformClick()
+        Dim Neu As CRM.Termine = Application.OpenForms.OfType(Of CRM.Termine).Single()
+        Assert.Equal(New Date(2025, 4, 23), Neu.DateTermin.Value.Date)
+        Assert.Equal(New Date(2025, 4, 23), Neu.DateTerminEnde.Value.Date)
+    End Sub
+
+    <Fact>
     Public Sub Wochenplaner_zeigt_die_Feiertage_des_Bundeslands()
         Dim Planer As New CRM.Kalender_neu
         Planer.Show()
