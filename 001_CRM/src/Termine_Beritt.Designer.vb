@@ -534,6 +534,7 @@ Partial Class Termine_Beritt
         Me.NumericUpDown_Einheiten.Location = New System.Drawing.Point(10, 18)
         Me.NumericUpDown_Einheiten.Size = New System.Drawing.Size(180, 21)
         Me.NumericUpDown_Einheiten.Maximum = New Decimal(New Integer() {100, 0, 0, 0})
+        Me.NumericUpDown_Einheiten.Value = New Decimal(New Integer() {1, 0, 0, 0})
         Me.NumericUpDown_Einheiten.Name = "NumericUpDown_Einheiten"
         '
         'GroupBox_Bemerkungen

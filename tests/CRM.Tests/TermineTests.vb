@@ -287,7 +287,8 @@ Public Class TermineTests
         Beritt.NeuerTermin()
         Dim ID As Integer = Neue_ID("Termine", "ID_Termine")
         Beritt.ComboBox_Betreff.Text = "Korrekturberitt"
-        Beritt.NumericUpDown_Einheiten.Value = 2
+        ' Eine Einheit steht vor; ein Klick auf den Pfeil macht zwei daraus
+        Beritt.NumericUpDown_Einheiten.UpButton()
         Beritt.TabControl1.SelectedTab = Beritt.TabPage_Reitstunde
         Dim Besitzer_gewählt As Object = Nothing
         Dialoge.Bedienen(Sub() Beritt.Button_BP_Hinzufügen.PerformClick(),
