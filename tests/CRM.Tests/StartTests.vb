@@ -33,6 +33,7 @@ Public Class StartTests
             Assert.Equal({"EquusCRM Lizenzierung", "EquusCRM Lizenzierung"}, Fenster)
             Assert.True(Hauptfenster.Programmschliessen)
             Assert.Equal(DockStyle.Fill, Hauptfenster.Panel_Lizenz.Dock)
+            Assert.Contains("keine gültige Lizenz", Hauptfenster.Label2.Text)
             Assert.False(Hauptfenster.Controls.Contains(Hauptfenster.MenuStrip))
             Assert.False(Hauptfenster.Panel_DB_Konf.Visible)
             Assert.False(Hauptfenster.DockPanel_Standardansicht.Visible)
