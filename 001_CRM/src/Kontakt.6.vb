@@ -298,7 +298,7 @@ Partial Public Class Kontakt
         TextBox_Anteil.Visible = CheckBoxBG.Checked
         TextBox_Rabatt.Enabled = Not CheckBoxBG.Checked
         Button_Anteile_berechnen.Visible = CheckBoxBG.Checked And KontaktStatusFlag
-        Label10.Visible = Button_Anteile_berechnen.Visible
+        Label10.Visible = CheckBoxBG.Checked And KontaktStatusFlag
     End Sub
 
     ''' <summary>
@@ -331,6 +331,13 @@ Partial Public Class Kontakt
             conn.Close()
         End Try
         LadePersonenListe(ID_Kontakt)
+    End Sub
+
+    ''' <summary>
+    ''' Ein leerer Ort wird aus einem Kontakt mit derselben PLZ übernommen.
+    ''' </summary>
+    Private Sub TextPLZ_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextPLZ.TextChanged
+        If TextOrt.Text = String.Empty AndAlso TextPLZ.Text <> String.Empty Then TextOrt.Text = New KontaktInfo().Get_Ort_zur_PLZ(TextPLZ.Text)
     End Sub
 
     Private Sub DataGridView3_CellDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DataGridView3.CellDoubleClick

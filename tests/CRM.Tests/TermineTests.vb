@@ -287,7 +287,8 @@ Public Class TermineTests
         Beritt.NeuerTermin()
         Dim ID As Integer = Neue_ID("Termine", "ID_Termine")
         Beritt.ComboBox_Betreff.Text = "Korrekturberitt"
-        Beritt.NumericUpDown_Einheiten.Value = 2
+        ' Eine Einheit steht vor; ein Klick auf den Pfeil macht zwei daraus
+        Beritt.NumericUpDown_Einheiten.UpButton()
         Beritt.TabControl1.SelectedTab = Beritt.TabPage_Reitstunde
         Dim Besitzer_gewählt As Object = Nothing
         Dialoge.Bedienen(Sub() Beritt.Button_BP_Hinzufügen.PerformClick(),
@@ -342,6 +343,17 @@ Public Class TermineTests
         Planer.ComboBox_Benutzerwechsel.SelectedValue = Rita
         Assert.Equal(CStr(Rita), Planer.Benutzer)
         Assert.Equal("Fremder Termin  (Reithalle) ", Planer.DataGridViewDo.Rows(1).Cells(3).Value)
+    End Sub
+
+    <Fact>
+    Public Sub Neuer_Termin_im_Wochenplaner_liegt_am_gewählten_Tag()
+        Dim Planer As New CRM.Kalender_neu
+        Planer.Show()
+        Planer.MonthCalendar1.SetDate(New Date(2025, 4, 23))
+        Planer.Button_Neuer_Termin.PerformClick()
+        Dim Neu As CRM.Termine = Application.OpenForms.OfType(Of CRM.Termine).Single()
+        Assert.Equal(New Date(2025, 4, 23), Neu.DateTermin.Value.Date)
+        Assert.Equal(New Date(2025, 4, 23), Neu.DateTerminEnde.Value.Date)
     End Sub
 
     <Fact>
