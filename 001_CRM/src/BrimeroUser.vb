@@ -83,7 +83,7 @@ Partial Public Class EquusUser
                 AddParameter("@Kurzzeichen", Text_Username.Text)
                 AddParameter("@Passwort", TextBox_Passwort_1.Text)
                 AddParameter("@DatumAnfang", DateTimePicker_von.Value.ToShortDateString)
-                AddParameter("@DatumAnfangUNIX", CStr(Funktionen.GetTimestamp(DateTimePicker_von.Value)))
+                AddParameter("@DatumAnfangUNIX", CStr(Funktionen.GetTimestamp(DateTimePicker_von.Value.Date)))
                 AddParameter("@DatumEnde", DateTimePicker_bis.Value.ToShortDateString)
                 AddParameter("@DatumEndeUNIX", CStr(Funktionen.GetTimestamp(DateTimePicker_bis.Value)))
 
@@ -191,7 +191,7 @@ Partial Public Class EquusUser
                 AddParameter("@Trainer", Trainer)
                 AddParameter("@RL", RL)
                 AddParameter("@DatumAnfang", DateTimePicker_von.Value.ToShortDateString)
-                AddParameter("@DatumAnfangUNIX", CStr(Funktionen.GetTimestamp(DateTimePicker_von.Value)))
+                AddParameter("@DatumAnfangUNIX", CStr(Funktionen.GetTimestamp(DateTimePicker_von.Value.Date)))
                 AddParameter("@DatumEnde", DateTimePicker_bis.Value.ToShortDateString)
                 AddParameter("@DatumEndeUNIX", CStr(Funktionen.GetTimestamp(DateTimePicker_bis.Value)))
                 AddParameter("@Vorname", TextBox_Vorname.Text)

@@ -885,7 +885,7 @@ Public Class Pferdeliste
         report1.ID_Besitzer = CStr(PI.Get_Pferd_Besitzer_ID(ID_Kontakt))
         report1.ID_Züchter = CStr(PI.Get_Pferd_Züchter_ID(ID_Kontakt))
         report1.PferdGeschlecht = CStr(PI.Get_Pferd_Geschlecht_ID(ID_Kontakt))
-        report1.Pferdebemerkung = DataGridKontaktListe.CurrentRow.Cells(9).Value.ToString
+        If DataGridKontaktListe.CurrentRow IsNot Nothing Then report1.Pferdebemerkung = DataGridKontaktListe.CurrentRow.Cells(9).Value.ToString
         report1.ShowDialog()
     End Sub
 

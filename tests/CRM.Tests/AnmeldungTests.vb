@@ -13,7 +13,7 @@ Public Class AnmeldungTests
     ''' <summary>
     ''' Legt über die Benutzerverwaltung einen Benutzer an, der von der Navigation nur Kontakte und
     ''' Kalender sehen und von den allgemeinen Rechten nur Scanner und Plugin-Manager nutzen darf,
-    ''' gültig von gestern bis zum angegebenen Tag
+    ''' gültig von heute (zur Uhrzeit des Speicherns) bis zum angegebenen Tag
     ''' </summary>
     Private Shared Sub Benutzer_anlegen(ByVal Kurzzeichen As String, ByVal Passwort As String, ByVal GültigBis As Date)
         Using Verwaltung As New CRM.EquusUser

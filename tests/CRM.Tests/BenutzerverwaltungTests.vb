@@ -14,8 +14,9 @@ Public Class BenutzerverwaltungTests
     End Function
 
     ''' <summary>
-    ''' Legt in der Benutzerverwaltung einen Benutzer an, gültig von gestern bis GültigBis, der nur die
-    ''' angegebenen Rechte hat; gibt die Titel der Meldungen beim Speichern zurück
+    ''' Legt in der Benutzerverwaltung einen Benutzer an, gültig ab dem vorgegebenen Tag (nach dem Öffnen
+    ''' heute) bis GültigBis, der nur die angegebenen Rechte hat; gibt die Titel der Meldungen beim
+    ''' Speichern zurück
     ''' </summary>
     Friend Shared Function Benutzer_speichern(ByVal Verwaltung As CRM.EquusUser, ByVal Vorname As String, ByVal Nachname As String, ByVal Kurzzeichen As String,
                                               ByVal Passwort As String, ByVal GültigBis As Date, ByVal ParamArray Rechte() As CheckBox) As List(Of String)
@@ -25,7 +26,6 @@ Public Class BenutzerverwaltungTests
         Verwaltung.Text_Username.Text = Kurzzeichen
         Verwaltung.TextBox_Passwort_1.Text = Passwort
         Verwaltung.TextBox_Passwort_2.Text = Passwort
-        Verwaltung.DateTimePicker_von.Value = Date.Today.AddDays(-1)
         Verwaltung.DateTimePicker_bis.Value = GültigBis
         For Each Kasten In Kästen(Verwaltung.TabControl_Rechte)
             Kasten.Checked = False

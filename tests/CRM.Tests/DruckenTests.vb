@@ -28,11 +28,17 @@ Public Class DruckenTests
                 Function(w) New Wort With {.Links = Zahl(w, 1), .Oben = Zahl(w, 2), .Unten = Zahl(w, 3), .Text = Net.WebUtility.HtmlDecode(w.Groups(4).Value)}).ToList()).ToList()
     End Function
 
-    ''' <summary>Wartet auf die neue Datei des PDF-Druckers, in deren Seiten das Wort steht</summary>
-    Private Shared Function Gedruckt(Ordner As String, Vorher As String(), Wort As String, ByRef Datei As String) As List(Of List(Of Wort))
+    ''' <summary>Die PDF-Dateien im Ordner mit ihrer Schreibzeit</summary>
+    Private Shared Function Stand(Ordner As String) As Dictionary(Of String, Date)
+        If Not IO.Directory.Exists(Ordner) Then Return New Dictionary(Of String, Date)
+        Return IO.Directory.GetFiles(Ordner, "*.pdf").ToDictionary(Function(f) f, Function(f) IO.File.GetLastWriteTimeUtc(f))
+    End Function
+
+    ''' <summary>Wartet auf die neue (oder neu geschriebene) Datei des PDF-Druckers, in deren Seiten das Wort steht</summary>
+    Private Shared Function Gedruckt(Ordner As String, Vorher As Dictionary(Of String, Date), Wort As String, ByRef Datei As String) As List(Of List(Of Wort))
         For Versuch = 1 To 120
             If IO.Directory.Exists(Ordner) Then
-                For Each Neu In IO.Directory.GetFiles(Ordner, "*.pdf").Except(Vorher)
+                For Each Neu In Stand(Ordner).Where(Function(f) Not Vorher.ContainsKey(f.Key) OrElse Vorher(f.Key) <> f.Value).Select(Function(f) f.Key)
                     Dim Inhalt = Seiten(Neu)
                     If Inhalt.Any(Function(s) s.Any(Function(w) w.Text = Wort)) Then
                         Datei = Neu
@@ -65,11 +71,11 @@ Public Class DruckenTests
                 Dim Liste As CRM.Posten = CRM.My.MyProject.Forms.Posten
                 Assert.Equal(60, Liste.DataGridView_Posten.Rows.Count)
                 Liste.ToolStripButton_Drucken.PerformClick()
-                Dim Vorschau = MDI.DockPanel_Standardansicht.Contents.OfType(Of CRM.Drucken_Vorschau).Single()
+                Dim Vorschau = MDI.DockPanel_Standardansicht.Contents.OfType(Of CRM.Drucken_Vorschau).Last()
                 Dim Dokument As ReportPrinting.ReportDocument = Vorschau.PrintPreviewControl_Vorschau.Document
                 Application.DoEvents() 'die Vorschau zeichnet ihre Seiten
 
-                Dim Vorher = If(IO.Directory.Exists(Ordner), IO.Directory.GetFiles(Ordner, "*.pdf"), {})
+                Dim Vorher = Stand(Ordner)
                 Assert.Single(Dialoge.Bedienen(Sub() Vorschau.ToolStripButton_Drucken.PerformClick(), Dialoge.Knopf("OK")))
                 Dim Gedruckt = DruckenTests.Gedruckt(Ordner, Vorher, "Heu01", Datei)
 

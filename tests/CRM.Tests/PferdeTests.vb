@@ -263,8 +263,8 @@ Public Class PferdeTests
             Try
                 SQL("INSERT INTO Kontakt (Status, Kontakt_ID, Namen, Vorname, Nachname) VALUES ('1', 0, 'Anna Berger', 'Anna', 'Berger')")
                 Dim ID As Integer = Pferd_anlegen("Fury", "DE 431310001", Nothing, 1, Besitzer:="Anna Berger")
+                SQL("UPDATE Kontakt SET Bemerkung = 'scheut vor Planen' WHERE ID_Kontakt = @p0", ID)
                 Dim Karte As CRM.Pferde = Karte_öffnen(ID)
-                Karte.RichTextKontaktBemerkung.Text = "scheut vor Planen"
                 ' Der Dialog Drucken_Pferdekarte_Auswahl wählt die Abschnitte (Stammdaten und Bemerkungen sind vorgewählt)
                 Dialoge.Bedienen(Sub() Karte.PferdekarteToolStripMenuItem.PerformClick(),
                                  Sub(Fenster)
@@ -289,6 +289,20 @@ Public Class PferdeTests
                 Dim Schild = CType(Bericht_in_der_Vorschau().ReportMaker, CRM.Drucken_Boxenschild)
                 Assert.True(Schild.cbstammdaten And Schild.cbbesitzer)
                 Assert.Equal({ID.ToString, SQL("SELECT ID_Kontakt FROM Kontakt WHERE Namen = 'Anna Berger'").ToString}, {Schild.ID_Kontakt.ToString, Schild.ID_Besitzer})
+
+                ' Die Pferdekarte aus der Liste bekommt die Bemerkung der gewählten Zeile; ohne Zeile (Suche ohne
+                ' Treffer) öffnet sie ihren Dialog ebenso
+                Dim Bemerkungen As New List(Of String)
+                Dim Bemerkung_lesen As Action(Of Form) = Sub(Fenster)
+                                                             Bemerkungen.Add(CType(Fenster, CRM.Drucken_Pferdekarte_Auswahl).Pferdebemerkung)
+                                                             Fenster.Close()
+                                                         End Sub
+                Dialoge.Bedienen(Sub() Liste.PferdekarteToolStripMenuItem.PerformClick(), Bemerkung_lesen)
+                Liste.TextSuche.Text = "zzz"
+                Application.DoEvents()
+                Assert.Null(Liste.DataGridKontaktListe.CurrentRow)
+                Dialoge.Bedienen(Sub() Liste.PferdekarteToolStripMenuItem.PerformClick(), Bemerkung_lesen)
+                Assert.Equal({"scheut vor Planen", ""}, Bemerkungen)
             Finally
                 Dockbereich_schliessen(Host)
             End Try

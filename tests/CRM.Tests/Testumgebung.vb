@@ -14,6 +14,10 @@ Public Module Testumgebung
         Threading.Thread.CurrentThread.CurrentCulture = New CultureInfo("de-DE")
         If Wächter IsNot Nothing Then Return
         Wächter = New Threading.Timer(AddressOf Wachen, Nothing, 5000, 5000)
+        ' Monos Dateidialog öffnet im zuletzt gewählten Ordner (~/.mono/mwf_config); ist das der bin-Ordner
+        ' eines entfernten früheren Testlaufs, öffnet er keine Datei mehr
+        GetType(Form).Assembly.GetType("System.Windows.Forms.MWFConfig")?.GetMethod("SetValue", BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic) _
+            ?.Invoke(Nothing, {"FileDialog", "LastFolder", AppDomain.CurrentDomain.BaseDirectory})
         ' Ohne Handler beendet Mono außerhalb einer Sitzung bei einem Fehler im Zeichnen (libgdiplus) die
         ' Anwendung und schließt alle Fenster, ein offener modaler Dialog wartet dann für immer
         AddHandler Application.ThreadException, Sub(Sender, e) Console.Error.WriteLine(e.Exception)
