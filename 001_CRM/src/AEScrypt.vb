@@ -83,7 +83,7 @@ Public Class AEScrypt
 
             Return Decrypt_String
         Catch
-
+            MsgBox("String-Entschlüsselung nicht erfolgreich!", MsgBoxStyle.Exclamation, "Fehler!")
         End Try
 
     End Function
