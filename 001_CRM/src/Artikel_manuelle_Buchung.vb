@@ -121,8 +121,8 @@ Public Class Artikel_manuelle_Buchung
             conn.open()
 
             ' Buchungsart is stored as the list index, so 0 = Zugang and 1 = Abgang. Buchungsgrund
-            ' is the ID of the chosen row, -1 if the placeholder is still selected. The time and
-            ' the quantity are written in the current culture's format.
+            ' is the ID of the chosen row; saving refuses the placeholder. The time and the
+            ' quantity are written in the current culture's format.
             cmd.CommandText = "insert into Artikel_Buchung(ID_Posten,ID_Artikel,Buchungsstatus,Buchungsart,Buchungsmenge,Buchungsgrund,Last_Change,EquusUser) values" & "('0','" & ID_Artikel & "','9','" & ComboBox_Buchungsart.SelectedIndex & "','" & NumericUpDown_Menge.Value & "','" & ComboBox_Buchungsgrund.SelectedValue & "'," & "'" & DateTime.Now.ToString & "', " & "'" & MDI.Benutzer_ID & "')"
 
 
@@ -143,6 +143,10 @@ Public Class Artikel_manuelle_Buchung
     End Function
 
     Private Sub ToolStripButton_Speichern_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton_Speichern.Click
+        If ComboBox_Buchungsgrund.SelectedValue Is Nothing OrElse CInt(ComboBox_Buchungsgrund.SelectedValue) = -1 Then
+            MessageBox.Show("Bitte einen Buchungsgrund wählen.", "Manuelle Artikelbuchung", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Exit Sub
+        End If
         Artikelbuchung()
         ' Closes even after a failed insert, because Artikelbuchung only shows the error and then
         ' returns.

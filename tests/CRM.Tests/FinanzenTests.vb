@@ -225,6 +225,10 @@ Public Class FinanzenTests
             Buchung.Show()
             Buchung.NumericUpDown_Menge.Value = 10
             Buchung.ComboBox_Buchungsart.SelectedIndex = 0
+            ' Ohne Buchungsgrund ("Bitte wählen...") wird nichts gebucht.
+            Assert.Equal({"Manuelle Artikelbuchung"}, Dialoge.Bedienen(Sub() Buchung.ToolStripButton_Speichern.PerformClick()))
+            Assert.Equal(0L, SQL("select count(*) from Artikel_Buchung where ID_Artikel = @p0", Artikel))
+            Buchung.ComboBox_Buchungsgrund.SelectedValue = 2
             Buchung.ToolStripButton_Speichern.PerformClick()
 
             Dim Kunde = Neuer_Kontakt("Käufer")
