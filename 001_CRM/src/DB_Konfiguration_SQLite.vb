@@ -19,10 +19,16 @@ Public Class DB_Konfiguration_SQLite
         Dim file2Copy As String = String.Format("{0}{1}.{2}", file2Create, "NEW_DATA", "db3")
         Dim file2Rename As String = String.Format("{0}{1}.{2}", file2Create, TextBox_DB_Name_Neu.Text, "db3")
 
-        ' File.Copy and File.Move do not overwrite here, so an existing NEW_DATA.db3 or target
-        ' name in the folder raises an exception that is not caught.
+        ' File.Copy and File.Move do not overwrite here, so an existing NEW_DATA.db3 in the
+        ' folder raises an exception that is not caught; an existing target name is reported.
         System.IO.File.Copy(tmpFolder, file2Copy)
-        System.IO.File.Move(file2Copy, file2Rename)
+        Try
+            System.IO.File.Move(file2Copy, file2Rename)
+        Catch ex As Exception
+            System.IO.File.Delete(file2Copy)
+            MessageBox.Show(ex.Message & file2Rename, "Datenbank", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Return
+        End Try
         TextBox_DB_Pfad.Text = file2Rename
         If TextBox_DB_Pfad.Text.Length > 0 Then
             Button_Weiter.Enabled = True
@@ -94,7 +100,7 @@ Public Class DB_Konfiguration_SQLite
         Else
             Return
         End If
-        Dim heutigesDatum As String = DateTime.Today.ToShortDateString()
+        Dim heutigesDatum As String = DateTime.Today.ToShortDateString().Replace("/", "-")
 
         ' The selected path has no trailing backslash, so the leading "\" in the name supplies the
         ' separator.

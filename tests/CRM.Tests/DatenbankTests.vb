@@ -74,7 +74,9 @@ Public Class DatenbankTests
         Using Dialog As New CRM.DB_Konfiguration_SQLite
             Dialog.Show()
             Dialog.TextBox_DB_Name_Neu.Text = "Stall"
-            Assert.Throws(Of IOException)(Sub() Dialoge.Bedienen(Sub() Dialog.Button_Erstellen.PerformClick(), Dialoge.Ordner(Ordner)))
+            Assert.Contains("Datenbank", Dialoge.Bedienen(Sub() Dialog.Button_Erstellen.PerformClick(), Dialoge.Ordner(Ordner)))
+            ' Die Kopie der Vorlage bleibt nicht liegen, sonst scheitert jedes weitere Erstellen im Ordner.
+            Assert.False(File.Exists(Path.Combine(Ordner, "NEW_DATA.db3")))
             Assert.Equal("Daten", File.ReadAllText(Path.Combine(Ordner, "Stall.db3")))
             Assert.False(Dialog.Button_Weiter.Enabled)
         End Using
