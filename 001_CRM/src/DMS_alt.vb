@@ -15,7 +15,7 @@ Partial Public Class DMS_alt
     ''' Blocks the calling thread for the given time; called from the UI thread, the docking window
     ''' stops repainting and ignores input until it returns.
     ''' </summary>
-    Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Long)
+    Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Integer)
 
     Public startseite As Integer
     Public endseite As Integer
