@@ -149,14 +149,11 @@ Public Class Drucken_Kontakt_Telefonliste
                     Telefon2 = reader.Item("Telefon_2")
                     Handy = reader.Item("Handy")
 
-                    Telefon.Replace(" ", "")
                     ' A row is only printed if at least one of the three numbers is longer than 3
-                    ' characters, e.g. "123" alone is dropped and "0123" is kept.
-                    If Telefon.Length > 3 Then printable = True
-                    Telefon2.Replace(" ", "")
-                    If Telefon2.Length > 3 Then printable = True
-                    Handy.Replace(" ", "")
-                    If Handy.Length > 3 Then printable = True
+                    ' characters without spaces, e.g. "1 23" alone is dropped and "0123" is kept.
+                    If Telefon.Replace(" ", "").Length > 3 Then printable = True
+                    If Telefon2.Replace(" ", "").Length > 3 Then printable = True
+                    If Handy.Replace(" ", "").Length > 3 Then printable = True
                     If printable = True Then
                         tbl.Rows.Add(Name, Telefon, Telefon2, Handy)
                     End If
