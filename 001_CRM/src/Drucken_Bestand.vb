@@ -160,6 +160,17 @@ Public Class Drucken_Bestand
 
                                     .Add(PferdeInfo.Get_Boxen_Bestand_Info_String(ID))
                                     anzahl = anzahl + 1
+                                    Dim ersteAnkunft As DateTime
+                                    Dim ersteAbreise As DateTime
+                                    ersteAnkunft = reader2("Anfang")
+                                    ersteAbreise = reader2("Ende")
+                                    If GetTimestamp(ersteAbreise) < GetTimestamp(Date.Today) Then
+                                        .Add("         " & ersteAnkunft.ToShortDateString & " bis " & ersteAbreise.ToShortDateString)
+                                        anzahl = anzahl + 1
+                                    Else
+                                        .Add("         seit " & ersteAnkunft.ToShortDateString)
+                                        anzahl = anzahl + 1
+                                    End If
                                     Dim altePersonenID As String
                                     altePersonenID = ID
                                     ' Rows are sorted by contact name, so a contact's bookings are
