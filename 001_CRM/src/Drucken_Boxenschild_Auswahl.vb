@@ -85,6 +85,7 @@ Public Class Drucken_Boxenschild_Auswahl
 
         Catch ex As Exception
 
+            MessageBox.Show("Die Vorschau konnte nicht geöffnet werden: " & ex.Message, "Drucken", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
 
