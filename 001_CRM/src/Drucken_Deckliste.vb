@@ -181,6 +181,7 @@ Public Class Drucken_Deckliste
                     ID_Pferde_a = reader.Item("ID_Termine")
 
                     ' --- Ermitteln des Stutennamens --- '
+                    Dim Stute_gefunden As Boolean = False
                     'Verbindung zur Datenbank herstellen
                     Try
                         ' The mare is the contact on this appointment with Strasse = '1'. The code
@@ -209,6 +210,7 @@ Public Class Drucken_Deckliste
 
                             Deckdaten_String = Deckdaten_String_Eintrag
                             Deckdaten_String_Eintrag_b = Deckdaten_String
+                            Stute_gefunden = True
 
 
                         Loop
@@ -222,6 +224,7 @@ Public Class Drucken_Deckliste
                         'Alle verwendeten Ressourcen wieder freigeben und Verbindung zur Datenbank schliesen
                         conn2.Close()
                     End Try
+                    If Not Stute_gefunden Then Continue Do
                     'Prüfen ob Kontakte gleich sind
                     If ID_Kontakt_a = ID_Kontakt_b Then
                         ' Example: appointments for mares A, A, B give a row for A with two dates,
@@ -239,6 +242,7 @@ Public Class Drucken_Deckliste
 
                         'Ermitteln des Besitzers der Stute
 
+                        Besitzer_string = Nothing
                         If ID_Besitzer > 0 Then
                             Try
                                 Dim SQL_string_Besitzer As String = "SELECT Vorname,Nachname,Strasse,PLZ,Ort,Status,Kontakt_ID from Kontakt where ID_Kontakt ='" & ID_Besitzer & "'"
@@ -308,7 +312,9 @@ Public Class Drucken_Deckliste
 
             End If
             'Add last "row"
-            DT.Rows.Add(ID_Kontakt_Name_b, Besitzer_String_b, Deckdaten_String_b)
+            If test_deckdaten Then
+                DT.Rows.Add(ID_Kontakt_Name_b, Besitzer_String_b, Deckdaten_String_b)
+            End If
 
             'Alle verwendeten Ressourcen wieder freigeben und Verbindung zur Datenbank schliesen
             reader.Close()
