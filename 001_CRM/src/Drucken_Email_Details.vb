@@ -82,7 +82,7 @@ Public Class Drucken_Email_Details
         ' Without a table pen, the header fields print without grid lines.
         rb.DefaultTablePen = Nothing
 
-        rb.StartLinearLayout(ReportPrinting.Direction.LeftRight)
+        rb.StartLinearLayout(ReportPrinting.Direction.Vertical)
 
         Dim Font, FontB As TextStyle
         ' This header style has white text on no background, which keeps the single-space column
