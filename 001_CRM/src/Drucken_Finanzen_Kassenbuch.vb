@@ -209,7 +209,7 @@ Public Class Drucken_Finanzen_Kassenbuch
                         Dim Status As Object = reader.Item("Status")
                         Dim Zahlart As Object = reader.Item("Zahlart")
                         ' If any row fails to convert here or below, the loop ends in the Catch.
-                        ' The rows read before it are still returned and printed.
+                        ' The rows read before it are then replaced by a single notice row.
                         Dim Datum As Date = reader.Item("Bezahldatum")
                         Dim Buchungsart As Object = reader.Item("Buchungsart")
                         Dim Menge As Object = reader.Item("Menge")
@@ -251,9 +251,11 @@ Public Class Drucken_Finanzen_Kassenbuch
             End With
             reader.Close()
         Catch ex As Exception
-            ' After an error the message is shown and the table is still returned, so the report
-            ' prints the rows gathered so far.
+            ' After an error the message is shown and the partial rows are replaced by one row
+            ' stating that the cash book is incomplete.
             MsgBox(ex.Message)
+            table.Rows.Clear()
+            table.Rows.Add(New Object() {"", "", "", "", "Kassenbuch unvollständig: " & ex.Message, "", "", ""})
             reader.Close()
         Finally
             conn.Close()
