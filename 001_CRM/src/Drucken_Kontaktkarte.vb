@@ -118,6 +118,7 @@ Public Class Drucken_Kontaktkarte
             Status = reader.Item("Status")
             Kontakt_ID = reader.Item("Kontakt_ID")
             reader.Close()
+            conn.Close()
 
             'Prüft ob Kontakt nach Person gefiltert wurde
             If Status = "0" Then
@@ -143,6 +144,7 @@ Public Class Drucken_Kontaktkarte
             End If
 
         Catch ex As Exception
+            MsgBox(ex.Message)
 
 
         Finally
@@ -166,22 +168,22 @@ Public Class Drucken_Kontaktkarte
             If rowsFounds = True Then
                 While reader.Read()
 
-                    TextFirma1 = reader.Item("Firma1")
-                    TextFirma2 = reader.Item("Firma2")
-                    TextNachname = reader.Item("Nachname")
-                    TextVorname = reader.Item("Vorname")
-                    TextStrasse = reader.Item("Strasse")
-                    TextPLZ = reader.Item("PLZ")
-                    TextOrt = reader.Item("Ort")
-                    TextTelefon = reader.Item("Telefon")
-                    TextTelefon2 = reader.Item("Telefon_2")
-                    TextHandy = reader.Item("Handy")
-                    TextEmail = reader.Item("Email")
-                    TextEmail2 = reader.Item("Email_2")
-                    TextEmail3 = reader.Item("Email_3")
-                    TextHomepage = reader.Item("Homepage")
-                    TextGeburtstag = reader.Item("Geburtstag")
-                    RichTextKontaktBemerkung = reader.Item("Bemerkung")
+                    TextFirma1 = FeldText(reader.Item("Firma1"))
+                    TextFirma2 = FeldText(reader.Item("Firma2"))
+                    TextNachname = FeldText(reader.Item("Nachname"))
+                    TextVorname = FeldText(reader.Item("Vorname"))
+                    TextStrasse = FeldText(reader.Item("Strasse"))
+                    TextPLZ = FeldText(reader.Item("PLZ"))
+                    TextOrt = FeldText(reader.Item("Ort"))
+                    TextTelefon = FeldText(reader.Item("Telefon"))
+                    TextTelefon2 = FeldText(reader.Item("Telefon_2"))
+                    TextHandy = FeldText(reader.Item("Handy"))
+                    TextEmail = FeldText(reader.Item("Email"))
+                    TextEmail2 = FeldText(reader.Item("Email_2"))
+                    TextEmail3 = FeldText(reader.Item("Email_3"))
+                    TextHomepage = FeldText(reader.Item("Homepage"))
+                    TextGeburtstag = FeldText(reader.Item("Geburtstag"))
+                    RichTextKontaktBemerkung = FeldText(reader.Item("Bemerkung"))
 
                 End While
             End If
@@ -215,17 +217,17 @@ Public Class Drucken_Kontaktkarte
             If rowsFounds = True Then
                 While reader.Read()
 
-                    TextNachname = reader.Item("Nachname")
-                    TextVorname = reader.Item("Vorname")
-                    TextTelefon = reader.Item("Telefon")
-                    TextTelefon2 = reader.Item("Telefon_2")
-                    TextHandy = reader.Item("Handy")
-                    TextEmail = reader.Item("Email")
-                    TextEmail2 = reader.Item("Email_2")
-                    TextEmail3 = reader.Item("Email_3")
-                    TextHomepage = reader.Item("Homepage")
-                    TextGeburtstag = reader.Item("Geburtstag")
-                    RichTextKontaktBemerkung = reader.Item("Bemerkung")
+                    TextNachname = FeldText(reader.Item("Nachname"))
+                    TextVorname = FeldText(reader.Item("Vorname"))
+                    TextTelefon = FeldText(reader.Item("Telefon"))
+                    TextTelefon2 = FeldText(reader.Item("Telefon_2"))
+                    TextHandy = FeldText(reader.Item("Handy"))
+                    TextEmail = FeldText(reader.Item("Email"))
+                    TextEmail2 = FeldText(reader.Item("Email_2"))
+                    TextEmail3 = FeldText(reader.Item("Email_3"))
+                    TextHomepage = FeldText(reader.Item("Homepage"))
+                    TextGeburtstag = FeldText(reader.Item("Geburtstag"))
+                    RichTextKontaktBemerkung = FeldText(reader.Item("Bemerkung"))
 
                 End While
             End If
@@ -272,6 +274,11 @@ Public Class Drucken_Kontaktkarte
 
         End Try
 
+    End Function
+
+    Private Function FeldText(ByVal wert As Object) As String
+        If IsDBNull(wert) Then Return ""
+        Return CStr(wert)
     End Function
 
     Private Function GetDataBemerkungen() As DataView
