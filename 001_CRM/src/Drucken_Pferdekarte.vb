@@ -914,6 +914,7 @@ Public Class Drucken_Pferdekarte : Implements ReportPrinting.IReportMaker
                                 LogDeckdatum = Nothing
                             End If
 
+                            Besitzername = Nothing
                             If ID_Besitzerkontakt > 0 Then
                                 Dim selectSQL3 As String = "SELECT Vorname,Nachname,Strasse,PLZ,Ort,Status,Kontakt_ID from Kontakt where ID_Kontakt ='" & ID_Besitzerkontakt & "'"
                                 Try
@@ -1035,7 +1036,7 @@ Public Class Drucken_Pferdekarte : Implements ReportPrinting.IReportMaker
 
                         'Schleife um alle Kontakte/Pferde aus zu lesen
                         ID_Termin = reader.Item("ID_Termine")
-                        Dim Hengstname As String
+                        Dim Hengstname As String = Nothing
                         ' Strasse = '0' selects the stallion linked to the appointment. If several
                         ' contacts match, the last one read wins.
                         Dim selectSQL2 As String = "SELECT Kontakt.ID_Kontakt,Kontakt.Namen,Kontakt.Firma1,Kontakt.Strasse,Termine.ID_Termine,Termine.Terminart " & _
@@ -1122,10 +1123,11 @@ Public Class Drucken_Pferdekarte : Implements ReportPrinting.IReportMaker
         Dim hasrows As Boolean
 
 
-        ' PferdGeschlecht is a string, so it is compared loosely with 1. The value 1 takes the
+        ' PferdGeschlecht is a string; a numeric value is compared with 1, and any other text
+        ' counts as 0. The value 1 takes the
         ' mare branch, and every other value, including an empty string, takes the Case Else
         ' branch.
-        Select Case Me.PferdGeschlecht
+        Select Case If(IsNumeric(Me.PferdGeschlecht), CDbl(Me.PferdGeschlecht), 0)
 
             Case 1
                 'Stute
@@ -1155,6 +1157,7 @@ Public Class Drucken_Pferdekarte : Implements ReportPrinting.IReportMaker
                                 ' The "Von" column shows the offspring's other parent, read
                                 ' through SB1.
                                 ID_Kontakt = reader.Item("SB1")
+                                Pname = Nothing
                                 Try
 
                                     Dim Sql4 As String = "SELECT ID_Kontakt,Namen,Firma1 FROM Kontakt WHERE ID_Kontakt ='" & ID_Kontakt & "';"
@@ -1224,7 +1227,7 @@ Public Class Drucken_Pferdekarte : Implements ReportPrinting.IReportMaker
 
                                 Dim selectSQL2 As String = "SELECT * FROM Kontakt WHERE ID_Kontakt ='" & ID_Kontakt & "';"
 
-                                Dim Vaterkontakt As String
+                                Dim Vaterkontakt As String = Nothing
 
                                 Try
 
