@@ -135,30 +135,32 @@ Public Class Drucken_Preisliste_Kategorie
                     Dim netto As Double
                     Dim doublebrutto As Double
                     Dim doublemwst As Double
-                    Dim snetto As String
+                    Dim snetto As String = ""
 
-                    ' A DBNull in any of these fields throws when converted to String, which ends
-                    ' the list at that row.
+                    ' A DBNull in the ID, name or rate field throws when converted to String, which
+                    ' ends the list at that row. An empty unit or price is printed as empty.
                     Dim ID_Artikel As String = reader("ID_Artikel")
                     Dim Bezeichnung As String = reader("Bezeichnung_kurz")
                     Dim MwSt As String = reader("MwstSatz")
-                    Dim bruttopreis As String = reader("VK_Brutto")
-                    Dim [ME] As String = reader("ME")
+                    Dim bruttopreis As String = reader("VK_Brutto").ToString()
+                    Dim [ME] As String = reader("ME").ToString()
 
                     ' Text-to-Double conversion follows the current culture's decimal separator.
-                    doublebrutto = bruttopreis
-                    doublemwst = MwSt
+                    If bruttopreis <> "" Then
+                        doublebrutto = bruttopreis
+                        doublemwst = MwSt
 
 
-                    ' Net = gross / (1 + rate/100), rounded to three places. For example, 11.90 at
-                    ' 19 gives 11.90 / 1.19 = 10.000.
-                    netto = DC.RoundCorrect((doublebrutto / ((doublemwst + 100) / 100)), 3)
+                        ' Net = gross / (1 + rate/100), rounded to three places. For example, 11.90 at
+                        ' 19 gives 11.90 / 1.19 = 10.000.
+                        netto = DC.RoundCorrect((doublebrutto / ((doublemwst + 100) / 100)), 3)
 
 
 
-                    ' The net price is printed with two decimals, while the gross price is printed
-                    ' as stored.
-                    snetto = netto.ToString("#0.#0")
+                        ' The net price is printed with two decimals, while the gross price is printed
+                        ' as stored.
+                        snetto = netto.ToString("#0.#0")
+                    End If
 
                     data.Rows.Add(ID_Artikel, Bezeichnung, MwSt, bruttopreis & " €", [ME], snetto & " €")
 
