@@ -276,7 +276,7 @@ Public Class Drucken_Rechnung_Beleg
                 Else
                     ' Blank-footer variant: only the page number is printed. Space-only lines keep
                     ' six lines in each column.
-                    Report.AddPageFooter(" " & vbLf & " " & vbLf & " " & vbLf & "   " & vbLf & " " & vbLf & "   ", "- Seite %p -" & vbLf & " " & vbLf & " " & vbLf & " " & vbLf & " " & vbLf & " ", " " & vbLf & " " & vbLf & " " & vbLf & " " & vbLf & " " & vbLf & " ")
+                    Report.AddPageFooter(" " & vbLf & " " & vbLf & " " & vbLf & "   " & vbLf & " " & vbLf & "   ", "- Page %p -" & vbLf & " " & vbLf & " " & vbLf & " " & vbLf & " " & vbLf & " ", " " & vbLf & " " & vbLf & " " & vbLf & " " & vbLf & " " & vbLf & " ")
                 End If
             Case Else
                 If My.Forms.MDI.Blanko_Print_Footer = "N" Then
@@ -346,12 +346,10 @@ Public Class Drucken_Rechnung_Beleg
         Else
             Select Case Sprachcode
                 Case "EN"
-                    ' The header number gets the day of the year of the print date as a suffix.
-                    ' For example, invoice "1000" printed on 1 February shows "1000-32", so the
-                    ' suffix changes with the day of printing.
-                    Report.AddPageHeader("", "", "", vbLf & vbLf & vbLf & vbLf & vbLf & vbLf & vbLf & vbLf & "Invoice No.: " & Rechnungsnummer & "-" & Date.Today.DayOfYear, "", vbLf & vbLf & vbLf & vbLf & vbLf & vbLf & vbLf & vbLf & "Page %p")
+                    ' The header shows the stored invoice number, the same as in the body.
+                    Report.AddPageHeader("", "", "", vbLf & vbLf & vbLf & vbLf & vbLf & vbLf & vbLf & vbLf & "Invoice No.: " & Rechnungsnummer, "", vbLf & vbLf & vbLf & vbLf & vbLf & vbLf & vbLf & vbLf & "Page %p")
                 Case Else
-                    Report.AddPageHeader("", "", "", vbLf & vbLf & vbLf & vbLf & vbLf & vbLf & vbLf & vbLf & "Rechnungsnummer: " & Rechnungsnummer & "-" & Date.Today.DayOfYear, "", vbLf & vbLf & vbLf & vbLf & vbLf & vbLf & vbLf & vbLf & "Seite %p")
+                    Report.AddPageHeader("", "", "", vbLf & vbLf & vbLf & vbLf & vbLf & vbLf & vbLf & vbLf & "Rechnungsnummer: " & Rechnungsnummer, "", vbLf & vbLf & vbLf & vbLf & vbLf & vbLf & vbLf & vbLf & "Seite %p")
             End Select
         End If
 
