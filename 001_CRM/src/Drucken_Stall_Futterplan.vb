@@ -103,8 +103,8 @@ Public Class Drucken_Stall_Futterplan
 
             Try
                 ' The loop stops at Length - 2, so the last entry of Stallgebäude_Alle is not
-                ' printed. Any exception ends the loop, and the Catch below is empty, so later
-                ' stables are left out without a message.
+                ' printed. Any exception ends the loop; the Catch below shows its message and later
+                ' stables are left out.
                 For I1 = 0 To Stallgebäude_Alle.Length - 2
                     ' This first call only fills the flags so the page break below gets the right
                     ' orientation. Its table is discarded.
@@ -143,7 +143,7 @@ Public Class Drucken_Stall_Futterplan
 
 
             Catch ex As Exception
-
+                MsgBox(ex.Message)
             End Try
         Else
 
