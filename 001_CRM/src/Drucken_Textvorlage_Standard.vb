@@ -252,9 +252,9 @@ Public Class Drucken_Textvorlage_Standard
         Normal.Size = 10
 
         Dim Normal2 As New ReportPrinting.TextStyle(ReportPrinting.TextStyle.Normal)
-        Normal.BackgroundBrush = Nothing
-        Normal.Brush = Brushes.Black
-        Normal.Size = 10
+        Normal2.BackgroundBrush = Nothing
+        Normal2.Brush = Brushes.Black
+        Normal2.Size = 10
         Normal2.StringAlignment = StringAlignment.Center
 
         ' text must be set before printing. An empty string prints only the letterhead, the footer
@@ -406,6 +406,9 @@ Public Class Drucken_Textvorlage_Standard
                         newStart = String.Empty
                         tagtext = String.Empty
 
+                    Case Else
+                        newStart = newStart + tagtext
+                        tagtext = String.Empty
                 End Select
             Else
                 newStart = newStart + array(index)
