@@ -448,9 +448,7 @@ Public Class Email_Konten
             End If
 
         Catch ex As Exception
-            If ID_Konto = Nothing Then
-                Exit Sub
-            End If
+            Exit Sub
         End Try
         conn.ConnectionString = Datenbank
         cmd.Connection = conn
@@ -458,10 +456,11 @@ Public Class Email_Konten
         Dim AnzahlDSÄnderung As Integer
         Try
             conn.Open()
-            ' Clears Standard first, then sets it on the chosen row, so at most one row holds 'J'
-            ' afterwards.
-            cmd.CommandText = "update Email_Konto set Standard = 'N';"
+            ' Clears Standard first, then sets it on the chosen row, so at most one of the user's
+            ' rows holds 'J' afterwards.
+            cmd.CommandText = "update Email_Konto set Standard = 'N' where EquusUser = @EquusUser;"
             cmd.Parameters.Clear()
+            SetzeParameter("@EquusUser", CStr(MDI.Benutzer_ID))
             cmd.ExecuteNonQuery()
             cmd.CommandText = "update Email_Konto set Standard = 'J' WHERE ID_Konto = @ID_Konto ;"
             cmd.Parameters.Clear()
@@ -488,12 +487,12 @@ Public Class Email_Konten
     ''' </summary>
     Private Sub Button_Test_Click(sender As System.Object, e As System.EventArgs) Handles Button_Test.Click
         Dim Mail As New System.Net.Mail.MailMessage
+        Dim SMTP As New System.Net.Mail.SmtpClient
         Try
             Mail.From = New System.Net.Mail.MailAddress(Text_Username.Text)
             Mail.To.Add("info@mailtest.example")
             Mail.Subject = "Testmail"
             Mail.Body = "Test"
-            Dim SMTP As New System.Net.Mail.SmtpClient
             SMTP.Port = TextBox_Port_SMTP.Text
             SMTP.Host = Text_smtpServer.Text
             SMTP.EnableSsl = CheckBox_SSL_SMTP.Checked
@@ -503,6 +502,9 @@ Public Class Email_Konten
 
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            SMTP.Dispose()
+            Mail.Dispose()
         End Try
 
     End Sub
