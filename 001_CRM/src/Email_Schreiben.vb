@@ -336,8 +336,9 @@ Public Class Email_schreiben
                 attachment.ContentType = LumiSoft.Net.Mime.MediaType_enum.Application_octet_stream
                 attachment.ContentTransferEncoding = LumiSoft.Net.Mime.ContentTransferEncoding_enum.Base64
                 attachment.ContentDisposition = LumiSoft.Net.Mime.ContentDisposition_enum.Attachment
-                attachment.ContentDisposition_FileName = System.IO.Path.GetFileName(lvi.Tag.ToString)
-                attachment.Data = System.IO.File.ReadAllBytes(lvi.Tag.ToString)
+                Dim pfad As String = If(lvi.Tag IsNot Nothing, lvi.Tag.ToString, System.IO.Path.Combine(System.IO.Path.GetTempPath, lvi.Text))
+                attachment.ContentDisposition_FileName = System.IO.Path.GetFileName(pfad)
+                attachment.Data = System.IO.File.ReadAllBytes(pfad)
             Next
         End If
         Return mime
@@ -429,7 +430,7 @@ Public Class Email_schreiben
 
         'ausgewählten Anhang öffnen
         Dim anhang As String
-        anhang = ListView_Anhang.SelectedItems(0).Tag
+        anhang = If(ListView_Anhang.SelectedItems(0).Tag IsNot Nothing, ListView_Anhang.SelectedItems(0).Tag.ToString, System.IO.Path.Combine(System.IO.Path.GetTempPath, ListView_Anhang.SelectedItems(0).Text))
         Process.Start(anhang)
 
     End Sub
@@ -889,7 +890,6 @@ Public Class Email_schreiben
 
     Private Sub Timer_auto_Speichern_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer_auto_Speichern.Tick
         Speichern = True
-        EmailStatus = False
         EmailOrdner = -5
         EmailSpeichern_in_DB(Server, Mailuser, Passwort)
 
