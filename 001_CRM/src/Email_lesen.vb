@@ -87,8 +87,8 @@ Public Class Email_lesen
                 Me.Location = My.Settings.Form_Email_Lesen_Position
             End If
         Catch ex As Exception
-            KontextMenu.AddContextMenu(RichTextBox_Mailtext)
         End Try
+        KontextMenu.AddContextMenu(RichTextBox_Mailtext)
 
     End Sub
 
@@ -96,7 +96,7 @@ Public Class Email_lesen
 
         Dim stream As System.IO.MemoryStream
         Dim Attachment As LumiSoft.Net.MIME.MIME_Entity
-        Dim status As Integer
+        Dim status As Integer = -1
 
         Try
 
@@ -216,7 +216,7 @@ Public Class Email_lesen
                         End If
 
                     Catch ex As Exception
-
+                        MessageBox.Show(ex.Message, "Fehler beim Laden des Anhangs", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     End Try
 
 
@@ -303,10 +303,12 @@ Public Class Email_lesen
                     Me.ListView_Anhang.Items.Add(item)
 
 
-                    TempFile = TempDir & System.IO.Path.GetFileName(Attachment.ContentDisposition.Param_FileName)
+                    If Attachment.ContentDisposition IsNot Nothing AndAlso Attachment.ContentDisposition.Param_FileName IsNot Nothing Then
+                        TempFile = TempDir & System.IO.Path.GetFileName(Attachment.ContentDisposition.Param_FileName)
 
-                    Dim data As Byte() = CType(Attachment.Body, LumiSoft.Net.MIME.MIME_b_SinglepartBase).Data
-                    System.IO.File.WriteAllBytes(TempFile, data)
+                        Dim data As Byte() = CType(Attachment.Body, LumiSoft.Net.MIME.MIME_b_SinglepartBase).Data
+                        System.IO.File.WriteAllBytes(TempFile, data)
+                    End If
 
                 Next
 
@@ -394,7 +396,7 @@ Public Class Email_lesen
 
         EmailVerschieben.BringToFront()
 
-        Dim ids(1) As Integer
+        Dim ids(0) As Integer
         ids(0) = ID_Email
         EmailVerschieben.EmailverschienIDS = ids
         EmailVerschieben.ShowDialog()
@@ -436,6 +438,9 @@ Public Class Email_lesen
         End If
         Dialog = Nothing
 
+        If Me.ListView_Anhang.SelectedItems.Count = 0 Then
+            Exit Sub
+        End If
 
         Dim TempDir As String = System.IO.Path.GetTempPath
         Dim TempFile As String
@@ -453,7 +458,7 @@ Public Class Email_lesen
             System.IO.File.Copy(TempFile, File)
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Fehler beim Speichern des Anhangs", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
 
 
