@@ -207,8 +207,8 @@ Partial Public Class EquusUser
 
             Text_Nachname.Text = reader.Item("Nachname")
             Text_Username.Text = reader.Item("Kurzzeichen")
-            TextBox_Email.Text = reader.Item("Email")
-            TextBox_Telefon.Text = reader.Item("Telefon")
+            TextBox_Email.Text = reader.Item("Email").ToString()
+            TextBox_Telefon.Text = reader.Item("Telefon").ToString()
 
             'Rechte:
             If ID_User = 1 Then
