@@ -90,5 +90,5 @@ Partial Public Class EquusUser
     ''' repainting and ignores input for the whole wait, and the docking host's other panes stop
     ''' too.
     ''' </summary>
-    Declare Sub Sleep Lib "kernel32" Alias "Sleep" (ByVal dwMilliseconds As Long)
+    Declare Sub Sleep Lib "kernel32" Alias "Sleep" (ByVal dwMilliseconds As Integer)
 End Class
