@@ -52,6 +52,11 @@ Partial Public Class Kalender
                 If MinuteEnd = 60 Then
                     MinuteEnd = 0
                     HourEnd += 1
+                    ' The last slot of the day ends at 23:59, as 24:00 is no valid time.
+                    If HourEnd = 24 Then
+                        HourEnd = 23
+                        MinuteEnd = 59
+                    End If
                 End If
                 If MinuteEnd < 10 Then MinuteEnd = "0" & MinuteEnd
                 If HourEnd < 10 Then HourEnd = "0" & HourEnd
