@@ -65,7 +65,7 @@ Partial Public Class Kontakt
             reader = cmd.ExecuteReader
             ' If no row matches, the first reader.Item below throws and the outer Catch shows
             ' "Fehler LoadKontaktDetails 1".
-            reader.Read()
+            If Not reader.Read() Then Kontakt_ID = ID_Kontakt
 
             ' Boxes are emptied first, so if a later read throws, the remaining boxes stay empty.
             TextKontaktnummer.Text = String.Empty
@@ -85,6 +85,10 @@ Partial Public Class Kontakt
             TextHomepage.Text = String.Empty
             TextGeburtstag.Text = String.Empty
             TextBriefanrede.Text = String.Empty
+            TextBox_Anteil.Text = String.Empty
+            TextBox_UstID.Text = String.Empty
+            ComboBox_Sprachcode.Text = String.Empty
+            TextBox_Rabatt.Text = String.Empty
 
 
             ' Flags are stored as "J" strings and only turned into checkbox states after both Try
