@@ -211,9 +211,10 @@ Partial Public Class Kontakt
                     End If
 
                 Catch ex As Exception
-                    ' Errors are only shown. Execution continues below, so the BG update and list
-                    ' reloads run even when this update failed.
+                    ' Errors are shown and the handler stops, so the BG update and list reloads
+                    ' are skipped when this update failed.
                     MsgBox(ex.Message)
+                    Exit Sub
                 Finally
                     cmd.Parameters.Clear()
                     conn.Close()
@@ -361,14 +362,15 @@ Partial Public Class Kontakt
 
             Catch ex As Exception
                 MessageBox.Show(ex.Message, "Fehler: LöschenKontakt", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                Exit Sub
             Finally
                 cmd.Parameters.Clear()
                 conn.Close()
 
             End Try
 
-            ' The list reload and closing the window run even if the delete threw. The error is
-            ' only displayed above.
+            ' The list reload and closing the window run only if the delete did not throw. An
+            ' error is displayed above and ends the handler.
             KontaktListe.LadeKontaktListe(0) ' aktualisieren KontaktListe
             Me.Close()
         End If
