@@ -110,6 +110,6 @@ Partial Public Class Kontakt
     ''' to input until it returns. Declare members are implicitly Shared, so it can be called
     ''' without a Kontakt instance.
     ''' </summary>
-    Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Long)
+    Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Integer)
 
 End Class
