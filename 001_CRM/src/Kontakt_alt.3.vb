@@ -90,7 +90,7 @@ Partial Public Class Kontakt_Basis
             End With
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Fehler: LoadKontakteDMS", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         Finally
             ' The connection is closed on both the success path and the error path.
             conn.Close()
@@ -194,7 +194,7 @@ Partial Public Class Kontakt_Basis
             End With
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Fehler: LoadKontaktTermine", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         Finally
             conn.Close()
         End Try
