@@ -286,6 +286,7 @@ Partial Public Class Kontakt_alt
             End With
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Fehler: LoadMemo", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            If reader IsNot Nothing Then reader.Close()
         Finally
             conn.Close()
 
@@ -321,7 +322,7 @@ Partial Public Class Kontakt_alt
 
             DataGridView3.DefaultCellStyle.WrapMode = DataGridViewTriState.True
 
-        Catch ex As SqlClient.SqlException
+        Catch ex As SQLiteException
             MessageBox.Show(ex.Message, "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
             conn.Close()
