@@ -61,9 +61,9 @@ Partial Public Class Kontakt_alt
 
     End Sub
 
-    Private Sub SplitContainer2_SplitterMoving(ByVal sender As Object, ByVal e As System.Windows.Forms.SplitterCancelEventArgs) Handles SplitContainer2.SplitterMoving
-        ' This runs on every step of a drag, so the settings are written to disk each time. The
-        ' value saved is SplitterDistance as it stands when the event fires.
+    Private Sub SplitContainer2_SplitterMoved(ByVal sender As Object, ByVal e As System.Windows.Forms.SplitterEventArgs) Handles SplitContainer2.SplitterMoved
+        ' This runs once the drag has set the new position, so the value saved is the final
+        ' SplitterDistance.
         My.Settings.Kontakt_Splitter = SplitContainer2.SplitterDistance
         My.Settings.Save()
     End Sub
