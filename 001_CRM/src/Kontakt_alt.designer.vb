@@ -1070,7 +1070,7 @@ Partial Class Kontakt_alt
         Me.ToolStripButton_Ändern.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.ToolStripButton_Ändern.Name = "ToolStripButton_Ändern"
         Me.ToolStripButton_Ändern.Size = New System.Drawing.Size(79, 22)
-        Me.ToolStripButton_Ändern.Text = "Speichern"
+        Me.ToolStripButton_Ändern.Text = "Ändern"
         '
         'ToolStripSeparator3
         '
