@@ -167,6 +167,6 @@ Partial Public Class Kontakt_alt
     ''' Sleep blocks the calling thread for the given number of milliseconds. Called from an event
     ''' handler, it freezes this form, including repainting, until it returns.
     ''' </summary>
-    Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Long)
+    Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Integer)
 
 End Class
