@@ -410,11 +410,13 @@ Partial Public Class MDI
                         ' shared conn.
                         reader.Close()
                         conn.Close()
+                        LoginClose = True
                         Abmelden()
                         Return False
                     ElseIf sDatumEnde < Funktionen.GetTimestamp(Date.Today) Then
                         reader.Close()
                         conn.Close()
+                        LoginClose = True
                         Abmelden()
                         Return False
                     End If
