@@ -109,6 +109,7 @@ Partial Public Class MDI
     Private Sub CutToolStripMenuItem_Click(ByVal sender As System.Object,
         ByVal e As System.EventArgs) Handles CutToolStripMenuItem.Click
         Dim DatenObjekt As New DataObject
+        If Me.ActiveMdiChild Is Nothing Then Exit Sub
         ' TypeName gives the exact runtime class name, so controls derived from these three types
         ' do not match. When a container holds the focus, its own class name is returned, not that
         ' of the focused inner control.
@@ -133,6 +134,7 @@ Partial Public Class MDI
     Private Sub CopyToolStripMenuItem_Click(ByVal sender As System.Object,
         ByVal e As System.EventArgs) Handles CopyToolStripMenuItem.Click
         Dim DatenObjekt As New DataObject
+        If Me.ActiveMdiChild Is Nothing Then Exit Sub
         Select Case TypeName(Me.ActiveMdiChild.ActiveControl)
             Case "TextBox"
                 DatenObjekt.SetData(DirectCast(Me.ActiveMdiChild.ActiveControl, TextBox).SelectedText)
