@@ -133,7 +133,8 @@ Partial Public Class MDI
 
     ''' <summary>
     ''' Counts the rows with Ordner '-1' once. It then runs that many passes, and each pass sends
-    ''' only the oldest such row by UNIXDatum. Mails queued after the count wait for the next call.
+    ''' the oldest such row by UNIXDatum that has not failed in this call. Mails queued after the
+    ''' count wait for the next call.
     ''' </summary>
     Public Function SendeEmail()
 
@@ -144,6 +145,7 @@ Partial Public Class MDI
         Dim EmailsG As Integer = 0
         Dim EmailsG2 As Integer = 0
         Dim Zaehler As Integer = 0
+        Dim Fehlversuche As Integer = 0
         Dim aesc As New AEScrypt
         Datenbank = DatenbankString
         Try
@@ -176,6 +178,7 @@ Partial Public Class MDI
         EmailsG = Zaehler
 
         Do While Zaehler > 0
+            Dim smtp As LumiSoft.Net.SMTP.Client.SMTP_Client = Nothing
             Try
 
                 conn.ConnectionString = Datenbank
@@ -184,11 +187,14 @@ Partial Public Class MDI
 
                 cmd.CommandText = "SELECT * FROM Email where Ordner = '-1' order by UNIXDatum;"
                 reader = cmd.ExecuteReader
-                Dim anzahldatensätze As Boolean = reader.HasRows()
+                ' Rows that already failed in this call are passed over.
+                Dim anzahldatensätze As Boolean = reader.Read()
+                For Fehler As Integer = 1 To Fehlversuche
+                    If anzahldatensätze Then anzahldatensätze = reader.Read()
+                Next
                 If anzahldatensätze Then
                     ToolStripStatusEmail.Text = "Sende Email..."
 
-                    reader.Read()
                     Dim Eintrag_Email As Byte() = reader("Mailobject")
                     Dim Stream As MemoryStream = New MemoryStream(Eintrag_Email)
                     Dim Mail As LumiSoft.Net.Mail.Mail_Message = LumiSoft.Net.Mail.Mail_Message.ParseFromStream(Stream)
@@ -223,7 +229,7 @@ Partial Public Class MDI
 
                     Dim allTo As List(Of String) = Funktionen.GetAllEMailAddresses(_To)
 
-                    Dim smtp As New LumiSoft.Net.SMTP.Client.SMTP_Client()
+                    smtp = New LumiSoft.Net.SMTP.Client.SMTP_Client()
                     Dim auth As New LumiSoft.Net.AUTH.AUTH_SASL_Client_Login(benutzer, passwort)
                     Dim authP As New LumiSoft.Net.AUTH.AUTH_SASL_Client_Plain(benutzer, passwort)
 
@@ -285,6 +291,7 @@ Partial Public Class MDI
                 ToolStripStatus_Fehler.Visible = False
 
             Catch ex As Exception
+                Fehlversuche = Fehlversuche + 1
                 ToolStripStatus_Fehler.Visible = True
                 ToolStripStatus_Fehler.Text = ex.Message
 
@@ -296,6 +303,7 @@ Partial Public Class MDI
 
             Finally
                 conn.Close()
+                If smtp IsNot Nothing Then smtp.Dispose()
             End Try
 
             ' The count drops on failure too, so a mail that keeps failing ends the loop instead

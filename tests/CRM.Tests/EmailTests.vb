@@ -153,6 +153,21 @@ Public Class EmailTests
     End Sub
 
     <Fact>
+    Public Sub Eine_Mail_die_nicht_rausgeht_haelt_die_spaeteren_nicht_auf()
+        Konto_anlegen("geheim")
+        Senden(Schreiben("kunde@example.de", "Rechnung"))
+        Senden(Schreiben("kunde@example.de", "Termin"))
+        ' Die ältere Mail scheitert an einem Port, an dem kein Server lauscht.
+        SQL("UPDATE Email SET Port_SMTP = '1', UNIXDatum = '0' WHERE Betreff = 'Rechnung'")
+
+        Haupt.SendeEmail()
+
+        Assert.Single(Server.Eingang)
+        Assert.Equal("Termin", Gesendet(0).Subject)
+        Assert.Equal("Rechnung", SQL("SELECT Betreff FROM Email WHERE Ordner = '-1'"))
+    End Sub
+
+    <Fact>
     Public Sub Abholen_legt_jede_Mail_einmal_ab_und_Email_lesen_zeigt_sie()
         Einliefern("From: Kunde <kunde@example.de>" & vbCrLf & "To: stall@example.de" & vbCrLf & "Subject: Anfrage Box", "Ist eine Box frei?")
         Einliefern("From: info@verband.example.de" & vbCrLf & "Subject: Rundschreiben", "An alle Mitglieder (Bcc)")
