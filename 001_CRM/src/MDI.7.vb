@@ -163,7 +163,9 @@ Partial Public Class MDI
                         cmd.Parameters.remove(paramUser)
                         cmd.Parameters.remove(paramPriority)
                     Catch ex As Exception
+                        cmd.Parameters.Clear()
                         ToolStripStatusEmail.Text = server & " - Fehler bei der Übertragung."
+                        MessageBox.Show(ex.Message, server & " - Fehler bei der Übertragung.", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Finally
 
                         conn.Close()
@@ -191,7 +193,13 @@ Partial Public Class MDI
 
         ' Under POP3, marked messages are removed from the server only when the session ends, so
         ' they are deleted here.
-        pop3.Disconnect()
+        Try
+            pop3.Disconnect()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Fehler beim Download von Emails", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            pop3.Dispose()
+        End Try
         EmpfangeEmails = boolEmail
     End Function
 
