@@ -176,6 +176,6 @@ Partial Public Class MDI
     ''' Calling this blocks the calling thread for the whole wait. On the UI thread the window stops
     ''' repainting and stops handling input, timer ticks and phone events until the wait ends.
     ''' </summary>
-    Public Declare Ansi Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Long)
+    Public Declare Ansi Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Integer)
 
 End Class
