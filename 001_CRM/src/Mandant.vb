@@ -175,6 +175,6 @@ Partial Public Class Mandant
     ''' window neither repaints nor reacts to input until it returns. Because it is declared Public,
     ''' other code can call it through the form.
     ''' </summary>
-    Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Long)
+    Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Integer)
 
 End Class
