@@ -438,7 +438,9 @@ Public Class Medikation
     Private Sub ButTerminBenutzerauswählen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButTerminBenutzerauswählen.Click
 
 
-        ID_Kontakt = DataGridKontaktListe.CurrentRow.Cells(0).Value.ToString
+        If DataGridKontaktListe.CurrentRow IsNot Nothing Then
+            ID_Kontakt = DataGridKontaktListe.CurrentRow.Cells(0).Value.ToString
+        End If
         Dim rows_affected, Name_Pferd As Integer
         Dim Pferd_Name As String
 
@@ -521,6 +523,7 @@ Public Class Medikation
                 End If
 
             Catch ex As Exception
+                MsgBox(ex.Message)
             Finally
                 conn.Close()
             End Try
@@ -690,6 +693,8 @@ Public Class Medikation
                 End If
 
             Catch ex As Exception
+                MsgBox(ex.Message)
+                Return
             Finally
                 conn.Close()
             End Try
