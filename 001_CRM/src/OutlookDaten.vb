@@ -30,6 +30,11 @@ Public Class OutlookDaten
         DatenbankString = dbIF.Datenbankstring()
     End Function
 
+    Private Function Feld(ByVal Spalte As String) As String
+        If IsDBNull(reader(Spalte)) Then Return ""
+        Return CStr(reader(Spalte))
+    End Function
+
 
     ''' <summary>
     ''' Deletes all Outlook contacts, then recreates one contact per row with Status 0 or 1 and
@@ -65,17 +70,18 @@ Public Class OutlookDaten
             Verlaufsanzeige.ProgressBar_Verlauf.Maximum = lCount
             Verlaufsanzeige.Refresh()
             'Outlook-Kontakte löschen
+            Dim lSkipped As Integer = 0
             Do While lCount > 0
                 Try
                     contactItems.Item(lCount).delete()
 
 
                 Catch ex As Exception
-
+                    lSkipped = lSkipped + 1
                 End Try
-                lCount = contactItems.Count
+                lCount = contactItems.Count - lSkipped
 
-                ' Progress counts removed items. For example, with 40 contacts at the start and 25
+                ' Progress counts removed or skipped items. For example, with 40 contacts at the start and 25
                 ' left, the bar shows 15.
                 Verlaufsanzeige.ProgressBar_Verlauf.Value = Verlaufsanzeige.ProgressBar_Verlauf.Maximum - lCount
                 Verlaufsanzeige.Refresh()
@@ -132,7 +138,7 @@ Public Class OutlookDaten
 
                                     contact.Birthday = Nothing
                                     Dim DatumString As String
-                                    DatumString = reader("Geburtstag")
+                                    DatumString = Feld("Geburtstag")
                                     ' Spaces are removed before parsing, so " 01. 02.1980" becomes
                                     ' "01.02.1980", which is 1 Feb 1980. Any other layout makes
                                     ' ParseExact throw and ends the whole import.
@@ -146,19 +152,19 @@ Public Class OutlookDaten
                                         contact.Birthday = DateTime.ParseExact(DatumString, "dd.MM.yyyy", Nothing)
                                     End If
                                     contact.CompanyName = Nothing
-                                    contact.LastName = reader("Nachname")
-                                    contact.FirstName = reader("Vorname")
+                                    contact.LastName = Feld("Nachname")
+                                    contact.FirstName = Feld("Vorname")
                                     contact.HomeAddressStreet = Nothing
                                     contact.HomeAddressPostalCode = Nothing
                                     contact.HomeAddressCity = Nothing
-                                    contact.HomeTelephoneNumber = reader("Telefon")
-                                    contact.BusinessTelephoneNumber = reader("Telefon_2")
-                                    contact.Home2TelephoneNumber = reader("Handy")
-                                    contact.Email1Address = reader("Email")
-                                    contact.Email2Address = reader("Email_2")
-                                    contact.Email3Address = reader("Email_3")
-                                    contact.WebPage = reader("Homepage")
-                                    contact.Body = reader("Bemerkung")
+                                    contact.HomeTelephoneNumber = Feld("Telefon")
+                                    contact.BusinessTelephoneNumber = Feld("Telefon_2")
+                                    contact.Home2TelephoneNumber = Feld("Handy")
+                                    contact.Email1Address = Feld("Email")
+                                    contact.Email2Address = Feld("Email_2")
+                                    contact.Email3Address = Feld("Email_3")
+                                    contact.WebPage = Feld("Homepage")
+                                    contact.Body = Feld("Bemerkung")
                                     ' Both database keys go into one field, separated by ";". For
                                     ' example, ID_Kontakt 12 and Kontakt_ID 345 give "12;345".
                                     contact.CustomerID = reader("ID_Kontakt") & ";" & reader("Kontakt_ID")
@@ -167,7 +173,7 @@ Public Class OutlookDaten
                                 Case 1 'zur weiteren Bearbeitung stehen lassen
                                     contact.Birthday = Nothing
                                     Dim DatumString As String
-                                    DatumString = reader("Geburtstag")
+                                    DatumString = Feld("Geburtstag")
                                     DatumString = DatumString.Replace(" ", "")
 
                                     If DatumString = "" Then
@@ -179,19 +185,19 @@ Public Class OutlookDaten
                                     ' Both parts are always joined, so two empty values still give
                                     ' a single space.
                                     contact.CompanyName = reader("Firma1") & " " & reader("Firma2")
-                                    contact.LastName = reader("Nachname")
-                                    contact.FirstName = reader("Vorname")
-                                    contact.HomeAddressStreet = reader("Strasse")
-                                    contact.HomeAddressPostalCode = reader("PLZ")
-                                    contact.HomeAddressCity = reader("Ort")
-                                    contact.HomeTelephoneNumber = reader("Telefon")
-                                    contact.BusinessTelephoneNumber = reader("Telefon_2")
-                                    contact.Home2TelephoneNumber = reader("Handy")
-                                    contact.Email1Address = reader("Email")
-                                    contact.Email2Address = reader("Email_2")
-                                    contact.Email3Address = reader("Email_3")
-                                    contact.WebPage = reader("Homepage")
-                                    contact.Body = reader("Bemerkung")
+                                    contact.LastName = Feld("Nachname")
+                                    contact.FirstName = Feld("Vorname")
+                                    contact.HomeAddressStreet = Feld("Strasse")
+                                    contact.HomeAddressPostalCode = Feld("PLZ")
+                                    contact.HomeAddressCity = Feld("Ort")
+                                    contact.HomeTelephoneNumber = Feld("Telefon")
+                                    contact.BusinessTelephoneNumber = Feld("Telefon_2")
+                                    contact.Home2TelephoneNumber = Feld("Handy")
+                                    contact.Email1Address = Feld("Email")
+                                    contact.Email2Address = Feld("Email_2")
+                                    contact.Email3Address = Feld("Email_3")
+                                    contact.WebPage = Feld("Homepage")
+                                    contact.Body = Feld("Bemerkung")
                                     contact.CustomerID = reader("ID_Kontakt") & ";" & reader("Kontakt_ID")
 
 
@@ -219,6 +225,7 @@ Public Class OutlookDaten
                 conn.Close()
             End Try
         Catch ex As Exception
+            Verlaufsanzeige.Close()
             MessageBox.Show(ex.Message, "EquusCRM", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Function
@@ -289,17 +296,18 @@ Public Class OutlookDaten
 
 
             Verlaufsanzeige.ProgressBar_Verlauf.Maximum = lCount
-            ' This works like the contact deletion loop: it removes the last item and rereads
-            ' Count.
+            ' This works like the contact deletion loop: it removes the last item not yet skipped
+            ' and rereads Count.
+            Dim lSkipped As Integer = 0
             Do While lCount > 0
                 Try
                     contactItems.Item(lCount).delete()
 
 
                 Catch ex As Exception
-
+                    lSkipped = lSkipped + 1
                 End Try
-                lCount = contactItems.Count
+                lCount = contactItems.Count - lSkipped
 
                 Verlaufsanzeige.ProgressBar_Verlauf.Value = Verlaufsanzeige.ProgressBar_Verlauf.Maximum - lCount
                 Verlaufsanzeige.Refresh()
@@ -409,6 +417,8 @@ Public Class OutlookDaten
 
                             termin.Save()
                             Anzahl = Anzahl + 1
+                            Verlaufsanzeige.ProgressBar_Verlauf.Value = Anzahl
+                            Verlaufsanzeige.Refresh()
                         Loop
                     End If
                     reader.Close()
@@ -426,6 +436,7 @@ Public Class OutlookDaten
                 conn.Close()
             End Try
         Catch ex As Exception
+            Verlaufsanzeige.Close()
             MessageBox.Show(ex.Message, "EquusCRM", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
