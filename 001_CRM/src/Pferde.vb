@@ -289,7 +289,7 @@ Partial Public Class Pferde
     ''' UI event, the whole screen stops painting and takes no input for that span, and Timer1 ticks
     ''' are held back until it returns.
     ''' </summary>
-    Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Long)
+    Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Integer)
 
 #End Region
 
