@@ -206,21 +206,26 @@ Public Class Pferde_Bestand_Grafik
             End If
             reader.Close()
             conn.close()
+        Catch ex As SqlClient.SqlException
+            MessageBox.Show(ex.Message, "Fehler: Funktion Raster_erstellen()", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            If reader IsNot Nothing Then reader.Close()
+            conn.close()
         Catch ex As Exception
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
             conn.close()
         End Try
 
         '#########################################################################
         ' Raster ggf. löschen
         '#########################################################################
-        For Each ctlControl As Control In TableLayoutPanel_Belegungen.Controls
+        For idx As Integer = TableLayoutPanel_Belegungen.Controls.Count - 1 To 0 Step -1
+            Dim ctlControl As Control = TableLayoutPanel_Belegungen.Controls(idx)
 
             If TypeOf ctlControl Is Stallplan_Control_Box Then
                 DirectCast(ctlControl, Stallplan_Control_Box).Dispose()
 
             End If
-        Next ctlControl
+        Next idx
         TableLayoutPanel_Belegungen.Controls.Clear()
         GC.Collect()
 
