@@ -179,8 +179,14 @@ Public Class Pferde_Training_Lot_Board
             SplitContainer_Lots_FM.Panel1Collapsed = True
         End If
         'Löschen der von vorherigen angelegten Raster'
+        For i As Integer = TableLayoutPanel_Spare.Controls.Count - 1 To 0 Step -1
+            TableLayoutPanel_Spare.Controls(i).Dispose()
+        Next
         TableLayoutPanel_Spare.Controls.Clear()
         TableLayoutPanel_Spare.RowCount = 20
+        For i As Integer = TableLayoutPanel_Belegungen.Controls.Count - 1 To 0 Step -1
+            TableLayoutPanel_Belegungen.Controls(i).Dispose()
+        Next
         TableLayoutPanel_Belegungen.Controls.Clear()
         ' Column 0 holds rider names and columns 1 to Anzahl_Lots hold the lots. With 4 lots this
         ' gives 7 columns, and columns 5 and 6 stay empty.
@@ -308,6 +314,8 @@ Public Class Pferde_Training_Lot_Board
                 conn.Close()
             Finally
                 conn.Close()
+                If reader2 IsNot Nothing Then reader2.Close()
+                conn2.Close()
             End Try
             Y_index += 1
             X_index = 0
@@ -367,7 +375,8 @@ Public Class Pferde_Training_Lot_Board
             ' Any exception not handled by the inner blocks ends up here. All board cards are
             ' disposed and the grid is cleared, and the message reports the number of columns
             ' reached.
-            For Each c As Control In TableLayoutPanel_Belegungen.Controls
+            For i As Integer = TableLayoutPanel_Belegungen.Controls.Count - 1 To 0 Step -1
+                Dim c As Control = TableLayoutPanel_Belegungen.Controls(i)
                 If TypeOf c Is Training_Board_Control Then
                     CType(c, IDisposable).Dispose()
                 End If
@@ -524,6 +533,7 @@ Public Class Pferde_Training_Lot_Board
             reader2 = cmd2.ExecuteReader()
             Dim TerminRows2 As Boolean = reader2.HasRows()
             If TerminRows2 = True Then
+                Y_index = 0
                 Zeile = Y_index
                 reihe = Y_index
 
@@ -545,7 +555,7 @@ Public Class Pferde_Training_Lot_Board
                         ' Lot 1 maps to column 0 in this panel, unlike the main grid.
                         TableLayoutPanel_FM.Controls.Add(T, Lot - 1, reihe)
                         Y_index += 1
-                        Zeile = Y_index
+                        Zeile = CInt(reihe) + 1
                     Else
                         Dim T2 As New Training_Board_Fuehrmaschine_Control
                         T2.Termin = TerminID
@@ -566,6 +576,8 @@ Public Class Pferde_Training_Lot_Board
             conn.Close()
         Finally
             conn.Close()
+            If reader2 IsNot Nothing Then reader2.Close()
+            conn2.Close()
         End Try
     End Function
     Public Function Schmiedtermine()
