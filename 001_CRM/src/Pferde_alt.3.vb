@@ -163,9 +163,8 @@ Partial Public Class Pferde
                 If rows = True Then
 
                     While reader.Read = True
-                        ' A NULL SB1 fails the Integer conversion, which the outer Catch handles,
-                        ' so the listing stops after the rows added so far.
-                        Dim StdID_Str As Integer = reader("SB1")
+                        ' A NULL SB1 is read as 0, which matches no contact, so no sire is shown.
+                        Dim StdID_Str As Integer = If(IsDBNull(reader("SB1")), 0, CInt(reader("SB1")))
 
                         Try
                             ' Within this method Stutenname and SqlString_mutter refer to the sire
@@ -180,14 +179,14 @@ Partial Public Class Pferde
 
                             cmd2.CommandText = SqlString_mutter
                             reader2 = cmd2.ExecuteReader()
-                            ' The result of Read is not checked; if no row matches, reading Namen
-                            ' throws, the inner Catch shows the message, and the row is still
-                            ' added with Stutenname keeping its earlier value.
-                            reader2.Read()
-
-                            ' The other parent is shown as "Namen - Firma1", e.g. a name Bella
-                            ' with ID number X1 gives "Bella - X1".
-                            Stutenname = reader2("Namen") & " - " & reader2("Firma1")
+                            ' If no row matches, the parent column is left empty.
+                            If reader2.Read() Then
+                                ' The other parent is shown as "Namen - Firma1", e.g. a name Bella
+                                ' with ID number X1 gives "Bella - X1".
+                                Stutenname = reader2("Namen") & " - " & reader2("Firma1")
+                            Else
+                                Stutenname = ""
+                            End If
                             reader2.Close()
                         Catch myerror As Exception
                             MsgBox(myerror.Message)
@@ -280,7 +279,7 @@ Partial Public Class Pferde
                     While reader.Read = True
                         ' Mirror of the mare list: the stallion's ID is matched against SB1, and
                         ' the mare is looked up from SB2.
-                        Dim StdID_Str As Integer = reader("SB2")
+                        Dim StdID_Str As Integer = If(IsDBNull(reader("SB2")), 0, CInt(reader("SB2")))
 
                         Try
                             Dim SqlString_mutter As String = "SELECT * FROM Kontakt WHERE ID_Kontakt ='" & StdID_Str & "';"
@@ -290,9 +289,11 @@ Partial Public Class Pferde
 
                             cmd2.CommandText = SqlString_mutter
                             reader2 = cmd2.ExecuteReader()
-                            reader2.Read()
-
-                            Stutenname = reader2("Namen") & " - " & reader2("Firma1")
+                            If reader2.Read() Then
+                                Stutenname = reader2("Namen") & " - " & reader2("Firma1")
+                            Else
+                                Stutenname = ""
+                            End If
                             reader2.Close()
                         Catch myerror As Exception
                             MsgBox(myerror.Message)
@@ -397,7 +398,7 @@ Partial Public Class Pferde
             reader.Close()
 
 
-        Catch myerror As SqlClient.SqlException
+        Catch myerror As System.Data.Common.DbException
             MessageBox.Show(myerror.Message, "Fehler: Funktion BindCombo_Kategorie()", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Finally
             conn.Close()
