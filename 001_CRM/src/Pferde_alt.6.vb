@@ -87,7 +87,7 @@ Partial Public Class Pferde_alt
             conn.ConnectionString = DatenbankString
             cmd.Connection = conn
             conn.Open()
-            cmd.CommandText = "select ID_Kontakt,Namen,Ort,Telefon,Handy,Email from Kontakt where Namen like @Suche or Telefon like @Suche or Handy like @Suche or Firma1 like @Suche or Firma2 like @Suche and Status=1 order by Namen;"
+            cmd.CommandText = "select ID_Kontakt,Namen,Ort,Telefon,Handy,Email from Kontakt where (Namen like @Suche or Telefon like @Suche or Handy like @Suche or Firma1 like @Suche or Firma2 like @Suche) and Status=1 order by Namen;"
             cmd.Parameters.Clear()
             ' The % on both sides makes this a contains match; % or _ typed by the user act as
             ' wildcards too.
@@ -146,6 +146,8 @@ Partial Public Class Pferde_alt
             MsgBox(ex.Message)
         Finally
             conn.Close()
+            If reader2 IsNot Nothing Then reader2.Close()
+            conn2.Close()
         End Try
         j = j - 1
         DataGridKontaktListe.ClearSelection()
