@@ -50,7 +50,7 @@ Partial Public Class Pferde_alt
     ''' handler, it freezes the whole window, including repaints, for that time. A Declare statement
     ''' is implicitly Shared, so this is reachable from other classes as Pferde_alt.Sleep.
     ''' </summary>
-    Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Long)
+    Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Integer)
 
     ''' <summary>
     ''' Declaring several names before one As clause gives all six the type Object, not just
