@@ -13,7 +13,7 @@ Partial Public Class Pferde_neu_anlegen
     ''' freezes the whole UI for that time, with no repaint and no input. Public, so other classes
     ''' can call it through the form as well.
     ''' </summary>
-    Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Long)
+    Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Integer)
 
     'Wird vom Windows Form-Designer benötigt.
     Private components As System.ComponentModel.IContainer
