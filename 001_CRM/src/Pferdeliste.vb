@@ -608,6 +608,7 @@ Public Class Pferdeliste
                 conn.Close()
             End Try
             LadeKategorieBaum()
+            If TreeViewKontakte.Nodes.Count > 0 Then TreeViewKontakte.SelectedNode = TreeViewKontakte.Nodes(0).Nodes(0)
             ' The list reloads with the tag still held in Kontaktkategorie.
             LadePferdeListe(Kontaktkategorie)
         End If
@@ -941,7 +942,7 @@ Public Class Pferdeliste
 
     ''' <summary>
     ''' The plugin ID is set before the items are fetched so they refer to the current horse. The
-    ''' built-in entries are copied to a list first and re-added after Clear, followed by the plugin
+    ''' built-in entries saved in main_Load are re-added after Clear, followed by the plugin
     ''' entries for 5100.
     ''' </summary>
     Private Sub ToolStripDropDownButton_Drucken_DropDownOpening(sender As System.Object, e As System.EventArgs) Handles ToolStripDropDownButton_Drucken.DropDownOpening
@@ -961,7 +962,7 @@ Public Class Pferdeliste
         Next
 
         ToolStripDropDownButton_Drucken.DropDownItems.Clear()
-        ToolStripDropDownButton_Drucken.DropDownItems.AddRange(todelete.ToArray)
+        ToolStripDropDownButton_Drucken.DropDownItems.AddRange(menulistold.ToArray)
         ToolStripDropDownButton_Drucken.DropDownItems.AddRange(page1.ToArray)
 
 
@@ -1167,7 +1168,7 @@ Public Class Pferdeliste
             End While
             ' Write to file
             System.IO.File.WriteAllLines(saveFileDialog1.FileName, strArr, System.Text.Encoding.UTF8)
-            MessageBox.Show("Die Daten wurden erfolgreich in " & outputFile & " exportiert.")
+            MessageBox.Show("Die Daten wurden erfolgreich in " & saveFileDialog1.FileName & " exportiert.")
         End If
     End Sub
 
