@@ -165,6 +165,7 @@ Public Class PluginManager
                     pluginForm.Icon = My.Resources.DefaultIcon
                     pluginForm.StartPosition = FormStartPosition.CenterScreen
                     pluginForm.ShowDialog()
+                    pluginForm.Dispose()
                 Else
                     MessageBox.Show("Cant find the plugin.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
@@ -201,6 +202,7 @@ Public Class PluginManager
                     pluginForm.Icon = My.Resources.DefaultIcon
                     pluginForm.StartPosition = FormStartPosition.CenterScreen
                     pluginForm.ShowDialog()
+                    pluginForm.Dispose()
                 Else
                     MessageBox.Show("Cant find the plugin.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
@@ -282,7 +284,7 @@ Public Class PluginManager
                     p.SetUserRights(MDI.RechteString)
                     Dim controlView As Control = p.GetView()
                     controlView.Dock = DockStyle.Fill
-                    custom.Controls.Add(p)
+                    custom.Controls.Add(controlView)
                 Else
                     MessageBox.Show("Cant find the plugin.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
@@ -326,8 +328,14 @@ Public Class PluginManager
             Dim files = System.IO.Directory.GetFiles(plugpath, "*.dll")
             Dim i As Integer = 0
             For f As Integer = 0 To files.Length - 1
-                Dim asm = System.Reflection.Assembly.LoadFrom(files(f))
-                Dim return_types = asm.GetTypes()
+                Dim asm As System.Reflection.Assembly = Nothing
+                Dim return_types As Type() = Nothing
+                Try
+                    asm = System.Reflection.Assembly.LoadFrom(files(f))
+                    return_types = asm.GetTypes()
+                Catch ex As Exception
+                    Continue For
+                End Try
 
                 For i = 0 To return_types.Length - 1
                     Try
@@ -355,8 +363,14 @@ Public Class PluginManager
             Dim files = System.IO.Directory.GetFiles(path, "*.dll")
             Dim i As Integer = 0
             For f As Integer = 0 To files.Length - 1
-                Dim asm = System.Reflection.Assembly.LoadFrom(files(f))
-                Dim return_types = asm.GetTypes()
+                Dim asm As System.Reflection.Assembly = Nothing
+                Dim return_types As Type() = Nothing
+                Try
+                    asm = System.Reflection.Assembly.LoadFrom(files(f))
+                    return_types = asm.GetTypes()
+                Catch ex As Exception
+                    Continue For
+                End Try
 
                 For i = 0 To return_types.Length - 1
                     Try
@@ -451,6 +465,7 @@ Public Class PluginManager
             Dim root = doc.DocumentElement.SelectSingleNode(nodePath)
             Dim i As Integer = 0
             For i = 0 To root.ChildNodes.Count - 1
+                Try
                 Dim node = root.ChildNodes(i)
                 Dim attr = node.Attributes
                 Dim pname As String = String.Empty
@@ -480,6 +495,8 @@ Public Class PluginManager
                         Instance.plugContainerCollection.Add(pgc.Key, pgc)
                     End If
                 End If
+                Catch ex As Exception
+                End Try
 
             Next
 
