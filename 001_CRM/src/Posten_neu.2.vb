@@ -20,6 +20,7 @@ Partial Public Class Posten_neu
 
         If ComboBox_ME.Text = Nothing Then
             ComboBox_ME.Text = " "
+            MsgBox("Sie müssen eine Mengeneinheit angeben.")
             Exit Sub
         End If
 
@@ -109,7 +110,7 @@ Partial Public Class Posten_neu
 
             Try
 
-                If TextBox_verfuegbarer_Lagerbestand.Text > System.Convert.ToDouble(NumericUpDown_Menge.Value) Then
+                If TextBox_verfuegbarer_Lagerbestand.Text >= System.Convert.ToDouble(NumericUpDown_Menge.Value) Then
                     cmd.CommandText = "Update Artikel_Buchung set Buchungsmenge = '" & NumericUpDown_Menge.Value & "',Buchungsstatus ='1',Last_Change = '" & DateTime.Now.ToString & "', EquusUser ='" & MDI.Benutzer_ID & "' where ID_Posten = '" & ID_Posten & "' ;"
                 Else
                     cmd.CommandText = "Update Artikel_Buchung set Buchungsmenge = '" & NumericUpDown_Menge.Value & "',Last_Change = '" & DateTime.Now.ToString & "', EquusUser ='" & MDI.Benutzer_ID & "' where ID_Posten = '" & ID_Posten & "' ;"
@@ -121,11 +122,11 @@ Partial Public Class Posten_neu
                 End If
 
             Catch ex As Exception
-
+                Throw
             End Try
         Catch ex As Exception
-            ToolStripButton_Ändern.Enabled = False
             MsgBox(ex.Message)
+            Exit Sub
         Finally
             conn.Close()
         End Try
