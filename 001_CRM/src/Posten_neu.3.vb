@@ -103,7 +103,7 @@ Partial Public Class Posten_neu
             RBNetto_gesamt = CStr(RoundCorrect(CDbl(Nettobetrag) - ((CDbl(tempn)) * ((100 - CDbl(Me.TextBox_Rabatt.Text)) / 100)) * Convert.ToDouble(NumericUpDown_Menge.Value), 2))
             Dim rn As Double = CDbl(RBNetto_gesamt)
             RBNetto_gesamt = rn.ToString("#0.#0")
-            RBBrutto_gesamt = CStr(RoundCorrect(CDbl(Bruttobetrag) - ((CDbl(tempb)) * ((100 - CDbl(Me.TextBox_Rabatt.Text)) / 100)) * Convert.ToDouble(NumericUpDown_Menge.Value), 3))
+            RBBrutto_gesamt = CStr(RoundCorrect(CDbl(Bruttobetrag) - ((CDbl(tempb)) * ((100 - CDbl(Me.TextBox_Rabatt.Text)) / 100)) * Convert.ToDouble(NumericUpDown_Menge.Value), 2))
             ' A discount of zero or below records no discount amounts and leaves both totals
             ' undiscounted.
             If CDbl(Me.TextBox_Rabatt.Text) > 0 Then
