@@ -125,7 +125,7 @@ Partial Public Class Posten_neu
     ''' <summary>
     ''' Blocks the calling thread; on the UI thread the window stops repainting for that time.
     ''' </summary>
-    Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Long)
+    Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Integer)
 
     ''' <summary>
     ''' Controls are Nothing until InitializeComponent has run, so any setup that touches them must
