@@ -25,6 +25,17 @@ Public Class DBinterface
         Return Nothing
     End Function
 
+    ''' <summary>SQL, das die ID der letzten Einfügung auf derselben offenen Verbindung liefert</summary>
+    Public Function LetzteID() As String
+        Select Case DatabaseID()
+            Case 0, 16 'SQLite
+                Return "select last_insert_rowid()"
+            Case 1, 2, 17, 18 'MSSQL
+                Return "select @@IDENTITY"
+        End Select
+        Return "select LAST_INSERT_ID()"
+    End Function
+
     Public Function Connection_1()
         Return Neu(GetType(SQLiteConnection), GetType(SqlConnection), GetType(MySqlConnection))
     End Function

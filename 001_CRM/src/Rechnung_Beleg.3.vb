@@ -160,7 +160,7 @@ Partial Public Class Rechnung_Beleg
             cmd.CommandText = "insert into Rechnung (Nummer,Index_Flag,ID_Mandant,RL,Rechnungsnummer,Rechnungsdatum,RechnungsdatumUNIX,Bezahldatum,BezahldatumUNIX,DatumFaellig,DatumFaelligUNIX,Zahlart,Status,Mahnstufe,Mahndatum,MahndatumUNIX,Gebucht,Skontosatz,Skontotage,Nettotage,Bemerkung,Einleitung,Briefanrede,Lieferart,ID_Kontakt,EquusUser,Last_Change) values('0','0','1','N','0','" & Date.Today.ToShortDateString & "','0','" & Date.Today.ToShortDateString & "','0','" & Date.Today.ToShortDateString & "','0','0','0','0','" & Date.Today.ToShortDateString & "','0','0','" & MDI.Skonto_Satz & "','" & MDI.Skonto_Tage & "','" & MDI.Netto_Tage & "','','" & RichTextBox_Einleitung.Text & "','','0','" & ID_Kontakt & "','" & MDI.Benutzer_ID & "','" & DateTime.Now.ToString & "')"
             Anzahl = cmd.ExecuteNonQuery()
             If Anzahl = 1 Then
-                cmd.CommandText = "select * from Rechnung order by ID_Rechnung desc"
+                cmd.CommandText = New DBinterface().LetzteID()
                 ID_Rechnung = cmd.ExecuteScalar()
             End If
             RechnungStatus = True
