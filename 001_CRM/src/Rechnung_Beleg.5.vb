@@ -88,6 +88,7 @@ Partial Public Class Rechnung_Beleg
         NeuerPosten.CheckBox_Auto_Posten.Checked = False
         NeuerPosten.CheckBox_Auto_Posten.Enabled = False
         NeuerPosten.ShowDialog()
+        NeuerPosten.Dispose()
         ' Runs once the modal dialog is closed, so the grid shows any changes.
         Zeige_zugewiesene_Posten()
     End Sub
