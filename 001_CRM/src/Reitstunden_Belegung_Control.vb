@@ -69,7 +69,12 @@ Public Class Reitstunden_Belegung_Control
         '*********************************************
         ' alle Labels aus dem TableLayoutPanel Entfernen
         '*********************************************
+        Dim alte_Controls(TableLayoutPanel_Reitstunde_Belegung.Controls.Count - 1) As Control
+        TableLayoutPanel_Reitstunde_Belegung.Controls.CopyTo(alte_Controls, 0)
         TableLayoutPanel_Reitstunde_Belegung.Controls.Clear()
+        For Each alt_Control As Control In alte_Controls
+            alt_Control.Dispose()
+        Next
 
         System.GC.Collect()
         '*******************************************************************************************************
@@ -247,6 +252,8 @@ Public Class Reitstunden_Belegung_Control
 
         Catch ex As Exception
             Dim ErrorExcep As Exception = ex
+            If reader2 IsNot Nothing Then reader2.Close()
+            If conn2 IsNot Nothing Then conn2.Close()
             MessageBox.Show(ErrorExcep.Message, "Control Reitstunden Board Belegung - Speicherplatz", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             TableLayoutPanel_Reitstunde_Belegung.Controls.Clear()
             System.GC.Collect()
