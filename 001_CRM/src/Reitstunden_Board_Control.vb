@@ -61,6 +61,9 @@ Public Class Reitstunden_Board_Control
         Call DBconnect()
 
         ' Clearing first keeps repeated rebuilds from stacking old labels under the new ones.
+        For n As Integer = TableLayoutPanel_Reitstunde.Controls.Count - 1 To 0 Step -1
+            TableLayoutPanel_Reitstunde.Controls(n).Dispose()
+        Next
         TableLayoutPanel_Reitstunde.Controls.Clear()
         System.GC.Collect()
 
@@ -129,6 +132,8 @@ Public Class Reitstunden_Board_Control
 
             System.GC.Collect()
         Catch ex As Exception
+            If reader2 IsNot Nothing Then reader2.Close()
+            conn2.Close()
             MessageBox.Show(ex.Message, "Reitstunden Board Control - Speicherplatz", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             '
             ' ===> Falls des Doch zu Speicher schnappen kommt dann hier alle Controle leeren <===
@@ -137,6 +142,9 @@ Public Class Reitstunden_Board_Control
                 If TypeOf ctl Is Stallplan_Control_Box Then
                     DirectCast(ctl, Stallplan_Control_Box).Dispose()
                 End If
+            Next
+            For m As Integer = TableLayoutPanel_Reitstunde.Controls.Count - 1 To 0 Step -1
+                TableLayoutPanel_Reitstunde.Controls(m).Dispose()
             Next
             TableLayoutPanel_Reitstunde.Controls.Clear()
             System.GC.Collect()
