@@ -293,7 +293,7 @@ Partial Public Class Ressource
             DataGridView3.DataSource = dataset
             DataGridView3.DataMember = "Memo"
             DataGridView3.DefaultCellStyle.WrapMode = DataGridViewTriState.True
-        Catch ex As SqlException
+        Catch ex As SQLiteException
             MessageBox.Show(ex.Message, "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
             conn.Close()
