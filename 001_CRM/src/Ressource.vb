@@ -91,7 +91,7 @@ Partial Public Class Ressource
     ''' on the UI thread, the window neither repaints nor reacts to input until it returns. Being
     ''' Public, it can also be called through this form from other classes.
     ''' </summary>
-    Public Declare Sub Sleep Lib "kernel32" Alias "Sleep" (ByVal dwMilliseconds As Long)
+    Public Declare Sub Sleep Lib "kernel32" Alias "Sleep" (ByVal dwMilliseconds As Integer)
 
 
 #End Region
