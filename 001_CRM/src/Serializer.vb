@@ -66,8 +66,8 @@ Friend NotInheritable Class Serializer
 
     Public Shared Function Load(Of T)(ByVal data As String) As T
         Try
-            ' The text is turned into ASCII bytes before parsing.
-            Return Serializer.Load(Of T)(System.Text.Encoding.ASCII.GetBytes(data))
+            ' The text, without any leading byte-order mark, is turned into UTF-8 bytes before parsing.
+            Return Serializer.Load(Of T)(System.Text.Encoding.UTF8.GetBytes(data.TrimStart(ChrW(&HFEFF))))
         Catch e As Exception
         End Try
     End Function
