@@ -486,7 +486,7 @@ Public Class TerminInfo
         DBconnect()
         Dim TI As New TerminInfo
         Dim KI As New KontaktInfo
-        Dim Counter_Termine As Integer = TI.Termin_Anzahl_Serie_erstellt(ID)
+        Dim Counter_Termine As Integer = TI.Termin_Anzahl_Serie_erstellt(TI.Termin_Serie_Get_Root(ID))
         ' Termin_Anzahl_Serie_erstellt returns members minus one, and Dim adds a slot. For a root
         ' with 5 appointments this holds 5 entries, enough for the 4 later ones.
         Dim Serientermine(Counter_Termine) As String
@@ -543,6 +543,8 @@ Public Class TerminInfo
                     RythmusID = TI.Terminart_Int(Kontaktestring)
                     While c2 <= count - 1
                         TerminKontakte = Kontakte(c2)
+                        ' The lookup below refills conn, so the open one is closed first.
+                        conn.close()
                         ' The horse is read from the root appointment's row for this contact, not
                         ' from appointment ID; 0 when the root has none.
                         PferdID = Termin_Ausbildung_Get_ID_Pferd(Root, TerminKontakte)
@@ -625,6 +627,7 @@ Public Class TerminInfo
             End If
             reader.close()
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Fehler: Funktion Kopiere_Termin_Kontakte - Lesen", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             reader.close()
             conn.close()
         End Try
@@ -691,25 +694,23 @@ Public Class TerminInfo
         ' later: "10:30" becomes "10:31". Input shorter than five characters throws here, outside
         ' any Try, and reaches the caller.
         zahl = chars(4)
-        ' A string plus a number is added as numbers, so "9" gives 10. Storing that in a Char
-        ' keeps only its first character, which turns "10:39" into "10:31".
-        zahl = zahl + 1
-        chars(4) = zahl
-        Start_Zeit = New String(chars)
+        ' The first five characters are read as hours and minutes, so "10:59" becomes "11:00";
+        ' anything after them is kept.
+        Start_Zeit = DateTime.ParseExact(New String(chars, 0, 5), "HH\:mm", Nothing).AddMinutes(1).ToString("HH\:mm") & New String(chars, 5, chars.Length - 5)
         Dim result As Boolean
         Dim hasRows2 As Boolean
         Dim ctext As String
         Try
-            ' Every bound in the WHERE clause uses the timestamp of Start_Datum. The query
-            ' therefore returns only appointments whose UNIXTime to UNIXTimeEnde span includes
-            ' that instant. Ende_Datum and both times matter only in the text check below.
+            ' The WHERE clause uses the timestamps of Start_Datum and Ende_Datum. The query
+            ' therefore returns appointments whose UNIXTime to UNIXTimeEnde span includes either
+            ' instant or that start between them. Both times matter only in the text check below.
             Dim SQLString As String
             ' With Beritt set, ID_K is matched against the assignment's ID_Pferd instead of the
             ' contact ID.
             If Beritt Then
-                SQLString = "SELECT Termine.ID_Termine,Termine.UNIXTime,Termine.UNIXTimeEnde,Termine.Datum,Termine.DatumEnde,Termine.Zeit,Termine.ZeitEnde,Termine.Ort,Termine.Betreff,Termine.Status FROM Kontakt JOIN Kontakt_Termine ON Kontakt.ID_Kontakt = Kontakt_Termine.ID_Kontakt JOIN Termine ON Kontakt_Termine.ID_Termine = Termine.ID_Termine where (Kontakt_Termine.ID_Pferd = '" & ID_K & "') and ((UNIXTimeEnde >= '" & GetTimestamp(Start_Datum) & "' and UNIXTime <= '" & GetTimestamp(Start_Datum) & "' or UNIXTime between '" & GetTimestamp(Start_Datum) & "' and '" & GetTimestamp(Start_Datum) & "') or (UNIXTimeEnde >= '" & GetTimestamp(Start_Datum) & "' and UNIXTime <= '" & GetTimestamp(Start_Datum) & "' or UNIXTime between '" & GetTimestamp(Start_Datum) & "' and '" & GetTimestamp(Start_Datum) & "')) order by UNIXTime,Zeit asc;"
+                SQLString = "SELECT Termine.ID_Termine,Termine.UNIXTime,Termine.UNIXTimeEnde,Termine.Datum,Termine.DatumEnde,Termine.Zeit,Termine.ZeitEnde,Termine.Ort,Termine.Betreff,Termine.Status FROM Kontakt JOIN Kontakt_Termine ON Kontakt.ID_Kontakt = Kontakt_Termine.ID_Kontakt JOIN Termine ON Kontakt_Termine.ID_Termine = Termine.ID_Termine where (Kontakt_Termine.ID_Pferd = '" & ID_K & "') and ((UNIXTimeEnde >= '" & GetTimestamp(Start_Datum) & "' and UNIXTime <= '" & GetTimestamp(Start_Datum) & "' or UNIXTime between '" & GetTimestamp(Start_Datum) & "' and '" & GetTimestamp(Ende_Datum) & "') or (UNIXTimeEnde >= '" & GetTimestamp(Ende_Datum) & "' and UNIXTime <= '" & GetTimestamp(Ende_Datum) & "' or UNIXTime between '" & GetTimestamp(Start_Datum) & "' and '" & GetTimestamp(Ende_Datum) & "')) order by UNIXTime,Zeit asc;"
             Else
-                SQLString = "SELECT Termine.ID_Termine,Termine.UNIXTime,Termine.UNIXTimeEnde,Termine.Datum,Termine.DatumEnde,Termine.Zeit,Termine.ZeitEnde,Termine.Ort,Termine.Betreff,Termine.Status FROM Kontakt JOIN Kontakt_Termine ON Kontakt.ID_Kontakt = Kontakt_Termine.ID_Kontakt JOIN Termine ON Kontakt_Termine.ID_Termine = Termine.ID_Termine where (Kontakt.ID_Kontakt = '" & ID_K & "') and ((UNIXTimeEnde >= '" & GetTimestamp(Start_Datum) & "' and UNIXTime <= '" & GetTimestamp(Start_Datum) & "' or UNIXTime between '" & GetTimestamp(Start_Datum) & "' and '" & GetTimestamp(Start_Datum) & "') or (UNIXTimeEnde >= '" & GetTimestamp(Start_Datum) & "' and UNIXTime <= '" & GetTimestamp(Start_Datum) & "' or UNIXTime between '" & GetTimestamp(Start_Datum) & "' and '" & GetTimestamp(Start_Datum) & "')) order by UNIXTime,Zeit asc;"
+                SQLString = "SELECT Termine.ID_Termine,Termine.UNIXTime,Termine.UNIXTimeEnde,Termine.Datum,Termine.DatumEnde,Termine.Zeit,Termine.ZeitEnde,Termine.Ort,Termine.Betreff,Termine.Status FROM Kontakt JOIN Kontakt_Termine ON Kontakt.ID_Kontakt = Kontakt_Termine.ID_Kontakt JOIN Termine ON Kontakt_Termine.ID_Termine = Termine.ID_Termine where (Kontakt.ID_Kontakt = '" & ID_K & "') and ((UNIXTimeEnde >= '" & GetTimestamp(Start_Datum) & "' and UNIXTime <= '" & GetTimestamp(Start_Datum) & "' or UNIXTime between '" & GetTimestamp(Start_Datum) & "' and '" & GetTimestamp(Ende_Datum) & "') or (UNIXTimeEnde >= '" & GetTimestamp(Ende_Datum) & "' and UNIXTime <= '" & GetTimestamp(Ende_Datum) & "' or UNIXTime between '" & GetTimestamp(Start_Datum) & "' and '" & GetTimestamp(Ende_Datum) & "')) order by UNIXTime,Zeit asc;"
             End If
 
             Dim count As Integer = 0
@@ -726,21 +727,21 @@ Public Class TerminInfo
                 reader = cmd.ExecuteReader()
                 hasRows2 = reader.hasrows
                 If hasRows2 Then
-                    ' result is overwritten on every row, so only the last row in UNIXTime, Zeit
-                    ' order decides the answer.
+                    ' The first row that conflicts sets result False and ends the loop.
                     While reader.read
                         datum1 = reader.item("Datum")
                         datum2 = reader.item("DatumEnde")
                         zeit1 = reader.item("Zeit")
                         zeit2 = reader.item("ZeitEnde")
 
-                        ' Dates and times are compared as strings, so the order is by characters,
-                        ' not by calendar: "9:00" sorts after "10:00" unless times carry a leading
-                        ' zero. And binds tighter than Or, so each line holds three alternative
-                        ' tests.
-                        If datum1 >= Start_Datum And datum2 <= Ende_Datum Or datum1 <= Start_Datum And datum2 >= Ende_Datum Or datum1 <= Ende_Datum And datum2 >= Ende_Datum Then
+                        ' Dates are compared as dates, but times as strings, so their order is by
+                        ' characters, not by clock: "9:00" sorts after "10:00" unless times carry a
+                        ' leading zero. And binds tighter than Or, so each line holds three
+                        ' alternative tests.
+                        If CDate(datum1) >= CDate(Start_Datum) And CDate(datum2) <= CDate(Ende_Datum) Or CDate(datum1) <= CDate(Start_Datum) And CDate(datum2) >= CDate(Ende_Datum) Or CDate(datum1) <= CDate(Ende_Datum) And CDate(datum2) >= CDate(Ende_Datum) Then
                             If zeit1 >= Start_Zeit And zeit2 <= Ende_Zeit Or zeit1 <= Start_Zeit And zeit2 >= Ende_Zeit Or zeit1 <= Ende_Zeit And zeit2 >= Ende_Zeit Then
                                 result = False
+                                Exit While
                             Else
                                 result = True
                             End If
@@ -762,8 +763,8 @@ Public Class TerminInfo
                 conn.close()
             End Try
         Catch ex As Exception
-            ' Any other error, such as one while building the query, reports the slot as free.
-            result = True
+            ' Any other error, such as one while building the query, reports the slot as taken.
+            result = False
         End Try
         Return result
     End Function
@@ -1078,8 +1079,8 @@ Public Class TerminInfo
         DBconnect()
         Dim hasrows As Boolean
         Dim count As Integer = 0
-        ' Datum goes into the query in its default string form, not through GetTimestamp.
-        Dim SQLString As String = "SELECT Termine.ID_Termine, Kontakt.ID_Kontakt, Termine.UNIXTime FROM Kontakt JOIN Kontakt_Termine ON Kontakt.ID_Kontakt = Kontakt_Termine.ID_Kontakt JOIN Termine ON Kontakt_Termine.ID_Termine = Termine.ID_Termine where Termine.UNIXTime >= '" & Datum & "' and  Kontakt.ID_Kontakt = '" & ID & "' order by Kontakt.Namen;"
+        ' Datum goes into the query as its timestamp from GetTimestamp.
+        Dim SQLString As String = "SELECT Termine.ID_Termine, Kontakt.ID_Kontakt, Termine.UNIXTime FROM Kontakt JOIN Kontakt_Termine ON Kontakt.ID_Kontakt = Kontakt_Termine.ID_Kontakt JOIN Termine ON Kontakt_Termine.ID_Termine = Termine.ID_Termine where Termine.UNIXTime >= '" & GetTimestamp(Datum) & "' and  Kontakt.ID_Kontakt = '" & ID & "' order by Kontakt.Namen;"
         Dim count2 As Integer = 0
         Dim Ctext1() As String
         Try
@@ -1284,6 +1285,8 @@ Public Class TerminInfo
                 End While
             Else
                 empfaenger = 0
+                reader.close()
+                conn.close()
                 Return False
             End If
             reader.close()
@@ -1361,6 +1364,8 @@ Public Class TerminInfo
                 End While
             Else
                 empfaenger = 0
+                reader.close()
+                conn.close()
                 Return False
             End If
             reader.close()
@@ -1463,6 +1468,7 @@ Public Class TerminInfo
             cmd.CommandText = QueryString
             reader = cmd.ExecuteReader()
             While reader.read
+                If elem > UBound(Pferde) Then ReDim Preserve Pferde(elem)
                 Pferde(elem) = reader.item("ID_Pferd")
                 elem += 1
             End While
