@@ -64,6 +64,7 @@ Partial Public Class Termine_Reitstunden
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Fehler: Termine_speichern", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Termin_Speichern = False
 
         Finally
             conn.Close()
@@ -122,7 +123,7 @@ Partial Public Class Termine_Reitstunden
             retval = cmd.ExecuteNonQuery()
             cmd.Parameters.Clear()
             If retval = 1 Then
-                cmd.CommandText = "select * from Termine order by ID_Termine desc"
+                cmd.CommandText = New DBinterface().LetzteID()
                 ID_Termine = cmd.ExecuteScalar
             End If
 
@@ -170,7 +171,7 @@ Partial Public Class Termine_Reitstunden
             Exit Sub
         End If
 
-        Termin_Speichern()
+        If Object.Equals(Termin_Speichern(), False) Then Exit Sub
         Dim R As New Reitstunden_Paarung_Zuweisung
 
 
