@@ -16,7 +16,7 @@ Partial Public Class Termine_Turnier
         End If
         ' The appointment is saved first so that the series checks and series creation below read
         ' the stored values, not the form.
-        Termin_Speichern()
+        If Not CBool(Termin_Speichern()) Then Exit Sub
         Dim Termin As New TerminInfo
         If Termin.Termin_Serie(ID_Termine) Then
             ' If the series already exists, only a confirmed Yes propagates the change to future
@@ -89,6 +89,8 @@ Partial Public Class Termine_Turnier
                 If i > 0 Then
                 End If
             Catch ex As Exception
+                MessageBox.Show(ex.Message, "Fehler: Termine_Turnier Termine_FormClosed", MessageBoxButtons.OK, _
+                MessageBoxIcon.Warning)
             Finally
                 conn.Close()
             End Try
@@ -103,11 +105,11 @@ Partial Public Class Termine_Turnier
         Dim Privat As String
         Dim InfoString As String
 
-        ' The function returns without saving when the subject is empty. The caller is not told.
+        ' The function returns False without saving when the subject is empty.
         If ComboBox_Betreff.Text = String.Empty Then
             MessageBox.Show("Bitte einen Betreff eingeben.", "Hinweis", MessageBoxButtons.OK, _
             MessageBoxIcon.Information)
-            Exit Function
+            Return False
         End If
 
         '   ------------------------------------------------------------------
@@ -131,8 +133,9 @@ Partial Public Class Termine_Turnier
         ' The nine fields are joined with ";" in the order of their name suffixes _0 to _8, and
         ' readers split by that position. For example, with 50 entry fee, 1000 prize money, rank
         ' 3, distance 2000, ground "gut" and owner 12 the result is "50;1000;3;2000;;;gut;;12". A
-        ' ";" typed into any box adds a field and shifts every later one.
-        InfoString = TextBox_Nenngeld_0.Text & iTrennzeichen & TextBox_Preisgeld_1.Text & iTrennzeichen & TextBox_Rang_2.Text & iTrennzeichen & TextBox_Distanz_3.Text & iTrennzeichen & TextBox_Handicap_4.Text & iTrennzeichen & TextBox_GAG_5.Text & iTrennzeichen & TextBox_Boden_6.Text & iTrennzeichen & TextBox_Reiter_7.Text & iTrennzeichen & Besitzer_8
+        ' ";" typed into a box would add a field and shift every later one, so it is stored as ",".
+        Dim Feld = Function(Eintrag As String) Eintrag.Replace(iTrennzeichen, ",")
+        InfoString = Feld(TextBox_Nenngeld_0.Text) & iTrennzeichen & Feld(TextBox_Preisgeld_1.Text) & iTrennzeichen & Feld(TextBox_Rang_2.Text) & iTrennzeichen & Feld(TextBox_Distanz_3.Text) & iTrennzeichen & Feld(TextBox_Handicap_4.Text) & iTrennzeichen & Feld(TextBox_GAG_5.Text) & iTrennzeichen & Feld(TextBox_Boden_6.Text) & iTrennzeichen & Feld(TextBox_Reiter_7.Text) & iTrennzeichen & Besitzer_8
         UNIXTermin = Funktionen.GetTimestamp(DateTermin.Text)
         UNIXTerminEnde = Funktionen.GetTimestamp(DateTerminEnde.Text)
         conn.ConnectionString = DatenbankString
@@ -185,6 +188,7 @@ Partial Public Class Termine_Turnier
                 Select Case ComboTerminStatus.SelectedIndex
                     Case 1, 3, 4
                         cmd.CommandText = "delete from Posten where (ID = @ID_Termine and Postentyp ='1')"
+                        cmd.ExecuteNonQuery()
                 End Select
                 ' This is cleared only when the update actually matched a row, so an unsaved copy
                 ' is still deleted on close if the update failed.
@@ -199,6 +203,7 @@ Partial Public Class Termine_Turnier
         conn.Close()
         ' This runs after the Try block, so it also runs when the update threw or matched no row.
         Erstelle_Ressource()
+        Return True
     End Function
 
     Function KopiereTermin()

@@ -193,16 +193,17 @@ Public Class TermineTests
         Turnier.DateTermin.Value = New Date(2025, 7, 5)
         Turnier.TextBox_Nenngeld_0.Text = "35"
         Turnier.TextBox_Rang_2.Text = "2"
-        Turnier.TextBox_Boden_6.Text = "Sand"
+        ' Ein ";" würde die Felder dahinter verschieben; es wird als "," gespeichert.
+        Turnier.TextBox_Boden_6.Text = "Sand; nass"
         Turnier.ToolStripButton_Speichern.PerformClick()
-        Assert.Equal("35;;2;;;;Sand;;0", SQL("SELECT InfoString FROM Termine WHERE ID_Termine = @p0", ID))
+        Assert.Equal("35;;2;;;;Sand, nass;;0", SQL("SELECT InfoString FROM Termine WHERE ID_Termine = @p0", ID))
 
         Dim Geladen As New CRM.Termine_Turnier
         Geladen.Show()
         Geladen.LadeTermindetails(ID)
         Assert.Equal("Springprüfung A", Geladen.ComboBox_Betreff.Text)
         Assert.Equal("35", Geladen.TextBox_Nenngeld_0.Text)
-        Assert.Equal("Sand", Geladen.TextBox_Boden_6.Text)
+        Assert.Equal("Sand, nass", Geladen.TextBox_Boden_6.Text)
 
         Geladen.ToolStripButton_Kopieren.PerformClick()
         Dim Kopie As Integer = Neue_ID("Termine", "ID_Termine")
