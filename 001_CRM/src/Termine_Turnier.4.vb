@@ -205,6 +205,7 @@ Partial Public Class Termine_Turnier
             conn.Close()
         Finally
             conn.Close()
+            conn2.Close()
         End Try
 
         Reitstundenkontakte = Reitstundenkontakte - 1
