@@ -80,9 +80,10 @@ Public Class Training_Board_Fuehrmaschine_Control
         DBconnect()
         Dim c As Control
 
-        For Each c In Me.TableLayoutPanel_Fuehrmaschine.Controls
-            If (TypeOf c Is Stallplan_Control_Box) Then
-            End If
+        Dim alte_Controls(Me.TableLayoutPanel_Fuehrmaschine.Controls.Count - 1) As Control
+        Me.TableLayoutPanel_Fuehrmaschine.Controls.CopyTo(alte_Controls, 0)
+        For Each c In alte_Controls
+            c.Dispose()
         Next
         TableLayoutPanel_Fuehrmaschine.Controls.Clear()
         GC.Collect()
@@ -170,6 +171,8 @@ Public Class Training_Board_Fuehrmaschine_Control
             conn2.Close()
             GC.Collect()
         Catch ex As Exception
+            If reader2 IsNot Nothing Then reader2.Close()
+            If conn2 IsNot Nothing Then conn2.Close()
             MessageBox.Show(ex.Message, "Control FM - Speicherplatz", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             ' Only Stallplan_Control_Box children are disposed here. The rest are just removed by
             ' Clear.
