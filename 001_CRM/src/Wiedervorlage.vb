@@ -8,7 +8,8 @@ Public Class Wiedervorlage
 
     Dim index As Integer         'Index des Wiedervorlage/Log Tabs
 
-    Dim Zeilenindex As Integer  'Zeilenindex Postenliste
+    Dim Zeilenindex As Integer = -1  'Zeilenindex Postenliste
+    Dim DurchgestrichenFont As Font
 
 
 
@@ -138,7 +139,8 @@ Public Class Wiedervorlage
                         ' Rows marked "J" are shown struck through and grey and are never marked
                         ' red, even when past due.
                         If erledigt = "J" Then
-                            Me.DataGrid_Wiedervorlageliste.Rows.Item(Status).DefaultCellStyle.Font = New Font(Me.DataGrid_Wiedervorlageliste.Font, FontStyle.Strikeout)
+                            If DurchgestrichenFont Is Nothing Then DurchgestrichenFont = New Font(Me.DataGrid_Wiedervorlageliste.Font, FontStyle.Strikeout)
+                            Me.DataGrid_Wiedervorlageliste.Rows.Item(Status).DefaultCellStyle.Font = DurchgestrichenFont
                             Me.DataGrid_Wiedervorlageliste.Rows.Item(Status).DefaultCellStyle.ForeColor = Color.FromArgb(150, 150, 150)
 
                         Else
@@ -174,7 +176,7 @@ Public Class Wiedervorlage
         End Try
 
         Try
-            If Zeilenindex <> Nothing Then
+            If Zeilenindex >= 0 Then
                 ' Targets column 3 because column 0 is hidden, and a hidden cell cannot become the
                 ' current cell.
                 DataGrid_Wiedervorlageliste.CurrentCell = DataGrid_Wiedervorlageliste(3, Zeilenindex)
