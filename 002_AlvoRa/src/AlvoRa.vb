@@ -47,7 +47,7 @@ Public Class AlvoRa
     Public SK_Reitstunde As String
     Public SK_Ausbildung As String
     Private Email_Intervall As String = CInt(5) 'Zeit zwischen den Email-Abfragen in Minuten -> Wird beim LadeMandantVariablen() überschrieben
-    Declare Sub Sleep Lib "kernel32" Alias "Sleep" (ByVal dwMilliseconds As Long)
+    Declare Sub Sleep Lib "kernel32" Alias "Sleep" (ByVal dwMilliseconds As Integer)
     Public RechteString(9999) As Char
     Public DatenbankID As Integer
     Public VersionString As String
@@ -128,7 +128,10 @@ Public Class AlvoRa
     Private Sub MDI_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim result As DialogResult 'Messagebox
         result = MsgBox("Wirklich beenden?", MsgBoxStyle.YesNo)
-        If result = DialogResult.Yes Then End
+        If result = DialogResult.Yes Then
+            My.Settings.Save()
+            End
+        End If
         If result = DialogResult.No Then
             e.Cancel = True
 
@@ -461,6 +464,7 @@ Public Class AlvoRa
 
                     Emailempfaenger = GetAllEMailAddresses(Mailto)
                     Dim SMTPClient As New LumiSoft.Net.SMTP.Client.SMTP_Client
+                    Try
                     Dim Auth As New LumiSoft.Net.AUTH.AUTH_SASL_Client_Login(Mailuser, Passwort)
                     Dim AuthPLAIN As New LumiSoft.Net.AUTH.AUTH_SASL_Client_Plain(Mailuser, Passwort)
                     If SMTP_SSL = "J" Then
@@ -493,7 +497,9 @@ Public Class AlvoRa
 
                     AnzahlEmailgesendet = AnzahlEmailgesendet + 1
                     SMTPClient.Disconnect()
+                    Finally
                     SMTPClient.Dispose()
+                    End Try
 
 
                 End If
@@ -646,7 +652,9 @@ Public Class AlvoRa
 
                     Catch ex As Exception
                         ToolStripStatusEmail.Text = server & " - Fehler bei der Übertragung."
+                        ListBox1.Items.Add(Date.Now & " " & server & " - Fehler bei der Übertragung: " & ex.Message)
                     Finally
+                        cmd.Parameters.Clear()
                         conn.Close()
                     End Try
                     ToolStripStatusEmail.Text = mailuser & " - Email " & EmailCounter & " von " & intMessageCount & " übertragen."
@@ -667,6 +675,9 @@ Public Class AlvoRa
         Catch ex As Exception
             MessageBox.Show(Me, "Fehler: " & ex.Message, "Fehler beim Download von Emails", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
+        Finally
+            POPClient.Disconnect()
+            POPClient.Dispose()
         End Try
 
         Return (result)
@@ -956,11 +967,12 @@ Public Class AlvoRa
                         End Try
 
                         Do Until (MyLastCheckDatum > Date.Today)
+                            If i + 2 > ListeSQLCommand.Length Then ReDim Preserve ListeSQLCommand(ListeSQLCommand.Length * 2)
                             If Tag = MyLastCheckDatum.Day Then
                                 Dim SQLCommand1 As String = "insert into Posten" _
                                     & "(ID_Pferd,ID_Mandant,Berechnen,Kostenstelle,Rabattsatz,Bruttoeinzel,Nettobetrag,Nettoeinzel,RBBrutto_gesamt,RBNetto_gesamt,Rabatt_Flag,ID_Artikel,ME,SKNR,Datum,UNIXDatum,Postentyp,Buchungsart,Status,Mahnstufe,Postentext,Menge,MWST,Bruttobetrag,Zahlart,ID_Kontakt,ID,Last_Change,EquusUser)" _
-                                    & " values('" & ID_Pferd & "','" & ID_Mandant & "','" & Berechnen & "','" & Kostenstelle & "','" & Rabattsatz & "','" & Bruttoeinzel & "','" & Nettobetrag & "','" & Nettoeinzel & "','" & RBBrutto_gesamt & "','" & RBNetto_gesamt & "','" & Mahnstufe & "','" & ID_Artikel & "','" & [ME] & "','" & SKNR & "','" & MyLastCheckDatum.ToShortDateString & "','" & GetTimestamp(CDate(MyLastCheckDatum.ToShortDateString)) & "', '4', '" & Buchungsart & "', '0', '0', " _
-                                    & "'" & Postentext & "  " & MyLastCheckDatum.Month & "/" & MyLastCheckDatum.Year & "', '" & Menge & "', '" & MWST & "', '" & Bruttobetrag & "', '" & Zahlart & "', '" & ID_Kontakt & "', '0', '" & Date.Now.ToString & "', '" & Benutzer_ID & "');"
+                                    & " values('" & ID_Pferd & "','" & ID_Mandant & "','" & Berechnen & "','" & SQLText(Kostenstelle) & "','" & Rabattsatz & "','" & Bruttoeinzel & "','" & Nettobetrag & "','" & Nettoeinzel & "','" & RBBrutto_gesamt & "','" & RBNetto_gesamt & "','" & Mahnstufe & "','" & ID_Artikel & "','" & [ME] & "','" & SKNR & "','" & MyLastCheckDatum.ToShortDateString & "','" & GetTimestamp(CDate(MyLastCheckDatum.ToShortDateString)) & "', '4', '" & Buchungsart & "', '0', '0', " _
+                                    & "'" & SQLText(Postentext) & "  " & MyLastCheckDatum.Month & "/" & MyLastCheckDatum.Year & "', '" & Menge & "', '" & MWST & "', '" & Bruttobetrag & "', '" & Zahlart & "', '" & ID_Kontakt & "', '0', '" & Date.Now.ToString & "', '" & Benutzer_ID & "');"
                                 ListeSQLCommand(i) = SQLCommand1
                                 i = i + 1
 
@@ -1009,5 +1021,10 @@ Public Class AlvoRa
         Finally
             conn.Close()
         End Try
+    End Function
+
+    Private Function SQLText(ByVal wert As String) As String
+        If DatenbankID = 3 OrElse DatenbankID = 19 Then wert = wert.Replace("\", "\\")
+        Return wert.Replace("'", "''")
     End Function
 End Class

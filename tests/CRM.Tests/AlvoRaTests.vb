@@ -53,7 +53,7 @@ Public Class AlvoRaTests
                 Dim Fenster = Hilfsprogramm(DB)
                 Dim Heute As Date = Date.Today
                 SQL("INSERT INTO Posten_Auto (ID_Kontakt, ID_Artikel, Postentext, Bruttobetrag, Rabatt_Flag, Tag, Monat, Datum, UNIXDatum, EndetDatum, EndetUNIXDatum, LastCheckDatum, LastCheckUNIXDatum, EquusUser) " &
-                    "VALUES (7, 3, 'Boxenmiete', '350,00', 'N', @p0, '1', @p1, @p2, @p3, @p4, @p5, @p6, '1')",
+                    "VALUES (7, 3, 'Box ''Sonne''', '350,00', 'N', @p0, '1', @p1, @p2, @p3, @p4, @p5, @p6, '1')",
                     CStr(Heute.Day), Datum(Heute.AddMonths(-2)), Unix(Heute.AddMonths(-2)), Datum(Heute.AddYears(1)), Unix(Heute.AddYears(1)), Datum(Heute.AddDays(-3)), Unix(Heute.AddDays(-3)))
 
                 ' Emailabruf verbindet zuerst, dann bucht es
@@ -63,7 +63,7 @@ Public Class AlvoRaTests
                 Dim Posten = Abfrage("SELECT * FROM Posten")
                 Assert.Equal(1, Posten.Rows.Count)
                 Assert.Equal("4", CStr(Posten.Rows(0)("Postentyp")))
-                Assert.Equal("Boxenmiete  " & Heute.Month & "/" & Heute.Year, CStr(Posten.Rows(0)("Postentext")))
+                Assert.Equal("Box 'Sonne'  " & Heute.Month & "/" & Heute.Year, CStr(Posten.Rows(0)("Postentext")))
                 Assert.Equal(Datum(Heute), CStr(Posten.Rows(0)("Datum")))
                 Assert.Equal("350,00", CStr(Posten.Rows(0)("Bruttobetrag")))
                 Assert.Equal("N", CStr(Posten.Rows(0)("Rabatt_Flag")))
