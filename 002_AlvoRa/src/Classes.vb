@@ -216,6 +216,7 @@ Public Class AEScrypt
             ' Rückgabe
             Return strTmp
         Catch
+            MsgBox("String-Entschlüsselung nicht erfolgreich!", MsgBoxStyle.OkOnly + vbExclamation, "Fehler!")
         End Try
     End Function
     Public Function CryptImage(ByVal ImageCryped As Image, ByVal Salz_String As String) As Byte()
