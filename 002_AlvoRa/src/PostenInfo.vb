@@ -1277,6 +1277,8 @@ Public Class PostenInfo
 
                 Catch ex As Exception
                     MessageBox.Show(ex.Message, "Fehler: Kopiere Posten - Berechne Rabatt", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                    reader.Close()
+                    Exit Function
                 End Try
 
                 Posten_Kopie_Anlegen = "insert into Posten(ID_Mandant,Berechnen,ID_Pferd,Kostenstelle,Rabattsatz,Bruttoeinzel,Nettobetrag,Nettoeinzel,RBBrutto_gesamt,RBNetto_gesamt,Rabatt_Flag,ID_Artikel,ME,SKNR,Datum,UNIXDatum,Postentyp,Buchungsart,Status,Mahnstufe,Postentext,Menge,MWST,Bruttobetrag,Zahlart,ID_Kontakt,ID,Last_Change,EquusUser) " _
@@ -1484,7 +1486,7 @@ Public Class PostenInfo
                         End Try
 
                         Try
-                            RBBetrag_flag = reader("")
+                            RBBetrag_flag = reader("Rabatt_Flag")
                         Catch ex As Exception
                             RBBetrag_flag = "B"
                         End Try
@@ -1738,7 +1740,7 @@ Public Class PostenInfo
         Sub_Betrag_Text(3) = "tausend"
         ' Str always uses "." as the decimal point, whatever the culture, and LTrim drops its
         ' leading sign space.
-        Str = LTrim(Microsoft.VisualBasic.Str(Betrag))
+        Str = LTrim(Microsoft.VisualBasic.Str(Int(Betrag))) ' whole euros in words; the cents follow as a fraction
         For i = 1 To 12 - Len(Str)
             Pre_Sub_Betrag = Pre_Sub_Betrag & "0"
         Next
@@ -1759,7 +1761,8 @@ Public Class PostenInfo
                 End If
             End If
         Next
-        Return (Sub_Betrag(1) & Sub_Betrag(2) & Sub_Betrag(3) & Sub_Betrag(4))
+        BetragInWorten = Sub_Betrag(1) & Sub_Betrag(2) & Sub_Betrag(3) & Sub_Betrag(4)
+        If Math.Round((Betrag - Int(Betrag)) * 100) > 0 Then BetragInWorten = Trim(BetragInWorten & " " & Math.Round((Betrag - Int(Betrag)) * 100) & "/100")
     End Function
 
     ''' <summary>
