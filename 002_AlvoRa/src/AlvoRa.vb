@@ -383,6 +383,7 @@ Public Class AlvoRa
         Dim Emailempfaenger As List(Of String)
         Dim Emailempfaenger_cc As List(Of String)
         Dim haserror As Boolean
+        Dim Fehlversuche As Integer = 0
         Dim EquusUser
 
 
@@ -432,11 +433,14 @@ Public Class AlvoRa
                 cmd.CommandText = "SELECT * FROM Email where Ordner = '-1' order by UNIXDatum;"
                 reader = cmd.ExecuteReader()
 
-                haserror = reader.HasRows
+                ' Rows that already failed in this call are passed over.
+                haserror = reader.Read()
+                For Fehler As Integer = 1 To Fehlversuche
+                    If haserror Then haserror = reader.Read()
+                Next
                 If haserror Then
                     ToolStripStatusEmail.Text = "Sende Email..."
 
-                    reader.Read()
 
                     ' Email erstellen aus der Datenbank holen
                     Dim streamblob As Byte() = reader.Item("Mailobject")
@@ -510,6 +514,7 @@ Public Class AlvoRa
                 ToolStripStatus_Fehler.Visible = False
                 ListBox1.Items.Add(Date.Now & "  Email " & AnzahlEmailgesendet & " von " & AnzahlEmail & " erfogreich gesendet...")
             Catch ex As Exception
+                Fehlversuche = Fehlversuche + 1
                 MessageBox.Show(ex.Message, "Fehler beim Senden der Emails!", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 reader.Close()
             Finally
