@@ -6,7 +6,7 @@ Partial Public Class Termine_Beritt
             MessageBox.Show("Sie besitzen hierfür keine Benutzerrechte!", "Hinweis", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         End If
-        Termin_Speichern()
+        If Object.Equals(Termin_Speichern(), False) Then Exit Sub
 
         'Serie prüfen
         Dim x As New TerminInfo
@@ -95,7 +95,7 @@ Partial Public Class Termine_Beritt
     Private Function Termin_Speichern()
         If ComboBox_Betreff.Text = String.Empty Then
             MessageBox.Show("Bitte einen Betreff eingeben.", "Hinweis", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            Exit Function
+            Return False
         End If
         Dim x As Integer
         Dim reminder As Boolean
@@ -326,7 +326,7 @@ Partial Public Class Termine_Beritt
             Exit Sub
         End If
         ' Saved first so the assignment dialog works with the stored appointment data and its ID.
-        Termin_Speichern()
+        If Object.Equals(Termin_Speichern(), False) Then Exit Sub
         Dim y As New Reitstunden_Paarung_Zuweisung
 
         y.Buchungstext = ComboBox_Betreff.Text

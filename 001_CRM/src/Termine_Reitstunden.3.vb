@@ -251,7 +251,7 @@ Partial Public Class Termine_Reitstunden
             MessageBox.Show("Sie besitzen hierfür keine Benutzerrechte!", "Hinweis", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         End If
-        Termin_Speichern()
+        If Object.Equals(Termin_Speichern(), False) Then Exit Sub
         If ComboBox_Betreff.Text = String.Empty Then Exit Sub
         Dim x As New TerminInfo
         If x.Termin_Serie(ID_Termine) Then

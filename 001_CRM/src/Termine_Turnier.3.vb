@@ -328,7 +328,7 @@ Partial Public Class Termine_Turnier
 
         ' The appointment is saved before the dialog so that the row for ID_Termine holds the
         ' current values it receives.
-        Termin_Speichern()
+        If Not CBool(Termin_Speichern()) Then Exit Sub
         Dim Zuweisung As New Reitstunden_Paarung_Zuweisung
 
         Zuweisung.Buchungstext = ComboBox_Betreff.Text
