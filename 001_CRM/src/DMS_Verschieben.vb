@@ -28,7 +28,7 @@ Public Class DMS_Verschieben
     Public DatenbankString As String
     Public Datenbank As String
 
-    Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Long)
+    Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Integer)
 
     ''' <summary>
     ''' Must run before any load or move method, because they all use conn and cmd. Both connection,

@@ -5,7 +5,7 @@ Public Class Email_Konten
     Dim ID_Konto As String = 0
     Dim Status As String
     Dim index As Integer
-    Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Long)
+    Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Integer)
 
 
     Public conn

@@ -2,7 +2,7 @@ Imports System.Data.SQLite
 Imports System.Data.SqlClient
 
 Public Class Email_schreiben
-    Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Long)
+    Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Integer)
 
     Public ID_Email As Integer = 0
     Public Status As Integer = -1

@@ -9,7 +9,7 @@ Public Class Email_lesen
     Private UserName As String
     Private HTML_File As String
 
-    Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Long)
+    Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Integer)
 
     Public Sub New()
         InitializeComponent()

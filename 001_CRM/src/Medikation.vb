@@ -1,6 +1,6 @@
 Public Class Medikation
 
-    Public Declare Sub Sleep Lib "kernel32" Alias "Sleep" (ByVal dwMilliseconds As Long)
+    Public Declare Sub Sleep Lib "kernel32" Alias "Sleep" (ByVal dwMilliseconds As Integer)
     Dim KontaktStatusFlag As Boolean
     Dim ID_Medi As String = 0
     Dim ID_Kontakt As String = 0

@@ -1,7 +1,7 @@
 Imports WeifenLuo.WinFormsUI.Docking
 
 Public Class Pferde_Bestand_Grafik
-    Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Long)
+    Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Integer)
 
     Dim ErsterStart As Boolean = True
     Dim ID_Kontakt As String = 0

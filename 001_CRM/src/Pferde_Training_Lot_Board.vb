@@ -3,7 +3,7 @@ Imports CRM.Funktionen
 Imports WeifenLuo.WinFormsUI.Docking
 
 Public Class Pferde_Training_Lot_Board
-    Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Long)
+    Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Integer)
     Public TerminID As Integer = 0
     Public TerminLot As Integer = 0
     Public TerminReiter As Integer = 0

@@ -72,7 +72,7 @@ Public Class Pferdeliste
     Private reader2 As Object
     Private DatenbankString As String
 
-    Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Long)
+    Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Integer)
 
     ''' <summary>
     ''' Order matters here. DBconnect must run before LadeKategorieBaum. Selecting the first node at

@@ -28,7 +28,7 @@ Public Class Reitstunden_Board
     Private DatenbankString As String
 	Public Datenbank As String
 	Private DatenbankStatus As String
-	Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Long)
+	Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Integer)
     ''' <summary>
     ''' Each call replaces all connection, command and reader fields with new ones from DBinterface.
     ''' Every loader calls it first and opens its own connection from DatenbankString.

@@ -3,7 +3,7 @@ Imports System.Drawing.Printing
 
 Public Class Wiedervorlage
 
-    Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Long)
+    Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Integer)
     Dim ID_WV As String = 0
 
     Dim index As Integer         'Index des Wiedervorlage/Log Tabs

@@ -26,7 +26,7 @@ Public Class Übersicht
     Dim Status As Integer
     Dim index As Integer
     Declare Sub Sleep Lib "kernel32" ( _
-    ByVal dwMilliseconds As Long)
+    ByVal dwMilliseconds As Integer)
     Dim vs2015bluetheme1 As New WeifenLuo.WinFormsUI.Docking.VS2015BlueTheme
 
     Dim UserName As String

@@ -28,7 +28,7 @@ Public Class Übersicht_Geburtstage
     Public Datenbank As String
     Private DatenbankStatus As String
 
-    Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Long)
+    Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Integer)
 
     Public Sub New()
         InitializeComponent()

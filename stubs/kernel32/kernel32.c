@@ -7,10 +7,10 @@
 #include <string.h>
 #include <unistd.h>
 
-/* The files declare the milliseconds As Long (64 bit). */
-void Sleep(int64_t dwMilliseconds)
+/* The milliseconds are a DWORD (32 bit); the files declare them As Integer. */
+void Sleep(uint32_t dwMilliseconds)
 {
-    usleep((useconds_t)(dwMilliseconds * 1000));
+    usleep((useconds_t)dwMilliseconds * 1000);
 }
 
 /* Writes the folder of the system libraries and returns its length, without the closing zero. */
