@@ -1432,6 +1432,8 @@ Public Class PostenInfo
 
             Catch ex As Exception
                 MessageBox.Show(ex.Message, "Fehler: Kopiere Posten - Berechne Rabatt", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                conn.Close()
+                Exit Function
             End Try
 
 
