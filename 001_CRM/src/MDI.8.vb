@@ -241,6 +241,7 @@ Partial Public Class MDI
                         End Try
 
                         While date_check <= Date.Today
+                            If Schreibcounter + 2 > Schreibfeld.Length Then ReDim Preserve Schreibfeld(Schreibfeld.Length * 2)
 
                             If day_SK = date_check.Day Then
 
