@@ -259,7 +259,9 @@ Partial Public Class Kalender
         DateTerminEnde.Value = Calendar_View.SelectedElementEnd.Date.Date
         If AnzeigeIndex = 3 Then Exit Sub
         Zeit.Text = Calendar_View.SelectedElementStart.Date.ToString("HH:mm")
-        ZeitEnde.Text = Calendar_View.SelectedElementEnd.Date.AddMinutes(Calendar_View.TimeScale).ToString("HH:mm")
+        ' Das letzte Feld des Tages endet um 23:59, nicht um 00:00 desselben Tages.
+        Dim Ende As Date = Calendar_View.SelectedElementEnd.Date.AddMinutes(Calendar_View.TimeScale)
+        ZeitEnde.Text = If(Ende.Date > Calendar_View.SelectedElementEnd.Date.Date, "23:59", Ende.ToString("HH:mm"))
     End Sub
 
     Private Function Neu_erlaubt() As Boolean
