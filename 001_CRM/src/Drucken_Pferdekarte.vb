@@ -1156,7 +1156,7 @@ Public Class Drucken_Pferdekarte : Implements ReportPrinting.IReportMaker
                             Do While reader.Read() = True
                                 ' The "Von" column shows the offspring's other parent, read
                                 ' through SB1.
-                                ID_Kontakt = reader.Item("SB1")
+                                ID_Kontakt = If(IsDBNull(reader.Item("SB1")), 0, CInt(reader.Item("SB1")))
                                 Pname = Nothing
                                 Try
 
@@ -1223,7 +1223,7 @@ Public Class Drucken_Pferdekarte : Implements ReportPrinting.IReportMaker
                                 Dim ID_Kontakt As Integer
 
 
-                                ID_Kontakt = reader.Item("SB2")
+                                ID_Kontakt = If(IsDBNull(reader.Item("SB2")), 0, CInt(reader.Item("SB2")))
 
                                 Dim selectSQL2 As String = "SELECT * FROM Kontakt WHERE ID_Kontakt ='" & ID_Kontakt & "';"
 
