@@ -210,9 +210,9 @@ Partial Public Class Kontakt
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Fehler LoadKontaktDetails 1", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
             conn.Close()
         End Try
 

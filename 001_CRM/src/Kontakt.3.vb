@@ -142,12 +142,12 @@ Partial Public Class Kontakt
             reader.Close()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Fehler LoadPersonenDetails", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         Finally
             conn.Close()
             ' Closing an already closed ADO.NET reader or connection has no effect, so these
             ' repeated Close calls do not throw for that reason.
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
 
         ' Termine laden

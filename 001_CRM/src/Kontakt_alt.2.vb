@@ -62,10 +62,10 @@ Partial Public Class Kontakt_alt
 
         Catch ex As Exception
             MsgBox(ex.Message)
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         Finally
             conn.Close()
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         End Try
 
         'Load Noptionstexte

@@ -199,7 +199,7 @@ Partial Public Class Kontakt_Basis
         Catch ex As Exception
 
             MsgBox(ex.Message)
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
 
         Finally
 
@@ -342,7 +342,7 @@ Partial Public Class Kontakt_Basis
         Catch ex As Exception
 
             MessageBox.Show(ex.Message, "Fehler: LoadKontaktReitstunden", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
 
         Finally
 

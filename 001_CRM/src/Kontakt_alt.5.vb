@@ -121,7 +121,7 @@ Partial Public Class Kontakt_Basis
             End With
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Fehler: LoadKontakt_Pferde_Verleih", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         Finally
             conn.Close()
             ' Clearing again in Finally leaves the shared command empty for the next caller, even
