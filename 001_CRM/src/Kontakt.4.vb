@@ -114,7 +114,7 @@ Partial Public Class Kontakt
             DataGridView3.DataSource = ds
             DataGridView3.DataMember = ("Memo")
             DataGridView3.DefaultCellStyle.WrapMode = DataGridViewTriState.[True]
-        Catch myerror As SqlException
+        Catch myerror As SQLiteException
             MessageBox.Show(myerror.Message, "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Finally
             conn.Close()
