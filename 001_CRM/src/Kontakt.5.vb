@@ -422,9 +422,9 @@ Partial Public Class Kontakt
     End Sub
 
 
-    Private Sub SplitContainer2_SplitterMoving(ByVal sender As System.Object, ByVal e As System.Windows.Forms.SplitterCancelEventArgs) Handles SplitContainer2.SplitterMoving
-        ' This runs on every moving event, so the settings file is written repeatedly during one
-        ' drag.
+    Private Sub SplitContainer2_SplitterMoved(ByVal sender As Object, ByVal e As System.Windows.Forms.SplitterEventArgs) Handles SplitContainer2.SplitterMoved
+        ' This runs once the drag has set the new position, so the value saved is the final
+        ' SplitterDistance.
         My.Settings.Kontakt_Splitter = CStr(SplitContainer2.SplitterDistance)
         My.Settings.Save()
     End Sub

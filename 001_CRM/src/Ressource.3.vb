@@ -176,7 +176,7 @@ Partial Public Class Ressource
     End Sub
 
     ''' <summary>Die Ressourcenkarte teilt die Aufteilung von Liste und Suche mit der Kontaktkarte</summary>
-    Private Sub SplitContainer2_SplitterMoving(ByVal sender As System.Object, ByVal e As System.Windows.Forms.SplitterCancelEventArgs) Handles SplitContainer2.SplitterMoving
+    Private Sub SplitContainer2_SplitterMoved(ByVal sender As Object, ByVal e As System.Windows.Forms.SplitterEventArgs) Handles SplitContainer2.SplitterMoved
         My.Settings.Kontakt_Splitter = CStr(SplitContainer2.SplitterDistance)
         My.Settings.Save()
     End Sub
