@@ -357,11 +357,11 @@ Public Class OutlookDaten
                             Dim Bis As String
 
                             Dim reminder As String
-                            reminder = reader("Status")
+                            reminder = Feld("Status")
 
                             Dim reminderchecker As String
 
-                            reminderchecker = reader("Reminder")
+                            reminderchecker = Feld("Reminder")
 
                             Dim Zeit = reader("Zeit")
                             Dim Zeitende = reader("Zeitende")
@@ -389,7 +389,7 @@ Public Class OutlookDaten
 
                             ' A reminder is set only when Status is 0 and Reminder is "J". Every
                             ' other combination clears it.
-                            If reminder = 0 Then
+                            If Val(reminder) = 0 Then
                                 If reminderchecker = "J" Then
                                     termin.ReminderSet = True
 
@@ -410,10 +410,10 @@ Public Class OutlookDaten
                             ' traced to its database row.
                             termin.BillingInformation = reader("ID_Termine")
 
-                            termin.Subject = reader("Betreff")
+                            termin.Subject = Feld("Betreff")
 
-                            termin.Location = reader("Ort")
-                            termin.Body = reader("Beschreibung")
+                            termin.Location = Feld("Ort")
+                            termin.Body = Feld("Beschreibung")
 
                             termin.Save()
                             Anzahl = Anzahl + 1
