@@ -56,8 +56,8 @@ Partial Public Class Pferde
 
     Private Sub Pferde_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Timer1.Stop()
-        For Each c As Control In Panel_Plugin.Controls
-            c.Dispose()
+        For i As Integer = Panel_Plugin.Controls.Count - 1 To 0 Step -1
+            Panel_Plugin.Controls(i).Dispose()
         Next
     End Sub
 

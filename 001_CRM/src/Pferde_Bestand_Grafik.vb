@@ -147,13 +147,14 @@ Public Class Pferde_Bestand_Grafik
         My.Settings.Save()
         My.Settings.Reload()
 
-        For Each ctlControl As Control In TableLayoutPanel_Belegungen.Controls
+        For idx As Integer = TableLayoutPanel_Belegungen.Controls.Count - 1 To 0 Step -1
+            Dim ctlControl As Control = TableLayoutPanel_Belegungen.Controls(idx)
 
             If TypeOf ctlControl Is Stallplan_Control_Box Then
                 DirectCast(ctlControl, Stallplan_Control_Box).Dispose()
 
             End If
-        Next ctlControl
+        Next idx
         GC.Collect()
     End Sub
 
@@ -287,13 +288,14 @@ Public Class Pferde_Bestand_Grafik
         Catch ex As Exception
             X_index = 0
             Y_index = 0
-            For Each ctlControl As Control In TableLayoutPanel_Belegungen.Controls
+            For idx As Integer = TableLayoutPanel_Belegungen.Controls.Count - 1 To 0 Step -1
+                Dim ctlControl As Control = TableLayoutPanel_Belegungen.Controls(idx)
 
                 If TypeOf ctlControl Is Stallplan_Control_Box Then
                     DirectCast(ctlControl, Stallplan_Control_Box).Dispose()
 
                 End If
-            Next ctlControl
+            Next idx
             TableLayoutPanel_Belegungen.Controls.Clear()
             GC.Collect()
             ' Any exception while building tiles ends up here and is shown as the tile limit. The

@@ -68,7 +68,8 @@ Public Class Pferde_Training_Lot_Board
     Private Sub Pferde_Bestand_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         My.Settings.Save()
         My.Settings.Reload()
-        For Each c As Control In TableLayoutPanel_Belegungen.Controls
+        For i As Integer = TableLayoutPanel_Belegungen.Controls.Count - 1 To 0 Step -1
+            Dim c As Control = TableLayoutPanel_Belegungen.Controls(i)
             If TypeOf c Is Stallplan_Control_Box Then
                 CType(c, IDisposable).Dispose()
             End If

@@ -348,7 +348,8 @@ Public Class Reitstunden_Board
 
             GC.Collect()
         Catch
-            For Each oControl In Me.TableLayoutPanel_Belegungen.Controls
+            For idx As Integer = Me.TableLayoutPanel_Belegungen.Controls.Count - 1 To 0 Step -1
+                oControl = Me.TableLayoutPanel_Belegungen.Controls(idx)
                 If (TypeOf oControl Is Training_Board_Control) Then
                     oControl.Dispose()
                 End If
@@ -376,7 +377,8 @@ Public Class Reitstunden_Board
         My.Settings.Save()
         My.Settings.Reload()
 
-        For Each ctrl As Control In TableLayoutPanel_Belegungen.Controls
+        For i As Integer = TableLayoutPanel_Belegungen.Controls.Count - 1 To 0 Step -1
+            Dim ctrl As Control = TableLayoutPanel_Belegungen.Controls(i)
             If TypeOf ctrl Is Stallplan_Control_Box Then
                 DirectCast(ctrl, Stallplan_Control_Box).Dispose()
             End If
