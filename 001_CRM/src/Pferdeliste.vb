@@ -540,6 +540,7 @@ Public Class Pferdeliste
             Form_neue_Kategorie.Text = "Neue Kategorie"
             Form_neue_Kategorie.ShowDialog()
             LadeKategorieBaum()
+            If TreeViewKontakte.Nodes.Count > 0 Then TreeViewKontakte.SelectedNode = TreeViewKontakte.Nodes(0).Nodes(0)
         End If
     End Sub
 
@@ -567,6 +568,7 @@ Public Class Pferdeliste
             Form_Kat_umbennen.Text = "Kategorie ändern"
             Form_Kat_umbennen.ShowDialog()
             LadeKategorieBaum()
+            If TreeViewKontakte.Nodes.Count > 0 Then TreeViewKontakte.SelectedNode = TreeViewKontakte.Nodes(0).Nodes(0)
 
         End If
     End Sub
@@ -1050,7 +1052,7 @@ Public Class Pferdeliste
 
     Private Sub ToolStripButton_Export_Click(sender As Object, e As EventArgs) Handles ToolStripButton_Export.Click
         ' The default file name includes today's date in the current culture's short format.
-        writeCSV(DataGridKontaktListe, "Pferdeliste_" + Date.Now.ToShortDateString() + ".csv")
+        writeCSV(DataGridKontaktListe, "Pferdeliste_" + Date.Now.ToShortDateString().Replace("/", "-") + ".csv")
     End Sub
 
     Private Sub ToolStripButtonÖffnen_Click(sender As Object, e As EventArgs) Handles ToolStripButtonÖffnen.Click
