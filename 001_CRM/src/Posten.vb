@@ -141,6 +141,7 @@ Public Class Posten
         NeuerPosten.BindCombo_Kontakte()
         If Ausgabe Then NeuerPosten.AusgabeStandard()
         NeuerPosten.ShowDialog()
+        NeuerPosten.Dispose()
         LadePostenliste()
     End Sub
 
@@ -160,6 +161,7 @@ Public Class Posten
         NeuerPosten.BindCombo_Kontakte()
         NeuerPosten.LadePostenDetails(CInt(DataGridView_Posten.CurrentRow.Cells(0).Value), 1)
         NeuerPosten.ShowDialog()
+        NeuerPosten.Dispose()
         LadePostenliste()
     End Sub
 

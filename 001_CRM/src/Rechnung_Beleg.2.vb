@@ -449,6 +449,7 @@ Partial Public Class Rechnung_Beleg
         Dim KontaktInfo As New KontaktInfo
         Kontakt.Status = 1
         Kontakt.ShowDialog()
+        Kontakt.Dispose()
         ID_Kontakt = MDI.Kontaktauswahl_ID_Kontakt
         Kontakt_ID = MDI.Kontaktauswahl_Kontakt_ID
 

@@ -430,6 +430,7 @@ Partial Public Class Rechnung_Beleg
         Dim rzahlung As New Rechnung_Zahlung
         rzahlung.SetID(ID_Rechnung)
         rzahlung.ShowDialog()
+        rzahlung.Dispose()
 
     End Sub
 
