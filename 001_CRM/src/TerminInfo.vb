@@ -513,6 +513,7 @@ Public Class TerminInfo
         If hasrows Then
             While reader.read
                 TerminKontakte = reader.item("ID_Kontakt")
+                If count > UBound(Kontakte) Then ReDim Preserve Kontakte(count)
                 Kontakte(count) = TerminKontakte
                 count = count + 1
             End While
@@ -621,6 +622,7 @@ Public Class TerminInfo
             If hasrows Then
                 While reader.read
                     TerminKontakte = reader.item("ID_Kontakt")
+                    If count > UBound(Kontakte) Then ReDim Preserve Kontakte(count)
                     Kontakte(count) = TerminKontakte
                     count = count + 1
                 End While
@@ -637,6 +639,8 @@ Public Class TerminInfo
             While c2 <= count - 1
                 TerminKontakte = Kontakte(c2)
                 KontaktStatus = KI.Get_Kontakt_Status(TerminKontakte)
+                ' The lookup below refills conn, so the open one is closed first.
+                conn.close()
                 ' Horse of this contact on the source appointment, 0 when there is none.
                 PferdID = Termin_Ausbildung_Get_ID_Pferd(ID_Quelle, TerminKontakte)
                 Select Case TerminID_Quelle
