@@ -39,9 +39,9 @@ Partial Public Class Kontakt
             ' The command object is shared, so its parameters are cleared right after execution to
             ' keep them out of the next query.
             cmd.Parameters.Clear()
-            ' The result of Read is not checked. With no matching row, the first column access
-            ' below throws and the outer Catch shows the message.
-            reader.Read()
+            ' With no matching row, Kontakt_ID is set to the person's own ID and the first column
+            ' access below throws and the outer Catch shows the message.
+            If Not reader.Read() Then Kontakt_ID = ID_Kontakt
             ' Allgemeine Kontaktinfos
             TextKontaktnummer.Text = String.Empty
             TextFirma1.Enabled = False
@@ -59,6 +59,14 @@ Partial Public Class Kontakt
             TextGeburtstag.Text = String.Empty
             ComboBox_Kontakt_Kategorie.Enabled = False
             TextBriefanrede.Text = String.Empty
+            TextTelefon.Text = String.Empty
+            TextTelefon2.Text = String.Empty
+            TextEmail2.Text = String.Empty
+            TextEmail3.Text = String.Empty
+            TextBox_Anteil.Text = String.Empty
+            TextBox_UstID.Text = String.Empty
+            ComboBox_Sprachcode.Text = String.Empty
+            TextBox_Rabatt.Text = String.Empty
 
             ID_Kontakt = reader("ID_Kontakt")
             Kontakt_ID = reader("Kontakt_ID")
