@@ -178,13 +178,19 @@ Public Class Reitstunden_Board
         End Try
 
 
-        ' Clear detaches the old controls without disposing them.
+        ' The old controls are disposed before Clear detaches them.
+        For idx As Integer = TableLayoutPanel_Spare.Controls.Count - 1 To 0 Step -1
+            TableLayoutPanel_Spare.Controls(idx).Dispose()
+        Next
         TableLayoutPanel_Spare.Controls.Clear()
         TableLayoutPanel_Spare.RowCount = 20
         ' The grid has seven columns, one per weekday. Row 0 holds the headers, and lessons fill
         ' the rows beneath.
         TableLayoutPanel_Belegungen.ColumnCount = 7
         TableLayoutPanel_Belegungen.RowCount = 7
+        For idx As Integer = TableLayoutPanel_Belegungen.Controls.Count - 1 To 0 Step -1
+            TableLayoutPanel_Belegungen.Controls(idx).Dispose()
+        Next
         TableLayoutPanel_Belegungen.Controls.Clear()
         GC.Collect()
 
@@ -569,13 +575,14 @@ Public Class Reitstunden_Board
             Dim hatZeilen_2 = reader2.HasRows
             If hatZeilen_2 = True Then
 
+                Y_index = 0
                 x_index_str = Y_index
                 y_index_str = Y_index
 
                 ' The first slot of a new lot goes in the starting row, and later slots of that
-                ' lot continue from x_index_str. With Y_index 0: lot 1 slots land in rows 0 and 1,
-                ' then the first lot 2 slot is in row 0 and its second in row 2, because Y_index
-                ' has grown once per lot started.
+                ' lot continue from x_index_str. Y_index starts at 0: lot 1 slots land in rows 0
+                ' and 1, then the first lot 2 slot is in row 0 and its second in row 1, directly
+                ' below it.
                 Do While reader2.Read
                     TerminID = reader2("ID_Termine")
                     Lot_for = reader2("Lot")
@@ -587,7 +594,7 @@ Public Class Reitstunden_Board
                         Train_FM.Raster_erstellen_neu()
                         TableLayoutPanel_FM.Controls.Add(Train_FM, Lot_for - 1, y_index_str)
                         Y_index += 1
-                        x_index_str = Y_index
+                        x_index_str = CInt(y_index_str) + 1
 
                     Else
                         Dim Train_FM As New Training_Board_Fuehrmaschine_Control
@@ -611,6 +618,8 @@ Public Class Reitstunden_Board
 
         Finally
             conn.Close()
+            If reader2 IsNot Nothing Then reader2.Close()
+            conn2.Close()
         End Try
     End Function
 
