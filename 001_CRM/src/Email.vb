@@ -14,6 +14,7 @@ Public Class Email
     Dim cmd
     Dim reader
     Dim DatenbankString As String
+    Dim FettFont As Font
 
     Function DBconnect()
         Dim DB As New DBinterface
@@ -110,7 +111,8 @@ Public Class Email
                     If(Val(reader("Attachment") & "") > 0, My.Resources.attach, My.Resources.blank),
                     If(Gesendet, reader("Nach"), reader("Von")) & "", reader("Betreff") & "", reader("Datum") & "", reader("Groesse") & "")
                 If Status = "0" Then
-                    DataGridView_Emails.Rows(Zeile).DefaultCellStyle.Font = New Font(DataGridView_Emails.Font, FontStyle.Bold)
+                    If FettFont Is Nothing Then FettFont = New Font(DataGridView_Emails.Font, FontStyle.Bold)
+                    DataGridView_Emails.Rows(Zeile).DefaultCellStyle.Font = FettFont
                 End If
             End While
             reader.Close()

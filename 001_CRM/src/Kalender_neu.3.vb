@@ -1,6 +1,8 @@
 Partial Public Class Kalender_neu
     Inherits WeifenLuo.WinFormsUI.Docking.DockContent
 
+    Dim FettFont As Font
+
     ''' <summary>
     ''' auswahl 1 fills the seven day grids for the selected week. Values 2, 3 and 4 fill
     ''' DataGridTermine with open, completed or overdue appointments grouped by date.
@@ -1003,8 +1005,8 @@ Partial Public Class Kalender_neu
                                 Color.FromArgb(100, 100, 100)
                             farbenzaehler += 1
                             .Add("", "", reader("Datum"))
-                            DataGridTermine.Rows(farbenzaehler).DefaultCellStyle.Font = New Font(DataGridTermine.Font,
-                                                                                           FontStyle.Bold)
+                            If FettFont Is Nothing Then FettFont = New Font(DataGridTermine.Font, FontStyle.Bold)
+                            DataGridTermine.Rows(farbenzaehler).DefaultCellStyle.Font = FettFont
                             DataGridTermine.AutoResizeRow(farbenzaehler)
                             farbenzaehler += 1
                         End If

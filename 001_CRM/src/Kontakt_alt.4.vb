@@ -5,6 +5,9 @@ Imports System.Windows.Forms.DataGridView
 Partial Public Class Kontakt_Basis
     Inherits WeifenLuo.WinFormsUI.Docking.DockContent
 
+    Dim NormalFont As Font
+    Dim DurchgestrichenFont As Font
+
     'SQLite-Verbindung (Lokale Arbeitskopie):
 
     'MySQL-Verbindung (Hauptserver):
@@ -171,16 +174,19 @@ Partial Public Class Kontakt_Basis
                             ' Only statuses 1 to 3 get a style; any other value, such as the '0'
                             ' rows from the filtered query, keeps the grid's default look.
                             Case 1:
-                                Me.DataGridView_Postenliste.Rows(i).DefaultCellStyle.Font = New Font(Me.DataGridView_Postenliste.Font, FontStyle.Regular)
+                                If NormalFont Is Nothing Then NormalFont = New Font(Me.DataGridView_Postenliste.Font, FontStyle.Regular)
+                                Me.DataGridView_Postenliste.Rows(i).DefaultCellStyle.Font = NormalFont
                                 Me.DataGridView_Postenliste.Rows(i).DefaultCellStyle.ForeColor = Color.FromArgb(0, 0, 0)
 
                             Case 2:
-                                Me.DataGridView_Postenliste.Rows(i).DefaultCellStyle.Font = New Font(Me.DataGridView_Postenliste.Font, FontStyle.Regular)
+                                If NormalFont Is Nothing Then NormalFont = New Font(Me.DataGridView_Postenliste.Font, FontStyle.Regular)
+                                Me.DataGridView_Postenliste.Rows(i).DefaultCellStyle.Font = NormalFont
                                 Me.DataGridView_Postenliste.Rows(i).DefaultCellStyle.ForeColor = Color.FromArgb(0, 0, 255)
 
                             Case 3:
                                 ' Cancelled entries are struck through and greyed out.
-                                Me.DataGridView_Postenliste.Rows(i).DefaultCellStyle.Font = New Font(Me.DataGridView_Postenliste.Font, FontStyle.Strikeout)
+                                If DurchgestrichenFont Is Nothing Then DurchgestrichenFont = New Font(Me.DataGridView_Postenliste.Font, FontStyle.Strikeout)
+                                Me.DataGridView_Postenliste.Rows(i).DefaultCellStyle.Font = DurchgestrichenFont
                                 Me.DataGridView_Postenliste.Rows(i).DefaultCellStyle.ForeColor = Color.FromArgb(150, 150, 150)
 
                         End Select
