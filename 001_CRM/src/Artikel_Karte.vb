@@ -135,7 +135,7 @@ Public Class Artikel_Karte
                 End While
             End If
             reader.Close()
-        Catch myerror As SqlException
+        Catch myerror As Common.DbException
             MessageBox.Show(myerror.Message, "Fehler: Funktion BindCombo Mandant", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
             conn.Close()
@@ -190,7 +190,7 @@ Public Class Artikel_Karte
                 End While
             End If
             reader.Close()
-        Catch myerror As SqlException
+        Catch myerror As Common.DbException
             MessageBox.Show(myerror.Message, "Fehler: Funktion BindCombo_Pferde_Kontakte()", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
             conn.Close()
@@ -330,7 +330,7 @@ Public Class Artikel_Karte
                 End While
             End If
             reader.Close()
-        Catch myerror As SqlException
+        Catch myerror As Common.DbException
             MessageBox.Show(myerror.Message, "Fehler: Funktion BindCombo_Posten_neu_MWST_Satz()", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
             conn.Close()

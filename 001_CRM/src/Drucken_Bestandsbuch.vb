@@ -191,8 +191,8 @@ Public Class Drucken_Bestandsbuch : Implements IReportMaker
                 Loop
             End If
             reader.Close()
-        Catch exp As SqlException
-            ' Only SqlException is handled here. Any other exception propagates after Finally has
+        Catch exp As Common.DbException
+            ' Only database errors are handled here. Any other exception propagates after Finally has
             ' closed the connection.
             MessageBox.Show(exp.Message, "Fehler Drucken Bestandsbuch: FillDataSetTable", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 

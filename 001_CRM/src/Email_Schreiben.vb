@@ -405,7 +405,7 @@ Public Class Email_schreiben
             Dim status As Integer = reader("Status")
             reader.Close()
 
-        Catch ex As SQLiteException
+        Catch ex As Common.DbException
             MessageBox.Show(ex.Message, "Fehler bei Weiterleiten: Laden der Anhänge fehlgeschlagen.", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Finally
             reader.Close()
@@ -542,7 +542,7 @@ Public Class Email_schreiben
             End If
 
             reader.Close()
-        Catch ex As SqlException
+        Catch ex As Common.DbException
             MessageBox.Show(ex.Message, "Fehler: BindComboSignatur()", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
         Finally
@@ -639,7 +639,7 @@ Public Class Email_schreiben
             End If
 
             reader.Close()
-        Catch ex As SqlException
+        Catch ex As Common.DbException
             MessageBox.Show(ex.Message, "Fehler: BindComboSignatur()", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
         Finally

@@ -326,7 +326,7 @@ Public Class Email_lesen
             reader.Close()
 
 
-        Catch ex As SQLiteException
+        Catch ex As Common.DbException
             MessageBox.Show(ex.Message, "Fehler bei Weiterleiten: Laden der Anhänge fehlgeschlagen.", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
         Finally

@@ -644,7 +644,7 @@ Public Class Medikation
 
             reader.Close()
 
-        Catch myerror As SqlClient.SqlException
+        Catch myerror As Common.DbException
             MessageBox.Show(myerror.Message, "Fehler: Funktion BindCombo_Pferde_Kontakte()", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Finally
             conn.Close()

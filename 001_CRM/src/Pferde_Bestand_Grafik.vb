@@ -108,7 +108,7 @@ Public Class Pferde_Bestand_Grafik
                 dtSubs.Rows.Add("0", "")
             End If
             reader.Close()
-        Catch ex As SqlClient.SqlException
+        Catch ex As Common.DbException
             MessageBox.Show(ex.Message, "Fehler: Funktion BindCombo_Kategorie()", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
             conn.Close()
@@ -207,7 +207,7 @@ Public Class Pferde_Bestand_Grafik
             End If
             reader.Close()
             conn.close()
-        Catch ex As SqlClient.SqlException
+        Catch ex As Common.DbException
             MessageBox.Show(ex.Message, "Fehler: Funktion Raster_erstellen()", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             If reader IsNot Nothing Then reader.Close()
             conn.close()
@@ -446,7 +446,7 @@ Public Class Pferde_Bestand_Grafik
                 i = 1
             End If
             reader.Close()
-        Catch ex As SqlClient.SqlException
+        Catch ex As Common.DbException
             MessageBox.Show(ex.Message, "Fehler: Kategorien auszählen", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
             conn.Close()
@@ -482,7 +482,7 @@ Public Class Pferde_Bestand_Grafik
                 Array_Kategorien(z) = 0
             End If
             reader.Close()
-        Catch ex As SqlClient.SqlException
+        Catch ex As Common.DbException
             MessageBox.Show(ex.Message, "Fehler: Kategorien in Array schreiben", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
             conn.Close()

@@ -119,7 +119,7 @@ Public Class Pferde_Training_Lot_Board
             End If
             reader.Close()
 
-        Catch ex As SqlException
+        Catch ex As Common.DbException
             MessageBox.Show(ex.Message, "Fehler: Lotboard: BindCombo_Trainer()", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
             conn.Close()

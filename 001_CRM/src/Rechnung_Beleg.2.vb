@@ -297,13 +297,13 @@ Partial Public Class Rechnung_Beleg
                 Loop
             End If
             reader.Close()
-        Catch ex As SqlException
+        Catch ex As Common.DbException
             MessageBox.Show(ex.Message, "Fehler: Funktion BindCombo Mandant", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
             conn.Close()
         End Try
 
-        ' After an SqlException the combo is still bound, to the table filled so far.
+        ' After a database error the combo is still bound, to the table filled so far.
         With ComboBox_Mandant
             .DataSource = ds.Tables("Bind")
             .DisplayMember = "Firma"
@@ -388,7 +388,7 @@ Partial Public Class Rechnung_Beleg
             End If
 
             reader2.Close()
-        Catch ex As SqlException
+        Catch ex As Common.DbException
             MessageBox.Show(ex.Message, "Fehler: RechnungBeleg - Funktion BindCombo_Pferde()", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
             conn.Close()

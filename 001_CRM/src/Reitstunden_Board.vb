@@ -100,7 +100,7 @@ Public Class Reitstunden_Board
                 Loop
             End If
             reader.Close()
-        Catch ex As SqlException
+        Catch ex As Common.DbException
             MessageBox.Show(ex.Message, "Fehler: Lotboard: BindCombo_Reitlehrer()", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Finally
             conn.Close()

@@ -43,7 +43,7 @@ Partial Public Class Termine_Beritt
                 tbl.Rows.Add(0, " ")
             End If
             reader.Close()
-        Catch ex As SqlClient.SqlException
+        Catch ex As Common.DbException
             MessageBox.Show(ex.Message, "Fehler: Kalender: BindCombo_Benutzer()", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Finally
             conn.Close()
