@@ -437,9 +437,8 @@ Public Class Artikel_Karte
 
 
             If (status = 1) Then
-                ' ExecuteScalar returns the first column of the first row. With descending order,
-                ' that is the highest ID_Artikel, which is taken as the row just inserted.
-                cmd.CommandText = "select ID_Artikel from Artikel order by ID_Artikel desc"
+                ' ExecuteScalar returns the ID this connection has just inserted.
+                cmd.CommandText = New DBinterface().LetzteID()
                 ID_Artikel = CStr(cmd.ExecuteScalar)
 
             End If
@@ -518,7 +517,7 @@ Public Class Artikel_Karte
 
 
             If (status = 1) Then
-                cmd.CommandText = "select ID_Artikel from Artikel order by ID_Artikel desc"
+                cmd.CommandText = New DBinterface().LetzteID()
                 ID_Artikel = CStr(cmd.ExecuteScalar)
 
             End If

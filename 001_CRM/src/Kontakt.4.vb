@@ -272,12 +272,10 @@ Partial Public Class Kontakt
                     cmd.Parameters.Clear()
 
                     If Rows = 1 Then
-                        ' ExecuteScalar returns the first column of the first row, so this takes
-                        ' the first column of the row with the highest ID_Kontakt as the new
-                        ' record's ID. If the insert fails or affects a row count other than 1,
-                        ' LastIDPerson stays Nothing, and the update below then compares
-                        ' ID_Kontakt with ''.
-                        cmd.CommandText = "select * from Kontakt order by ID_Kontakt desc"
+                        ' ExecuteScalar returns the ID this connection has just inserted. If the
+                        ' insert fails or affects a row count other than 1, LastIDPerson stays
+                        ' Nothing, and the update below then compares ID_Kontakt with ''.
+                        cmd.CommandText = New DBinterface().LetzteID()
                         LastIDPerson = cmd.ExecuteScalar
                     End If
 

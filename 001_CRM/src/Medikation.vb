@@ -191,11 +191,9 @@ Public Class Medikation
             Rückgabewert = cmd.ExecuteNonQuery()
 
             If Rückgabewert = 1 Then
-                cmd.CommandText = "select * from Medikation order by ID_Medi desc"
+                cmd.CommandText = New DBinterface().LetzteID()
 
-                ' ExecuteScalar returns the first column of the first row, so this takes the
-                ' highest ID_Medi as the new row's id. That relies on ID_Medi being the first
-                ' column of Medikation.
+                ' ExecuteScalar returns the ID this connection has just inserted.
                 ID_Medi = cmd.ExecuteScalar()
 
 

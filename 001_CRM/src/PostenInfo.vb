@@ -1820,7 +1820,7 @@ Public Class PostenInfo
 
                         Dim ERG2 As Integer
                         'WICHTIG ERG2 --> Den GERADE erzeugten Posten aus der Datenbankeinlesen (nicht zweit berechnung im schleifendurchgang durchführen)
-                        cmd2.CommandText = "select ID_Posten from Posten order by ID_Posten desc"
+                        cmd2.CommandText = New DBinterface().LetzteID()
                         ERG2 = cmd2.ExecuteScalar
 
                         Try

@@ -223,7 +223,7 @@ Partial Public Class Posten_neu
                 If CheckBox_Auto_Posten.Checked Then Continue For
 
                 cmd.Parameters.Clear()
-                cmd.CommandText = "select ID_Posten from Posten order by ID_Posten desc"
+                cmd.CommandText = New DBinterface().LetzteID()
                 Dim Neue_ID As Integer = CInt(cmd.ExecuteScalar)
                 Neue_Posten.Add(Neue_ID)
                 If Bestandskontrolle Then

@@ -201,7 +201,7 @@ Public Class Reitkarten
             cmd.CommandText = "insert into Reitkarte (ID_Kontakt,Datum,UNIXDatum,Einheiten,Preis,Bemerkung,EquusUser,Last_Change) values (@ID_Kontakt,@Datum,@UNIXDatum,@Einheiten,@Preis,'',@EquusUser,@Last_Change)"
             cmd.ExecuteNonQuery()
             cmd.Parameters.Clear()
-            cmd.CommandText = "select * from Reitkarte order by ID_RK desc"
+            cmd.CommandText = New DBinterface().LetzteID()
             Neu = CInt(cmd.ExecuteScalar())
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Fehler: Reitkarten Ausstellen", MessageBoxButtons.OK, MessageBoxIcon.Warning)

@@ -120,7 +120,7 @@ Public Class Termine
             cmd.Parameters.AddWithValue("@Datum", Date.Today.ToShortDateString)
             If cmd.ExecuteNonQuery = 1 Then
                 cmd.Parameters.Clear()
-                cmd.CommandText = "select * from Termine order by ID_Termine desc"
+                cmd.CommandText = New DBinterface().LetzteID()
                 ID_Termine = cmd.ExecuteScalar()
                 TerminStatus = True
             End If
@@ -343,7 +343,7 @@ Public Class Termine
             cmd.Parameters.AddWithValue("@ID_Termine", Quelle)
             If cmd.ExecuteNonQuery = 1 Then
                 cmd.Parameters.Clear()
-                cmd.CommandText = "select * from Termine order by ID_Termine desc"
+                cmd.CommandText = New DBinterface().LetzteID()
                 ID_Termine = cmd.ExecuteScalar
                 TerminStatus = True
             End If

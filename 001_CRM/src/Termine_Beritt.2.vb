@@ -188,10 +188,9 @@ Partial Public Class Termine_Beritt
 
             anzahl = cmd.ExecuteNonQuery
 
-            ' ExecuteScalar returns the first column of the first row, so this relies on
-            ' ID_Termine being that column for the newest row.
+            ' ExecuteScalar returns the ID this connection has just inserted.
             If anzahl = 1 Then
-                cmd.CommandText = "select * from Termine order by ID_Termine desc"
+                cmd.CommandText = New DBinterface().LetzteID()
                 ID_Termine = cmd.ExecuteScalar()
             End If
             TerminStatus = True

@@ -263,9 +263,8 @@ Partial Public Class Termine_Beritt
             x = cmd.ExecuteNonQuery
             cmd.Parameters.Clear()
             If x = 1 Then
-                ' ExecuteScalar returns the first column of the first row, i.e. of the row with
-                ' the highest ID_Termine, which is taken as the ID of the record just inserted.
-                cmd.CommandText = "select * from Termine order by ID_Termine desc"
+                ' ExecuteScalar returns the ID this connection has just inserted.
+                cmd.CommandText = New DBinterface().LetzteID()
                 ID_Termine = cmd.ExecuteScalar
                 If CheckBox_Serie.Checked = True Then
                     Try

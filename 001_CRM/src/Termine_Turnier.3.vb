@@ -279,9 +279,8 @@ Partial Public Class Termine_Turnier
             Dim rowAffected As Integer = cmd.ExecuteNonQuery()
             If rowAffected = 1 Then
                 cmd.Parameters.Clear()
-                ' ExecuteScalar returns the first column of the first row. With this ordering,
-                ' that is the first column of the row with the highest ID_Termine.
-                cmd.CommandText = "select * from Termine order by ID_Termine desc" ' ' letzte ID_Termine aus der Tabelle auswählen.
+                ' ExecuteScalar returns the ID this connection has just inserted.
+                cmd.CommandText = New DBinterface().LetzteID()
                 ID_Termine = cmd.ExecuteScalar
             End If
             '-----------------------------------------------------

@@ -93,7 +93,7 @@ Partial Public Class Termine_Turnier
             cmd.Parameters.AddWithValue("@Datum", Date.Today.ToShortDateString)
             If cmd.ExecuteNonQuery = 1 Then
                 cmd.Parameters.Clear()
-                cmd.CommandText = "select * from Termine order by ID_Termine desc"
+                cmd.CommandText = New DBinterface().LetzteID()
                 ID_Termine = cmd.ExecuteScalar()
                 TerminStatus = True
             End If
