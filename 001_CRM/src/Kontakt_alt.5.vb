@@ -121,7 +121,7 @@ Partial Public Class Kontakt_Basis
             End With
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Fehler: LoadKontakt_Pferde_Verleih", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
         Finally
             conn.Close()
             ' Clearing again in Finally leaves the shared command empty for the next caller, even
@@ -286,6 +286,7 @@ Partial Public Class Kontakt_alt
             End With
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Fehler: LoadMemo", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            If reader IsNot Nothing Then reader.Close()
         Finally
             conn.Close()
 
@@ -321,7 +322,7 @@ Partial Public Class Kontakt_alt
 
             DataGridView3.DefaultCellStyle.WrapMode = DataGridViewTriState.True
 
-        Catch ex As SqlClient.SqlException
+        Catch ex As SQLiteException
             MessageBox.Show(ex.Message, "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
             conn.Close()

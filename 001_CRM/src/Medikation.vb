@@ -1,6 +1,6 @@
 Public Class Medikation
 
-    Public Declare Sub Sleep Lib "kernel32" Alias "Sleep" (ByVal dwMilliseconds As Long)
+    Public Declare Sub Sleep Lib "kernel32" Alias "Sleep" (ByVal dwMilliseconds As Integer)
     Dim KontaktStatusFlag As Boolean
     Dim ID_Medi As String = 0
     Dim ID_Kontakt As String = 0
@@ -191,11 +191,9 @@ Public Class Medikation
             Rückgabewert = cmd.ExecuteNonQuery()
 
             If Rückgabewert = 1 Then
-                cmd.CommandText = "select * from Medikation order by ID_Medi desc"
+                cmd.CommandText = New DBinterface().LetzteID()
 
-                ' ExecuteScalar returns the first column of the first row, so this takes the
-                ' highest ID_Medi as the new row's id. That relies on ID_Medi being the first
-                ' column of Medikation.
+                ' ExecuteScalar returns the ID this connection has just inserted.
                 ID_Medi = cmd.ExecuteScalar()
 
 
@@ -438,7 +436,9 @@ Public Class Medikation
     Private Sub ButTerminBenutzerauswählen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButTerminBenutzerauswählen.Click
 
 
-        ID_Kontakt = DataGridKontaktListe.CurrentRow.Cells(0).Value.ToString
+        If DataGridKontaktListe.CurrentRow IsNot Nothing Then
+            ID_Kontakt = DataGridKontaktListe.CurrentRow.Cells(0).Value.ToString
+        End If
         Dim rows_affected, Name_Pferd As Integer
         Dim Pferd_Name As String
 
@@ -521,6 +521,7 @@ Public Class Medikation
                 End If
 
             Catch ex As Exception
+                MsgBox(ex.Message)
             Finally
                 conn.Close()
             End Try
@@ -641,7 +642,7 @@ Public Class Medikation
 
             reader.Close()
 
-        Catch myerror As SqlClient.SqlException
+        Catch myerror As Common.DbException
             MessageBox.Show(myerror.Message, "Fehler: Funktion BindCombo_Pferde_Kontakte()", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Finally
             conn.Close()
@@ -690,6 +691,8 @@ Public Class Medikation
                 End If
 
             Catch ex As Exception
+                MsgBox(ex.Message)
+                Return
             Finally
                 conn.Close()
             End Try

@@ -1,7 +1,7 @@
 Imports WeifenLuo.WinFormsUI.Docking
 
 Public Class Pferde_Bestand_Grafik
-    Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Long)
+    Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Integer)
 
     Dim ErsterStart As Boolean = True
     Dim ID_Kontakt As String = 0
@@ -108,7 +108,7 @@ Public Class Pferde_Bestand_Grafik
                 dtSubs.Rows.Add("0", "")
             End If
             reader.Close()
-        Catch ex As SqlClient.SqlException
+        Catch ex As Common.DbException
             MessageBox.Show(ex.Message, "Fehler: Funktion BindCombo_Kategorie()", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
             conn.Close()
@@ -147,13 +147,14 @@ Public Class Pferde_Bestand_Grafik
         My.Settings.Save()
         My.Settings.Reload()
 
-        For Each ctlControl As Control In TableLayoutPanel_Belegungen.Controls
+        For idx As Integer = TableLayoutPanel_Belegungen.Controls.Count - 1 To 0 Step -1
+            Dim ctlControl As Control = TableLayoutPanel_Belegungen.Controls(idx)
 
             If TypeOf ctlControl Is Stallplan_Control_Box Then
                 DirectCast(ctlControl, Stallplan_Control_Box).Dispose()
 
             End If
-        Next ctlControl
+        Next idx
         GC.Collect()
     End Sub
 
@@ -206,21 +207,26 @@ Public Class Pferde_Bestand_Grafik
             End If
             reader.Close()
             conn.close()
+        Catch ex As Common.DbException
+            MessageBox.Show(ex.Message, "Fehler: Funktion Raster_erstellen()", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            If reader IsNot Nothing Then reader.Close()
+            conn.close()
         Catch ex As Exception
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
             conn.close()
         End Try
 
         '#########################################################################
         ' Raster ggf. löschen
         '#########################################################################
-        For Each ctlControl As Control In TableLayoutPanel_Belegungen.Controls
+        For idx As Integer = TableLayoutPanel_Belegungen.Controls.Count - 1 To 0 Step -1
+            Dim ctlControl As Control = TableLayoutPanel_Belegungen.Controls(idx)
 
             If TypeOf ctlControl Is Stallplan_Control_Box Then
                 DirectCast(ctlControl, Stallplan_Control_Box).Dispose()
 
             End If
-        Next ctlControl
+        Next idx
         TableLayoutPanel_Belegungen.Controls.Clear()
         GC.Collect()
 
@@ -282,13 +288,14 @@ Public Class Pferde_Bestand_Grafik
         Catch ex As Exception
             X_index = 0
             Y_index = 0
-            For Each ctlControl As Control In TableLayoutPanel_Belegungen.Controls
+            For idx As Integer = TableLayoutPanel_Belegungen.Controls.Count - 1 To 0 Step -1
+                Dim ctlControl As Control = TableLayoutPanel_Belegungen.Controls(idx)
 
                 If TypeOf ctlControl Is Stallplan_Control_Box Then
                     DirectCast(ctlControl, Stallplan_Control_Box).Dispose()
 
                 End If
-            Next ctlControl
+            Next idx
             TableLayoutPanel_Belegungen.Controls.Clear()
             GC.Collect()
             ' Any exception while building tiles ends up here and is shown as the tile limit. The
@@ -439,7 +446,7 @@ Public Class Pferde_Bestand_Grafik
                 i = 1
             End If
             reader.Close()
-        Catch ex As SqlClient.SqlException
+        Catch ex As Common.DbException
             MessageBox.Show(ex.Message, "Fehler: Kategorien auszählen", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
             conn.Close()
@@ -475,7 +482,7 @@ Public Class Pferde_Bestand_Grafik
                 Array_Kategorien(z) = 0
             End If
             reader.Close()
-        Catch ex As SqlClient.SqlException
+        Catch ex As Common.DbException
             MessageBox.Show(ex.Message, "Fehler: Kategorien in Array schreiben", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
             conn.Close()

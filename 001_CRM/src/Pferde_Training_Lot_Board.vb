@@ -3,7 +3,7 @@ Imports CRM.Funktionen
 Imports WeifenLuo.WinFormsUI.Docking
 
 Public Class Pferde_Training_Lot_Board
-    Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Long)
+    Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Integer)
     Public TerminID As Integer = 0
     Public TerminLot As Integer = 0
     Public TerminReiter As Integer = 0
@@ -68,7 +68,8 @@ Public Class Pferde_Training_Lot_Board
     Private Sub Pferde_Bestand_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         My.Settings.Save()
         My.Settings.Reload()
-        For Each c As Control In TableLayoutPanel_Belegungen.Controls
+        For i As Integer = TableLayoutPanel_Belegungen.Controls.Count - 1 To 0 Step -1
+            Dim c As Control = TableLayoutPanel_Belegungen.Controls(i)
             If TypeOf c Is Stallplan_Control_Box Then
                 CType(c, IDisposable).Dispose()
             End If
@@ -118,7 +119,7 @@ Public Class Pferde_Training_Lot_Board
             End If
             reader.Close()
 
-        Catch ex As SqlException
+        Catch ex As Common.DbException
             MessageBox.Show(ex.Message, "Fehler: Lotboard: BindCombo_Trainer()", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
             conn.Close()
@@ -179,8 +180,14 @@ Public Class Pferde_Training_Lot_Board
             SplitContainer_Lots_FM.Panel1Collapsed = True
         End If
         'Löschen der von vorherigen angelegten Raster'
+        For i As Integer = TableLayoutPanel_Spare.Controls.Count - 1 To 0 Step -1
+            TableLayoutPanel_Spare.Controls(i).Dispose()
+        Next
         TableLayoutPanel_Spare.Controls.Clear()
         TableLayoutPanel_Spare.RowCount = 20
+        For i As Integer = TableLayoutPanel_Belegungen.Controls.Count - 1 To 0 Step -1
+            TableLayoutPanel_Belegungen.Controls(i).Dispose()
+        Next
         TableLayoutPanel_Belegungen.Controls.Clear()
         ' Column 0 holds rider names and columns 1 to Anzahl_Lots hold the lots. With 4 lots this
         ' gives 7 columns, and columns 5 and 6 stay empty.
@@ -308,6 +315,8 @@ Public Class Pferde_Training_Lot_Board
                 conn.Close()
             Finally
                 conn.Close()
+                If reader2 IsNot Nothing Then reader2.Close()
+                conn2.Close()
             End Try
             Y_index += 1
             X_index = 0
@@ -367,7 +376,8 @@ Public Class Pferde_Training_Lot_Board
             ' Any exception not handled by the inner blocks ends up here. All board cards are
             ' disposed and the grid is cleared, and the message reports the number of columns
             ' reached.
-            For Each c As Control In TableLayoutPanel_Belegungen.Controls
+            For i As Integer = TableLayoutPanel_Belegungen.Controls.Count - 1 To 0 Step -1
+                Dim c As Control = TableLayoutPanel_Belegungen.Controls(i)
                 If TypeOf c Is Training_Board_Control Then
                     CType(c, IDisposable).Dispose()
                 End If
@@ -524,6 +534,7 @@ Public Class Pferde_Training_Lot_Board
             reader2 = cmd2.ExecuteReader()
             Dim TerminRows2 As Boolean = reader2.HasRows()
             If TerminRows2 = True Then
+                Y_index = 0
                 Zeile = Y_index
                 reihe = Y_index
 
@@ -545,7 +556,7 @@ Public Class Pferde_Training_Lot_Board
                         ' Lot 1 maps to column 0 in this panel, unlike the main grid.
                         TableLayoutPanel_FM.Controls.Add(T, Lot - 1, reihe)
                         Y_index += 1
-                        Zeile = Y_index
+                        Zeile = CInt(reihe) + 1
                     Else
                         Dim T2 As New Training_Board_Fuehrmaschine_Control
                         T2.Termin = TerminID
@@ -566,6 +577,8 @@ Public Class Pferde_Training_Lot_Board
             conn.Close()
         Finally
             conn.Close()
+            If reader2 IsNot Nothing Then reader2.Close()
+            conn2.Close()
         End Try
     End Function
     Public Function Schmiedtermine()

@@ -72,7 +72,7 @@ Public Class Pferdeliste
     Private reader2 As Object
     Private DatenbankString As String
 
-    Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Long)
+    Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Integer)
 
     ''' <summary>
     ''' Order matters here. DBconnect must run before LadeKategorieBaum. Selecting the first node at
@@ -540,6 +540,7 @@ Public Class Pferdeliste
             Form_neue_Kategorie.Text = "Neue Kategorie"
             Form_neue_Kategorie.ShowDialog()
             LadeKategorieBaum()
+            If TreeViewKontakte.Nodes.Count > 0 Then TreeViewKontakte.SelectedNode = TreeViewKontakte.Nodes(0).Nodes(0)
         End If
     End Sub
 
@@ -567,6 +568,7 @@ Public Class Pferdeliste
             Form_Kat_umbennen.Text = "Kategorie ändern"
             Form_Kat_umbennen.ShowDialog()
             LadeKategorieBaum()
+            If TreeViewKontakte.Nodes.Count > 0 Then TreeViewKontakte.SelectedNode = TreeViewKontakte.Nodes(0).Nodes(0)
 
         End If
     End Sub
@@ -608,6 +610,7 @@ Public Class Pferdeliste
                 conn.Close()
             End Try
             LadeKategorieBaum()
+            If TreeViewKontakte.Nodes.Count > 0 Then TreeViewKontakte.SelectedNode = TreeViewKontakte.Nodes(0).Nodes(0)
             ' The list reloads with the tag still held in Kontaktkategorie.
             LadePferdeListe(Kontaktkategorie)
         End If
@@ -941,7 +944,7 @@ Public Class Pferdeliste
 
     ''' <summary>
     ''' The plugin ID is set before the items are fetched so they refer to the current horse. The
-    ''' built-in entries are copied to a list first and re-added after Clear, followed by the plugin
+    ''' built-in entries saved in main_Load are re-added after Clear, followed by the plugin
     ''' entries for 5100.
     ''' </summary>
     Private Sub ToolStripDropDownButton_Drucken_DropDownOpening(sender As System.Object, e As System.EventArgs) Handles ToolStripDropDownButton_Drucken.DropDownOpening
@@ -961,7 +964,7 @@ Public Class Pferdeliste
         Next
 
         ToolStripDropDownButton_Drucken.DropDownItems.Clear()
-        ToolStripDropDownButton_Drucken.DropDownItems.AddRange(todelete.ToArray)
+        ToolStripDropDownButton_Drucken.DropDownItems.AddRange(menulistold.ToArray)
         ToolStripDropDownButton_Drucken.DropDownItems.AddRange(page1.ToArray)
 
 
@@ -1049,7 +1052,7 @@ Public Class Pferdeliste
 
     Private Sub ToolStripButton_Export_Click(sender As Object, e As EventArgs) Handles ToolStripButton_Export.Click
         ' The default file name includes today's date in the current culture's short format.
-        writeCSV(DataGridKontaktListe, "Pferdeliste_" + Date.Now.ToShortDateString() + ".csv")
+        writeCSV(DataGridKontaktListe, "Pferdeliste_" + Date.Now.ToShortDateString().Replace("/", "-") + ".csv")
     End Sub
 
     Private Sub ToolStripButtonÖffnen_Click(sender As Object, e As EventArgs) Handles ToolStripButtonÖffnen.Click
@@ -1167,7 +1170,7 @@ Public Class Pferdeliste
             End While
             ' Write to file
             System.IO.File.WriteAllLines(saveFileDialog1.FileName, strArr, System.Text.Encoding.UTF8)
-            MessageBox.Show("Die Daten wurden erfolgreich in " & outputFile & " exportiert.")
+            MessageBox.Show("Die Daten wurden erfolgreich in " & saveFileDialog1.FileName & " exportiert.")
         End If
     End Sub
 

@@ -1432,6 +1432,8 @@ Public Class PostenInfo
 
             Catch ex As Exception
                 MessageBox.Show(ex.Message, "Fehler: Kopiere Posten - Berechne Rabatt", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                conn.Close()
+                Exit Function
             End Try
 
 
@@ -1818,7 +1820,7 @@ Public Class PostenInfo
 
                         Dim ERG2 As Integer
                         'WICHTIG ERG2 --> Den GERADE erzeugten Posten aus der Datenbankeinlesen (nicht zweit berechnung im schleifendurchgang durchführen)
-                        cmd2.CommandText = "select ID_Posten from Posten order by ID_Posten desc"
+                        cmd2.CommandText = New DBinterface().LetzteID()
                         ERG2 = cmd2.ExecuteScalar
 
                         Try

@@ -43,7 +43,7 @@ Partial Public Class Termine_Beritt
                 tbl.Rows.Add(0, " ")
             End If
             reader.Close()
-        Catch ex As SqlClient.SqlException
+        Catch ex As Common.DbException
             MessageBox.Show(ex.Message, "Fehler: Kalender: BindCombo_Benutzer()", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Finally
             conn.Close()
@@ -188,10 +188,9 @@ Partial Public Class Termine_Beritt
 
             anzahl = cmd.ExecuteNonQuery
 
-            ' ExecuteScalar returns the first column of the first row, so this relies on
-            ' ID_Termine being that column for the newest row.
+            ' ExecuteScalar returns the ID this connection has just inserted.
             If anzahl = 1 Then
-                cmd.CommandText = "select * from Termine order by ID_Termine desc"
+                cmd.CommandText = New DBinterface().LetzteID()
                 ID_Termine = cmd.ExecuteScalar()
             End If
             TerminStatus = True

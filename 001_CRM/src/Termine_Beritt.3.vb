@@ -6,7 +6,7 @@ Partial Public Class Termine_Beritt
             MessageBox.Show("Sie besitzen hierfür keine Benutzerrechte!", "Hinweis", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         End If
-        Termin_Speichern()
+        If Object.Equals(Termin_Speichern(), False) Then Exit Sub
 
         'Serie prüfen
         Dim x As New TerminInfo
@@ -95,7 +95,7 @@ Partial Public Class Termine_Beritt
     Private Function Termin_Speichern()
         If ComboBox_Betreff.Text = String.Empty Then
             MessageBox.Show("Bitte einen Betreff eingeben.", "Hinweis", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            Exit Function
+            Return False
         End If
         Dim x As Integer
         Dim reminder As Boolean
@@ -263,9 +263,8 @@ Partial Public Class Termine_Beritt
             x = cmd.ExecuteNonQuery
             cmd.Parameters.Clear()
             If x = 1 Then
-                ' ExecuteScalar returns the first column of the first row, i.e. of the row with
-                ' the highest ID_Termine, which is taken as the ID of the record just inserted.
-                cmd.CommandText = "select * from Termine order by ID_Termine desc"
+                ' ExecuteScalar returns the ID this connection has just inserted.
+                cmd.CommandText = New DBinterface().LetzteID()
                 ID_Termine = cmd.ExecuteScalar
                 If CheckBox_Serie.Checked = True Then
                     Try
@@ -326,7 +325,7 @@ Partial Public Class Termine_Beritt
             Exit Sub
         End If
         ' Saved first so the assignment dialog works with the stored appointment data and its ID.
-        Termin_Speichern()
+        If Object.Equals(Termin_Speichern(), False) Then Exit Sub
         Dim y As New Reitstunden_Paarung_Zuweisung
 
         y.Buchungstext = ComboBox_Betreff.Text

@@ -95,7 +95,7 @@ Partial Public Class Termine_Reitstunden
             cmd.Parameters.AddWithValue("@Datum", Date.Today.ToShortDateString)
             If cmd.ExecuteNonQuery = 1 Then
                 cmd.Parameters.Clear()
-                cmd.CommandText = "select * from Termine order by ID_Termine desc"
+                cmd.CommandText = New DBinterface().LetzteID()
                 ID_Termine = cmd.ExecuteScalar()
                 TerminStatus = True
             End If
@@ -251,7 +251,7 @@ Partial Public Class Termine_Reitstunden
             MessageBox.Show("Sie besitzen hierfür keine Benutzerrechte!", "Hinweis", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         End If
-        Termin_Speichern()
+        If Object.Equals(Termin_Speichern(), False) Then Exit Sub
         If ComboBox_Betreff.Text = String.Empty Then Exit Sub
         Dim x As New TerminInfo
         If x.Termin_Serie(ID_Termine) Then

@@ -47,7 +47,7 @@ Public Class AlvoRa
     Public SK_Reitstunde As String
     Public SK_Ausbildung As String
     Private Email_Intervall As String = CInt(5) 'Zeit zwischen den Email-Abfragen in Minuten -> Wird beim LadeMandantVariablen() überschrieben
-    Declare Sub Sleep Lib "kernel32" Alias "Sleep" (ByVal dwMilliseconds As Long)
+    Declare Sub Sleep Lib "kernel32" Alias "Sleep" (ByVal dwMilliseconds As Integer)
     Public RechteString(9999) As Char
     Public DatenbankID As Integer
     Public VersionString As String
@@ -128,7 +128,10 @@ Public Class AlvoRa
     Private Sub MDI_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim result As DialogResult 'Messagebox
         result = MsgBox("Wirklich beenden?", MsgBoxStyle.YesNo)
-        If result = DialogResult.Yes Then End
+        If result = DialogResult.Yes Then
+            My.Settings.Save()
+            End
+        End If
         If result = DialogResult.No Then
             e.Cancel = True
 
@@ -380,6 +383,7 @@ Public Class AlvoRa
         Dim Emailempfaenger As List(Of String)
         Dim Emailempfaenger_cc As List(Of String)
         Dim haserror As Boolean
+        Dim Fehlversuche As Integer = 0
         Dim EquusUser
 
 
@@ -429,11 +433,14 @@ Public Class AlvoRa
                 cmd.CommandText = "SELECT * FROM Email where Ordner = '-1' order by UNIXDatum;"
                 reader = cmd.ExecuteReader()
 
-                haserror = reader.HasRows
+                ' Rows that already failed in this call are passed over.
+                haserror = reader.Read()
+                For Fehler As Integer = 1 To Fehlversuche
+                    If haserror Then haserror = reader.Read()
+                Next
                 If haserror Then
                     ToolStripStatusEmail.Text = "Sende Email..."
 
-                    reader.Read()
 
                     ' Email erstellen aus der Datenbank holen
                     Dim streamblob As Byte() = reader.Item("Mailobject")
@@ -461,6 +468,7 @@ Public Class AlvoRa
 
                     Emailempfaenger = GetAllEMailAddresses(Mailto)
                     Dim SMTPClient As New LumiSoft.Net.SMTP.Client.SMTP_Client
+                    Try
                     Dim Auth As New LumiSoft.Net.AUTH.AUTH_SASL_Client_Login(Mailuser, Passwort)
                     Dim AuthPLAIN As New LumiSoft.Net.AUTH.AUTH_SASL_Client_Plain(Mailuser, Passwort)
                     If SMTP_SSL = "J" Then
@@ -493,7 +501,9 @@ Public Class AlvoRa
 
                     AnzahlEmailgesendet = AnzahlEmailgesendet + 1
                     SMTPClient.Disconnect()
+                    Finally
                     SMTPClient.Dispose()
+                    End Try
 
 
                 End If
@@ -504,6 +514,7 @@ Public Class AlvoRa
                 ToolStripStatus_Fehler.Visible = False
                 ListBox1.Items.Add(Date.Now & "  Email " & AnzahlEmailgesendet & " von " & AnzahlEmail & " erfogreich gesendet...")
             Catch ex As Exception
+                Fehlversuche = Fehlversuche + 1
                 MessageBox.Show(ex.Message, "Fehler beim Senden der Emails!", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 reader.Close()
             Finally
@@ -646,7 +657,9 @@ Public Class AlvoRa
 
                     Catch ex As Exception
                         ToolStripStatusEmail.Text = server & " - Fehler bei der Übertragung."
+                        ListBox1.Items.Add(Date.Now & " " & server & " - Fehler bei der Übertragung: " & ex.Message)
                     Finally
+                        cmd.Parameters.Clear()
                         conn.Close()
                     End Try
                     ToolStripStatusEmail.Text = mailuser & " - Email " & EmailCounter & " von " & intMessageCount & " übertragen."
@@ -667,6 +680,9 @@ Public Class AlvoRa
         Catch ex As Exception
             MessageBox.Show(Me, "Fehler: " & ex.Message, "Fehler beim Download von Emails", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
+        Finally
+            POPClient.Disconnect()
+            POPClient.Dispose()
         End Try
 
         Return (result)
@@ -956,11 +972,12 @@ Public Class AlvoRa
                         End Try
 
                         Do Until (MyLastCheckDatum > Date.Today)
+                            If i + 2 > ListeSQLCommand.Length Then ReDim Preserve ListeSQLCommand(ListeSQLCommand.Length * 2)
                             If Tag = MyLastCheckDatum.Day Then
                                 Dim SQLCommand1 As String = "insert into Posten" _
                                     & "(ID_Pferd,ID_Mandant,Berechnen,Kostenstelle,Rabattsatz,Bruttoeinzel,Nettobetrag,Nettoeinzel,RBBrutto_gesamt,RBNetto_gesamt,Rabatt_Flag,ID_Artikel,ME,SKNR,Datum,UNIXDatum,Postentyp,Buchungsart,Status,Mahnstufe,Postentext,Menge,MWST,Bruttobetrag,Zahlart,ID_Kontakt,ID,Last_Change,EquusUser)" _
-                                    & " values('" & ID_Pferd & "','" & ID_Mandant & "','" & Berechnen & "','" & Kostenstelle & "','" & Rabattsatz & "','" & Bruttoeinzel & "','" & Nettobetrag & "','" & Nettoeinzel & "','" & RBBrutto_gesamt & "','" & RBNetto_gesamt & "','" & Mahnstufe & "','" & ID_Artikel & "','" & [ME] & "','" & SKNR & "','" & MyLastCheckDatum.ToShortDateString & "','" & GetTimestamp(CDate(MyLastCheckDatum.ToShortDateString)) & "', '4', '" & Buchungsart & "', '0', '0', " _
-                                    & "'" & Postentext & "  " & MyLastCheckDatum.Month & "/" & MyLastCheckDatum.Year & "', '" & Menge & "', '" & MWST & "', '" & Bruttobetrag & "', '" & Zahlart & "', '" & ID_Kontakt & "', '0', '" & Date.Now.ToString & "', '" & Benutzer_ID & "');"
+                                    & " values('" & ID_Pferd & "','" & ID_Mandant & "','" & Berechnen & "','" & SQLText(Kostenstelle) & "','" & Rabattsatz & "','" & Bruttoeinzel & "','" & Nettobetrag & "','" & Nettoeinzel & "','" & RBBrutto_gesamt & "','" & RBNetto_gesamt & "','" & Mahnstufe & "','" & ID_Artikel & "','" & [ME] & "','" & SKNR & "','" & MyLastCheckDatum.ToShortDateString & "','" & GetTimestamp(CDate(MyLastCheckDatum.ToShortDateString)) & "', '4', '" & Buchungsart & "', '0', '0', " _
+                                    & "'" & SQLText(Postentext) & "  " & MyLastCheckDatum.Month & "/" & MyLastCheckDatum.Year & "', '" & Menge & "', '" & MWST & "', '" & Bruttobetrag & "', '" & Zahlart & "', '" & ID_Kontakt & "', '0', '" & Date.Now.ToString & "', '" & Benutzer_ID & "');"
                                 ListeSQLCommand(i) = SQLCommand1
                                 i = i + 1
 
@@ -1009,5 +1026,10 @@ Public Class AlvoRa
         Finally
             conn.Close()
         End Try
+    End Function
+
+    Private Function SQLText(ByVal wert As String) As String
+        If DatenbankID = 3 OrElse DatenbankID = 19 Then wert = wert.Replace("\", "\\")
+        Return wert.Replace("'", "''")
     End Function
 End Class
