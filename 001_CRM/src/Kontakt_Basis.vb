@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Gemeinsamer Teil der Kontaktkarte (Kontakt) und ihrer älteren Fassung (Kontakt_alt), beide mit denselben
 ''' Steuerelementen: Datenbankverbindung, Kontaktliste mit Suche und Kategorien und die Listen der Reiter
-''' Termine, Dokumente, Posten, Reitstunden und Leihpferde (Kontakt_alt.2–5.vb). Beide Formulare erzeugen die
+''' Termine, Dokumente, Posten, Reitstunden und Leihpferde (Kontakt_Basis.*.vb, Kontakt_alt.Personendetails.vb und Kontakt_alt.Memos.vb). Beide Formulare erzeugen die
 ''' hier deklarierten Steuerelemente in ihrem Designer.
 ''' </summary>
 Partial Public MustInherit Class Kontakt_Basis

@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Navigation Reitstunden: Listen der Reitstunden und der Ausbildung, Ausbildungskarten und das
-''' Reitstundenboard (das Trainingsboard öffnet TrainingsboardToolStripMenuItem in MDI.5.vb).
+''' Reitstundenboard (das Trainingsboard öffnet TrainingsboardToolStripMenuItem in MDI.Menue.vb).
 ''' </summary>
 Partial Public Class MDI
     Inherits System.Windows.Forms.Form

@@ -119,7 +119,7 @@ Public Class DatenbankTests
             Assert.Equal("admin", SQL("SELECT Kurzzeichen FROM EquusUser WHERE ID_User = 1"))
             Assert.Equal(3L, SQL("SELECT COUNT(*) FROM Rechnung_MWST"))
 
-            ' So liest CheckLicence (MDI.3.vb) die Einstellungen zurück
+            ' So liest CheckLicence (MDI.Laden.vb) die Einstellungen zurück
             Dim ini As New CRM.INIDatei(Testdatenbank.IniDatei)
             Dim Gelesen As String = ini.WertLesen("DatabaseMYSQL", "Server", " ", 1024)
             Assert.Equal(Testdatenbank.Server, Gelesen)
@@ -148,7 +148,7 @@ Public Class DatenbankTests
             Dim Schema As String = "SELECT m.name, p.name FROM sqlite_master m JOIN pragma_table_info(m.name) p WHERE m.type = 'table' ORDER BY m.name, p.cid"
             Dim Spalten = Zeilen(Schema)
 
-            ' Wie MDI_Load (MDI.3.vb): die Arbeitsdatenbank, dann die Vorlage neben dem Programm
+            ' Wie MDI_Load (MDI.Laden.vb): die Arbeitsdatenbank, dann die Vorlage neben dem Programm
             Dim DBU As New CRM.DB_Update
             DBU.DBconnect()
             DBU.DBUpdate(Testdatenbank.Hauptfenster.DatenbankString, 0)

@@ -1,7 +1,7 @@
 Imports WeifenLuo.WinFormsUI.Docking
 
 ''' <summary>
-''' Pferdekarte: Laden, Speichern und die Listen der Karte, die in Pferde_alt.5/.7/.8/.9 nicht stehen.
+''' Pferdekarte: Laden, Speichern und die Listen der Karte, die in Pferde.Detailansicht/.Termine/.Impfung_Schmied_Wurmkur/.Buttons.vb nicht stehen.
 ''' </summary>
 Partial Public Class Pferde
     Inherits WeifenLuo.WinFormsUI.Docking.DockContent

@@ -2,7 +2,7 @@ Imports WeifenLuo.WinFormsUI.Docking
 
 ''' <summary>
 ''' Laden der Kontaktkarte, Personen, Pferde, Filter und Summe der Posten, Anteile der Besitzergemeinschaft und
-''' die Handler der Reiter, die in Kontakt.2–5.vb fehlen.
+''' die Handler der Reiter, die in Kontakt.Kontaktdetails/.Personendetails/.Memos/.Werkzeugleiste.vb fehlen.
 ''' </summary>
 Partial Public Class Kontakt
     Inherits Kontakt_Basis

@@ -1,4 +1,0 @@
-Partial Class Pferde_alt
-    Inherits Pferde
-
-End Class
