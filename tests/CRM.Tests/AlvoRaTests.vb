@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports System.Text
 
 ''' <summary>
-''' Issue 17: das Hilfsprogramm AlvoRa. Die Lizenz des Stand-ins wird immer verweigert; die Tests setzen,
+''' Das Hilfsprogramm AlvoRa. Die Lizenz des Stand-ins wird immer verweigert; die Tests setzen,
 ''' was eine gültige Lizenz in AlvoRa setzt (DatenbankID, AES_Key, AES_Salt der Standardinstanz), und
 ''' beginnen bei dem Code, den Emailabruf je Lizenztyp aufruft.
 ''' </summary>

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 15: Reitstunden- und Trainingsboard, die Listen der Reitstunden und der Ausbildung und
+''' Reitstunden- und Trainingsboard, die Listen der Reitstunden und der Ausbildung und
 ''' die Ausbildungskarten.
 ''' </summary>
 Public Class BoardsTests

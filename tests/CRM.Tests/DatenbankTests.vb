@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Data.SQLite
 
 ''' <summary>
-''' Issue 6: die Vorlage NEW_DATA, die Einrichtung der Datenbank durch die Dialoge des Programms und
+''' Die Vorlage NEW_DATA, die Einrichtung der Datenbank durch die Dialoge des Programms und
 ''' DB_Update über einer Datenbank aus der Vorlage, wie MDI_Load und das Menü Datenbank > Update es
 ''' ausführen (die Daten bleiben, das Schema ist schon aktuell).
 ''' </summary>

@@ -2,7 +2,7 @@ Imports System.Globalization
 Imports System.Text.RegularExpressions
 
 ''' <summary>
-''' Drucken (issue 3): die offenen Posten, deren Tabelle über mehrere Seiten läuft, aus der Vorschau
+''' Drucken: die offenen Posten, deren Tabelle über mehrere Seiten läuft, aus der Vorschau
 ''' auf den Drucker gegeben, den .ci/run einrichtet (CUPS-PDF, Ausgabe in ~/PDF), und Seite für Seite
 ''' gelesen (pdftotext -bbox aus poppler-utils, das der PDF-Drucker mitbringt).
 ''' </summary>

@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Reflection
 
 ''' <summary>
-''' Issue 11, Email: Konto, schreiben, senden (MDI.SendeEmail), abholen (MDI.EmpfangeEmails), lesen,
+''' Email: Konto, schreiben, senden (MDI.SendeEmail), abholen (MDI.EmpfangeEmails), lesen,
 ''' antworten, weiterleiten, verschieben, löschen, Entwürfe, Signaturen, drucken. Die Tests beginnen
 ''' hinter der Lizenzprüfung dort, wohin bgw_email_DoWork verzweigt; Mailserver ist der Testmailserver.
 ''' </summary>

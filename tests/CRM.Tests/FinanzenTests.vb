@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports CRM
 
 ''' <summary>
-''' Issue 16: Posten, Rechnung, automatische Posten, Artikelbestand, Kassenbuch, hinter der
+''' Posten, Rechnung, automatische Posten, Artikelbestand, Kassenbuch, hinter der
 ''' Lizenzprüfung auf einer SQLite-Testdatenbank.
 ''' </summary>
 Public Class FinanzenTests

@@ -1,7 +1,7 @@
 Imports WeifenLuo.WinFormsUI.Docking
 
 ''' <summary>
-''' Pferde (issue 13) hinter der Lizenzprüfung: ein Pferd anlegen, in seiner Kategorie und per Suche
+''' Pferde hinter der Lizenzprüfung: ein Pferd anlegen, in seiner Kategorie und per Suche
 ''' finden, in der Karte öffnen, ändern und löschen; Impfung im Reiter; Box im Stallplan;
 ''' Medikation im Bestandsbuch.
 ''' </summary>

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 14: die Terminfenster (allgemein, Ausbildung, Reitstunde, Turnier), die Paarung von
+''' Die Terminfenster (allgemein, Ausbildung, Reitstunde, Turnier), die Paarung von
 ''' Reitschülern und Pferden, der Wochenplaner mit Feiertagen und Geburtstagen und der Kalender.
 ''' </summary>
 Public Class TermineTests
