@@ -100,7 +100,7 @@ Partial Public Class MDI
     End Sub
 
     Private Sub PlugInManagerToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PlugInManagerToolStripMenuItem.Click
-        Dim f As New MangaPluginForm()
+        Dim f As New ManagePluginForm()
         f.ShowPlugins()
         ' We can use ShowDialog here, but in order to make sure 
         ' other plugins can run, Show is an alternative.

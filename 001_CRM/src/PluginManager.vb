@@ -175,7 +175,7 @@ Public Class PluginManager
         End Try
 
     End Sub
-    Public Sub StartSelctedPlugin(ID As Integer)
+    Public Sub StartSelectedPlugin(ID As Integer)
         GetPlugins()
         Dim menuListItem As List(Of ToolStripMenuItem) = New List(Of ToolStripMenuItem)()
         Dim menuItem As ToolStripMenuItem = Nothing
@@ -232,7 +232,7 @@ Public Class PluginManager
         Next
         Return False
     End Function
-    Public Function StartSelctedTabPlugin(ID As Integer, custom As TabControl) As TabControl
+    Public Function StartSelectedTabPlugin(ID As Integer, custom As TabControl) As TabControl
         GetPlugins()
         Dim menuListItem As List(Of ToolStripMenuItem) = New List(Of ToolStripMenuItem)()
         Dim menuItem As ToolStripMenuItem = Nothing
@@ -262,7 +262,7 @@ Public Class PluginManager
 
         Return custom
     End Function
-    Public Function StartSelctedPanelPlugin(ID As Integer, custom As Panel) As Panel
+    Public Function StartSelectedPanelPlugin(ID As Integer, custom As Panel) As Panel
         GetPlugins()
         Dim menuListItem As List(Of ToolStripMenuItem) = New List(Of ToolStripMenuItem)()
         Dim menuItem As ToolStripMenuItem = Nothing
@@ -358,7 +358,7 @@ Public Class PluginManager
         End If
         Return pgc
     End Function
-    Public Function IsCompatiblePlusgin(path As String) As PluginContainer
+    Public Function IsCompatiblePlugin(path As String) As PluginContainer
         If System.IO.Directory.Exists(path) Then
             Dim files = System.IO.Directory.GetFiles(path, "*.dll")
             Dim i As Integer = 0

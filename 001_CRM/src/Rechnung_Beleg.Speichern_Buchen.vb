@@ -232,7 +232,7 @@ Partial Public Class Rechnung_Beleg
             If plugins.Count > 0 Then
                 ' The plugin must receive this invoice's ID before it is started.
                 PluginManager.Instance.SetIdentID(ID_Rechnung)
-                PluginManager.Instance.StartSelctedPlugin(7999)
+                PluginManager.Instance.StartSelectedPlugin(7999)
             Else
                 Dim dr As New Drucken_Rechnung_Beleg
                 ' The report maker is attached and given the invoice ID before the preview shows
@@ -332,7 +332,7 @@ Partial Public Class Rechnung_Beleg
         Dim plugins As List(Of ToolStripMenuItem) = PluginManager.Instance.GetPluginManuItemList(7999)  'Rechungsdruck als Plugin laden
         If plugins.Count > 0 Then
             PluginManager.Instance.SetIdentID(ID_Rechnung)
-            PluginManager.Instance.StartSelctedPlugin(7999)
+            PluginManager.Instance.StartSelectedPlugin(7999)
         Else
             Dim dr As New Drucken_Rechnung_Beleg
             ReportDocument_Rechnung_Beleg.ReportMaker = dr

@@ -22,7 +22,7 @@ Public Class PluginTests
         Dim Hauptfenster As CRM.MDI = CRM.My.MyProject.Forms.MDI
         Dim Ordner As String = Nothing
         Try
-            Using Verwaltung As New CRM.MangaPluginForm
+            Using Verwaltung As New CRM.ManagePluginForm
                 Verwaltung.ShowPlugins()
                 Verwaltung.Show()
                 Dim Liste As DataGridView = Verwaltung.DataGridView_Plugins

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class MangaPluginForm
+Partial Class ManagePluginForm
     Inherits System.Windows.Forms.Form
 
     'Das Formular überschreibt den Löschvorgang, um die Komponentenliste zu bereinigen.
@@ -110,7 +110,7 @@ Partial Class MangaPluginForm
         Me.Button_Schliessen.Text = "Schließen"
         Me.Button_Schliessen.UseVisualStyleBackColor = True
         '
-        'MangaPluginForm
+        'ManagePluginForm
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
@@ -121,7 +121,7 @@ Partial Class MangaPluginForm
         Me.Controls.Add(Me.Button_Installieren)
         Me.Controls.Add(Me.DataGridView_Plugins)
         Me.MinimizeBox = False
-        Me.Name = "MangaPluginForm"
+        Me.Name = "ManagePluginForm"
         Me.ShowIcon = False
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent

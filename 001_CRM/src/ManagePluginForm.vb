@@ -4,7 +4,7 @@ Imports System.IO
 ''' Extras > PlugIn Manager: zeigt die installierten Plugins (PluginConfig.xml), installiert ein Plugin
 ''' (DLL oder ZIP-Archiv) in seinen Ordner unter PluginManager.PluginPath und entfernt Plugins.
 ''' </summary>
-Public Class MangaPluginForm
+Public Class ManagePluginForm
 
     ''' <summary>Liest die installierten Plugins neu ein und listet sie</summary>
     Public Sub ShowPlugins()
@@ -17,7 +17,7 @@ Public Class MangaPluginForm
 
     ''' <summary>
     ''' Entpackt oder kopiert das gewählte Plugin in einen neuen Ordner unter PluginUnzipPath (MDI_Load
-    ''' leert ihn beim Start), prüft es mit IsCompatiblePlusgin, kopiert es in seinen Plugin-Ordner und
+    ''' leert ihn beim Start), prüft es mit IsCompatiblePlugin, kopiert es in seinen Plugin-Ordner und
     ''' schreibt die PluginConfig.xml.
     ''' </summary>
     Private Sub Button_Installieren_Click(sender As Object, e As EventArgs) Handles Button_Installieren.Click
@@ -32,7 +32,7 @@ Public Class MangaPluginForm
                 Else
                     File.Copy(Auswahl.FileName, Path.Combine(Entpackt, Path.GetFileName(Auswahl.FileName)))
                 End If
-                Dim Plugin As PluginContainer = Manager.IsCompatiblePlusgin(Entpackt)
+                Dim Plugin As PluginContainer = Manager.IsCompatiblePlugin(Entpackt)
                 If Plugin IsNot Nothing Then
                     Dim Ordner As String = Path.GetDirectoryName(Plugin.Path)
                     Directory.CreateDirectory(Ordner)
