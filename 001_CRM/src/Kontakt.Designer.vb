@@ -214,7 +214,7 @@ Partial Class Kontakt
         Me.Label25 = New System.Windows.Forms.Label
         Me.ComboBox_Kurzwahl = New System.Windows.Forms.ComboBox
         Me.Label24 = New System.Windows.Forms.Label
-        Me.Button_Bestand_Akuallisieren = New System.Windows.Forms.Button
+        Me.Button_Bestand_Aktualisieren = New System.Windows.Forms.Button
         Me.Panel1 = New System.Windows.Forms.Panel
         Me.ReportDocument_offene_Posten = New ReportPrinting.ReportDocument
         Me.ReportDocument_erledigte_Posten = New ReportPrinting.ReportDocument
@@ -2321,7 +2321,7 @@ Partial Class Kontakt
         Me.SplitContainer1.Panel2.Controls.Add(Me.Label25)
         Me.SplitContainer1.Panel2.Controls.Add(Me.ComboBox_Kurzwahl)
         Me.SplitContainer1.Panel2.Controls.Add(Me.Label24)
-        Me.SplitContainer1.Panel2.Controls.Add(Me.Button_Bestand_Akuallisieren)
+        Me.SplitContainer1.Panel2.Controls.Add(Me.Button_Bestand_Aktualisieren)
         Me.SplitContainer1.Size = New System.Drawing.Size(1100, 787)
         Me.SplitContainer1.SplitterDistance = 220
         Me.SplitContainer1.TabIndex = 54
@@ -2406,14 +2406,14 @@ Partial Class Kontakt
         Me.Label24.TabIndex = 121
         Me.Label24.Text = "Anzeige von"
         '
-        'Button_Bestand_Akuallisieren
+        'Button_Bestand_Aktualisieren
         '
-        Me.Button_Bestand_Akuallisieren.Image = My.Resources.Resources.arrow_refresh
-        Me.Button_Bestand_Akuallisieren.Location = New System.Drawing.Point(284, 325)
-        Me.Button_Bestand_Akuallisieren.Name = "Button_Bestand_Akuallisieren"
-        Me.Button_Bestand_Akuallisieren.Size = New System.Drawing.Size(23, 23)
-        Me.Button_Bestand_Akuallisieren.TabIndex = 120
-        Me.Button_Bestand_Akuallisieren.UseVisualStyleBackColor = True
+        Me.Button_Bestand_Aktualisieren.Image = My.Resources.Resources.arrow_refresh
+        Me.Button_Bestand_Aktualisieren.Location = New System.Drawing.Point(284, 325)
+        Me.Button_Bestand_Aktualisieren.Name = "Button_Bestand_Aktualisieren"
+        Me.Button_Bestand_Aktualisieren.Size = New System.Drawing.Size(23, 23)
+        Me.Button_Bestand_Aktualisieren.TabIndex = 120
+        Me.Button_Bestand_Aktualisieren.UseVisualStyleBackColor = True
         '
         'Panel1
         '

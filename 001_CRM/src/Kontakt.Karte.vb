@@ -219,7 +219,7 @@ Partial Public Class Kontakt
         Zeitraum_setzen(DateTimePicker_Von.Value, -1)
     End Sub
 
-    Private Sub Posten_Filter_geändert(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox_nur_offene_Posten.CheckedChanged, Comboox_Auswahl.SelectedIndexChanged, Button_Bestand_Akuallisieren.Click
+    Private Sub Posten_Filter_geändert(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox_nur_offene_Posten.CheckedChanged, Comboox_Auswahl.SelectedIndexChanged, Button_Bestand_Aktualisieren.Click
         If ID_Kontakt <> Nothing Then KontaktePosten()
     End Sub
 

@@ -69,7 +69,7 @@ Partial Public Class Kontakt
     Friend WithEvents Label25 As System.Windows.Forms.Label
     Friend WithEvents ComboBox_Kurzwahl As System.Windows.Forms.ComboBox
     Friend WithEvents Label24 As System.Windows.Forms.Label
-    Friend WithEvents Button_Bestand_Akuallisieren As System.Windows.Forms.Button
+    Friend WithEvents Button_Bestand_Aktualisieren As System.Windows.Forms.Button
 
     ''' <summary>
     ''' Until code assigns them, Boolean fields start as False, Integer fields as 0 and String

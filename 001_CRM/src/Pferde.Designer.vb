@@ -195,7 +195,7 @@ Partial Class Pferde
         Me.Label24 = New System.Windows.Forms.Label()
         Me.DateTimePicker_Von = New System.Windows.Forms.DateTimePicker()
         Me.DateTimePicker_Bis = New System.Windows.Forms.DateTimePicker()
-        Me.Button_Bestand_Akuallisieren = New System.Windows.Forms.Button()
+        Me.Button_Bestand_Aktualisieren = New System.Windows.Forms.Button()
         Me.Label25 = New System.Windows.Forms.Label()
         Me.TabControl2 = New System.Windows.Forms.TabControl()
         Me.ContextMenuStrip_Posten = New System.Windows.Forms.ContextMenuStrip(Me.components)

@@ -94,14 +94,14 @@ Partial Class Pferde
         DateTimePicker_Bis.Size = New System.Drawing.Size(82, 20)
         DateTimePicker_Bis.TabIndex = 114
         '
-        'Button_Bestand_Akuallisieren
+        'Button_Bestand_Aktualisieren
         '
-        Button_Bestand_Akuallisieren.Image = My.Resources.Resources.arrow_refresh
-        Button_Bestand_Akuallisieren.Location = New System.Drawing.Point(287, 309)
-        Button_Bestand_Akuallisieren.Name = "Button_Bestand_Akuallisieren"
-        Button_Bestand_Akuallisieren.Size = New System.Drawing.Size(23, 23)
-        Button_Bestand_Akuallisieren.TabIndex = 112
-        Button_Bestand_Akuallisieren.UseVisualStyleBackColor = True
+        Button_Bestand_Aktualisieren.Image = My.Resources.Resources.arrow_refresh
+        Button_Bestand_Aktualisieren.Location = New System.Drawing.Point(287, 309)
+        Button_Bestand_Aktualisieren.Name = "Button_Bestand_Aktualisieren"
+        Button_Bestand_Aktualisieren.Size = New System.Drawing.Size(23, 23)
+        Button_Bestand_Aktualisieren.TabIndex = 112
+        Button_Bestand_Aktualisieren.UseVisualStyleBackColor = True
         '
         'Label25
         '

@@ -467,7 +467,7 @@ Partial Class Pferde
         Me.SplitContainer1.Panel2.Controls.Add(Me.Button_zurück)
         Me.SplitContainer1.Panel2.Controls.Add(Me.Label25)
         Me.SplitContainer1.Panel2.Controls.Add(Me.Label24)
-        Me.SplitContainer1.Panel2.Controls.Add(Me.Button_Bestand_Akuallisieren)
+        Me.SplitContainer1.Panel2.Controls.Add(Me.Button_Bestand_Aktualisieren)
         Me.SplitContainer1.Panel2.Controls.Add(Me.DateTimePicker_Bis)
         Me.SplitContainer1.Panel2.Controls.Add(Me.ComboBox_Kurzwahl)
         Me.SplitContainer1.Size = New System.Drawing.Size(1074, 596)

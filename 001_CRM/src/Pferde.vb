@@ -214,7 +214,7 @@ Partial Public Class Pferde
     ''' </summary>
     Friend WithEvents DateTimePicker_Von As System.Windows.Forms.DateTimePicker
     Friend WithEvents DateTimePicker_Bis As System.Windows.Forms.DateTimePicker
-    Friend WithEvents Button_Bestand_Akuallisieren As System.Windows.Forms.Button
+    Friend WithEvents Button_Bestand_Aktualisieren As System.Windows.Forms.Button
     Friend WithEvents Label25 As System.Windows.Forms.Label
     Friend WithEvents ToolStripButton_NeuerPosten As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator

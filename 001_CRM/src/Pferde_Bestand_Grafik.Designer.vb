@@ -36,7 +36,7 @@ Partial Class Pferde_Bestand_Grafik
         Me.Label2 = New System.Windows.Forms.Label()
         Me.ComboBox_Auswahl_Kathegorie = New System.Windows.Forms.ComboBox()
         Me.Label3 = New System.Windows.Forms.Label()
-        Me.Button_Bestand_Akuallisieren = New System.Windows.Forms.Button()
+        Me.Button_Bestand_Aktualisieren = New System.Windows.Forms.Button()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.Panel1 = New System.Windows.Forms.Panel()
         Me.Button_Drucken_alle = New System.Windows.Forms.Button()
@@ -177,14 +177,14 @@ Partial Class Pferde_Bestand_Grafik
         Me.Label3.TabIndex = 54
         Me.Label3.Text = "Y"
         '
-        'Button_Bestand_Akuallisieren
+        'Button_Bestand_Aktualisieren
         '
-        Me.Button_Bestand_Akuallisieren.Image = My.Resources.Resources.arrow_refresh
-        Me.Button_Bestand_Akuallisieren.Location = New System.Drawing.Point(282, 7)
-        Me.Button_Bestand_Akuallisieren.Name = "Button_Bestand_Akuallisieren"
-        Me.Button_Bestand_Akuallisieren.Size = New System.Drawing.Size(23, 23)
-        Me.Button_Bestand_Akuallisieren.TabIndex = 57
-        Me.Button_Bestand_Akuallisieren.UseVisualStyleBackColor = True
+        Me.Button_Bestand_Aktualisieren.Image = My.Resources.Resources.arrow_refresh
+        Me.Button_Bestand_Aktualisieren.Location = New System.Drawing.Point(282, 7)
+        Me.Button_Bestand_Aktualisieren.Name = "Button_Bestand_Aktualisieren"
+        Me.Button_Bestand_Aktualisieren.Size = New System.Drawing.Size(23, 23)
+        Me.Button_Bestand_Aktualisieren.TabIndex = 57
+        Me.Button_Bestand_Aktualisieren.UseVisualStyleBackColor = True
         '
         'Label1
         '
@@ -211,7 +211,7 @@ Partial Class Pferde_Bestand_Grafik
         Me.Panel1.Controls.Add(Me.ComboBox_Auswahl_Kathegorie)
         Me.Panel1.Controls.Add(Me.Label3)
         Me.Panel1.Controls.Add(Me.Label1)
-        Me.Panel1.Controls.Add(Me.Button_Bestand_Akuallisieren)
+        Me.Panel1.Controls.Add(Me.Button_Bestand_Aktualisieren)
         Me.Panel1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.Panel1.Location = New System.Drawing.Point(0, 0)
         Me.Panel1.Name = "Panel1"
@@ -398,7 +398,7 @@ Partial Class Pferde_Bestand_Grafik
     Friend WithEvents BearbeitenToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ImageList_Kontaktliste As ImageList
     Friend WithEvents Label3 As Label
-    Friend WithEvents Button_Bestand_Akuallisieren As Button
+    Friend WithEvents Button_Bestand_Aktualisieren As Button
     Friend WithEvents Label1 As Label
     Friend WithEvents ReportDocument_Bestand As ReportPrinting.ReportDocument
     Friend WithEvents ComboBox_Auswahl_Kathegorie As ComboBox

@@ -126,7 +126,7 @@ Public Class Pferde_Bestand_Grafik
 
     End Function
 
-    Private Sub Button_Bestand_Akuallisieren_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Bestand_Akuallisieren.Click
+    Private Sub Button_Bestand_Aktualisieren_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Bestand_Aktualisieren.Click
         Raster_erstellen()
     End Sub
     Private Sub ComboBox_Auswahl_Kathegorie_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox_Auswahl_Kathegorie.SelectedIndexChanged

@@ -58,7 +58,7 @@ Public Class Pferde_Training_Lot_Board
         Raster_erstellen_neu()
         Timer_Refresh.Start()
     End Sub
-    Private Sub Button_Bestand_Akuallisieren_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Bestand_Akuallisieren.Click
+    Private Sub Button_Bestand_Aktualisieren_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Bestand_Aktualisieren.Click
         Raster_erstellen_neu()
     End Sub
     ''' <summary>

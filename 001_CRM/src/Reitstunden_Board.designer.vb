@@ -33,7 +33,7 @@ Partial Class Reitstunden_Board
         Me.Button1 = New System.Windows.Forms.Button()
         Me.DataGridView4 = New System.Windows.Forms.DataGridView()
         Me.ImageList_Kontaktliste = New System.Windows.Forms.ImageList(Me.components)
-        Me.Button_Bestand_Akuallisieren = New System.Windows.Forms.Button()
+        Me.Button_Bestand_Aktualisieren = New System.Windows.Forms.Button()
         Me.Panel1 = New System.Windows.Forms.Panel()
         Me.Button_Editieren = New System.Windows.Forms.Button()
         Me.Button_Trainingsplan = New System.Windows.Forms.Button()
@@ -158,14 +158,14 @@ Partial Class Reitstunden_Board
         Me.ImageList_Kontaktliste.Images.SetKeyName(0, "folder_user.png")
         Me.ImageList_Kontaktliste.Images.SetKeyName(1, "folder.png")
         '
-        'Button_Bestand_Akuallisieren
+        'Button_Bestand_Aktualisieren
         '
-        Me.Button_Bestand_Akuallisieren.Image = My.Resources.Resources.arrow_refresh
-        Me.Button_Bestand_Akuallisieren.Location = New System.Drawing.Point(340, 8)
-        Me.Button_Bestand_Akuallisieren.Name = "Button_Bestand_Akuallisieren"
-        Me.Button_Bestand_Akuallisieren.Size = New System.Drawing.Size(23, 23)
-        Me.Button_Bestand_Akuallisieren.TabIndex = 57
-        Me.Button_Bestand_Akuallisieren.UseVisualStyleBackColor = True
+        Me.Button_Bestand_Aktualisieren.Image = My.Resources.Resources.arrow_refresh
+        Me.Button_Bestand_Aktualisieren.Location = New System.Drawing.Point(340, 8)
+        Me.Button_Bestand_Aktualisieren.Name = "Button_Bestand_Aktualisieren"
+        Me.Button_Bestand_Aktualisieren.Size = New System.Drawing.Size(23, 23)
+        Me.Button_Bestand_Aktualisieren.TabIndex = 57
+        Me.Button_Bestand_Aktualisieren.UseVisualStyleBackColor = True
         '
         'Panel1
         '
@@ -179,7 +179,7 @@ Partial Class Reitstunden_Board
         Me.Panel1.Controls.Add(Me.Button_Drucken)
         Me.Panel1.Controls.Add(Me.CheckBox_Editieren)
         Me.Panel1.Controls.Add(Me.SplitContainer1)
-        Me.Panel1.Controls.Add(Me.Button_Bestand_Akuallisieren)
+        Me.Panel1.Controls.Add(Me.Button_Bestand_Aktualisieren)
         Me.Panel1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.Panel1.Location = New System.Drawing.Point(0, 0)
         Me.Panel1.Name = "Panel1"
@@ -492,7 +492,7 @@ Partial Class Reitstunden_Board
     Friend WithEvents DateiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents BearbeitenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ImageList_Kontaktliste As System.Windows.Forms.ImageList
-    Friend WithEvents Button_Bestand_Akuallisieren As System.Windows.Forms.Button
+    Friend WithEvents Button_Bestand_Aktualisieren As System.Windows.Forms.Button
     Friend WithEvents ReportDocument_Bestand As ReportPrinting.ReportDocument
     Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
     Friend WithEvents CheckBox_Editieren As System.Windows.Forms.CheckBox

@@ -369,7 +369,7 @@ Public Class Reitstunden_Board
 
 #Region "Button + Datum"
 
-    Private Sub Button_Bestand_Akuallisieren_Click(sender As System.Object, e As System.EventArgs) Handles Button_Bestand_Akuallisieren.Click
+    Private Sub Button_Bestand_Aktualisieren_Click(sender As System.Object, e As System.EventArgs) Handles Button_Bestand_Aktualisieren.Click
         Raster_erstellen_neu()
     End Sub
 

@@ -36,7 +36,7 @@ Partial Class Wiedervorlage
         Me.DateTimePicker_Von = New System.Windows.Forms.DateTimePicker()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.DateTimePicker_Bis = New System.Windows.Forms.DateTimePicker()
-        Me.Button_Bestand_Akuallisieren = New System.Windows.Forms.Button()
+        Me.Button_Bestand_Aktualisieren = New System.Windows.Forms.Button()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.ComboBox_Kurzwahl = New System.Windows.Forms.ComboBox()
         Me.Button_vor = New System.Windows.Forms.Button()
@@ -204,14 +204,14 @@ Partial Class Wiedervorlage
         Me.DateTimePicker_Bis.Size = New System.Drawing.Size(82, 20)
         Me.DateTimePicker_Bis.TabIndex = 56
         '
-        'Button_Bestand_Akuallisieren
+        'Button_Bestand_Aktualisieren
         '
-        Me.Button_Bestand_Akuallisieren.Image = My.Resources.Resources.arrow_refresh
-        Me.Button_Bestand_Akuallisieren.Location = New System.Drawing.Point(382, 9)
-        Me.Button_Bestand_Akuallisieren.Name = "Button_Bestand_Akuallisieren"
-        Me.Button_Bestand_Akuallisieren.Size = New System.Drawing.Size(23, 23)
-        Me.Button_Bestand_Akuallisieren.TabIndex = 57
-        Me.Button_Bestand_Akuallisieren.UseVisualStyleBackColor = True
+        Me.Button_Bestand_Aktualisieren.Image = My.Resources.Resources.arrow_refresh
+        Me.Button_Bestand_Aktualisieren.Location = New System.Drawing.Point(382, 9)
+        Me.Button_Bestand_Aktualisieren.Name = "Button_Bestand_Aktualisieren"
+        Me.Button_Bestand_Aktualisieren.Size = New System.Drawing.Size(23, 23)
+        Me.Button_Bestand_Aktualisieren.TabIndex = 57
+        Me.Button_Bestand_Aktualisieren.UseVisualStyleBackColor = True
         '
         'Label1
         '
@@ -261,7 +261,7 @@ Partial Class Wiedervorlage
         Me.Controls.Add(Me.Button_zurück)
         Me.Controls.Add(Me.DateTimePicker_Bis)
         Me.Controls.Add(Me.Label1)
-        Me.Controls.Add(Me.Button_Bestand_Akuallisieren)
+        Me.Controls.Add(Me.Button_Bestand_Aktualisieren)
         Me.Controls.Add(Me.DateTimePicker_Von)
         Me.Controls.Add(Me.Label3)
         Me.Controls.Add(Me.GroupBox_Postenliste)
@@ -295,7 +295,7 @@ Partial Class Wiedervorlage
     Friend WithEvents DateTimePicker_Von As System.Windows.Forms.DateTimePicker
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents DateTimePicker_Bis As System.Windows.Forms.DateTimePicker
-    Friend WithEvents Button_Bestand_Akuallisieren As System.Windows.Forms.Button
+    Friend WithEvents Button_Bestand_Aktualisieren As System.Windows.Forms.Button
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents ComboBox_Kurzwahl As System.Windows.Forms.ComboBox
     Friend WithEvents Button_vor As System.Windows.Forms.Button

@@ -202,7 +202,7 @@ Public Class Wiedervorlage
     End Function
 
 
-    Private Sub Button_Bestand_Akuallisieren_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Bestand_Akuallisieren.Click
+    Private Sub Button_Bestand_Aktualisieren_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Bestand_Aktualisieren.Click
         'Bestand aktualisieren
         If DateTimePicker_Bis.Value < DateTimePicker_Von.Value Then
             MessageBox.Show("Das Anfangsdatum muss kleiner als das Enddatum sein.", "Hinweis", MessageBoxButtons.OK, MessageBoxIcon.Warning)
