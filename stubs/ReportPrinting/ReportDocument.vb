@@ -1,5 +1,5 @@
 ' Stand-in for the report library ReportPrinting, which no registry serves. Written from the
-' callers in 001_CRM/src (the Drucken_* report makers and the forms holding ReportDocument
+' callers in CRM/src (the Drucken_* report makers and the forms holding ReportDocument
 ' components): a PrintDocument that has its IReportMaker build the report when printing or a
 ' preview starts, lays it out into pages and draws them.
 ' This file: the document, the maker interface, the enums and the layout plumbing.

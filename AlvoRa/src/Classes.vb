@@ -115,7 +115,7 @@ Public Class Lizenz
         End If
     End Function
 End Class
-' AlvoRa baut die AEScrypt des CRM (001_CRM/src/AEScrypt.vb, gleiches Verfahren, Schlüssel und Salz über
+' AlvoRa baut die AEScrypt des CRM (CRM/src/AEScrypt.vb, gleiches Verfahren, Schlüssel und Salz über
 ' Funktionen); diese Fassung bleibt unverändert stehen, aber außerhalb des Builds.
 #If Not ALVORA Then
 Public Class AEScrypt
