@@ -408,7 +408,7 @@ Public Class Email_schreiben
         Catch ex As Common.DbException
             MessageBox.Show(ex.Message, "Fehler bei Weiterleiten: Laden der Anhänge fehlgeschlagen.", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
             conn.Close()
         End Try
 

@@ -330,7 +330,7 @@ Public Class Email_lesen
             MessageBox.Show(ex.Message, "Fehler bei Weiterleiten: Laden der Anhänge fehlgeschlagen.", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
         Finally
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
             conn.Close()
         End Try
 
