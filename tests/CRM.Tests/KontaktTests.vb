@@ -89,6 +89,22 @@ Public Class KontaktTests
             Assert.Equal("J", SQL("SELECT SB4 FROM Kontakt WHERE ID_Kontakt = @p0", ID))
             Assert.Equal("Lüneburg", SQL("SELECT Ort FROM Kontakt WHERE ID_Kontakt = @p0", ID))
 
+            ' Ein Kontakt ohne Sprache und Rabatt (NULL) zeigt nicht die Werte des vorher gezeigten.
+            SQL("UPDATE Kontakt SET SB6 = 'EN', SB7 = '5' WHERE ID_Kontakt = @p0", ID)
+            SQL("INSERT INTO Kontakt (Status, Namen, Nachname) VALUES ('1', 'Leer, Ole', 'Leer')")
+            Dim Leer As Integer = CInt(SQL("SELECT MAX(ID_Kontakt) FROM Kontakt"))
+            SQL("UPDATE Kontakt SET Kontakt_ID = ID_Kontakt, SB6 = NULL, SB7 = NULL WHERE ID_Kontakt = @p0", Leer)
+            Karte.id(ID)
+            Karte.KontaktDetails()
+            Assert.Equal("5", Karte.TextBox_Rabatt.Text)
+            Karte.id(Leer)
+            Assert.Empty(Dialoge.Bedienen(Sub() Karte.KontaktDetails()))
+            Assert.Equal("", Karte.TextBox_Rabatt.Text)
+            Assert.Equal("", Karte.ComboBox_Sprachcode.Text)
+            SQL("DELETE FROM Kontakt WHERE ID_Kontakt = @p0", Leer)
+            Karte.id(ID)
+            Karte.KontaktDetails()
+
             Dialoge.Bedienen(Sub() Karte.ToolStripButton_Löschen.PerformClick(), Dialoge.Knopf("Yes", "Ja", "OK"))
             Assert.Equal(0L, SQL("SELECT count(*) FROM Kontakt WHERE ID_Kontakt = @p0", ID))
             Assert.True(Karte.IsDisposed)

@@ -269,6 +269,10 @@ Public Class TermineTests
         Assert.Equal("Springstunde", SQL("SELECT Betreff FROM Termine WHERE ID_Termine = @p0", ID))
         Assert.Equal(2, Stunde.DataGridView_Reitstunde.Rows.Count)
         Assert.Equal("Comet", Stunde.DataGridView_Reitstunde.Rows(0).Cells(3).Value)
+        ' Comet hat am Abend noch eine Stunde; zur Zeit der Stunde um 17:00 ist er trotzdem belegt.
+        SQL("INSERT INTO Termine (Betreff, Datum, DatumEnde, Zeit, ZeitEnde, UNIXTime, UNIXTimeEnde) SELECT 'Abendstunde', Datum, DatumEnde, '20:00', '21:00', UNIXTime, UNIXTimeEnde FROM Termine WHERE ID_Termine = @p0", ID)
+        SQL("INSERT INTO Kontakt_Termine (ID_Termine, ID_Kontakt, ID_Pferd) VALUES (@p0, @p1, @p2)", Anzahl("SELECT MAX(ID_Termine) FROM Termine"), Ben, Comet)
+        Assert.False(New CRM.TerminInfo().Termin_Is_Free("04.06.2025", "04.06.2025", "17:00", "18:00", Comet, True))
         Assert.False(Stunde.Button_RS_Hinzufügen.Enabled)
 
         ' Mit gebuchten Reitschülern lässt sich die Stunde nicht löschen.
