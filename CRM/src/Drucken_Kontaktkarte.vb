@@ -168,22 +168,22 @@ Public Class Drucken_Kontaktkarte
             If rowsFounds = True Then
                 While reader.Read()
 
-                    TextFirma1 = FeldText(reader.Item("Firma1"))
-                    TextFirma2 = FeldText(reader.Item("Firma2"))
-                    TextNachname = FeldText(reader.Item("Nachname"))
-                    TextVorname = FeldText(reader.Item("Vorname"))
-                    TextStrasse = FeldText(reader.Item("Strasse"))
-                    TextPLZ = FeldText(reader.Item("PLZ"))
-                    TextOrt = FeldText(reader.Item("Ort"))
-                    TextTelefon = FeldText(reader.Item("Telefon"))
-                    TextTelefon2 = FeldText(reader.Item("Telefon_2"))
-                    TextHandy = FeldText(reader.Item("Handy"))
-                    TextEmail = FeldText(reader.Item("Email"))
-                    TextEmail2 = FeldText(reader.Item("Email_2"))
-                    TextEmail3 = FeldText(reader.Item("Email_3"))
-                    TextHomepage = FeldText(reader.Item("Homepage"))
-                    TextGeburtstag = FeldText(reader.Item("Geburtstag"))
-                    RichTextKontaktBemerkung = FeldText(reader.Item("Bemerkung"))
+                    TextFirma1 = reader.Item("Firma1").ToString()
+                    TextFirma2 = reader.Item("Firma2").ToString()
+                    TextNachname = reader.Item("Nachname").ToString()
+                    TextVorname = reader.Item("Vorname").ToString()
+                    TextStrasse = reader.Item("Strasse").ToString()
+                    TextPLZ = reader.Item("PLZ").ToString()
+                    TextOrt = reader.Item("Ort").ToString()
+                    TextTelefon = reader.Item("Telefon").ToString()
+                    TextTelefon2 = reader.Item("Telefon_2").ToString()
+                    TextHandy = reader.Item("Handy").ToString()
+                    TextEmail = reader.Item("Email").ToString()
+                    TextEmail2 = reader.Item("Email_2").ToString()
+                    TextEmail3 = reader.Item("Email_3").ToString()
+                    TextHomepage = reader.Item("Homepage").ToString()
+                    TextGeburtstag = reader.Item("Geburtstag").ToString()
+                    RichTextKontaktBemerkung = reader.Item("Bemerkung").ToString()
 
                 End While
             End If
@@ -217,17 +217,17 @@ Public Class Drucken_Kontaktkarte
             If rowsFounds = True Then
                 While reader.Read()
 
-                    TextNachname = FeldText(reader.Item("Nachname"))
-                    TextVorname = FeldText(reader.Item("Vorname"))
-                    TextTelefon = FeldText(reader.Item("Telefon"))
-                    TextTelefon2 = FeldText(reader.Item("Telefon_2"))
-                    TextHandy = FeldText(reader.Item("Handy"))
-                    TextEmail = FeldText(reader.Item("Email"))
-                    TextEmail2 = FeldText(reader.Item("Email_2"))
-                    TextEmail3 = FeldText(reader.Item("Email_3"))
-                    TextHomepage = FeldText(reader.Item("Homepage"))
-                    TextGeburtstag = FeldText(reader.Item("Geburtstag"))
-                    RichTextKontaktBemerkung = FeldText(reader.Item("Bemerkung"))
+                    TextNachname = reader.Item("Nachname").ToString()
+                    TextVorname = reader.Item("Vorname").ToString()
+                    TextTelefon = reader.Item("Telefon").ToString()
+                    TextTelefon2 = reader.Item("Telefon_2").ToString()
+                    TextHandy = reader.Item("Handy").ToString()
+                    TextEmail = reader.Item("Email").ToString()
+                    TextEmail2 = reader.Item("Email_2").ToString()
+                    TextEmail3 = reader.Item("Email_3").ToString()
+                    TextHomepage = reader.Item("Homepage").ToString()
+                    TextGeburtstag = reader.Item("Geburtstag").ToString()
+                    RichTextKontaktBemerkung = reader.Item("Bemerkung").ToString()
 
                 End While
             End If
@@ -274,11 +274,6 @@ Public Class Drucken_Kontaktkarte
 
         End Try
 
-    End Function
-
-    Private Function FeldText(ByVal wert As Object) As String
-        If IsDBNull(wert) Then Return ""
-        Return CStr(wert)
     End Function
 
     Private Function GetDataBemerkungen() As DataView

@@ -30,11 +30,6 @@ Public Class OutlookDaten
         DatenbankString = dbIF.Datenbankstring()
     End Function
 
-    Private Function Feld(ByVal Spalte As String) As String
-        If IsDBNull(reader(Spalte)) Then Return ""
-        Return CStr(reader(Spalte))
-    End Function
-
 
     ''' <summary>
     ''' Deletes all Outlook contacts, then recreates one contact per row with Status 0 or 1 and
@@ -138,7 +133,7 @@ Public Class OutlookDaten
 
                                     contact.Birthday = Nothing
                                     Dim DatumString As String
-                                    DatumString = Feld("Geburtstag")
+                                    DatumString = reader("Geburtstag").ToString()
                                     ' Spaces are removed before parsing, so " 01. 02.1980" becomes
                                     ' "01.02.1980", which is 1 Feb 1980. Any other layout makes
                                     ' ParseExact throw and ends the whole import.
@@ -152,19 +147,19 @@ Public Class OutlookDaten
                                         contact.Birthday = DateTime.ParseExact(DatumString, "dd.MM.yyyy", Nothing)
                                     End If
                                     contact.CompanyName = Nothing
-                                    contact.LastName = Feld("Nachname")
-                                    contact.FirstName = Feld("Vorname")
+                                    contact.LastName = reader("Nachname").ToString()
+                                    contact.FirstName = reader("Vorname").ToString()
                                     contact.HomeAddressStreet = Nothing
                                     contact.HomeAddressPostalCode = Nothing
                                     contact.HomeAddressCity = Nothing
-                                    contact.HomeTelephoneNumber = Feld("Telefon")
-                                    contact.BusinessTelephoneNumber = Feld("Telefon_2")
-                                    contact.Home2TelephoneNumber = Feld("Handy")
-                                    contact.Email1Address = Feld("Email")
-                                    contact.Email2Address = Feld("Email_2")
-                                    contact.Email3Address = Feld("Email_3")
-                                    contact.WebPage = Feld("Homepage")
-                                    contact.Body = Feld("Bemerkung")
+                                    contact.HomeTelephoneNumber = reader("Telefon").ToString()
+                                    contact.BusinessTelephoneNumber = reader("Telefon_2").ToString()
+                                    contact.Home2TelephoneNumber = reader("Handy").ToString()
+                                    contact.Email1Address = reader("Email").ToString()
+                                    contact.Email2Address = reader("Email_2").ToString()
+                                    contact.Email3Address = reader("Email_3").ToString()
+                                    contact.WebPage = reader("Homepage").ToString()
+                                    contact.Body = reader("Bemerkung").ToString()
                                     ' Both database keys go into one field, separated by ";". For
                                     ' example, ID_Kontakt 12 and Kontakt_ID 345 give "12;345".
                                     contact.CustomerID = reader("ID_Kontakt") & ";" & reader("Kontakt_ID")
@@ -173,7 +168,7 @@ Public Class OutlookDaten
                                 Case 1 'zur weiteren Bearbeitung stehen lassen
                                     contact.Birthday = Nothing
                                     Dim DatumString As String
-                                    DatumString = Feld("Geburtstag")
+                                    DatumString = reader("Geburtstag").ToString()
                                     DatumString = DatumString.Replace(" ", "")
 
                                     If DatumString = "" Then
@@ -185,19 +180,19 @@ Public Class OutlookDaten
                                     ' Both parts are always joined, so two empty values still give
                                     ' a single space.
                                     contact.CompanyName = reader("Firma1") & " " & reader("Firma2")
-                                    contact.LastName = Feld("Nachname")
-                                    contact.FirstName = Feld("Vorname")
-                                    contact.HomeAddressStreet = Feld("Strasse")
-                                    contact.HomeAddressPostalCode = Feld("PLZ")
-                                    contact.HomeAddressCity = Feld("Ort")
-                                    contact.HomeTelephoneNumber = Feld("Telefon")
-                                    contact.BusinessTelephoneNumber = Feld("Telefon_2")
-                                    contact.Home2TelephoneNumber = Feld("Handy")
-                                    contact.Email1Address = Feld("Email")
-                                    contact.Email2Address = Feld("Email_2")
-                                    contact.Email3Address = Feld("Email_3")
-                                    contact.WebPage = Feld("Homepage")
-                                    contact.Body = Feld("Bemerkung")
+                                    contact.LastName = reader("Nachname").ToString()
+                                    contact.FirstName = reader("Vorname").ToString()
+                                    contact.HomeAddressStreet = reader("Strasse").ToString()
+                                    contact.HomeAddressPostalCode = reader("PLZ").ToString()
+                                    contact.HomeAddressCity = reader("Ort").ToString()
+                                    contact.HomeTelephoneNumber = reader("Telefon").ToString()
+                                    contact.BusinessTelephoneNumber = reader("Telefon_2").ToString()
+                                    contact.Home2TelephoneNumber = reader("Handy").ToString()
+                                    contact.Email1Address = reader("Email").ToString()
+                                    contact.Email2Address = reader("Email_2").ToString()
+                                    contact.Email3Address = reader("Email_3").ToString()
+                                    contact.WebPage = reader("Homepage").ToString()
+                                    contact.Body = reader("Bemerkung").ToString()
                                     contact.CustomerID = reader("ID_Kontakt") & ";" & reader("Kontakt_ID")
 
 
@@ -357,11 +352,11 @@ Public Class OutlookDaten
                             Dim Bis As String
 
                             Dim reminder As String
-                            reminder = Feld("Status")
+                            reminder = reader("Status").ToString()
 
                             Dim reminderchecker As String
 
-                            reminderchecker = Feld("Reminder")
+                            reminderchecker = reader("Reminder").ToString()
 
                             Dim Zeit = reader("Zeit")
                             Dim Zeitende = reader("Zeitende")
@@ -410,10 +405,10 @@ Public Class OutlookDaten
                             ' traced to its database row.
                             termin.BillingInformation = reader("ID_Termine")
 
-                            termin.Subject = Feld("Betreff")
+                            termin.Subject = reader("Betreff").ToString()
 
-                            termin.Location = Feld("Ort")
-                            termin.Body = Feld("Beschreibung")
+                            termin.Location = reader("Ort").ToString()
+                            termin.Body = reader("Beschreibung").ToString()
 
                             termin.Save()
                             Anzahl = Anzahl + 1
