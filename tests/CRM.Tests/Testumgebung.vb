@@ -88,9 +88,14 @@ Public Module Testumgebung
 
     ''' <summary>
     ''' Zeigt den Dockbereich des Hauptfensters in einem eigenen Fenster: das Hauptfenster bleibt ohne
-    ''' Lizenz verborgen, die Fenster im Dockbereich laden wie beim Anwender.
+    ''' Lizenz verborgen, die Fenster im Dockbereich laden wie beim Anwender. Fenster, die ein früherer
+    ''' Test im Hauptfenster angedockt ließ, werden vorher geschlossen: sichtbar würde etwa eine alte
+    ''' Druckvorschau ihren Bericht aus der neuen Datenbank zeichnen.
     ''' </summary>
     Public Function Dockbereich() As Form
+        For Each Inhalt In Testdatenbank.Hauptfenster.DockPanel_Standardansicht.Contents.ToList()
+            Inhalt.DockHandler.Form.Dispose()
+        Next
         Dim Fenster As New Form With {.Size = New Size(1400, 900)}
         Fenster.Controls.Add(Testdatenbank.Hauptfenster.DockPanel_Standardansicht)
         Fenster.Show()
