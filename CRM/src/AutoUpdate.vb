@@ -7,7 +7,7 @@ Public Class AutoUpdate
         Dim p As String = "&**#@!"
         Dim updatefile As String = "update.dat"
         Dim name = System.Reflection.Assembly.GetEntryAssembly().GetName.Name
-        Dim baseURL = "http://www.update.example/"
+        Dim baseURL = "https://www.update.example/"
         Dim urlname = baseURL & name & "/"
         Dim path = System.IO.Path.GetTempPath
         CommandLine = Replace(Command(), p, "")
@@ -48,7 +48,7 @@ Public Class AutoUpdate
         Dim p As String = "&**#@!"
         Dim updatefile As String = "update.dat"
         Dim name = System.Reflection.Assembly.GetEntryAssembly().GetName.Name
-        Dim baseURL = "http://www.update.example/"
+        Dim baseURL = "https://www.update.example/"
         Dim urlname = baseURL & name & "/"
 
         Dim path = System.IO.Path.GetTempPath
