@@ -591,9 +591,12 @@ Public Class Artikel_Karte
         End If
 
 
-        ' Both price fields must hold a number in the current culture's format, because CDbl
-        ' throws otherwise and this runs before the Try. "#0.#0" always prints two decimals, so
-        ' 12.5 becomes "12,50" under German culture.
+        ' Both price fields must hold a number in the current culture's format. "#0.#0" always
+        ' prints two decimals, so 12.5 becomes "12,50" under German culture.
+        If Not IsNumeric(TextBox_VK_brutto.Text) Or Not IsNumeric(TextBox_EK_brutto.Text) Then
+            MessageBox.Show("Bitte einen gültigen Preis eingeben.", "Hinweis", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
         Dim t_vk As String = CDbl(TextBox_VK_brutto.Text).ToString("#0.#0")
         Dim t_ek As String = CDbl(TextBox_EK_brutto.Text).ToString("#0.#0")
 
@@ -629,8 +632,7 @@ Public Class Artikel_Karte
                 MsgBox("Artikel wurde gespeichert!")
 
                 ' Clearing the flag here is the only thing that keeps the row: the Me.Close below
-                ' raises FormClosed, which would otherwise delete it. If the update fails or
-                ' changes no row, the flag stays True and the draft is removed.
+                ' raises FormClosed, which would otherwise delete it.
                 Artikel_Status = False
             End If
         Catch ex As Exception
@@ -640,8 +642,8 @@ Public Class Artikel_Karte
         End Try
 
         conn.Close()
-        ' The form closes whether or not the update succeeded.
-        Me.Close()
+        ' The form closes only after the update stored the row; otherwise the edits stay open.
+        If Rowaffected > 0 Then Me.Close()
     End Sub
 
     Private Sub ToolStripButton_Neu_Click(sender As Object, e As EventArgs) Handles ToolStripButton_Neu.Click
@@ -656,7 +658,7 @@ Public Class Artikel_Karte
     Private Sub Artikel_Karte_neu_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         ' Artikel_Status is True only while the row was inserted by Neuer_Artikel or
         ' Kopiere_Artikel and has not been saved. Closing the form in that state deletes the row,
-        ' and this includes Abbrechen and the close that follows a failed save.
+        ' and this includes Abbrechen.
         If Artikel_Status = True Then 'und kein Speichern vorher
             'Löschen des leeren Datensatzes, wenn Formular ohne Speichern beendet wurde
 
@@ -689,9 +691,9 @@ Public Class Artikel_Karte
         'Neuberechnung VK brutto
         Dim I_Math As New PostenInfo
         Dim VK_brutto As Double
+        ' A rate of "Bitte wählen..." or a non-numeric price leaves the fields as they are.
+        If Not IsNumeric(TextBox_VK_Netto.Text) Or Not IsNumeric(ComboBox_Mwst.Text) Then Exit Sub
         Dim VK_netto As Double = CDbl(TextBox_VK_Netto.Text)
-        ' There is no Try in this handler. A rate of "Bitte wählen..." or a non-numeric price
-        ' makes CDbl throw when the field is left.
         Dim VK_MwSt As Double = CDbl(ComboBox_Mwst.Text)
 
         TextBox_VK_Netto.Text = VK_netto.ToString("#0.#0")
@@ -708,8 +710,8 @@ Public Class Artikel_Karte
     Private Sub TextBox_VK_brutto_Leave(sender As Object, e As EventArgs) Handles TextBox_VK_brutto.Leave
         'Neuberechnung VK netto
         Dim I_Math As New PostenInfo
-        ' The same rule applies here: brutto text and rate must both parse, or leaving the field
-        ' throws.
+        ' The same rule applies here: brutto text and rate must both parse.
+        If Not IsNumeric(TextBox_VK_brutto.Text) Or Not IsNumeric(ComboBox_Mwst.Text) Then Exit Sub
         Dim VK_brutto As Double = CDbl(TextBox_VK_brutto.Text)
         Dim VK_netto As Double
         Dim VK_MwSt As Double = CDbl(ComboBox_Mwst.Text)

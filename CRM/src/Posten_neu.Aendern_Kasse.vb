@@ -36,7 +36,7 @@ Partial Public Class Posten_neu
             Temp_Rechnung = "J"
         End If
 
-        Set_Rabat()
+        If Not Set_Rabat() Then Exit Sub
 
 
         conn.ConnectionString = DatenbankString

@@ -171,7 +171,7 @@ Partial Public Class Posten_neu
             Exit Sub
         End If
 
-        Set_Rabat()
+        If Not Set_Rabat() Then Exit Sub
         Dim Datum As Date = DateTimePicker_Buchung.Value.Date
         Dim Typ As Integer = If(Postentyp = 0, 3, Postentyp)
         Dim ID_Artikel As Integer = CInt(Val(CStr(Button_Artikel_wählen.Tag)))

@@ -130,11 +130,11 @@ Partial Public Class Posten_neu
                 RBNetto_gesamt = CStr(0)
                 RBBrutto_gesamt = CStr(0)
             End If
-
+            Return True
         Catch ex As Exception
-            ' Any non-numeric field aborts the calculation here. The fields already assigned keep
-            ' their new values.
+            ' Any non-numeric field aborts the calculation here, and the caller does not save.
             MessageBox.Show(ex.Message, "Fehler: Posten_Neu - Set_Rabatt", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Return False
         End Try
     End Function
     ''' <summary>

@@ -119,12 +119,18 @@ Partial Public Class Rechnung_Beleg
             c = cmd.ExecuteNonQuery()
             ' RechnungStatus is reset only when a row was actually updated.
             If c > 0 Then RechnungStatus = False
+            Beleg_gespeichert = c > 0
         Catch p As Exception
             MessageBox.Show(p.Message, "Fehler: Funktion Rechnung speichern", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
             conn.Close()
         End Try
         conn.Close()
+        ' A header that was not stored keeps the window open with its edits.
+        If Not Beleg_gespeichert Then
+            MDI.LadeMandantVariablen(1) 'Vorgabemandant setzen
+            Exit Sub
+        End If
 
         ' The list of unbooked invoices is refreshed so it shows the saved header.
         Rechnungen_ungebucht.LadeRechnungenliste()
@@ -200,6 +206,8 @@ Partial Public Class Rechnung_Beleg
 
         'Alle Positionen Speichern
         ToolStripButton_Beleg_speichern.PerformClick()
+        ' Only a stored header is booked.
+        If Not Beleg_gespeichert Then Exit Sub
 
         'Rechnung buchen und ID-Rechnung ändern
 

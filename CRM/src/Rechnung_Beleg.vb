@@ -48,6 +48,7 @@ Partial Public Class Rechnung_Beleg
     ''' </summary>
     Public ID_Rechnung As String = CStr(0)
     Private RechnungStatus As Boolean = False
+    Private Beleg_gespeichert As Boolean = False
     Private Status As Integer
     Private Last_change_at_open As String
     Private rInfo As New RechnungInfo

@@ -71,13 +71,20 @@ Public Class FinanzenTests
     <Fact>
     Public Sub Posten_ohne_Zahlart_wird_nicht_gebucht()
         Using Anmelden()
+            Dim Kunde = Neuer_Kontakt("Muster")
             Dim p = Neuer_Posten_neu()
-            p.ComboBox_Kontakt.SelectedValue = Neuer_Kontakt("Muster")
+            p.ComboBox_Kontakt.SelectedValue = Kunde
             p.TextBox_VK_brutto.Text = "5,00"
             p.ComboBox_MwSt.Text = "7"
             p.ComboBox_Zahlart.SelectedIndex = 0
             Dim Titel = Dialoge.Bedienen(Sub() p.ToolStripButton_Buchen.PerformClick())
             Assert.Equal(1, Titel.Count)
+            Assert.Equal(0L, CLng(SQL("select count(*) from Posten")))
+            ' Ein leerer Rabatt bricht die Berechnung ab: gemeldet und nicht gebucht
+            p.ComboBox_Zahlart.SelectedValue = 3
+            p.TextBox_Rabatt.Text = ""
+            Titel = Dialoge.Bedienen(Sub() p.ToolStripButton_Buchen.PerformClick())
+            Assert.Equal({"Fehler: Posten_Neu - Set_Rabatt"}, Titel)
             Assert.Equal(0L, CLng(SQL("select count(*) from Posten")))
             p.Close()
         End Using
@@ -141,6 +148,36 @@ Public Class FinanzenTests
             Bezahlt.Close()
             Offen.Close()
             Journal.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Rechnung_ohne_gespeicherten_Beleg_bleibt_offen_und_ungebucht()
+        Using Anmelden()
+            Dim Kunde = Neuer_Kontakt("Muster")
+            Offener_Posten(Kunde, "Box März", "300,00")
+            Dim Beleg As New Rechnung_Beleg
+            Beleg.NeueRechnung()
+            Beleg.Show()
+            Beleg.ID_Kontakt = CStr(Kunde)
+            Beleg.Show_Kontakt_Data()
+            Beleg.Alle_Posten_Rechnung_zuweisen()
+            Dim ID = CInt(Beleg.ID_Rechnung)
+            Beleg.ComboBox_Zahlart.SelectedIndex = 3
+            Beleg.ComboBox_Lieferung.SelectedIndex = 1
+
+            ' Ohne das Recht, den Beleg zu ändern, wird er nicht gespeichert und darum nicht gebucht
+            Testdatenbank.Hauptfenster.RechteString(99) = "N"c
+            Assert.Equal({"Hinweis"}, Dialoge.Bedienen(Sub() Beleg.ToolStripButton_Rechnung_buchen.PerformClick()))
+            Testdatenbank.Hauptfenster.RechteString(99) = "J"c
+            Assert.Equal(0, New RechnungInfo().Get_Status_Int(ID))
+            Assert.False(Beleg.IsDisposed)
+
+            ' Hat ein anderer Benutzer den Beleg gelöscht, speichert "dennoch speichern" nichts: das Fenster bleibt offen
+            SQL("delete from Rechnung where ID_Rechnung = @p0", ID)
+            Assert.Equal({"Hinweis"}, Dialoge.Bedienen(Sub() Beleg.ToolStripButton_Beleg_speichern.PerformClick(), Dialoge.Knopf("Yes", "Ja")))
+            Assert.False(Beleg.IsDisposed)
+            Beleg.Close()
         End Using
     End Sub
 
@@ -264,6 +301,38 @@ Public Class FinanzenTests
             Dim Karte = Testdatenbank.Hauptfenster.DockPanel_Standardansicht.Contents.OfType(Of Artikel_Karte)().Last()
             Dialoge.Bedienen(Sub() Karte.ToolStripButton_Speichern.PerformClick())
             Assert.Equal({"1", CStr(Lieferant), "1"}, Abfrage("select Warengruppe,Lieferant,ID_Mandant from Artikel").Rows(0).ItemArray.Select(Function(w) w.ToString()))
+            Liste.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Artikelkarte_bleibt_bei_ungültigem_Preis_oder_gelöschtem_Artikel_offen()
+        Using Anmelden()
+            SQL("insert into Artikel (Bezeichnung_kurz,VK_Brutto,EK_Brutto,MwstSatz,Warengruppe,Lieferant,ID_Mandant) values ('Heu','9,00','6,00','7',1,0,1)")
+            Dim Liste As New Artikel_Liste
+            Liste.Show()
+            Zeile_klicken(Liste.DataGridView_Artikel, 0, True)
+            Dim Offen = Testdatenbank.Hauptfenster.DockPanel_Standardansicht.Contents
+            Dim Karte = Offen.OfType(Of Artikel_Karte)().Last()
+
+            ' Ohne MwSt-Satz lässt das Verlassen der Preisfelder die Preise stehen
+            Dim Satz = Karte.ComboBox_Mwst.SelectedIndex
+            Karte.ComboBox_Mwst.SelectedIndex = 0
+            For Each Feld In {Karte.TextBox_VK_Netto, Karte.TextBox_VK_brutto}
+                GetType(Control).GetMethod("OnLeave", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Feld, {EventArgs.Empty})
+            Next
+            Assert.Equal("9,00", Karte.TextBox_VK_brutto.Text)
+            Karte.ComboBox_Mwst.SelectedIndex = Satz
+
+            ' Ein Preis, der keine Zahl ist, wird gemeldet
+            Karte.TextBox_VK_brutto.Text = "neun"
+            Assert.Equal({"Hinweis"}, Dialoge.Bedienen(Sub() Karte.ToolStripButton_Speichern.PerformClick()))
+            Karte.TextBox_VK_brutto.Text = "9,50"
+            ' Hat ein anderer Benutzer den Artikel gelöscht, bleibt die Karte mit den Eingaben offen
+            SQL("delete from Artikel")
+            Assert.Empty(Dialoge.Bedienen(Sub() Karte.ToolStripButton_Speichern.PerformClick()))
+            Assert.Contains(Karte, Offen)
+            Karte.Close()
             Liste.Close()
         End Using
     End Sub
