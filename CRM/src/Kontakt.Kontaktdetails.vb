@@ -108,24 +108,25 @@ Partial Public Class Kontakt
             Kontakt_ID = (reader.Item("Kontakt_ID"))
 
             TextKontaktnummer.Text = reader.Item("ID_Kontakt")
-            TextFirma1.Text = reader.Item("Firma1")
-            TextFirma2.Text = reader.Item("Firma2")
-            TextNachname.Text = reader.Item("Nachname")
-            TextVorname.Text = reader.Item("Vorname")
+            ' An empty (NULL) column reads as "".
+            TextFirma1.Text = reader.Item("Firma1").ToString
+            TextFirma2.Text = reader.Item("Firma2").ToString
+            TextNachname.Text = reader.Item("Nachname").ToString
+            TextVorname.Text = reader.Item("Vorname").ToString
 
-            TextStrasse.Text = reader.Item("Strasse")
-            TextPLZ.Text = reader.Item("PLZ")
-            TextOrt.Text = reader.Item("Ort")
-            TextTelefon.Text = (reader.Item("Telefon"))
-            TextTelefon2.Text = (reader.Item("Telefon_2"))
-            TextHandy.Text = (reader.Item("Handy"))
-            TextEmail.Text = (reader.Item("Email"))
-            TextEmail2.Text = (reader.Item("Email_2"))
-            TextEmail3.Text = (reader.Item("Email_3"))
-            TextHomepage.Text = (reader.Item("Homepage"))
-            TextGeburtstag.Text = (reader.Item("Geburtstag"))
+            TextStrasse.Text = reader.Item("Strasse").ToString
+            TextPLZ.Text = reader.Item("PLZ").ToString
+            TextOrt.Text = reader.Item("Ort").ToString
+            TextTelefon.Text = reader.Item("Telefon").ToString
+            TextTelefon2.Text = reader.Item("Telefon_2").ToString
+            TextHandy.Text = reader.Item("Handy").ToString
+            TextEmail.Text = reader.Item("Email").ToString
+            TextEmail2.Text = reader.Item("Email_2").ToString
+            TextEmail3.Text = reader.Item("Email_3").ToString
+            TextHomepage.Text = reader.Item("Homepage").ToString
+            TextGeburtstag.Text = reader.Item("Geburtstag").ToString
 
-            RichTextKontaktBemerkung.Text = reader.Item("Bemerkung")
+            RichTextKontaktBemerkung.Text = reader.Item("Bemerkung").ToString
             Outlook = reader.Item("Outlook")
             Lieferant = reader.Item("Lieferant")
             SB3 = reader.Item("SB3")

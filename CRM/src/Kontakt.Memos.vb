@@ -15,6 +15,8 @@ Partial Public Class Kontakt
         ' lists only the contact's own memos.
         If auswahl = 1 Then strSQL = "SELECT  * FROM Memo where ID_Kontakt = " & idKontakt & " or Kontakt_ID = " & kontaktId & " order by UNIXTime desc;" Else strSQL = "SELECT  * FROM Memo where ID_Kontakt = " & idKontakt & " order by UNIXTime desc;"
 
+        ' ClearMemo may have bound the grid to a DataSet, whose rows cannot be cleared.
+        DataGridView3.DataSource = Nothing
         DataGridView3.Rows.Clear()
         ' Three columns match the three values added per row. Column 0 holds ID_Memo and is
         ' hidden.

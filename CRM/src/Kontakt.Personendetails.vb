@@ -72,7 +72,7 @@ Partial Public Class Kontakt
             Kontakt_ID = reader("Kontakt_ID")
             ' Only the exact value "J" counts as set; any other value, including lowercase "j",
             ' takes the Else branch. The same rule applies to every flag below.
-            Dim Sonderberechnung As String = reader("SB5")
+            Dim Sonderberechnung As String = reader("SB5").ToString
             If Sonderberechnung = "J" Then
                 CheckBoxBG.Checked = True
                 ' Spezifische Eigenschaften für Bereitstallung
@@ -88,13 +88,6 @@ Partial Public Class Kontakt
                 TextStrasse.Enabled = True
                 TextPLZ.Enabled = True
                 TextOrt.Enabled = True
-                ' Only this branch refills the company and address boxes. The Else branch disables
-                ' them without changing their text.
-                TextFirma1.Text = reader("Firma1")
-                TextFirma2.Text = reader("Firma2")
-                TextStrasse.Text = reader("Strasse")
-                TextPLZ.Text = reader("PLZ")
-                TextOrt.Text = reader("Ort")
             Else
                 TextFirma1.Enabled = False
                 TextFirma2.Enabled = False
@@ -108,28 +101,33 @@ Partial Public Class Kontakt
                 TextBox_Anteil.Visible = False
                 TextBox_Rabatt.Enabled = True
             End If
-            ' A DBNull in any of these columns throws, skips every later assignment and ends in
-            ' the outer Catch. The flag variables then stay Nothing.
+            ' Both branches show the company and address stored with the person. An empty
+            ' (NULL) column reads as "".
+            TextFirma1.Text = reader("Firma1").ToString
+            TextFirma2.Text = reader("Firma2").ToString
+            TextStrasse.Text = reader("Strasse").ToString
+            TextPLZ.Text = reader("PLZ").ToString
+            TextOrt.Text = reader("Ort").ToString
             TextKontaktnummer.Text = reader("ID_Kontakt")
-            TextNachname.Text = reader("Nachname")
-            TextVorname.Text = reader("Vorname")
-            TextTelefon.Text = reader("Telefon")
-            TextTelefon2.Text = reader("Telefon_2")
-            TextHandy.Text = reader("Handy")
-            TextEmail.Text = reader("Email")
-            TextEmail2.Text = reader("Email_2")
-            TextEmail3.Text = reader("Email_3")
-            TextHomepage.Text = reader("Homepage")
-            TextGeburtstag.Text = reader("Geburtstag")
-            RichTextKontaktBemerkung.Text = reader("Bemerkung")
-            TextBriefanrede.Text = reader("Briefanrede")
-            Mailing_Flag = reader("MailingFlag")
-            OutlookFlag = reader("Outlook")
-            Ermaessigt = reader("Ermaessigt")
-            Vereinsmitglied = reader("RV_Mitglied")
-            Einsteller = reader("SB3")
-            Reitschüler = reader("SB4")
-            Anteil = reader("SB8")
+            TextNachname.Text = reader("Nachname").ToString
+            TextVorname.Text = reader("Vorname").ToString
+            TextTelefon.Text = reader("Telefon").ToString
+            TextTelefon2.Text = reader("Telefon_2").ToString
+            TextHandy.Text = reader("Handy").ToString
+            TextEmail.Text = reader("Email").ToString
+            TextEmail2.Text = reader("Email_2").ToString
+            TextEmail3.Text = reader("Email_3").ToString
+            TextHomepage.Text = reader("Homepage").ToString
+            TextGeburtstag.Text = reader("Geburtstag").ToString
+            RichTextKontaktBemerkung.Text = reader("Bemerkung").ToString
+            TextBriefanrede.Text = reader("Briefanrede").ToString
+            Mailing_Flag = reader("MailingFlag").ToString
+            OutlookFlag = reader("Outlook").ToString
+            Ermaessigt = reader("Ermaessigt").ToString
+            Vereinsmitglied = reader("RV_Mitglied").ToString
+            Einsteller = reader("SB3").ToString
+            Reitschüler = reader("SB4").ToString
+            Anteil = reader("SB8").ToString
 
             ' SB1 is used as a list index, so a value outside the item range throws here. That
             ' also skips Zahlart and Anteil, which share this block.

@@ -232,6 +232,8 @@ Partial Public Class Kontakt_alt
         Else
             command = "SELECT  * FROM Memo where ID_Kontakt = " & ID_kontakt & " order by UNIXTime desc;"
         End If
+        ' ClearMemo may have bound the grid to a DataSet, whose rows cannot be cleared.
+        Me.DataGridView3.DataSource = Nothing
         Me.DataGridView3.Rows.Clear()
         Dim readerHasRows As Boolean
 

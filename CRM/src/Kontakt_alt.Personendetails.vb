@@ -44,20 +44,21 @@ Partial Public Class Kontakt_alt
             ID_Kontakt = reader("ID_Kontakt")
             Kontakt_ID = reader("Kontakt_ID")
             TextKontaktnummer.Text = reader("ID_Kontakt")
-            TextNachname.Text = reader("Nachname")
-            TextVorname.Text = reader("Vorname")
-            TextTelefon.Text = reader("Telefon")
-            TextTelefon2.Text = reader("Telefon_2")
-            TextHandy.Text = reader("Handy")
-            TextEmail.Text = reader("Email")
-            TextEmail2.Text = reader("Email_2")
-            TextEmail3.Text = reader("Email_3")
-            TextHomepage.Text = reader("Homepage")
-            TextGeburtstag.Text = reader("Geburtstag")
-            RichTextKontaktBemerkung.Text = reader("Bemerkung")
-            TextBriefanrede.Text = reader("Briefanrede")
-            MailKontakt = reader("MailingFlag")
-            OutlookKontakt = reader("Outlook")
+            ' An empty (NULL) column reads as "".
+            TextNachname.Text = reader("Nachname").ToString
+            TextVorname.Text = reader("Vorname").ToString
+            TextTelefon.Text = reader("Telefon").ToString
+            TextTelefon2.Text = reader("Telefon_2").ToString
+            TextHandy.Text = reader("Handy").ToString
+            TextEmail.Text = reader("Email").ToString
+            TextEmail2.Text = reader("Email_2").ToString
+            TextEmail3.Text = reader("Email_3").ToString
+            TextHomepage.Text = reader("Homepage").ToString
+            TextGeburtstag.Text = reader("Geburtstag").ToString
+            RichTextKontaktBemerkung.Text = reader("Bemerkung").ToString
+            TextBriefanrede.Text = reader("Briefanrede").ToString
+            MailKontakt = reader("MailingFlag").ToString
+            OutlookKontakt = reader("Outlook").ToString
             reader.Close()
 
         Catch ex As Exception
@@ -347,6 +348,7 @@ Partial Public Class Kontakt_Basis
             MsgBox(ex.Message)
         Finally
             conn.Close()
+            conn2.Close()
         End Try
         'Zeile/Zellen deselektieren
         Namen = Namen - 1

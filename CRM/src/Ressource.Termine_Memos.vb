@@ -191,6 +191,8 @@ Partial Public Class Ressource
             sql = "SELECT  * FROM Memo where ID_Kontakt = " & ID_kontakt & " order by UNIXTime desc;"
         End If
 
+        ' ClearMemo may have bound the grid to a DataSet, whose rows cannot be cleared.
+        DataGridView3.DataSource = Nothing
         DataGridView3.Rows.Clear()
         DataGridView3.ColumnCount = 3
 

@@ -77,6 +77,23 @@ Public Class KontaktTests
             Liste.TextSuche.Text = "Ber"
             Assert.Equal({"Berg, Lena", "     Berg, Tom"}, Liste.DataGridKontaktListe.Rows.Cast(Of DataGridViewRow).Select(Function(z) CStr(z.Cells(1).Value)))
 
+            ' Eine Person mit eigenem Betrieb (SB5), danach eine ohne: jede zeigt ihren eigenen Betrieb,
+            ' und leere (NULL) Felder lesen sich als "".
+            Dim Tom As Integer = CInt(SQL("SELECT ID_Kontakt FROM Kontakt WHERE Kontakt_ID = @p0 AND ID_Kontakt <> @p0", ID))
+            SQL("UPDATE Kontakt SET Telefon_2 = NULL, Email_2 = NULL, Homepage = NULL WHERE ID_Kontakt = @p0", Tom)
+            SQL("INSERT INTO Kontakt (Status, Kontakt_ID, Namen, Nachname, Firma1, SB5) VALUES ('0', @p0, 'Berg, Ida', 'Berg', 'Reitschule Ida', 'J')", ID)
+            Dim Ida As Integer = CInt(SQL("SELECT MAX(ID_Kontakt) FROM Kontakt"))
+            Karte.id(Ida)
+            Karte.KontaktDetails()
+            Assert.Equal("Reitschule Ida", Karte.TextFirma1.Text)
+            Karte.id(Tom)
+            Assert.Empty(Dialoge.Bedienen(Sub() Karte.KontaktDetails()))
+            Assert.Equal("Tom", Karte.TextVorname.Text)
+            Assert.Equal("", Karte.TextFirma1.Text)
+            SQL("DELETE FROM Kontakt WHERE ID_Kontakt = @p0", Ida)
+            Karte.id(ID)
+            Karte.KontaktDetails()
+
             Karte.TabControl1.SelectedIndex = 0
             Karte.TextTelefon.Text = "0171 555"
             ' Eine PLZ, die schon eine Person hat, ergänzt den leeren Ort
@@ -89,11 +106,11 @@ Public Class KontaktTests
             Assert.Equal("J", SQL("SELECT SB4 FROM Kontakt WHERE ID_Kontakt = @p0", ID))
             Assert.Equal("Lüneburg", SQL("SELECT Ort FROM Kontakt WHERE ID_Kontakt = @p0", ID))
 
-            ' Ein Kontakt ohne Sprache und Rabatt (NULL) zeigt nicht die Werte des vorher gezeigten.
+            ' Ein Kontakt ohne Sprache, Rabatt und zweites Telefon (NULL) zeigt nicht die Werte des vorher gezeigten.
             SQL("UPDATE Kontakt SET SB6 = 'EN', SB7 = '5' WHERE ID_Kontakt = @p0", ID)
             SQL("INSERT INTO Kontakt (Status, Namen, Nachname) VALUES ('1', 'Leer, Ole', 'Leer')")
             Dim Leer As Integer = CInt(SQL("SELECT MAX(ID_Kontakt) FROM Kontakt"))
-            SQL("UPDATE Kontakt SET Kontakt_ID = ID_Kontakt, SB6 = NULL, SB7 = NULL WHERE ID_Kontakt = @p0", Leer)
+            SQL("UPDATE Kontakt SET Kontakt_ID = ID_Kontakt, SB6 = NULL, SB7 = NULL, Telefon_2 = NULL WHERE ID_Kontakt = @p0", Leer)
             Karte.id(ID)
             Karte.KontaktDetails()
             Assert.Equal("5", Karte.TextBox_Rabatt.Text)
@@ -137,6 +154,12 @@ Public Class KontaktTests
                                                          Memo.RichTextBox_Memo.Text = "Sattel anpassen"
                                                          Memo.Button_Speichern.PerformClick()
                                                      End Sub))
+            Assert.Equal("Memo (1)", Karte.TabPage_Notizen.Text)
+            Assert.Equal("Sattel anpassen", Karte.DataGridView3.Rows(0).Cells(2).Value)
+            ' Nach ClearMemo, das die Karte nach einem Ladefehler aufruft, lädt sie ihre Memos wieder
+            Dim ID As Integer = CInt(Karte.TextKontaktnummer.Text)
+            Karte.ClearMemo()
+            Karte.LoadMemo(ID, ID, 1)
             Assert.Equal("Memo (1)", Karte.TabPage_Notizen.Text)
             Assert.Equal("Sattel anpassen", Karte.DataGridView3.Rows(0).Cells(2).Value)
 
