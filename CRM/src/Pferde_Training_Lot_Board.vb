@@ -462,7 +462,7 @@ Public Class Pferde_Training_Lot_Board
         Try
             Dim Lot As String
             Dim Von As Date = CDate(DateTimePicker1.Value.ToShortDateString)
-            Dim Bis As Date = Von
+            Dim Bis As Date = Von.AddDays(1).AddSeconds(-1)
             Dim comboBase As Integer
             Try
                 comboBase = ComboBox_Trainer.SelectedValue

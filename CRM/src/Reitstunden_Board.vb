@@ -160,16 +160,12 @@ Public Class Reitstunden_Board
         End If
 
 
-        SplitContainer_Lots_FM.Panel2Collapsed = True
-
         If My.Settings.Board_Schmied = True Then
             Schmiedtermine()
             SplitContainer2.Panel2Collapsed = False
         Else
             SplitContainer2.Panel2Collapsed = True
         End If
-
-        SplitContainer2.Panel2Collapsed = True
 
         Try
             Trainer_id = ComboBox_Trainer.SelectedValue
@@ -499,7 +495,7 @@ Public Class Reitstunden_Board
         Dim Lot_FM_max As Integer
         Try
             _DatumStart = DateTimePicker1.Value.ToShortDateString
-            _DatumEND = _DatumStart
+            _DatumEND = _DatumStart.AddDays(1).AddSeconds(-1)
             Dim Trainer_id As Integer
             Try
                 Trainer_id = ComboBox_Trainer.SelectedValue
@@ -511,7 +507,7 @@ Public Class Reitstunden_Board
             '################ Lots belegt #########################################################################################################################################################################################################################################################################
             X_index = 0
             Lot_next = 0
-            ' This covers only the picked day, since _DatumEND equals _DatumStart, with Terminart
+            ' This covers the picked day from midnight to _DatumEND at 23:59:59, with Terminart
             ' 11, EquusUser 0 and the selected instructor. The results are ordered by Lot so that
             ' slots of one lot arrive together.
             Dim sql As String = "SELECT * FROM Termine where ((UNIXTimeEnde >= '" & GetTimestamp(_DatumStart) & "' and UNIXTime <= '" & GetTimestamp(_DatumStart) & "' or UNIXTime between '" & GetTimestamp(_DatumStart) & "' and '" & GetTimestamp(_DatumEND) & "') and (Terminart ='11')) and EquusUser = '0' and ID_Trainer='" & Trainer_id & "'order by Lot asc;"

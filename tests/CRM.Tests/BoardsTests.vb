@@ -239,6 +239,31 @@ Public Class BoardsTests
     End Sub
 
     <Fact>
+    Public Sub Wochenboard_zeigt_Führmaschine_und_Schmied_nach_den_Einstellungen()
+        Dim Vorher = {CRM.My.Settings.Board_Fuehrmaschine, CRM.My.Settings.Board_Schmied}
+        Try
+            CRM.My.Settings.Board_Fuehrmaschine = True
+            CRM.My.Settings.Board_Schmied = True
+            Dim Board As New CRM.Reitstunden_Board
+            Assert.Empty(Dialoge.Bedienen(Sub()
+                                              Board.Show()
+                                              Board.ComboBox_Trainer.SelectedIndex = 0
+                                          End Sub))
+            ' Ein Führmaschinentermin (Art 11 ohne Reiter) am Mittwoch, 04.06.2025, 9 bis 10 Uhr
+            Dim Tag As New Date(2025, 6, 4)
+            Dim Termin As Integer = TermineTests.Termin_anlegen("Führmaschine", "11", "0", Tag, "09:00", "10:00", Trainer:=CInt(Board.ComboBox_Trainer.SelectedValue))
+            SQL("UPDATE Termine SET UNIXTime = @p0, UNIXTimeEnde = @p1 WHERE ID_Termine = @p2", CStr(CRM.Funktionen.GetTimestamp(Tag.AddHours(9))), CStr(CRM.Funktionen.GetTimestamp(Tag.AddHours(10))), Termin)
+            Assert.Empty(Dialoge.Bedienen(Sub() Board.DateTimePicker1.Value = Tag))
+            Assert.False(Board.SplitContainer_Lots_FM.Panel2Collapsed)
+            Assert.Equal(Termin, Board.TableLayoutPanel_FM.Controls.OfType(Of CRM.Training_Board_Fuehrmaschine_Control)().Single().Termin)
+            Assert.False(Board.SplitContainer2.Panel2Collapsed)
+        Finally
+            CRM.My.Settings.Board_Fuehrmaschine = Vorher(0)
+            CRM.My.Settings.Board_Schmied = Vorher(1)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Boardeinstellungen_ändern_Lots_und_Führmaschine()
         Dim Vorher = {CRM.My.Settings.Anzahl_Lots, CRM.My.Settings.Anzahl_Reiter, CInt(CRM.My.Settings.Board_Fuehrmaschine), CInt(CRM.My.Settings.Board_Schmied)}
         Try
