@@ -245,6 +245,8 @@ Public Class DMS_Verschieben
 
     Private Sub TextDokumentensuche_TextChanged(sender As Object, e As System.EventArgs) Handles TextDokumentensuche.TextChanged
 
+        ' The rebuilt list has no selection, so moving stays disabled until a row is clicked.
+        ButtonDMS_Verschieben.Enabled = False
         DataGridDokumentListe.Rows.Clear()
 
         DataGridDokumentListe.ColumnCount = 6 'Benötigte Spaltenanzahl            

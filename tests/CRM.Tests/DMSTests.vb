@@ -109,6 +109,10 @@ Public Class DMSTests
                                                 Sub(Dialog)
                                                     Dim Verschieben = DirectCast(Dialog, CRM.DMS_Verschieben)
                                                     Assert.Equal(2, Verschieben.DataGridDokumentListe.Rows.Count)
+                                                    ' Eine Suche baut die Liste neu auf: ohne gewählte Zeile kein Verschieben
+                                                    Zeile_klicken(Verschieben.DataGridDokumentListe, 0)
+                                                    Verschieben.TextDokumentensuche.Text = "Vertrag"
+                                                    Assert.False(Verschieben.ButtonDMS_Verschieben.Enabled)
                                                     Verschieben.TreeView_DMS_Kategorie.SelectedNode = Verschieben.TreeView_DMS_Kategorie.Nodes(0).Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "Verträge")
                                                     Zeile_klicken(Verschieben.DataGridDokumentListe, 0)
                                                     Verschieben.ButtonDMS_Verschieben.PerformClick()
