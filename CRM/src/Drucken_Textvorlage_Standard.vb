@@ -265,18 +265,18 @@ Public Class Drucken_Textvorlage_Standard
         Dim index As Integer = 0
         Dim newStart As String = String.Empty
         Dim tagtext As String = String.Empty
-        ' Every "[" must be followed by a "]" later in the text, and the tags that take content
-        ' ([C], [H1] to [H3], [H1C] to [H3C]) must have a "#" after their content. The inner loops
-        ' read up to these characters and do not stop at the end of the text.
+        ' The tags that take content ([C], [H1] to [H3], [H1C] to [H3C]) end it with a "#". The
+        ' inner loops read up to "]" or "#", or to the end of the text: a "[" without "]" is
+        ' printed as text, and content without "#" runs to the end.
         Do While index < anzahl
             If array(index) = "[" Then
                 tagtext = tagtext + array(index)
                 index = index + 1
-                Do While array(index) <> "]"
+                Do While index < anzahl AndAlso array(index) <> "]"
                     tagtext = tagtext + array(index)
                     index = index + 1
                 Loop
-                tagtext = tagtext + array(index)
+                If index < anzahl Then tagtext = tagtext + array(index)
                 index = index + 1
                 Select Case (tagtext)
                     Case "[C]"
@@ -286,7 +286,7 @@ Public Class Drucken_Textvorlage_Standard
                             b1.AddTextSection(newStart, Normal)
                             newStart = String.Empty
                         End If
-                        Do While array(index) <> "#"
+                        Do While index < anzahl AndAlso array(index) <> "#"
                             newStart = newStart + array(index)
                             index = index + 1
                         Loop
@@ -304,7 +304,7 @@ Public Class Drucken_Textvorlage_Standard
                             b1.AddTextSection(newStart, Normal)
                             newStart = String.Empty
                         End If
-                        Do While array(index) <> "#"
+                        Do While index < anzahl AndAlso array(index) <> "#"
                             newStart = newStart + array(index)
                             index = index + 1
                         Loop
@@ -318,7 +318,7 @@ Public Class Drucken_Textvorlage_Standard
                             b1.AddTextSection(newStart, Normal)
                             newStart = String.Empty
                         End If
-                        Do While array(index) <> "#"
+                        Do While index < anzahl AndAlso array(index) <> "#"
                             newStart = newStart + array(index)
                             index = index + 1
                         Loop
@@ -331,7 +331,7 @@ Public Class Drucken_Textvorlage_Standard
                             b1.AddTextSection(newStart, Normal)
                             newStart = String.Empty
                         End If
-                        Do While array(index) <> "#"
+                        Do While index < anzahl AndAlso array(index) <> "#"
                             newStart = newStart + array(index)
                             index = index + 1
                         Loop
@@ -345,7 +345,7 @@ Public Class Drucken_Textvorlage_Standard
                             b1.AddTextSection(newStart, Normal)
                             newStart = String.Empty
                         End If
-                        Do While array(index) <> "#"
+                        Do While index < anzahl AndAlso array(index) <> "#"
                             newStart = newStart + array(index)
                             index = index + 1
                         Loop
@@ -359,7 +359,7 @@ Public Class Drucken_Textvorlage_Standard
                             b1.AddTextSection(newStart, Normal)
                             newStart = String.Empty
                         End If
-                        Do While array(index) <> "#"
+                        Do While index < anzahl AndAlso array(index) <> "#"
                             newStart = newStart + array(index)
                             index = index + 1
                         Loop
@@ -372,7 +372,7 @@ Public Class Drucken_Textvorlage_Standard
                             b1.AddTextSection(newStart, Normal)
                             newStart = String.Empty
                         End If
-                        Do While array(index) <> "#"
+                        Do While index < anzahl AndAlso array(index) <> "#"
                             newStart = newStart + array(index)
                             index = index + 1
                         Loop

@@ -359,6 +359,10 @@ Public Class PferdeTests
                 Dim Text As String = Seitentext(Bericht_in_der_Vorschau())
                 Assert.Contains("Einstellervertrag", Text)
                 Assert.Contains("Pferd Fury, Lebensnummer DE 431310001", Text)
+                ' Eine Überschrift ohne abschließendes # läuft bis zum Ende des Textes
+                Testdatenbank.Hauptfenster.Einstellervertrag = "[H1]Einstellervertrag mit [Pferdename]"
+                Klicken(Karte.EinstellervertragToolStripMenuItem)
+                Assert.Contains("Einstellervertrag mit Fury", Seitentext(Bericht_in_der_Vorschau()))
             Finally
                 Dockbereich_schliessen(Host)
             End Try
