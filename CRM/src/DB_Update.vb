@@ -407,7 +407,7 @@ Public Class DB_Update
             cmd.ExecuteNonQuery()
             Versionsflag = True
 
-            cmd.CommandText = "Alter table Posten_Auto add ID_Pferd INTEGER;update Posten set ID_Pferd = '0';"
+            cmd.CommandText = "Alter table Posten_Auto add ID_Pferd INTEGER;update Posten_Auto set ID_Pferd = '0';"
             cmd.ExecuteNonQuery()
             Versionsflag = True
 
@@ -611,7 +611,7 @@ Public Class DB_Update
             cmd.ExecuteNonQuery()
             Versionsflag = True
 
-            cmd.CommandText = "Alter table Mandant add einstellervertrag text;update Mandant set einstellervetrag = '';"
+            cmd.CommandText = "Alter table Mandant add einstellervertrag text;update Mandant set einstellervertrag = '';"
             cmd.ExecuteNonQuery()
             Versionsflag = True
 
