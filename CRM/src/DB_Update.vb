@@ -663,7 +663,11 @@ Public Class DB_Update
             Dim SQL_String As String = "Select ID_Kontakt,ID_Rechnung from Rechnung;"
             cmd.CommandText = SQL_String
 
-            reader = cmd.ExecuteReader
+            ' The rows are read into a table first, so conn holds no read lock on a SQLite file
+            ' while the second connection writes.
+            Dim Rechnungen As New DataTable
+            Rechnungen.Load(cmd.ExecuteReader)
+            reader = Rechnungen.CreateDataReader
             ' With no invoices the loop is skipped, and the method still returns True.
             Reader_KontaktID = reader.HasRows
             If Reader_KontaktID = True Then
@@ -674,8 +678,8 @@ Public Class DB_Update
                     KontaktID = reader.Item("ID_Kontakt")
                     ID_Rechnung = reader.Item("ID_Rechnung")
 
-                    ' conn is busy with the open reader, so each update runs on the second
-                    ' connection. That connection is opened and closed once per invoice row.
+                    ' Each update runs on the second connection. That connection is opened and
+                    ' closed once per invoice row.
                     conn2.ConnectionString = DatenbankString
                     cmd2.Connection = conn2
                     ' The WHERE matches on ID_Kontakt, not ID_Rechnung. Every invoice of that
@@ -700,8 +704,7 @@ Public Class DB_Update
 
             End If
 
-            ' Closes the reader only on success. On an exception, Finally closes conn, which also
-            ' ends the reader.
+            ' Closes the table's reader only on success; Finally closes conn either way.
             reader.Close()
             Set_Rechnungsadresse = True
         Catch ex As SQLite.SQLiteException

@@ -458,6 +458,9 @@ Public Class Pferde_Training_Lot_Board
     End Sub
     Public Function Führmaschine()
         DBconnect()
+        For i As Integer = TableLayoutPanel_FM.Controls.Count - 1 To 0 Step -1
+            TableLayoutPanel_FM.Controls(i).Dispose()
+        Next
         TableLayoutPanel_FM.Controls.Clear()
         Try
             Dim Lot As String
@@ -583,6 +586,9 @@ Public Class Pferde_Training_Lot_Board
     End Function
     Public Function Schmiedtermine()
         DBconnect()
+        For i As Integer = TableLayoutPanel_Schmied.Controls.Count - 1 To 0 Step -1
+            TableLayoutPanel_Schmied.Controls(i).Dispose()
+        Next
         TableLayoutPanel_Schmied.Controls.Clear()
         TableLayoutPanel_Schmied.RowCount = 30
         Dim Pferd_namen As String

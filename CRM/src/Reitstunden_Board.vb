@@ -485,6 +485,9 @@ Public Class Reitstunden_Board
 
     Public Function Führmaschine()
         DBconnect()
+        For idx As Integer = TableLayoutPanel_FM.Controls.Count - 1 To 0 Step -1
+            TableLayoutPanel_FM.Controls(idx).Dispose()
+        Next
         TableLayoutPanel_FM.Controls.Clear()
         Dim Lot_for As String
         Dim Lot_next As String
@@ -621,6 +624,9 @@ Public Class Reitstunden_Board
 
     Public Function Schmiedtermine()
         DBconnect()
+        For idx As Integer = TableLayoutPanel_Schmied.Controls.Count - 1 To 0 Step -1
+            TableLayoutPanel_Schmied.Controls(idx).Dispose()
+        Next
         TableLayoutPanel_Schmied.Controls.Clear()
         TableLayoutPanel_Schmied.RowCount = 30
         Dim sql As String

@@ -1076,7 +1076,7 @@ Public Class TerminInfo
     End Function
 
     ''' <summary>
-    ''' Finds the appointments of contact ID from Datum on and removes all their assignments.
+    ''' Finds the appointments of contact ID from Datum on and removes the contact's assignments.
     ''' Returns False only when none is found; errors are shown and still end in True.
     ''' </summary>
     Public Function Termin_Loesche_Zuweisungen_Kontakt(ByVal ID As Integer, ByVal Datum As DateTime) As Boolean
@@ -1139,10 +1139,12 @@ Public Class TerminInfo
             conn.ConnectionString = DatenbankString
             conn.Open()
             While count2 <= count - 1
-                ' This deletes every assignment of the appointment, other contacts' rows included,
-                ' not only those of contact ID. An appointment listed twice is deleted twice; the
-                ' second delete finds nothing.
-                cmd.CommandText = "delete from Kontakt_Termine where ID_Termine = '" & Ctext1(count2) & "'"
+                ' Only the assignments of contact ID are deleted; other contacts stay on the
+                ' appointment. An appointment listed twice is deleted twice; the second delete
+                ' finds nothing.
+                cmd.CommandText = "delete from Kontakt_Termine where ID_Termine = '" & Ctext1(count2) & "' and ID_Kontakt = @ID_Kontakt"
+                cmd.Parameters.Clear()
+                AddParameter(cmd, "@ID_Kontakt", ID)
                 cmd.ExecuteNonQuery()
                 count2 = count2 + 1
             End While

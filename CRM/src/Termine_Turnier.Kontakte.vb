@@ -298,7 +298,11 @@ Partial Public Class Termine_Turnier
             cmd.Parameters.Clear()
             cmd.Parameters.AddWithValue("@ID_Termine", ID_Termine)
 
-            reader = cmd.ExecuteReader
+            ' The rows are read into a table first, so conn holds no read lock on a SQLite file
+            ' while conn2 deletes.
+            Dim Ressourcen As New DataTable
+            Ressourcen.Load(cmd.ExecuteReader)
+            reader = Ressourcen.CreateDataReader
 
             While reader.Read
 
@@ -308,7 +312,7 @@ Partial Public Class Termine_Turnier
                 conn2.ConnectionString = DatenbankString
                 cmd2.Connection = conn2
 
-                ' The outer reader still holds conn, so each delete uses conn2.
+                ' Each delete uses conn2.
                 conn2.open()
                 cmd2.CommandText = "delete from Kontakt_Termine where ID_Kontakt = @ID_Kontakt and ID_Termine = @ID_Termine"
                 cmd2.Parameters.Clear()

@@ -255,8 +255,12 @@ Public Class BoardsTests
             SQL("UPDATE Termine SET UNIXTime = @p0, UNIXTimeEnde = @p1 WHERE ID_Termine = @p2", CStr(CRM.Funktionen.GetTimestamp(Tag.AddHours(9))), CStr(CRM.Funktionen.GetTimestamp(Tag.AddHours(10))), Termin)
             Assert.Empty(Dialoge.Bedienen(Sub() Board.DateTimePicker1.Value = Tag))
             Assert.False(Board.SplitContainer_Lots_FM.Panel2Collapsed)
-            Assert.Equal(Termin, Board.TableLayoutPanel_FM.Controls.OfType(Of CRM.Training_Board_Fuehrmaschine_Control)().Single().Termin)
+            Dim Slot = Board.TableLayoutPanel_FM.Controls.OfType(Of CRM.Training_Board_Fuehrmaschine_Control)().Single()
+            Assert.Equal(Termin, Slot.Termin)
             Assert.False(Board.SplitContainer2.Panel2Collapsed)
+            ' Ein Neuaufbau gibt die alten Felder frei.
+            Board.Button_Bestand_Aktualisieren.PerformClick()
+            Assert.True(Slot.IsDisposed)
         Finally
             CRM.My.Settings.Board_Fuehrmaschine = Vorher(0)
             CRM.My.Settings.Board_Schmied = Vorher(1)

@@ -161,6 +161,12 @@ Public Class DatenbankTests
             Assert.Equal(3, Vorher.Count)
             Assert.Equal(Vorher, Inhalt())
             Assert.Equal(Spalten, Zeilen(Schema))
+
+            ' Die Rechnungsadresse aus dem Kontakt, geschrieben über die zweite Verbindung
+            Dim Gefüllt As Boolean
+            Assert.Empty(Dialoge.Bedienen(Sub() Gefüllt = DBU.Set_Rechnungsadresse()))
+            Assert.True(Gefüllt)
+            Assert.Equal("Muster, Max", SQL("SELECT Rech_Namen FROM Rechnung"))
         End Using
     End Sub
 

@@ -185,11 +185,13 @@ Public Class TermineTests
 
     <Fact>
     Public Sub Turniertermin_speichern_laden_kopieren_und_löschen()
+        Dim Platz As Integer = Kontakt_anlegen("Springplatz", "3")
         Dim Turnier As New CRM.Termine_Turnier
         Turnier.Show()
         Turnier.NeuerTermin()
         Dim ID As Integer = Neue_ID("Termine", "ID_Termine")
         Turnier.ComboBox_Betreff.Text = "Springprüfung A"
+        Turnier.ComboBox_Ressource.SelectedValue = Platz
         Turnier.DateTermin.Value = New Date(2025, 7, 5)
         Turnier.TextBox_Nenngeld_0.Text = "35"
         Turnier.TextBox_Rang_2.Text = "2"
@@ -197,6 +199,12 @@ Public Class TermineTests
         Turnier.TextBox_Boden_6.Text = "Sand; nass"
         Turnier.ToolStripButton_Speichern.PerformClick()
         Assert.Equal("35;;2;;;;Sand, nass;;0", SQL("SELECT InfoString FROM Termine WHERE ID_Termine = @p0", ID))
+        ' Ein zweites Speichern ersetzt die Ressource.
+        Dim Erneut As New CRM.Termine_Turnier
+        Erneut.Show()
+        Erneut.LadeTermindetails(ID)
+        Assert.Empty(Dialoge.Bedienen(Sub() Erneut.ToolStripButton_Speichern.PerformClick()))
+        Assert.Equal(1, Anzahl("SELECT COUNT(*) FROM Kontakt_Termine WHERE ID_Termine = @p0 AND ID_Kontakt = @p1", ID, Platz))
 
         Dim Geladen As New CRM.Termine_Turnier
         Geladen.Show()
@@ -278,6 +286,11 @@ Public Class TermineTests
         ' Mit gebuchten Reitschülern lässt sich die Stunde nicht löschen.
         Dialoge.Bedienen(Sub() Stunde.ToolStripButton_Löschen.PerformClick())
         Assert.Equal(1, Anzahl("SELECT COUNT(*) FROM Termine WHERE ID_Termine = @p0", ID))
+
+        ' Annas Zuweisungen ab dem Tag entfernen: Ben bleibt in der Stunde.
+        Assert.True(New CRM.TerminInfo().Termin_Loesche_Zuweisungen_Kontakt(Anna, New Date(2025, 6, 4)))
+        Assert.Equal(0, Anzahl("SELECT COUNT(*) FROM Kontakt_Termine WHERE ID_Termine = @p0 AND ID_Kontakt = @p1", ID, Anna))
+        Assert.Equal(1, Anzahl("SELECT COUNT(*) FROM Kontakt_Termine WHERE ID_Termine = @p0 AND ID_Kontakt = @p1", ID, Ben))
     End Sub
 
     <Fact>
